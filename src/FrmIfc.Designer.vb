@@ -1,0 +1,24 @@
+Partial Class FrmIfc
+    Inherits System.Windows.Forms.Form
+
+    Protected Overloads Overrides Sub Dispose(ByVal disposing As Boolean)
+
+        If disposing AndAlso Not components Is Nothing Then
+            components.Dispose()
+        End If
+
+        MyBase.Dispose(disposing)
+
+    End Sub
+
+    Private components As System.ComponentModel.IContainer
+
+    'NOTE: The following procedure is required by the Windows Form Designer
+    'It can be modified using the Windows Form Designer.  
+    'Do not modify it using the code editor.
+    <System.Diagnostics.DebuggerStepThrough()> Private Sub InitializeComponent()
+        components = New System.ComponentModel.Container
+        Me.Text = "FrmIfc"
+    End Sub
+
+End Class

@@ -1,0 +1,33 @@
+Partial Class ObrVnDatumIsp
+    Inherits ObrOpst
+
+    Private GreskaProv As New ErrorProvider
+    Private lblSifra_Firma As New Label
+    Private lblImeFirma As New Label
+    Private WithEvents lstSifra_Firma As New OpstBridanoComboBox("Firmi", True, _
+                                OpstSifrovnik.KakovSifrovnikString.SifraPaIme, False)
+    Private lblMesec As New Label
+    Private WithEvents txtMesec As New txtGodinaMesec(GreskaProv)
+    Private lblDatIsp As New Label
+    Private WithEvents txtDatIsp As New DatumTextBox(DatumTextBox.OgranicuvanjaDatum.Nema)
+    Private grboxOsn As New System.Windows.Forms.GroupBox
+
+    'Required by the Windows Form Designer
+    Private components As System.ComponentModel.IContainer
+
+    'NOTE: The following procedure is required by the Windows Form Designer
+    'It can be modified using the Windows Form Designer.
+    'Do not modify it using the code editor.
+    <System.Diagnostics.DebuggerStepThrough()> Private Sub InitializeComponent()
+        components = New System.ComponentModel.Container
+    End Sub
+    Protected Overloads Overrides Sub Dispose(ByVal disposing As Boolean)
+        If disposing Then
+            If Not (components Is Nothing) Then
+                components.Dispose()
+            End If
+        End If
+        MyBase.Dispose(disposing)
+    End Sub
+
+End Class

@@ -1,0 +1,36 @@
+Partial Class MaskKonfKolKartVrab
+    Inherits wPlata5.MaskOpst
+
+    Private GreskaProv As New System.Windows.Forms.ErrorProvider
+    Private lblRbrKolonaKV As New System.Windows.Forms.Label
+    Private lblImeKolonaKV As New System.Windows.Forms.Label
+    Private WithEvents txtImeKolonaKV As New StrTextBox(40, , , GreskaProv)
+    Private grboxOsn As New System.Windows.Forms.GroupBox
+    Private WithEvents txtRbrKolonaKV As Kluc
+
+    'Required by the Windows Form Designer
+    Private components As System.ComponentModel.IContainer
+
+    Protected Overloads Overrides Sub Dispose(ByVal disposing As Boolean)
+        If disposing Then
+            If Not (components Is Nothing) Then
+                components.Dispose()
+            End If
+        End If
+        MyBase.Dispose(disposing)
+    End Sub
+
+    'NOTE: The following procedure is required by the Windows Form Designer
+    'It can be modified using the Windows Form Designer.  Do not modify it
+    'using the code editor.
+    <System.Diagnostics.DebuggerStepThrough()> Private Sub InitializeComponent()
+        '
+        'MaskKonfKolKartVrab
+        '
+        Me.AutoScaleBaseSize = New System.Drawing.Size(5, 13)
+        Me.ClientSize = New System.Drawing.Size(656, 365)
+        Me.Name = "MaskKonfKolKartVrab"
+
+    End Sub
+
+End Class

@@ -1,0 +1,40 @@
+Partial Class MaskKonfPlFile
+    Inherits wPlata5.MaskOpst
+
+    Private GreskaProv As New System.Windows.Forms.ErrorProvider
+    Private lblRbr As New System.Windows.Forms.Label
+    Private lblZiro As New System.Windows.Forms.Label
+    Private lblPodSmetka As New System.Windows.Forms.Label
+    Private lblKonto As New System.Windows.Forms.Label
+    Private WithEvents txtZiro As New StrTextBox(15, , True, GreskaProv)
+    Private WithEvents txtPodSmetka As New StrTextBox(15, , True, GreskaProv)
+    Private WithEvents txtKonto As New StrTextBox(6, , True, GreskaProv)
+    Private grboxOsn As New System.Windows.Forms.GroupBox
+    Private WithEvents txtSifra As Kluc
+
+    'Required by the Windows Form Designer
+    Private components As System.ComponentModel.IContainer
+
+    Protected Overloads Overrides Sub Dispose(ByVal disposing As Boolean)
+        If disposing Then
+            If Not (components Is Nothing) Then
+                components.Dispose()
+            End If
+        End If
+        MyBase.Dispose(disposing)
+    End Sub
+
+    'NOTE: The following procedure is required by the Windows Form Designer
+    'It can be modified using the Windows Form Designer.  Do not modify it
+    'using the code editor.
+    <System.Diagnostics.DebuggerStepThrough()> Private Sub InitializeComponent()
+        '
+        'MaskArt
+        '
+        Me.AutoScaleBaseSize = New System.Drawing.Size(5, 13)
+        Me.ClientSize = New System.Drawing.Size(656, 365)
+        Me.Name = "MaskArt"
+
+    End Sub
+
+End Class
