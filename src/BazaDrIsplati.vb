@@ -273,7 +273,7 @@ Public Class BazaDrIsplati
 
     End Function
 
-    Public Function Podigni(ByVal Sifra_Firma As String, ByVal Sif_Rabot As String, ByVal GodMes As String, ByVal Sif_Zadr As String, ByVal OpcPostoi As PodigniOpcii, ByRef NasaGreska As Greski) As Boolean
+    Public Overloads Function Podigni(ByVal Sifra_Firma As String, ByVal Sif_Rabot As String, ByVal GodMes As String, ByVal Sif_Zadr As String, ByVal OpcPostoi As PodigniOpcii, ByRef NasaGreska As Greski) As Boolean
         pSifra_Firma = Sifra_Firma
         pGodMes = GodMes
         pSif_Rabot = Sif_Rabot

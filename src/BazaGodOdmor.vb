@@ -356,7 +356,7 @@ Public Class BazaGodOdmor
     ''' The parameters are only read despite ByRef. DodeliOdObj is raised whether or not the load
     ''' succeeded.
     ''' </summary>
-    Public Function Podigni(ByRef Sif_Rabot As String, ByRef Godina As String, ByVal OpcPostoi As PodigniOpcii, ByRef NasaGreska As Greski) As Boolean
+    Public Overloads Function Podigni(ByRef Sif_Rabot As String, ByRef Godina As String, ByVal OpcPostoi As PodigniOpcii, ByRef NasaGreska As Greski) As Boolean
         pSif_Rabot = Sif_Rabot
         pGodina = Godina
 

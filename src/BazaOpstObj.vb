@@ -626,8 +626,8 @@ Public MustInherit Class BazaOpstObj
     Public MustOverride Function InternoIme() As String
     '''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''
     Public Function Podigni(ByRef Sifra As String, _
-        ByVal OpcPostoi As PodigniOpcii, _
-        ByRef NasaGreska As Greski) As Boolean
+        Optional ByVal OpcPostoi As PodigniOpcii = PodigniOpcii.Postoecki, _
+        Optional ByRef NasaGreska As Greski = Nothing) As Boolean
         ' An object-specific connection takes precedence over cn. SebesiReset clears it.
         If Me.KonekcijaOpc Is Nothing Then
             Return Podigni(Sifra, OpcPostoi, NasaGreska, cn)

@@ -352,7 +352,7 @@ Public Class BazaPriv
 #Region " Specifichen Podigni i Reset "
 
 
-    Public Function Podigni(ByVal Grupa As String, ByVal StaviPrazniSamoZaMesto As String, ByVal OpcPostoi As PodigniOpcii, ByRef NasaGreska As Greski) As Boolean
+    Public Overloads Function Podigni(ByVal Grupa As String, ByVal StaviPrazniSamoZaMesto As String, ByVal OpcPostoi As PodigniOpcii, ByRef NasaGreska As Greski) As Boolean
         'Otvori gi granitie so:	
         'OpcPostoi = AkoIzgubi 
 
@@ -407,8 +407,8 @@ Public Class BazaPriv
 
 
     Sub PolniPrivilegii()
-        Dim acMdiDef() As String()               'Vo ova ja zimam definicijata od modPrv.vb
-        Dim acMdiDodDef() As String()            'Vo ova ja zimam definicijata od modPrv.vb
+        Dim acMdiDef As String()()               'Vo ova ja zimam definicijata od modPrv.vb
+        Dim acMdiDodDef As String()()            'Vo ova ja zimam definicijata od modPrv.vb
 
         Dim intPopolneti As Integer       'Vo ova e brojot na popolneti elementi vo DefiniciiTek
         Dim i As Integer

@@ -163,7 +163,7 @@ Public Class BazaPrivKoncept
 #Region " Specifichen Podigni i Reset "
 
 
-    Public Function Podigni(ByVal Sifra_GrKor As String, ByVal KolkuDaFatiMesto As String, ByVal OpcPostoi As PodigniOpcii, ByRef NasaGreska As Greski) As Boolean
+    Public Overloads Function Podigni(ByVal Sifra_GrKor As String, ByVal KolkuDaFatiMesto As String, ByVal OpcPostoi As PodigniOpcii, ByRef NasaGreska As Greski) As Boolean
         'Otvori gi granitie so:
         'OpcPostoi = AkoIzgubi 
 

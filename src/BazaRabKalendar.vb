@@ -131,7 +131,7 @@ Public Class BazaRabKalendar
         Return True
     End Function
 
-    Public Function Podigni(ByVal Datum As Date, ByVal OpcPostoi As PodigniOpcii, ByRef NasaGreska As Greski) As Boolean
+    Public Overloads Function Podigni(ByVal Datum As Date, ByVal OpcPostoi As PodigniOpcii, ByRef NasaGreska As Greski) As Boolean
         pDatum = Datum
         Podigni = MyBase.Podigni(False, OpcPostoi, NasaGreska)
         ' Raised whether or not the load succeeded.

@@ -276,7 +276,7 @@ Public Class BazaRabZadolzOprema
 
         ' Setting either key part reloads the record, so an assignment can replace the current
         ' item list.
-        izlez = Podigni(1, PodigniOpcii.PostoiNepostoi, dummi)
+        izlez = Podigni(True, PodigniOpcii.PostoiNepostoi, dummi)
         Return izlez
 
     End Function

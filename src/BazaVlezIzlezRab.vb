@@ -149,7 +149,7 @@ Public Class BazaVlezIzlezRab
         Return True
     End Function
 
-    Public Function Podigni(ByVal Sifra_rab As String, ByVal Datum As Date, _
+    Public Overloads Function Podigni(ByVal Sifra_rab As String, ByVal Datum As Date, _
                             ByVal OpcPostoi As PodigniOpcii, _
                             ByRef NasaGreska As Greski) As Boolean
 

@@ -55,7 +55,7 @@ Public Class BridanoSifra
     Private bPoKompaktnaVerzija As Boolean
 
 
-    Public Sub New(ByVal KojSifr As String, ByVal opstoIme As Control, ByVal errProv As ErrorProvider, ByVal MozePrazna As Boolean)
+    Public Sub New(ByVal KojSifr As String, ByVal opstoIme As Control, Optional ByVal errProv As ErrorProvider = Nothing, Optional ByVal MozePrazna As Boolean = False)
         bKarakteristikiSifrovnici = Sifrovnici.OdrKarakteristiki(KojSifr)
         ' The characteristics must be loaded before CistNov, because its compact branch reads
         ' them.
@@ -64,7 +64,7 @@ Public Class BridanoSifra
 
     End Sub
 
-    Public Sub New(ByVal KojSifr As String, ByVal Dolz As Integer, ByVal opstoIme As Control, ByVal errProv As ErrorProvider)
+    Public Sub New(ByVal KojSifr As String, ByVal Dolz As Integer, ByVal opstoIme As Control, Optional ByVal errProv As ErrorProvider = Nothing)
         CistNov(KojSifr, Dolz, opstoIme, errProv, False)
     End Sub
 

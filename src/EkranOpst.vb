@@ -242,7 +242,7 @@ Public Class EkranOpst
     ''' field is added. Gusta also changes the top of the first group. Values it does not touch keep
     ''' their defaults.
     ''' </summary>
-    Protected Sub SetirajParamForma(ByVal MojaTipMaska As LorriBex.TipoviMaski)
+    Protected Sub SetirajParamForma(Optional ByVal MojaTipMaska As LorriBex.TipoviMaski = LorriBex.TipoviMaski.Gusta)
         If MojaTipMaska = LorriBex.TipoviMaski.Gusta Then
             KonfPrvGoreY = 22
             KonfOffSlednoPoleY = 26
@@ -437,7 +437,7 @@ Public Class EkranOpst
         TekContainer.Controls.Add(lbl)
     End Sub
 
-    Public Sub NadoluTekMe(ByVal Faktor As Single)
+    Public Sub NadoluTekMe(Optional ByVal Faktor As Single = 1)
         Dim Pomest As Integer = Convert.ToInt32(Faktor * KonfOffSlednoPoleY)
         If PrvoPole Then
             TekX = KonfOffPrvoMePoleX
@@ -810,7 +810,7 @@ Public Class EkranOpst
         TekGroup.Controls.AddRange(New Control() {txt, lblGore, lblDolu})
     End Sub
 
-    Public Sub DodPole(ByVal Kod As String, ByVal SirChar As Integer, ByVal lbl As Label, ByVal txt As Control, ByVal lblDodpole As Label, ByVal KodDodpole As String)
+    Public Sub DodPole(ByVal Kod As String, ByVal SirChar As Integer, ByVal lbl As Label, ByVal txt As Control, ByVal lblDodpole As Label, Optional ByVal KodDodpole As String = "")
         Dim SirinaPole As Integer = Convert.ToInt32(SirChar * KonfProsecnaSirinaChar)
         DodPole(Kod, SirChar, lbl, txt)
         lblDodpole.Location = New Point(TekX + KonfOffX + SirinaPole + KonfPredDodpole, TekY)
@@ -924,7 +924,7 @@ Public Class EkranOpst
         TekContainer.Controls.Add(lblOpis)
     End Sub
 
-    Public Sub DodPoleOpisMe(ByVal Kod As String, ByVal SirChar As Integer, ByVal lbl As Label, ByVal txt As Control, ByVal lblOpis As Label, ByVal lblOpisSirChar As Integer)
+    Public Sub DodPoleOpisMe(ByVal Kod As String, ByVal SirChar As Integer, ByVal lbl As Label, ByVal txt As Control, ByVal lblOpis As Label, Optional ByVal lblOpisSirChar As Integer = 10)
         Dim SirinaOpis As Integer
         Dim SirinaPole As Integer = Convert.ToInt32(SirChar * KonfProsecnaSirinaChar)
         SirinaOpis = Convert.ToInt32(lblOpisSirChar * KonfProsecnaSirinaChar)

@@ -6,7 +6,6 @@ Imports wPlata5.SrvTxt
 Partial Public Class IzvPreglOpst
     Inherits System.Windows.Forms.Form
 
-    Private Align As CrystalDecisions.Shared.Alignment
 
     ''' <summary>
     ''' Applies text, font and alignment from MoiPolinja to every field and text object whose name

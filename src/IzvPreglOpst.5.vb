@@ -5,7 +5,6 @@ Partial Public Class IzvPreglOpst
     Inherits System.Windows.Forms.Form
 
     ' Print parametri
-    Private Align As CrystalDecisions.Shared.Alignment
 
     ' Listview parametri
 

@@ -6,10 +6,6 @@ Imports wFormStUtil
 Partial Public Class IzvPreglOpst
     Inherits System.Windows.Forms.Form
 
-#Region "Windows Form Designer generated code "
-    Protected Overridable Property gTabelata() As DataTable
-
-#End Region
 
     ''' <summary>
     ''' Builds the cross-tab into CrTabela and its column styles into CrRasporedKoloni. All name and

@@ -1,7 +1,6 @@
 Partial Public Class IzvPreglOpst
     Inherits System.Windows.Forms.Form
 
-    Protected pvCollection As CrystalDecisions.Shared.ParameterValues
 
     Private Sub PocetnoRefreshiraj()
         dgIzv.StabilnoPostavi(NasDataGrid.GridStabilnosti.Nestabilen)

@@ -629,4 +629,25 @@ Public Class MaskGodOdmor
         End If
     End Function
 
+    ''' <summary>
+    ''' Fills strFilePathTemplate with the employee, the year, the days due (entered, from seniority,
+    ''' from the job position), the days used and one line per leave period in the grid, and saves
+    ''' it as strFilePathResenie\strFileNameResenie.doc.
+    ''' </summary>
+    Private Function GenerirajResGodOdmor(ByVal wApp As Word.Application) As Boolean
+        Dim Periodi As New System.Text.StringBuilder
+        For Each Red As DataGridViewRow In dgGodOdmor.Rows
+            If Red.IsNewRow Then Continue For
+            Periodi.AppendLine(Konv.ObjVoStr(Red.Cells("rbr").Value) & ". " & _
+                               DatumVoTekst(Konv.ObjVoDate(Red.Cells("datumod").Value)) & " - " & _
+                               DatumVoTekst(Konv.ObjVoDate(Red.Cells("datumdo").Value)) & ": " & _
+                               Konv.ObjVoStr(Red.Cells("iskoristeno").Value) & " rabotni dena")
+        Next
+        Return PopolniSablon(wApp, strFilePathTemplate, strFilePathResenie & "\" & strFileNameResenie & ".doc", _
+                             "Datum", DatumVoTekst(Today), "SifRabot", txtSif_Rabot.Text, "ImeRab", lblImeRab.Text, _
+                             "Godina", txtGodina.Text, "Sleduva", txtSleduva.Text, "DenoviStaz", lblDenStaz.Text, _
+                             "DenoviRabMesto", lblDenRabMesto.Text, "Iskoristeni", lblIskoristeni.Text, _
+                             "Periodi", Periodi.ToString())
+    End Function
+
 End Class

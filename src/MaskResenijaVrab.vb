@@ -1712,5 +1712,78 @@ Public Class MaskResenijaVrab
 
     End Function
 
+    ''' <summary>
+    ''' Fills the template chosen by the clicked button (strFilePathTemplate) and saves it as
+    ''' strFilePathResenie\strFileNameResenie.doc. Every decision gets the fields below, taken from
+    ''' the screen; Polinja adds the type's own pairs of placeholder name and value.
+    ''' </summary>
+    Private Function GenerirajRes(ByVal wApp As Word.Application, ByVal ParamArray Polinja() As String) As Boolean
+        Dim Site() As String = {"BrojResenie", txtBroj_Resenie.Text, "Datum", DatumVoTekst(txtDatum.Value), _
+                                "SifRabot", txtSif_Rabot.Text, "ImeRab", lblIme.Text, _
+                                "DatumOd", DatumVoTekst(txtDatum_Od.Value), "DatumDo", DatumVoTekst(txtDatum_Do.Value), _
+                                "Zabeleska", txtZabeleska.Text}
+        Return PopolniSablon(wApp, strFilePathTemplate, strFilePathResenie & "\" & strFileNameResenie & ".doc", _
+                             Site.Concat(Polinja).ToArray())
+    End Function
+
+    ''' <summary>
+    ''' Annual leave (type O): the year, the working days from Datum_Od to Datum_Do and the first
+    ''' working day after the leave, both by ERabotenDen.
+    ''' </summary>
+    Private Function GenerirajResGodOdmor(ByVal wApp As Word.Application) As Boolean
+        Dim Denovi As Integer = 0
+        Dim Den As Date = txtDatum_Od.Value.Date
+        While Den <= txtDatum_Do.Value.Date
+            If ERabotenDen(Den) Then Denovi += 1
+            Den = Den.AddDays(1)
+        End While
+        While Not ERabotenDen(Den)
+            Den = Den.AddDays(1)
+        End While
+        Return GenerirajRes(wApp, "ZaGodina", txtZa_Godina.Text, "RabotniDenovi", ObjVoStr(Denovi), _
+                            "DatumVrakanje", DatumVoTekst(Den))
+    End Function
+
+    Private Function GenerirajResRabMes(ByVal wApp As Word.Application) As Boolean
+        Return GenerirajRes(wApp, "RabMesto", lblRabMesto.Text, "RabMestoNov", lblSif_RabMesOpis.Text)
+    End Function
+
+    Private Function GenerirajResOE(ByVal wApp As Word.Application) As Boolean
+        Return GenerirajRes(wApp, "Oe", lblIme_Oe.Text, "OeNov", lblIme_OeNov.Text)
+    End Function
+
+    Private Function GenerirajResProgram(ByVal wApp As Word.Application) As Boolean
+        Return GenerirajRes(wApp, "Program", lblImeProgram.Text, "ProgramNov", lblImeProgramNov.Text)
+    End Function
+
+    Private Function GenerirajResDogBrPlata(ByVal wApp As Word.Application) As Boolean
+        Return GenerirajRes(wApp, "BrutoPlata", lblDog_BrutoplataIznos.Text, "BrutoPlataNov", txtDog_BrutoplataNov.Text)
+    End Function
+
+    ''' <summary>
+    ''' Employment contract (type G). A ticked chDatPraz means no end date: the contract is for an
+    ''' indefinite time.
+    ''' </summary>
+    Private Function GenerirajResDоgVrab(ByVal wApp As Word.Application) As Boolean
+        Dim Vremetraenje As String = "neopredeleno vreme"
+        If Not chDatPraz.Checked Then Vremetraenje = "opredeleno vreme do " & DatumVoTekst(txtDatum_Do.Value)
+        Return GenerirajRes(wApp, "BrojDogovor", txtBrojDogovor.Text, "Oe", lblImeOe.Text, "RabMesto", lblImeRabMes.Text, _
+                            "Status", lblImeStsRabMes.Text, "BrutoPlata", lblDogPlataIznos.Text, "Vremetraenje", Vremetraenje)
+    End Function
+
+    Private Function GenerirajResStatus(ByVal wApp As Word.Application) As Boolean
+        Return GenerirajRes(wApp, "Status", lblIme_StsRabMesto.Text, "StatusNov", lblIme_StsRabMesNov.Text)
+    End Function
+
+    Private Function GenerirajResPrestanok(ByVal wApp As Word.Application) As Boolean
+        Return GenerirajRes(wApp, "RabMesto", lblImeRabMesPres.Text, "ZaGodina", txtZa_GodinaPres.Text)
+    End Function
+
+    ''' <summary>
+    ''' Warning (type M): only the common fields; the reason is the note.
+    ''' </summary>
+    Private Function GenerirajOpomena(ByVal wApp As Word.Application) As Boolean
+        Return GenerirajRes(wApp)
+    End Function
 
 End Class

@@ -72,6 +72,8 @@ Public Class MeniAktSite
                 ' each of its child windows, and any of them can cancel. No window is returned.
                 Case "a-kraj"
                     oForm.Close()
+                Case "a-akt-levo"
+                    MeniLevo.PromeniAktivno()
                 ' The about, options and password choices open modal dialogs. The call blocks
                 ' until the dialog closes and then returns Nothing, because no MDI child is
                 ' recorded.
@@ -443,6 +445,8 @@ Public Class MeniAktSite
     ''' turns that into a message.
     ''' </summary>
     Private Shared Sub PostaviPrivilegii(ByVal AktMoznost As String)
+        ' New menu operations are written into the operations table before their rights are set.
+        Call New PrevzOperacii().ShowDialog()
 
         Dim BPrivil As BazaPriv
         BPrivil = New BazaPriv
@@ -2019,8 +2023,12 @@ Public Class MeniAktSite
         RekapDP.Show()
         PoslForm = RekapDP
     End Sub
+    ''' <summary>
+    ''' Hours and percentage for every employee of an org unit range, the same window as
+    ''' "a-zarabsiteodrab".
+    ''' </summary>
     Private Shared Sub VnZarabOrged(ByVal AktMoznost As String)
-
+        VnZarabSiteOdRab(AktMoznost)
     End Sub
 
     Private Shared Sub ObrVlIzlRab(ByVal AktMoznost As String)
@@ -2079,6 +2087,12 @@ Public Class MeniAktSite
     End Sub
     Private Shared Sub ObrImpObdedor(ByVal AktMoznost As String)
 
+        Dim ObrIO As ObrImpZarabObdedor
+        ObrIO = New ObrImpZarabObdedor(AktMoznost)
+
+        ObrIO.MdiParent = oForm
+        ObrIO.Show()
+        PoslForm = ObrIO
     End Sub
 
     Private Shared Sub ProsBrVrab(ByVal AktMoznost As String)

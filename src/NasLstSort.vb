@@ -310,7 +310,7 @@ Public Class NasPanelPopUpKomint
                     ' 4 and the name becomes "Firma". With no space, KK falls back to ArtSir.
                     KK = InStr(tSelektiran, " ")
                     If KK < 1 Then
-                        KK = ArtSir
+                        KK = TekParam.ArtSir
                     End If
                     bTekRezultat = Mid(tSelektiran, 1, KK)
                     bTekRezultatIme = Mid(tSelektiran, KK + 1).Trim()

@@ -422,7 +422,7 @@ Public Class ObrOpst
             sMes = "0" & sMes
         End If
         sDatum = sMes & "/"
-        sDen = Day(dDatum)
+        sDen = DateAndTime.Day(dDatum)
         If (Len(sDen) = 1) Then
             sDen = "0" & sDen
         End If

@@ -273,7 +273,7 @@ Public Class ObrVnZarSiteRab
         Dim NacinPresmetka As String = ""
 
 
-        If MojZarab.Podigni(txtSif_Zarab.Text.Trim, PodigniOpcii.Prv, Gres) Then
+        If MojZarab.Podigni(txtSif_Zarab.Text.Trim, PodigniOpcii.Postoecki, Gres) Then
             NacinPresmetka = MojZarab.Sif_NacPresZ
         End If
 

@@ -14,7 +14,7 @@ Public Class OpstBridanoComboBox
     Public DodFilter As String = ""
     Public DodFilter2 As String = ""
 
-    Public Sub New(ByVal KojSifrovnik As String, ByVal DaliSortiran As Boolean, ByVal NasTip As OpstSifrovnik.KakovSifrovnikString, ByVal wPagackiPriVlez As Boolean)
+    Public Sub New(ByVal KojSifrovnik As String, Optional ByVal DaliSortiran As Boolean = True, Optional ByVal NasTip As OpstSifrovnik.KakovSifrovnikString = OpstSifrovnik.KakovSifrovnikString.SifraPaIme, Optional ByVal wPagackiPriVlez As Boolean = False)
         ' The base constructor runs before bKojSifrovnik is set, so the code length is looked up
         ' from the argument.
         MyBase.New(DaliSortiran, NasTip, wPagackiPriVlez, Sifrovnici.OdrDolzSifra(KojSifrovnik))

@@ -259,4 +259,47 @@ Public Class PodgPotvrda
 
 #End Region
 
+    ''' <summary>
+    ''' Fills the certificate template C:\Potvrdi\Template\PotvPlata.doc and saves it as
+    ''' C:\Potvrdi\[file name].doc. The pay comes from pl_Potvrda by month (@VkMes "M") for the
+    ''' employee, firm and month range on screen: one line per month (MesecText of GodMesOd and the
+    ''' amount) and their total; the first row gives the job position, start date and average pay.
+    ''' </summary>
+    Private Function GenerirajPotvPlata(ByVal wApp As Word.Application) As Boolean
+        Dim Meseci As New System.Text.StringBuilder
+        Dim Vkupno As Decimal = 0
+        Dim RabMesto As String = "", Pocnal As String = "", ProsPlata As String = ""
+        Dim dt As New DataTable
+        Dim cmd As New SqlClient.SqlCommand("pl_Potvrda", cn)
+        cmd.CommandType = CommandType.StoredProcedure
+        cmd.Parameters.Add(New SqlClient.SqlParameter("@Sif_Rabot", Konv.TxtVoInt(txtRabot.Text)))
+        cmd.Parameters.Add(New SqlClient.SqlParameter("@Sifra_Firma", lstSifra_Firma.SelektiranaSifra))
+        cmd.Parameters.Add(New SqlClient.SqlParameter("@GodMesOd", txtDatOd.Text))
+        cmd.Parameters.Add(New SqlClient.SqlParameter("@GodMesDo", txtDatDo.Text))
+        cmd.Parameters.Add(New SqlClient.SqlParameter("@VkMes", "M"))
+        Try
+            Dim da As New SqlClient.SqlDataAdapter(cmd)
+            da.Fill(dt)
+            For Each Red As DataRow In dt.Rows
+                Meseci.AppendLine(MesecText(Konv.ObjVoStr(Red("GodMesOd"))) & "   " & Konv.ObjVoDec(Red("Iznos")).ToString("N2"))
+                Vkupno += Konv.ObjVoDec(Red("Iznos"))
+            Next
+            If dt.Rows.Count > 0 Then
+                RabMesto = Konv.ObjVoStr(dt.Rows(0)("Ime_RabMesto"))
+                Pocnal = DatumVoTekst(Konv.ObjVoDate(dt.Rows(0)("Pocnal")))
+                ProsPlata = Konv.ObjVoStr(dt.Rows(0)("ProsPlata"))
+            End If
+        Catch ex As Exception
+            MessageBox.Show(ex.Message)
+            wApp.Quit()
+            Return False
+        End Try
+
+        Return PopolniSablon(wApp, "C:\Potvrdi\Template\PotvPlata.doc", "C:\Potvrdi\" & strFileNameResenie & ".doc", _
+                             "Datum", DatumVoTekst(Today), "ImeFirma", lblIme_Firma.Text, "SifRabot", txtRabot.Text, _
+                             "ImeRab", lblIme_Rabot.Text, "RabMesto", RabMesto, "Pocnal", Pocnal, _
+                             "GodMesOd", txtDatOd.Text, "GodMesDo", txtDatDo.Text, "Meseci", Meseci.ToString(), _
+                             "Vkupno", Vkupno.ToString("N2"), "ProsPlata", ProsPlata, "Zabeleska", txtZabeleska.Text)
+    End Function
+
 End Class

@@ -77,7 +77,7 @@ Partial Public Class PodgPreglDogVrab
         If Not ProveriPrivil(Me.txtSifra_Oe.Text, Me.lstSifra_Firma.SelektiranaSifra()) Then Exit Sub
 
         ' The unit and employee texts are passed as typed, so an empty text stays empty.
-        Me.IzvIzvestai.PreglDogVrab(Me.KadeIzv, Me.lstSifra_Firma.SelektiranaSifra(), Me.txtSifra_Oe.Text, Me.txtRabot.Text, txtDatOd.Value, Me.txtDatDo.Value)
+        IzvIzvestai.PreglDogVrab(Me.KadeIzv, Me.lstSifra_Firma.SelektiranaSifra(), Me.txtSifra_Oe.Text, Me.txtRabot.Text, txtDatOd.Value, Me.txtDatDo.Value)
 
     End Sub
 

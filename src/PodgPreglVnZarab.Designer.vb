@@ -1,5 +1,5 @@
 Partial Class PodgPreglVnZarab
-    Inherits wOpsto.PodgOpst
+    Inherits PodgOpst
 
     'Required by the Windows Form Designer
     Private components As System.ComponentModel.IContainer

@@ -98,7 +98,7 @@ Public Class PodgPrimanjaVraboten
             DodPole("a-rkb", 5, lblRKB, txtRKB)
         End If
 
-        ZavrsiGroupRadio(xdg:=390)
+        ZavrsiGroupRadio(390)
         NovGroupRadio(grBoxPodred, pnlLev, "p-podr")
         DodPoleRadio("m-sifra", btnSifra)
         DodPoleRadio("m-ime", btnIme)

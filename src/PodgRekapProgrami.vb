@@ -35,13 +35,13 @@ Public Class PodgRekapProgrami
 
         GreskaProv.ContainerControl = Me
 
-        OpstiPodatociForma("", , LorriBex.fontTekNum)
+        OpstiPodatociForma("", Me.Height, LorriBex.fontTekNum, CInt(LorriBex.fontGol))
 
         SetirajParamForma()
 
         NovContainer(Me.pnlLev)
         NovBezGroup()
-        NadoluTekMe(pomLin:=1)
+        NadoluTekMe(1)
 
         DodPoleOpisMe("m-siffirma", 20, lblSifra_Firma, lstSifra_Firma, lblIme_Firma, 20)
         DodPoleMe("m-godmes", 8, lblGodMes, txtGodMes)
@@ -57,7 +57,7 @@ Public Class PodgRekapProgrami
     End Sub
 
     Protected Overrides Function ImeInterno() As String
-        ImeInterno = ImeNaUserot() & "RekapProgrami"
+        ImeInterno = ImeNaUserot & "RekapProgrami"
     End Function
 
     Protected Overrides Function ImeIzvestaj() As String
@@ -97,7 +97,7 @@ Public Class PodgRekapProgrami
         pPost = "R"
         If btnProgrami.Checked Then pPost = "P"
 
-        PreglRekapPoProgrami(PodgOpst.KadeIzv, lstSifra_Firma.SelektiranaSifra, txtGodMes.Text, pPost, "")
+        PreglRekapPoProgrami(Me.KadeIzv, lstSifra_Firma.SelektiranaSifra, txtGodMes.Text, pPost, "")
 
     End Sub
 

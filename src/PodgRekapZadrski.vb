@@ -36,13 +36,13 @@ Public Class PodgRekapZadrski
 
         GreskaProv.ContainerControl = Me
 
-        OpstiPodatociForma("", , LorriBex.fontTekNum)
+        OpstiPodatociForma("", Me.Height, LorriBex.fontTekNum, CInt(LorriBex.fontGol))
 
         SetirajParamForma()
 
         NovContainer(Me.pnlLev)
         NovBezGroup()
-        NadoluTekMe(pomLin:=1)
+        NadoluTekMe(1)
 
         DodPoleOpisMe("m-siffirma", 20, lblSifra_Firma, lstSifra_Firma, lblIme_Firma, 10)
         DodPoleOpisMe("m-sifoe", 6, lblSifra_Oe, txtOe, lblIme_Oe, 10)
@@ -66,7 +66,7 @@ Public Class PodgRekapZadrski
     End Function
 
     Protected Overrides Function ImeInterno() As String
-        ImeInterno = ImeNaUserot() & "PodgRekapZadrski"
+        ImeInterno = ImeNaUserot & "PodgRekapZadrski"
     End Function
 
     Protected Overrides Function ImeIzvestaj() As String

@@ -40,13 +40,13 @@ Public Class PodgRekapZadrskiOe
 
         GreskaProv.ContainerControl = Me
 
-        OpstiPodatociForma("", , LorriBex.fontTekNum)
+        OpstiPodatociForma("", Me.Height, LorriBex.fontTekNum, CInt(LorriBex.fontGol))
 
         SetirajParamForma()
 
         NovContainer(Me.pnlLev)
         NovBezGroup()
-        NadoluTekMe(pomLin:=1)
+        NadoluTekMe(1)
 
         DodPoleOpisMe("m-siffirma", 20, lblSifra_Firma, lstSifra_Firma, lblIme_Firma, 10)
         DodPoleOpisMe("m-sifzadr", 6, lblSif_Zadr, txtZadr, lblImeZadr, 10)
@@ -68,7 +68,7 @@ Public Class PodgRekapZadrskiOe
     End Function
 
     Protected Overrides Function ImeInterno() As String
-        ImeInterno = ImeNaUserot() & "PodgRekapZadrskiOe"
+        ImeInterno = ImeNaUserot & "PodgRekapZadrskiOe"
     End Function
 
     Protected Overrides Function ImeIzvestaj() As String
@@ -123,7 +123,7 @@ Public Class PodgRekapZadrskiOe
             p = lstSifra_Oe.DajCekirani
         End If
 
-        PreglRekapZadrskiOe(PodgOpst.KadeIzv, lstSifra_Firma.SelektiranaSifra, txtZadr.Text, txtDatDo.Text, t, p)
+        PreglRekapZadrskiOe(Me.KadeIzv, lstSifra_Firma.SelektiranaSifra, txtZadr.Text, txtDatDo.Text, t, p)
 
 
     End Sub

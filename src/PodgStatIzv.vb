@@ -63,12 +63,12 @@ Public Class PodgStatIzv
     End Function
     Protected Overrides Sub NacrtajEkran()
         GreskaProv.ContainerControl = Me
-        OpstiPodatociForma("", EkranSirina:=550, EkranTextPoint:=LorriBex.fontTekNum, EkranBrojRedovi:=9, EkranTextBoxLen:=880)
+        OpstiPodatociForma("", Me.Height, LorriBex.fontTekNum, 9, 550)
         SetirajParamForma(LorriBex.TipoviMaski.Gusta)
         NovContainer(Me.pnlLev)
         NovBezGroup()
         NadoluTekMe()
-        DodPoleOpisMe("m-siffirma", 20, lblSifra_Firma, lstSifra_Firma, lblIme_Firma, EkranTekstLen:=10)
+        DodPoleOpisMe("m-siffirma", 20, lblSifra_Firma, lstSifra_Firma, lblIme_Firma, 10)
         DodPoleMe("m-godmes", 8, lblDat, Me.txtDatDo)
         ZavrsiNovBezGroup()
         NovGroup(grboxOe, Me.pnlLev, "m-sifoe")

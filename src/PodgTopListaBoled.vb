@@ -47,16 +47,16 @@ Public Class PodgTopListaBoled
     End Function
     Protected Overrides Sub NacrtajEkran()
         GreskaProv.ContainerControl = Me
-        OpstiPodatociForma("", EkranSirina:=550, EkranTextPoint:=LorriBex.fontTekNum, EkranBrojRedovi:=9, EkranTextBoxLen:=880)
+        OpstiPodatociForma("", Me.Height, LorriBex.fontTekNum, 9, 550)
         SetirajParamForma(LorriBex.TipoviMaski.Gusta)
         NovContainer(Me.pnlLev)
         NovBezGroup()
         NadoluTekMe()
-        DodPoleOpisMe("m-siffirma", 20, lblSifra_Firma, lstSifra_Firma, lblIme_Firma, EkranTekstLen:=10)
+        DodPoleOpisMe("m-siffirma", 20, lblSifra_Firma, lstSifra_Firma, lblIme_Firma, 10)
         DodPoleMe("m-godmesod", 8, lblDatOd, Me.txtDatOd)
         DodPoleMe("m-godmesdo", 8, lblDatDo, Me.txtDatDo)
         'tOrgEd m-sifoe
-        DodPoleOpisMe("m-sifoe", 6, lblSifra_Oe, txtOe, lblIme_Oe, EkranTekstLen:=10)
+        DodPoleOpisMe("m-sifoe", 6, lblSifra_Oe, txtOe, lblIme_Oe, 10)
         ZavrsiNovBezGroup()
         NovGroup(grboxRabMesto, Me.pnlLev, "Zarabotki")
         DodPole("", 20, lblSif_Zarab, lstSif_Zarab)

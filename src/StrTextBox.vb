@@ -12,7 +12,7 @@ Inherits OpstTextBox
     ''' Vrednosti holds the codes back to back, each padded to Dolzina characters, so its length
     ''' should be a multiple of Dolzina. Dolzina must be at least 1 whenever Vrednosti is not empty.
     ''' </summary>
-    Public Sub New(ByVal Dolzina As Integer, ByVal Vrednosti As String, ByVal MozePrazen As Boolean, ByVal errProv As ErrorProvider)
+    Public Sub New(ByVal Dolzina As Integer, Optional ByVal Vrednosti As String = "", Optional ByVal MozePrazen As Boolean = True, Optional ByVal errProv As ErrorProvider = Nothing)
         MyBase.New()
         iDolz = Dolzina
         sVred = Vrednosti

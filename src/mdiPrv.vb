@@ -39,6 +39,10 @@ Public Class mdiPrv
     Private PrethIkona As PovrzanoIkona = PovrzanoIkona.Niedna
     Private WithEvents Trig As System.Windows.Forms.Timer = New System.Windows.Forms.Timer()
 
+    Private Sub Trig_Tick(ByVal sender As Object, ByVal e As System.EventArgs) Handles Trig.Tick
+        Konekcija(ImaKon(False))
+    End Sub
+
     Private Sub InitializeTimer()
         Trig.Interval = 15000
         Trig.Enabled = True
@@ -161,8 +165,12 @@ Public Class mdiPrv
     End Sub
 
 	Private Sub NacrtajPaneli()
-
-
+        ' Left quick menu (MeniLevo) and the bottom strip with the printer list and report title.
+        pnlLevoPrv.Dock = DockStyle.Left
+        pnlDoluPrv.Dock = DockStyle.Bottom
+        pnlDoluPrv.Height = 30
+        LevPanelGolemina(False)
+        Me.Controls.AddRange(New Control() {pnlLevoPrv, pnlDoluPrv})
     End Sub
     ''' <summary>
     ''' A width of 0 hides the left panel. Wide mode is 110 at 800x600 and 150 at any other

@@ -1,0 +1,185 @@
+Imports System.Drawing.Printing
+
+''' <summary>
+''' Prints or previews the rows of a ListView as a report.
+''' </summary>
+Public Class ListViewPrint
+    Private bLw As ListView
+    Private bTitleFont As Font
+    Private bNslKoloniFont As Font
+    Private bImePret As String = ""
+    Private bReportTitle As String = ""
+    Private bReportOpis As String = ""
+    Private bReportOpisD As String = ""
+    Private WithEvents bDok As New PrintDocument
+    ' Next row to print and the page number, reset at the start of every print or preview.
+    Private bSledenRed As Integer
+    Private bStrana As Integer
+
+    Public Sub New(ByVal Lw As ListView)
+        bLw = Lw
+    End Sub
+
+    Public Property TitleFont() As Font
+        Get
+            Return bTitleFont
+        End Get
+        Set(ByVal Value As Font)
+            bTitleFont = Value
+        End Set
+    End Property
+    Public Property NslKoloniFont() As Font
+        Get
+            Return bNslKoloniFont
+        End Get
+        Set(ByVal Value As Font)
+            bNslKoloniFont = Value
+        End Set
+    End Property
+    Public Property ImePret() As String
+        Get
+            Return bImePret
+        End Get
+        Set(ByVal Value As String)
+            bImePret = Value
+        End Set
+    End Property
+    Public Property ReportTitle() As String
+        Get
+            Return bReportTitle
+        End Get
+        Set(ByVal Value As String)
+            bReportTitle = Value
+        End Set
+    End Property
+    Public Property ReportOpis() As String
+        Get
+            Return bReportOpis
+        End Get
+        Set(ByVal Value As String)
+            bReportOpis = Value
+        End Set
+    End Property
+    Public Property ReportOpisD() As String
+        Get
+            Return bReportOpisD
+        End Get
+        Set(ByVal Value As String)
+            bReportOpisD = Value
+        End Set
+    End Property
+
+    ''' <summary>
+    ''' Lets the user choose paper, orientation and margins. False when the dialog is cancelled.
+    ''' </summary>
+    Public Function PageSetUp() As Boolean
+        Dim Dlg As New PageSetupDialog
+        Dlg.Document = bDok
+        Return Dlg.ShowDialog() = DialogResult.OK
+    End Function
+
+    Public Sub PrintPreview()
+        Dim Dlg As New PrintPreviewDialog
+        Dlg.Document = bDok
+        Dlg.WindowState = FormWindowState.Maximized
+        Dlg.ShowDialog()
+    End Sub
+
+    ''' <summary>
+    ''' Prints on the default printer.
+    ''' </summary>
+    Public Sub PrintGrid()
+        bDok.Print()
+    End Sub
+
+    Private Sub bDok_BeginPrint(ByVal sender As Object, ByVal e As PrintEventArgs) Handles bDok.BeginPrint
+        bSledenRed = 0
+        bStrana = 0
+    End Sub
+
+    ''' <summary>
+    ''' One page: on the first page the company line, the title and the two description lines,
+    ''' then on every page the column headings and as many rows as fit, and the page number at
+    ''' the bottom. Columns keep their ListView widths, narrowed together when wider than the page.
+    ''' </summary>
+    Private Sub bDok_PrintPage(ByVal sender As Object, ByVal e As PrintPageEventArgs) Handles bDok.PrintPage
+        Dim g As Graphics = e.Graphics
+        Dim Mar As Rectangle = e.MarginBounds
+        Dim FntNsl As Font = If(bNslKoloniFont, bLw.Font)
+        Dim FntTit As Font = If(bTitleFont, FntNsl)
+        Dim y As Single = Mar.Top
+        bStrana += 1
+
+        If bStrana = 1 Then
+            Dim Centar As New StringFormat
+            Centar.Alignment = StringAlignment.Center
+            If bImePret <> "" Then
+                g.DrawString(bImePret, FntNsl, Brushes.Black, Mar.Left, y)
+                y += FntNsl.GetHeight(g) * 2
+            End If
+            g.DrawString(bReportTitle, FntTit, Brushes.Black, New RectangleF(Mar.Left, y, Mar.Width, FntTit.GetHeight(g)), Centar)
+            y += FntTit.GetHeight(g) * 1.5F
+            For Each Opis As String In New String() {bReportOpis, bReportOpisD}
+                If Opis <> "" Then
+                    g.DrawString(Opis, FntNsl, Brushes.Black, New RectangleF(Mar.Left, y, Mar.Width, FntNsl.GetHeight(g)), Centar)
+                    y += FntNsl.GetHeight(g)
+                End If
+            Next
+            y += FntNsl.GetHeight(g) / 2
+        End If
+
+        Dim Vkupno As Integer = 0
+        For Each ch As ColumnHeader In bLw.Columns
+            Vkupno += ch.Width
+        Next
+        Dim Faktor As Single = 1
+        If Vkupno > Mar.Width Then Faktor = CSng(Mar.Width / Vkupno)
+
+        ' Headings
+        Dim VisNsl As Single = FntNsl.GetHeight(g)
+        Dim x As Single = Mar.Left
+        For Each ch As ColumnHeader In bLw.Columns
+            Dim Sir As Single = ch.Width * Faktor
+            g.DrawString(ch.Text, FntNsl, Brushes.Black, New RectangleF(x, y, Sir, VisNsl), Poravnuvanje(ch))
+            x += Sir
+        Next
+        y += VisNsl
+        g.DrawLine(Pens.Black, Mar.Left, y, Mar.Left + Vkupno * Faktor, y)
+        y += 2
+
+        ' Rows
+        Dim VisDolu As Single = Mar.Bottom - FntNsl.GetHeight(g)
+        Do While bSledenRed < bLw.Items.Count
+            Dim it As ListViewItem = bLw.Items(bSledenRed)
+            Dim VisRed As Single = 0
+            For Each s As ListViewItem.ListViewSubItem In it.SubItems
+                VisRed = Math.Max(VisRed, If(s.Font, it.Font).GetHeight(g))
+            Next
+            If y + VisRed > VisDolu AndAlso bSledenRed > 0 Then Exit Do
+            x = Mar.Left
+            For i As Integer = 0 To bLw.Columns.Count - 1
+                Dim Sir As Single = bLw.Columns(i).Width * Faktor
+                If i < it.SubItems.Count Then
+                    Dim s As ListViewItem.ListViewSubItem = it.SubItems(i)
+                    g.DrawString(s.Text, If(s.Font, it.Font), Brushes.Black, New RectangleF(x, y, Sir, VisRed), Poravnuvanje(bLw.Columns(i)))
+                End If
+                x += Sir
+            Next
+            y += VisRed
+            bSledenRed += 1
+        Loop
+
+        Dim Desno As New StringFormat
+        Desno.Alignment = StringAlignment.Far
+        g.DrawString(bStrana.ToString, FntNsl, Brushes.Black, New RectangleF(Mar.Left, VisDolu, Mar.Width, FntNsl.GetHeight(g)), Desno)
+        e.HasMorePages = bSledenRed < bLw.Items.Count
+    End Sub
+
+    Private Function Poravnuvanje(ByVal ch As ColumnHeader) As StringFormat
+        Dim f As New StringFormat(StringFormatFlags.NoWrap)
+        f.Trimming = StringTrimming.Character
+        If ch.TextAlign = HorizontalAlignment.Right Then f.Alignment = StringAlignment.Far
+        If ch.TextAlign = HorizontalAlignment.Center Then f.Alignment = StringAlignment.Center
+        Return f
+    End Function
+End Class

@@ -1,0 +1,14 @@
+#!/usr/bin/env bash
+# Starts MariaDB (own data folder) and the SQL Server stand-in on 127.0.0.1, then the program signed
+# in against them; stops both when the program ends. Extra arguments go to the program (e.g. U=admin).
+set -euo pipefail
+cd "$(dirname "$0")"
+dotnet build -nologo -v q stubs/SqlServer/SqlServer.vbproj
+dotnet build -nologo -v q src/wPlata5.vbproj
+export MONO_IOMAP=all
+db/server.sh start
+mono stubs/SqlServer/bin/Debug/net48/SqlServer.exe > run/sqlserver.log 2>&1 &
+tds=$!
+trap 'kill $tds 2>/dev/null; db/server.sh stop' EXIT
+sleep 1
+mono src/bin/Debug/net48/wPlata5.exe S=127.0.0.1 DS=127.0.0.1 "$@"
