@@ -25,7 +25,7 @@ Public Module Pokreni
                                         Next
                                     End Try
                                 End Sub
-        modPrv.ImeNaSQLServerot = "127.0.0.1"
+        modPrv.ImeNaSQLServerot = "127.0.0.1," & If(Environment.GetEnvironmentVariable("WPLATA_TDS_PORT"), "1433")
         tajmer.Start()
         Try
             GetType(modPrv).GetMethod("ZapocniSe", BindingFlags.NonPublic Or BindingFlags.Static).Invoke(Nothing, Nothing)

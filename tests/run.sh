@@ -1,19 +1,21 @@
 #!/usr/bin/env bash
 # Builds the program, the SQL Server stand-in and the tests, starts MariaDB, the stand-in and Xvfb,
 # runs every test under mono and stops what it started. Arguments select tests (Module or Module.Test).
+# Ports and display: WPLATA_MARIADB_PORT (3306), WPLATA_TDS_PORT (1433), WPLATA_DISPLAY (:97).
 set -euo pipefail
 cd "$(dirname "$0")/.."
 koren=$PWD
 dotnet build -nologo -v q stubs/SqlServer/SqlServer.vbproj
 dotnet build -nologo -v q tests/wPlata5.Tests.vbproj
 export WPLATA_DATA="${WPLATA_DATA:-$PWD/run/mariadb-test}" MONO_IOMAP=all
-export WPLATA_PRINT_DIR="$PWD/run/print" WPLATA_OFFICE_DIR="$PWD/run/office"
+export WPLATA_MARIADB_PORT="${WPLATA_MARIADB_PORT:-3306}" WPLATA_TDS_PORT="${WPLATA_TDS_PORT:-1433}"
+export WPLATA_MARIADB="Server=127.0.0.1;Port=$WPLATA_MARIADB_PORT"
+export WPLATA_PRINT_DIR="$PWD/run/print" WPLATA_OFFICE_DIR="$PWD/run/office" DISPLAY="${WPLATA_DISPLAY:-:97}"
 db/server.sh start
 mono stubs/SqlServer/bin/Debug/net48/SqlServer.exe > run/sqlserver.log 2>&1 &
 tds=$!
-Xvfb :97 -screen 0 1280x1024x24 -nolisten tcp > /dev/null 2>&1 &
+Xvfb "$DISPLAY" -screen 0 1280x1024x24 -nolisten tcp > /dev/null 2>&1 &
 xvfb=$!
 trap 'kill $tds $xvfb 2>/dev/null; "$koren"/db/server.sh stop' EXIT
-export DISPLAY=:97
 sleep 2
 cd tests/bin/Debug/net48 && mono wPlata5.Tests.exe "$@"
