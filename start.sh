@@ -11,4 +11,5 @@ mono stubs/SqlServer/bin/Debug/net48/SqlServer.exe > run/sqlserver.log 2>&1 &
 tds=$!
 trap 'kill $tds 2>/dev/null; db/server.sh stop' EXIT
 sleep 1
-mono src/bin/Debug/net48/wPlata5.exe S=127.0.0.1 DS=127.0.0.1 "$@"
+exe=$PWD/src/bin/Debug/net48
+mono "$exe/wPlata5.exe" S=127.0.0.1 DS=127.0.0.1 A="$exe/" "$@"

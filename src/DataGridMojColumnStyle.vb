@@ -2,7 +2,8 @@
 ''' Column style of the report grid (NasDataGrid). It keeps the column's settings from the grid
 ''' parameters (sums, running totals, formulas and counters are computed by the viewer form from
 ''' these), paints the cell with the column's format, font and colour, and reports the user's
-''' choice on a cell: Enter or double-click raises IzbraNesto, a function key raises IzbraFunk.
+''' choice on a cell: Enter (in a read-only column) or double-click raises IzbraNesto, a function
+''' key raises IzbraFunk, and a width change raises ResizeKolona.
 ''' </summary>
 Public Class DataGridMojColumnStyle
     Inherits DataGridTextBoxColumn
@@ -14,6 +15,7 @@ Public Class DataGridMojColumnStyle
     Private bGrid As NasDataGrid
     Private bBojaStr As String
     Private bxProblem As String
+    Private bPozadina As Brush
 
     Private bImeId As String = ""
     Private bDaliSuma As String = ""
@@ -40,6 +42,8 @@ Public Class DataGridMojColumnStyle
         Me.ReadOnly = Not DaliEdit
         bGrid = Grid
         bBojaStr = Boja
+        Dim Boja1 As Color = Color.FromName(Konv.ObjVoStr(Boja).Trim)
+        If Boja1.IsKnownColor Then bPozadina = New SolidBrush(Boja1)
         bxProblem = xProblem
         AddHandler TextBox.KeyDown, AddressOf Pole_KeyDown
         AddHandler TextBox.DoubleClick, AddressOf Pole_DoubleClick
@@ -231,10 +235,9 @@ Public Class DataGridMojColumnStyle
         End If
 
         Dim Pozadina As Brush = backBrush
-        Dim Boja As Color = Color.FromName(Konv.ObjVoStr(bBojaStr).Trim)
-        If Boja.IsKnownColor AndAlso (bGrid Is Nothing OrElse Not bGrid.IsSelected(rowNum)) Then
-            Pozadina = New SolidBrush(Boja)
-        End If
+        ' A selected row keeps its selection colour.
+        Dim Izbran As Boolean = TypeOf backBrush Is SolidBrush AndAlso CType(backBrush, SolidBrush).Color = DataGridTableStyle.SelectionBackColor
+        If bPozadina IsNot Nothing AndAlso Not Izbran Then Pozadina = bPozadina
         Dim Pero As Brush = foreBrush
         If Konv.ObjVoStr(bxProblem).Trim <> "" AndAlso bGrid IsNot Nothing AndAlso bGrid.KakovProbl(rowNum).Trim <> "" Then
             Pero = Brushes.Red
@@ -262,7 +265,9 @@ Public Class DataGridMojColumnStyle
         If e.KeyCode = Keys.Enter AndAlso Me.ReadOnly Then
             e.Handled = True
             RaiseEvent IzbraNesto(Red, bImeId)
-        ElseIf e.KeyCode >= Keys.F1 AndAlso e.KeyCode <= Keys.F12 Then
+        ElseIf e.KeyCode >= Keys.F1 AndAlso e.KeyCode <= Keys.F12 AndAlso _
+               e.KeyCode <> Keys.F3 AndAlso e.KeyCode <> Keys.F8 AndAlso e.KeyCode <> Keys.F10 Then
+            ' F3, F8 and F10 belong to the viewer form (confirm, search).
             RaiseEvent IzbraFunk(Red, bImeId, e.KeyCode, TextBox.Text)
         End If
     End Sub

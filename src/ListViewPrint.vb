@@ -1,7 +1,9 @@
 Imports System.Drawing.Printing
 
 ''' <summary>
-''' Prints or previews the rows of a ListView as a report.
+''' Prints or previews the rows of a ListView as a report, through a PrintDocument on the default
+''' printer. Without an installed printer (Mono without CUPS printers) the page setup shows a
+''' message and returns False, and printing throws InvalidPrinterException; nothing waits.
 ''' </summary>
 Public Class ListViewPrint
     Private bLw As ListView
@@ -36,6 +38,9 @@ Public Class ListViewPrint
             bNslKoloniFont = Value
         End Set
     End Property
+    ''' <summary>
+    ''' Company line (name, address, place) printed at the top of the first page.
+    ''' </summary>
     Public Property ImePret() As String
         Get
             Return bImePret
@@ -140,7 +145,7 @@ Public Class ListViewPrint
         Dim x As Single = Mar.Left
         For Each ch As ColumnHeader In bLw.Columns
             Dim Sir As Single = ch.Width * Faktor
-            g.DrawString(ch.Text, FntNsl, Brushes.Black, New RectangleF(x, y, Sir, VisNsl), Poravnuvanje(ch))
+            g.DrawString(ch.Text, FntNsl, Brushes.Black, New RectangleF(x + 2, y, Sir - 4, VisNsl), Poravnuvanje(ch))
             x += Sir
         Next
         y += VisNsl
@@ -161,7 +166,7 @@ Public Class ListViewPrint
                 Dim Sir As Single = bLw.Columns(i).Width * Faktor
                 If i < it.SubItems.Count Then
                     Dim s As ListViewItem.ListViewSubItem = it.SubItems(i)
-                    g.DrawString(s.Text, If(s.Font, it.Font), Brushes.Black, New RectangleF(x, y, Sir, VisRed), Poravnuvanje(bLw.Columns(i)))
+                    g.DrawString(s.Text, If(s.Font, it.Font), Brushes.Black, New RectangleF(x + 2, y, Sir - 4, VisRed), Poravnuvanje(bLw.Columns(i)))
                 End If
                 x += Sir
             Next

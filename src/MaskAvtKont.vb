@@ -198,14 +198,14 @@ Public Class MaskAvtKont
         ' Grid rows are 1-based. Each pair is compared once (j > i), so the cost grows with the
         ' square of the row count.
         For i = 1 To BrRedici
-            IznKonto = lstSostav.Pole("KontAvtKont", i).Trim()
-            IznArt = lstSostav.Pole("KontArt", i).Trim()
+            IznKonto = lstSostav.Pole("Kto_Anal", i).Trim()
+            IznArt = lstSostav.Pole("KojIznos", i).Trim()
             ' Rows whose first compared column is blank are skipped, so the trailing empty row
             ' never counts as a duplicate.
             If IznKonto <> "" Then
                 For j = i + 1 To BrRedici
-                    IkonArt = lstSostav.Pole("KontAvtKont", j).Trim()
-                    IAA = lstSostav.Pole("KontArt", j).Trim()
+                    IkonArt = lstSostav.Pole("Kto_Anal", j).Trim()
+                    IAA = lstSostav.Pole("KojIznos", j).Trim()
                     If IznKonto = IkonArt AndAlso _
                     IznArt = IAA Then
                         ' The message names both 1-based rows, e.g. rows 2 and 5 give "r. 2, 5".
@@ -231,7 +231,7 @@ Public Class MaskAvtKont
             For i = 1 To BrRedici
                 ' Blank rows are dropped, so the stored array never has gaps. If every row is
                 ' blank, Ind stays -1 and the array ends up empty.
-                If lstSostav.Pole("KontAvtKont", i).Trim <> "" Then
+                If lstSostav.Pole("Kto_Anal", i).Trim <> "" Then
                     Ind = Ind + 1
                     With Stavki(Ind)
                         ' Only the code columns are stored. The name columns are display-only and

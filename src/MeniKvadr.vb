@@ -33,9 +33,7 @@ Public Class MeniKvadr
 
         Me.SuspendLayout()
         Me.Font = New Font(LorriBex.fontTekNum, If(bTip = TipoviMaski.Gusta, 8.25F, 9.75F))
-        Me.Text = ""
-        Me.ControlBox = False
-        Me.FormBorderStyle = FormBorderStyle.FixedSingle
+        Me.FormBorderStyle = FormBorderStyle.None
         Me.StartPosition = FormStartPosition.Manual
         Me.Location = New Point(0, 0)
 

@@ -206,6 +206,7 @@ Public Class NasDataGrid
                 ' The field is looked up on the DataGrid type, since private base fields are not
                 ' returned through the derived NasDataGrid type.
                 Dim f As FieldInfo = grid.GetType().GetField("headerFontHeight", BindingFlags.Instance Or BindingFlags.NonPublic)
+                If f Is Nothing Then Exit Sub ' Mono's DataGrid keeps no such field
                 Dim originalValue As Integer = CType(f.GetValue(Me), Integer)
                 ' A negative height leaves the grid's own header height in place.
                 If ColumnHeaderHeight >= 0 Then

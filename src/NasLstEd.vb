@@ -519,7 +519,7 @@ Public Class NasLstEd
     End Sub
 
     Private Sub Pole_TextChanged(ByVal sender As Object, ByVal e As EventArgs)
-        If bPolnam OrElse Not bDaliEdit OrElse bTekRed < 0 OrElse bTekRed >= Items.Count Then Exit Sub
+        If bPolnam OrElse Not bDaliEdit OrElse IsDisposed OrElse bTekRed < 0 OrElse bTekRed >= Items.Count Then Exit Sub
         Dim Kol As Integer = bKoloni.FindIndex(Function(k) k.Pole Is sender)
         Items(bTekRed).SubItems(Kol).Text = bKoloni(Kol).Pole.Text
     End Sub
@@ -538,6 +538,12 @@ Public Class NasLstEd
     ''' </summary>
     Protected Overrides Sub OnEnter(ByVal e As EventArgs)
         MyBase.OnEnter(e)
+        ' Deferred: a focus change made inside Enter does not hold.
+        If IsHandleCreated Then BeginInvoke(New MethodInvoker(AddressOf VlezVoLista))
+    End Sub
+
+    Private Sub VlezVoLista()
+        If Not Focused Then Exit Sub
         If bTekRed < 0 Then
             If Items.Count > 0 AndAlso bKoloni.Count > 0 Then Pocni()
         Else

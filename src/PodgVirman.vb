@@ -85,7 +85,7 @@ Public Class PodgVirman
         Me.DodPoleMe("m-banka", 6, Me.lblBankaNal, Me.txtBankaNal)
         Me.DodPoleOpisMe("m-primatel", 6, Me.lblPrim, Me.txtPrim, Me.lblImePrim, 20)
         Me.DodPoleMe("m-banka", 6, Me.lblBankaPrim, Me.txtBankaPrim)
-        Me.DodPoleMe("m-celupl", 30, Me.lblCel, Me.txtCel)
+        Me.DodPoleMe("m-celupl", 20, Me.lblCel, Me.txtCel)
         Me.DodPoleMe("m-iznos", 12, Me.lblIznos, Me.txtIznos)
         Me.DodPoleMe("m-sifvir", 3, Me.lblSifra, Me.txtSifra)
         Me.DodPoleMe("m-nacprocispl", 2, Me.lblNacin, Me.txtNacin)

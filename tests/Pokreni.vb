@@ -8,31 +8,51 @@ Public Module Pokreni
     ''' <summary>Texts of the message boxes that the steps closed, in order.</summary>
     Public Poraki As New List(Of String)
 
-    ''' <summary>Starts the program, runs the steps in order, and rethrows what a step threw.</summary>
+    ''' <summary>Starts the program, runs the steps in order, and rethrows what a step threw. A step that
+    ''' presses a button posts the press, so that the dialog it opens is answered by the next step.</summary>
     Public Sub Izvrsi(ByVal ParamArray koraci() As Func(Of Boolean))
         Dim greska As Exception = Nothing, i As Integer = 0, pocetok As Date = Now
-        Dim tajmer As New Timer With {.Interval = 100}
+        ' Mono does not tick a timer again while its handler runs, so a step that waits in a modal loop of
+        ' the program stops its own timer: the others keep watching the time and closing what is open.
+        Dim tajmeri() As Timer = {New Timer With {.Interval = 100}, New Timer With {.Interval = 150}, New Timer With {.Interval = 200}}
         Poraki.Clear()
-        AddHandler tajmer.Tick, Sub()
-                                    If greska IsNot Nothing OrElse i >= koraci.Length Then Exit Sub
+        Dim zafaten As Boolean, trag As Boolean = Environment.GetEnvironmentVariable("WPLATA_TRAG") IsNot Nothing
+        Dim tik As EventHandler = Sub()
                                     Try
-                                        If koraci(i)() Then i += 1 : pocetok = Now
-                                        If (Now - pocetok).TotalSeconds > 40 Then Throw New TimeoutException("step " & i)
+                                        If greska Is Nothing AndAlso (Now - pocetok).TotalSeconds > 40 Then
+                                            Throw New TimeoutException(If(i < koraci.Length, "step " & i, "the program did not end"))
+                                        End If
+                                        ' After a failure every tick closes what the program opens, until it ends.
+                                        If greska IsNot Nothing Then
+                                            For Each f As Form In OtvoreniFormi()
+                                                If f.Modal Then Poraki.Add(TekstNaPoraka(f))
+                                                f.Close()
+                                            Next
+                                        End If
+                                        ' A step that is still running (a modal loop of its own) is not run again.
+                                        If greska IsNot Nothing OrElse zafaten OrElse i >= koraci.Length Then Exit Sub
+                                        zafaten = True
+                                        If koraci(i)() Then i += 1 : pocetok = Now : If trag Then Console.WriteLine("step " & i & " done; " & String.Join(" | ", Poraki))
+                                        zafaten = False
                                     Catch ex As Exception
-                                        greska = ex
-                                        For Each f As Form In OtvoreniFormi()
-                                            f.Close()
-                                        Next
+                                        If greska Is Nothing Then greska = ex
                                     End Try
                                 End Sub
+        ' What the start command passes: the server with the stand-in's port, the exe folder with "/".
+        modPrv.PatekaExe = AppDomain.CurrentDomain.BaseDirectory
         modPrv.ImeNaSQLServerot = "127.0.0.1," & If(Environment.GetEnvironmentVariable("WPLATA_TDS_PORT"), "1433")
-        tajmer.Start()
+        For Each t As Timer In tajmeri
+            AddHandler t.Tick, tik
+            t.Start()
+        Next
         Try
             GetType(modPrv).GetMethod("ZapocniSe", BindingFlags.NonPublic Or BindingFlags.Static).Invoke(Nothing, Nothing)
         Finally
-            tajmer.Dispose()
+            For Each t As Timer In tajmeri
+                t.Dispose()
+            Next
         End Try
-        If greska IsNot Nothing Then Throw New Exception("step " & i & " failed", greska)
+        If greska IsNot Nothing Then Throw New Exception("step " & i & " failed; messages: " & String.Join(" | ", Poraki), greska)
         If i < koraci.Length Then Throw New Exception("the program ended at step " & i)
     End Sub
 
@@ -67,20 +87,22 @@ Public Module Pokreni
                    Clen(f, "txtIzbor1").Text = ime
                    Clen(f, "txtIzbor2").Text = loz
                    f.ValidateChildren()
-                   Clen(f, "KopceDA").PerformClick()
+                   f.BeginInvoke(New Action(AddressOf DirectCast(Clen(f, "KopceDA"), Button).PerformClick))
                    Return True
                End Function
     End Function
 
-    ''' <summary>Step: closes the message box that is open, keeping its text in Poraki.</summary>
-    Public Function ZatvoriPoraka() As Func(Of Boolean)
+    ''' <summary>Step: answers the message or question that is open (Yes when da), keeping its text in Poraki.</summary>
+    Public Function ZatvoriPoraka(Optional ByVal da As Boolean = True) As Func(Of Boolean)
         Return Function()
                    For Each f As Form In OtvoreniFormi()
                        If f.GetType().Name = "MessageBoxForm" Then
-                           ' Mono's message box draws its text itself; it keeps it in a private field.
-                           Dim tekst As String = f.Text & ": " & CStr(f.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(f))
-                           Poraki.Add(tekst)
+                           Poraki.Add(TekstNaPoraka(f))
                            f.Close()
+                           Return True
+                       ElseIf f.Modal AndAlso f.Visible AndAlso f.GetType().Name Like "Msg*" Then
+                           Poraki.Add(TekstNaPoraka(f))
+                           f.DialogResult = If(da, DialogResult.Yes, DialogResult.No)
                            Return True
                        End If
                    Next
@@ -88,19 +110,96 @@ Public Module Pokreni
                End Function
     End Function
 
-    ''' <summary>Step: once the main window is up, runs the body, then closes the main window.</summary>
+    ''' <summary>What a message form says: Mono's message box draws its text itself and keeps it in a private field.</summary>
+    Public Function TekstNaPoraka(ByVal f As Form) As String
+        If f.GetType().Name <> "MessageBoxForm" Then Return Tekstovi(f)
+        Return f.Text & ": " & CStr(f.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(f))
+    End Function
+
+    ''' <summary>The texts of a control and its children.</summary>
+    Public Function Tekstovi(ByVal c As Control) As String
+        Dim t As String = c.Text
+        For Each d As Control In c.Controls
+            t &= " " & Tekstovi(d)
+        Next
+        Return t
+    End Function
+
+    ''' <summary>Step: does something that opens a modal dialog, after the current tick has returned.</summary>
+    Public Function Posle(ByVal sto As Action) As Func(Of Boolean)
+        Return Function()
+                   Dim m As Form = Forma(Of mdiPrv)()
+                   If m Is Nothing Then Return False
+                   m.BeginInvoke(sto)
+                   Return True
+               End Function
+    End Function
+
+    ''' <summary>Step: once a visible form of type T is open, does this with it.</summary>
+    Public Function So(Of T As Form)(ByVal sto As Action(Of T)) As Func(Of Boolean)
+        Return Function()
+                   Dim f As T = Forma(Of T)()
+                   If f Is Nothing Then Return False
+                   sto(f)
+                   Return True
+               End Function
+    End Function
+
+    ''' <summary>Step: fills the three fields of a password dialog (old or user, new, new again) and presses OK.</summary>
+    Public Function Lozinki(Of T As Form)(ByVal prvo As String, ByVal nova As String) As Func(Of Boolean)
+        Return So(Of T)(Sub(f)
+                            If prvo IsNot Nothing Then Clen(f, "txtIzbor1").Text = prvo
+                            Clen(f, "txtIzbor2").Text = nova
+                            Clen(f, "txtIzbor3").Text = nova
+                            f.ValidateChildren()
+                            f.BeginInvoke(New Action(AddressOf DirectCast(Clen(f, "KopceDA"), Button).PerformClick))
+                        End Sub)
+    End Function
+
+    ''' <summary>Test set-up as the database administrator (users, roles, password expiry), through the mariadb client.</summary>
+    Public Sub Sql(ByVal naredba As String)
+        Dim p As New Diagnostics.ProcessStartInfo("mariadb", "--socket=" & IO.Path.Combine(Environment.GetEnvironmentVariable("WPLATA_DATA"), "mariadb.sock") & " -uroot wtrg")
+        p.UseShellExecute = False : p.RedirectStandardInput = True
+        Using pr As Diagnostics.Process = Diagnostics.Process.Start(p)
+            pr.StandardInput.WriteLine(naredba)
+            pr.StandardInput.Close()
+            pr.WaitForExit()
+            If pr.ExitCode <> 0 Then Throw New Exception("mariadb: " & naredba)
+        End Using
+    End Sub
+
+    ''' <summary>The main window, once it is up and no dialog is open over it; else Nothing.</summary>
+    Public Function GlavenProzorec() As mdiPrv
+        Dim m As mdiPrv = Forma(Of mdiPrv)()
+        If m Is Nothing Then Return Nothing
+        For Each f As Form In OtvoreniFormi()
+            If f IsNot m AndAlso f.Modal Then Return Nothing
+        Next
+        Return m
+    End Function
+
+    ''' <summary>Step: once the main window is up and free, runs the body, then closes the main window.</summary>
     Public Function VoGlavniotProzorec(ByVal telo As Action(Of mdiPrv)) As Func(Of Boolean)
         Return Function()
-                   Dim m As mdiPrv = Forma(Of mdiPrv)()
+                   Dim m As mdiPrv = GlavenProzorec()
                    If m Is Nothing Then Return False
                    Application.DoEvents()
                    Try
                        telo(m)
                    Finally
+                       For Each c As Form In m.MdiChildren
+                           c.Close()
+                       Next
                        m.Close()
                    End Try
                    Return True
                End Function
+    End Function
+
+    ''' <summary>Step: once the main window is up and free, closes it, which ends the program.</summary>
+    Public Function Kraj() As Func(Of Boolean)
+        Return VoGlavniotProzorec(Sub(m)
+                                  End Sub)
     End Function
 
     ''' <summary>Signs in as the seeded user and runs the body in the signed-in program.</summary>

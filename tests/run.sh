@@ -11,6 +11,7 @@ export WPLATA_DATA="${WPLATA_DATA:-$PWD/run/mariadb-test}" MONO_IOMAP=all
 export WPLATA_MARIADB_PORT="${WPLATA_MARIADB_PORT:-3306}" WPLATA_TDS_PORT="${WPLATA_TDS_PORT:-1433}"
 export WPLATA_MARIADB="Server=127.0.0.1;Port=$WPLATA_MARIADB_PORT"
 export WPLATA_PRINT_DIR="$PWD/run/print" WPLATA_OFFICE_DIR="$PWD/run/office" DISPLAY="${WPLATA_DISPLAY:-:97}"
+rm -rf "$WPLATA_DATA"  # a fresh database for every run
 db/server.sh start
 mono stubs/SqlServer/bin/Debug/net48/SqlServer.exe > run/sqlserver.log 2>&1 &
 tds=$!

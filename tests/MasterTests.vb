@@ -1,0 +1,195 @@
+' Master data (issue 9): the M2 records through their Baza* classes, the code box, the F3 browser, the
+' grid and combo lookups and the M3 list printouts, inside the signed-in program (db/10-master.sql).
+Imports System.Reflection
+
+Public Module MasterTests
+    ' A record under code sif: new, saved with pole = v1, loaded, changed to v2, loaded, deleted, gone.
+    Private Sub Zapis(ByVal tip As Type, ByVal sif As String, ByVal pole As String, ByVal v1 As Object, ByVal v2 As Object)
+        Pokreni.VoProgramot(Sub(m)
+                                Dim g As New Greski, b As Object = Activator.CreateInstance(tip)
+                                If b.Podigni(sif, PodigniOpcii.Postoecki, g) Then b.Brisi(g) ' left by an earlier run
+                                Assert.IsTrue(b.Podigni(sif, PodigniOpcii.PostoiNepostoi, g) AndAlso b.SostObj = SostDataObj.DefiniranNov, tip.Name & " new")
+                                CallByName(b, pole, CallType.Let, v1)
+                                Assert.IsTrue(b.Zacuvaj(g), tip.Name & " saved " & g.Poraka)
+                                For Each v As Object In {v1, v2}
+                                    b = Activator.CreateInstance(tip)
+                                    Assert.IsTrue(b.Podigni(sif, PodigniOpcii.Postoecki, g), tip.Name & " loaded")
+                                    Assert.AreEqual(v, CallByName(b, pole, CallType.Get), tip.Name & "." & pole)
+                                    CallByName(b, pole, CallType.Let, v2)
+                                    Assert.IsTrue(b.Zacuvaj(g), tip.Name & " changed " & g.Poraka)
+                                Next
+                                Assert.IsTrue(b.Brisi(g), tip.Name & " deleted")
+                                Assert.IsTrue(b.Podigni(sif, PodigniOpcii.PostoiNepostoi, g) AndAlso b.SostObj = SostDataObj.DefiniranNov, tip.Name & " gone")
+                            End Sub)
+    End Sub
+
+    Public Sub TestPodGod()
+        Zapis(GetType(BazaPodGod), "2031", "Dan_Osl", 20D, 21D)
+    End Sub
+    Public Sub TestFirmi()
+        Zapis(GetType(BazaFirmi), "31", "ImeFirma", "Firma A", "Firma B")
+    End Sub
+    Public Sub TestPrimateli()
+        Zapis(GetType(BazaPrimateli), "31", "Ime_Primatel", "Fond A", "Fond B")
+    End Sub
+    Public Sub TestBanki()
+        Zapis(GetType(BazaBanki), "31", "ImeBan", "Banka A", "Banka B")
+    End Sub
+    Public Sub TestOpstini()
+        Zapis(GetType(BazaOpstini), "31", "Ime_Opstina", "Centar", "Karpos")
+    End Sub
+    Public Sub TestOrgEd()
+        Zapis(GetType(BazaOrgEd), "31", "ImeOE", "Uprava", "Proizvodstvo")
+    End Sub
+    Public Sub TestProgrami()
+        Zapis(GetType(BazaProgrami), "P31", "Ime_Progr", "Programa A", "Programa B")
+    End Sub
+    Public Sub TestNacinPresmZ()
+        Zapis(GetType(BazaNacinPresmZ), "31", "Ime_NacPresZ", "Po sati", "Po ucinok")
+    End Sub
+    Public Sub TestZadrski()
+        Zapis(GetType(BazaZadrski), "31", "Ime_Zadr", "Kredit", "Sindikat")
+    End Sub
+    Public Sub TestIsplati()
+        Zapis(GetType(BazaIsplati), "31", "Vid_Isplata", "Honorar", "Nagrada")
+    End Sub
+    Public Sub TestStrSprema()
+        Zapis(GetType(BazaStrSprema), "31", "Ime_StrSprema", "Visoka", "Sredna")
+    End Sub
+    Public Sub TestRabMesta()
+        Zapis(GetType(BazaRabMesto), "31", "Ime_RabMesto", "Referent", "Sef")
+    End Sub
+    Public Sub TestObrazovanie()
+        Zapis(GetType(BazaObrazovanie), "31", "Ime_Obraz", "Ekonomija", "Pravo")
+    End Sub
+    Public Sub TestStsRabMesto()
+        Zapis(GetType(BazaStsRabMesto), "31", "Ime_StsRabMesto", "Opredeleno", "Neopredeleno")
+    End Sub
+    Public Sub TestTipResenijaVrab()
+        Zapis(GetType(BazaTipResenijaVrab), "31", "Ime_TipResVrab", "Dogovor", "Otkaz")
+    End Sub
+    Public Sub TestTipObuki()
+        Zapis(GetType(BazaTipObuki), "31", "Ime_TipObuka", "Interna", "Eksterna")
+    End Sub
+    Public Sub TestOprema()
+        Zapis(GetType(BazaOprema), "A31", "Ime", "Laptop", "Monitor")
+    End Sub
+    Public Sub TestKritEvalRab()
+        Zapis(GetType(BazaKritEvalRab), "31", "ImeKritEval", "Tocnost", "Brzina")
+    End Sub
+    Public Sub TestJazici()
+        Zapis(GetType(BazaJazici), "31", "ImeJazik", "Angliski", "Germanski")
+    End Sub
+
+    ' a-komint: a partner with two bank accounts; a change replaces the list.
+    Public Sub TestKomint()
+        Pokreni.Sql("INSERT IGNORE INTO Banki (Sifra_Ban, ImeBanka) VALUES ('000041', 'Banka 41'), ('000042', 'Banka 42');" &
+                    "DELETE FROM KBanki WHERE Sifra_Kup = 41; DELETE FROM Komint WHERE Sifra_Kup = 41;")
+        Pokreni.VoProgramot(Sub(m)
+                                Dim g As New Greski, b As New BazaKomint
+                                b.Podigni("41", PodigniOpcii.PostoiNepostoi, g)
+                                b.Ime_Komint = "Partner"
+                                b.KBankiSite = {New BazaKomint.KBankiStr With {.RbrBan = 1, .Sifra_Ban = "000041", .Smetka = "300"},
+                                                New BazaKomint.KBankiStr With {.RbrBan = 2, .Sifra_Ban = "000042", .Smetka = "200"}}
+                                Assert.IsTrue(b.Zacuvaj(g), "saved " & g.Poraka)
+                                b = New BazaKomint
+                                b.Podigni("41", PodigniOpcii.Postoecki, g)
+                                Assert.AreEqual("Banka 42", b.KBankiSite(1).ImeBanka, "second account's bank")
+                                b.KBankiSite = {b.KBankiSite(1)}
+                                Assert.IsTrue(b.Zacuvaj(g), "changed")
+                                b = New BazaKomint
+                                b.Podigni("41", PodigniOpcii.Postoecki, g)
+                                Assert.AreEqual(1, b.KBankiSite.Length, "accounts after the change")
+                                Assert.IsTrue(b.Brisi(g), "deleted with its accounts")
+                            End Sub)
+    End Sub
+
+    ' a-zarab: a derived earning keeps its base earnings; a base in use cannot be deleted.
+    Public Sub TestZarab()
+        Pokreni.Sql("DELETE FROM ZarIzvedOsnovici WHERE Sif_ZarabIzv = 42; DELETE FROM Zarab WHERE Sif_Zarab = 42;" &
+                    "INSERT IGNORE INTO Zarab (Sif_Zarab, Ime_Zarab) VALUES (41, 'Redovna');")
+        Dim odbien, zacuvan As Boolean, g As New Greski, b As BazaZarab = Nothing
+        Pokreni.Izvrsi(Pokreni.Najavi(), Pokreni.Posle(Sub()
+                                                            b = New BazaZarab
+                                                            b.Podigni("42", PodigniOpcii.PostoiNepostoi, g)
+                                                            b.Ime_Zarab = "Minat trud" : b.Osn_Izved = "D" : b.Zarab_Osn = {"41"}
+                                                            zacuvan = b.Zacuvaj(g)
+                                                            b = New BazaZarab
+                                                            b.Podigni("42", PodigniOpcii.Postoecki, g)
+                                                            Dim osn As New BazaZarab
+                                                            osn.Podigni("41", PodigniOpcii.Postoecki, g)
+                                                            odbien = osn.Brisi(g)
+                                                        End Sub),
+                       Pokreni.ZatvoriPoraka(), Pokreni.Kraj())
+        Assert.IsTrue(zacuvan, "saved")
+        Assert.AreEqual("41", b.Zarab_Osn(0), "base earning")
+        Assert.IsTrue(Not odbien AndAlso Pokreni.Poraki(0).Contains("547"), "base in use refused: " & Pokreni.Poraki(0))
+        Pokreni.VoProgramot(Sub(m) Assert.IsTrue(b.Brisi(g), "derived deleted with its bases"))
+    End Sub
+
+    ' a-firmi: names of the codes a company refers to; KonfPL kolkufirmimoze caps the number of companies.
+    Public Sub TestFirmiImiIMaksimum()
+        Pokreni.Sql("INSERT IGNORE INTO Banki (Sifra_Ban, ImeBanka) VALUES ('000043', 'Banka 43'); DELETE FROM Firmi WHERE Sifra_Firma = 44;" &
+                    "INSERT IGNORE INTO Firmi (Sifra_Firma, ImeFirma) VALUES (43, 'Firma 43'); UPDATE Firmi SET Sifra_Ban = '000043' WHERE Sifra_Firma = 43;" &
+                    "UPDATE KonfPL SET kolkufirmimoze = (SELECT COUNT(*) FROM Firmi);")
+        Dim g As New Greski, f As New BazaFirmi, nova As New BazaFirmi, zacuvana As Boolean = True
+        Try
+            Pokreni.Izvrsi(Pokreni.Najavi(), Pokreni.Posle(Sub()
+                                                                f.ImeBridanoSifra = True
+                                                                f.Podigni("43", PodigniOpcii.Postoecki, g)
+                                                                nova.Podigni("44", PodigniOpcii.PostoiNepostoi, g)
+                                                                nova.ImeFirma = "Firma 44"
+                                                                zacuvana = nova.Zacuvaj(g)
+                                                            End Sub),
+                           Pokreni.ZatvoriPoraka(), Pokreni.Kraj())
+        Finally
+            Pokreni.Sql("UPDATE KonfPL SET kolkufirmimoze = 0;")
+        End Try
+        Assert.AreEqual("Banka 43", f.ImeBanka, "bank name")
+        Assert.IsTrue(Not zacuvana, "company over the cap refused")
+    End Sub
+
+    ' The code box (Kluc): last, previous and next code; the record follows the code.
+    Public Sub TestKodNavigacija()
+        Pokreni.Sql("INSERT IGNORE INTO StrSprema (Sif_StrSprema, Ime_StrSprema) VALUES (905, 'Visoka'), (912, 'Niska'), (940, 'Sredna');")
+        Pokreni.VoProgramot(Sub(m)
+                                Dim b As New BazaStrSprema, k As New Kluc("StrSprema", b, New Button, New Button, New Button, New Button)
+                                Dim dvizi As MethodInfo = GetType(Kluc).GetMethod("DviziNapredNazad", BindingFlags.NonPublic Or BindingFlags.Instance)
+                                dvizi.Invoke(k, {"Prethoden", True})
+                                Assert.AreEqual("Sredna", b.Ime_StrSprema, "last")
+                                dvizi.Invoke(k, {"Prethoden", False})
+                                Assert.AreEqual("912", k.Text.Trim, "previous")
+                                k.Text = "905"
+                                dvizi.Invoke(k, {"Sleden", False})
+                                Assert.AreEqual("Niska", b.Ime_StrSprema, "next")
+                            End Sub)
+    End Sub
+
+    ' The F3 browser, the grid's name of a code and the combo list read the same code list.
+    Public Sub TestLookupi()
+        Pokreni.Sql("INSERT IGNORE INTO Isplati (Sif_Isplata, Vid_Isplata) VALUES (51, 'Honorar'), (52, 'Nagrada');")
+        Pokreni.VoProgramot(Sub(m)
+                                Dim f As New frmMatic("Isplati", " >= 52", "S")
+                                Assert.AreEqual("52", CType(Pokreni.Clen(f, "lsvMatic"), NasLstEd).Pole("Sif_Isplata", 1).Trim, "browser from 52")
+                                f.Close()
+                                Dim ime As String = ""
+                                Assert.IsTrue(DataGridViewBridanoSifra.NajdiImeOdSifraTugoPole("51", ime, "Isplati", "Sif_Isplata", "Vid_Isplata", "N"), "grid name")
+                                Assert.AreEqual("Honorar", ime, "name of 51")
+                                Assert.IsTrue(Sifrovnici.PodigniCelSifrovnik("Isplati", "", "", "").Rows.Count >= 2, "combo list")
+                            End Sub)
+    End Sub
+
+    ' M3 (a-pregpodgod … a-pregkritevalrab) and each mask's list button: the table in the viewer.
+    Public Sub TestListiM3()
+        Pokreni.VoProgramot(Sub(m)
+                                For Each t As String In {"PodGod", "Firmi", "PodMes", "Primateli", "Banki", "Komint", "Opstini", "OrgEd", "Programi",
+                                                         "NacinPresmZ", "Zadrski", "Zarab", "StrSprema", "RabMesta", "Obrazovanie", "StsRabMesto",
+                                                         "TipResenijaVrab", "Oprema", "KritEvalRab", "Kriteriumi za evaluacija"}
+                                    IzvMatic.PregledMatic("E", t)
+                                    Dim v As IzvPreglOpst = Pokreni.Forma(Of IzvPreglOpst)()
+                                    Assert.IsTrue(v IsNot Nothing AndAlso v.dsTek.Tables.Count = 1, "list of " & t)
+                                    v.Close()
+                                Next
+                            End Sub)
+    End Sub
+End Module
