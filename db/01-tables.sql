@@ -134,7 +134,7 @@ CREATE TABLE Isplati (
   Sif_Isplata INT PRIMARY KEY, Vid_Isplata VARCHAR(60)
 );
 CREATE TABLE Zadrski (
-  Sif_Zadr INT PRIMARY KEY, Ime_Zadr VARCHAR(60), NacinObr CHAR(1), Valuta VARCHAR(3)
+  Sif_Zadr INT PRIMARY KEY, Ime_Zadr VARCHAR(60), NacinObr CHAR(4), Valuta VARCHAR(3)
 );
 CREATE TABLE NacinPresmZ (
   Sif_NacPresZ CHAR(4) PRIMARY KEY, Ime_NacPresZ VARCHAR(60), Kolku_Pros INT

@@ -508,12 +508,12 @@ BEGIN
   UPDATE NacinPresmZ SET Ime_NacPresZ = p_Ime_NacPresZ, Kolku_Pros = p_Kolku_Pros WHERE Sif_NacPresZ = p_Sif_NacPresZ;
 END$$
 
-CREATE PROCEDURE pl_ZacuvajZadrski (IN p_Sif_Zadr INT, IN p_Ime_Zadr VARCHAR(60), IN p_NacinObr CHAR(1), IN p_Valuta VARCHAR(3))
+CREATE PROCEDURE pl_ZacuvajZadrski (IN p_Sif_Zadr INT, IN p_Ime_Zadr VARCHAR(60), IN p_NacinObr CHAR(4), IN p_Valuta VARCHAR(3))
 BEGIN
   INSERT INTO Zadrski (Sif_Zadr, Ime_Zadr, NacinObr, Valuta) VALUES (p_Sif_Zadr, p_Ime_Zadr, p_NacinObr, p_Valuta);
 END$$
 
-CREATE PROCEDURE pl_IzmeniZadrski (IN p_Sif_Zadr INT, IN p_Ime_Zadr VARCHAR(60), IN p_NacinObr CHAR(1), IN p_Valuta VARCHAR(3))
+CREATE PROCEDURE pl_IzmeniZadrski (IN p_Sif_Zadr INT, IN p_Ime_Zadr VARCHAR(60), IN p_NacinObr CHAR(4), IN p_Valuta VARCHAR(3))
 BEGIN
   UPDATE Zadrski SET Ime_Zadr = p_Ime_Zadr, NacinObr = p_NacinObr, Valuta = p_Valuta WHERE Sif_Zadr = p_Sif_Zadr;
 END$$

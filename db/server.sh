@@ -13,7 +13,7 @@ PORT=${WPLATA_MARIADB_PORT:-3306}
 CNF=$DATA/my.cnf
 
 konfig() {
-  mkdir -p "$DATA"
+  mkdir -p "$DATA/tmp"
   DATA=$(cd "$DATA" && pwd)
   CNF=$DATA/my.cnf
   # lower_case_table_names must be in place before the data folder is initialised.
@@ -25,6 +25,7 @@ datadir=$DATA/data
 socket=$DATA/mariadb.sock
 pid-file=$DATA/mariadb.pid
 log-error=$DATA/mariadb.err
+tmpdir=$DATA/tmp
 port=$PORT
 bind-address=127.0.0.1
 skip-name-resolve
