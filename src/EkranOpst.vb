@@ -1504,7 +1504,7 @@ Public Class EkranOpst
     ''' control that already has focus. TextBox is tested first, so any TextBox-derived control
     ''' takes that branch even if a later branch would also match.
     ''' </summary>
-    Private Sub EkranOpst_Enter(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Enter
+    Private Sub EkranOpst_Enter(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Enter, Me.Activated
         MeniLevo.MeniLevoPrik(DefMeniLevo())
         If TypeOf Me.ActiveControl Is TextBox Then
             NasePole_Enter(Me.ActiveControl, Nothing)

@@ -315,6 +315,11 @@ Public Class mdiPrv
         If k.bKliknatNe Then Me.Close()
     End Sub
 
+    Private Sub mdiPrv_Closed(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Closed
+        ' The monitor outlives its window (message filter): it must not lock the next session.
+        If _am IsNot Nothing Then _am.MaxMinutesIdle = 0
+    End Sub
+
     Private Sub _am_Warning(ByVal sender As Object, ByVal e As System.EventArgs) Handles _am.Warning
     End Sub
 

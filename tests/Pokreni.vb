@@ -92,7 +92,7 @@ Public Module Pokreni
                End Function
     End Function
 
-    ''' <summary>Step: answers the message or question that is open (Yes when da), keeping its text in Poraki.</summary>
+    ''' <summary>Step: answers the message or question that is open and not yet answered (Yes when da), keeping its text in Poraki.</summary>
     Public Function ZatvoriPoraka(Optional ByVal da As Boolean = True) As Func(Of Boolean)
         Return Function()
                    For Each f As Form In OtvoreniFormi()
@@ -100,7 +100,7 @@ Public Module Pokreni
                            Poraki.Add(TekstNaPoraka(f))
                            f.Close()
                            Return True
-                       ElseIf f.Modal AndAlso f.Visible AndAlso f.GetType().Name Like "Msg*" Then
+                       ElseIf f.Modal AndAlso f.Visible AndAlso f.DialogResult = DialogResult.None AndAlso f.GetType().Name Like "Msg*" Then
                            Poraki.Add(TekstNaPoraka(f))
                            f.DialogResult = If(da, DialogResult.Yes, DialogResult.No)
                            Return True

@@ -1,0 +1,185 @@
+' The start chain through the program's own start: the main window in the program variants, forms opened
+' from the menu, the tiles, the toolbar and the left menu, about/options/end, log-off/on and the idle lock.
+Imports System.Reflection
+
+Public Module StartTests
+    ' The main menu's item with this key, searched through the submenus.
+    Private Function Stavka(ByVal stavki As Menu.MenuItemCollection, ByVal kluc As String) As MenuItem
+        For Each s As MenuItem In stavki
+            If kluc.Equals(s.Tag) Then Return s
+            Dim d As MenuItem = Stavka(s.MenuItems, kluc)
+            If d IsNot Nothing Then Return d
+        Next
+        Return Nothing
+    End Function
+
+    Private Function Stavka(ByVal m As mdiPrv, ByVal kluc As String) As MenuItem
+        Return Stavka(m.Menu.MenuItems, kluc)
+    End Function
+
+    ' The controls of type T inside c (the tiles of the tile menu, the links of the left menu).
+    Private Function Kontroli(Of T As Control)(ByVal c As Control) As List(Of T)
+        Dim l As New List(Of T)
+        For Each d As Control In c.Controls
+            If TypeOf d Is T Then l.Add(DirectCast(d, T))
+            l.AddRange(Kontroli(Of T)(d))
+        Next
+        Return l
+    End Function
+
+    Private Function Plocka(ByVal m As mdiPrv, ByVal tekst As String) As Button
+        Return Kontroli(Of Button)(DirectCast(Clen(m, "TRG_Meni"), Form)).Find(Function(b) b.Text = tekst OrElse tekst.Equals(b.Tag))
+    End Function
+
+    ' What a user's click on a control raises (a toolbar button, a link).
+    Private Sub Klikni(ByVal c As Control, ByVal nastan As String, ByVal e As EventArgs)
+        c.GetType().GetMethod(nastan, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(c, New Object() {e})
+    End Sub
+
+    ' Menu, tiles and toolbar of every variant (KonfPL programopciimenija): payroll (P), personnel (K),
+    ' both (2) and working time (R); the left panel starts closed.
+    Public Sub TestVarijanti()
+        Dim kluci As New Dictionary(Of String, String)
+        Try
+            For Each v As String In {"P", "K", "2", "R"}
+                Pokreni.Sql("UPDATE KonfPL SET programopciimenija = '" & v & "';")
+                Pokreni.VoProgramot(Sub(m)
+                                        Dim k As String = "|"
+                                        For Each s As MenuItem In m.Menu.MenuItems
+                                            For Each d As MenuItem In s.MenuItems
+                                                If d.Tag IsNot Nothing Then k &= "m:" & CStr(d.Tag) & "|"
+                                                Assert.IsTrue(d.Text <> "", "caption of " & CStr(d.Tag))
+                                            Next
+                                        Next
+                                        For Each b As Button In Kontroli(Of Button)(DirectCast(Clen(m, "TRG_Meni"), Form))
+                                            k &= "p:" & CStr(b.Tag) & "|"
+                                        Next
+                                        For Each b As ToolBarButton In DirectCast(Clen(m, "tlbPrv"), ToolBar).Buttons
+                                            If b.Tag IsNot Nothing Then k &= "t:" & CStr(b.Tag) & "|"
+                                        Next
+                                        ' Mono keeps a window at least 1 pixel wide.
+                                        Assert.IsTrue(m.Controls.Contains(m.pnlLevoPrv) AndAlso m.pnlLevoPrv.Width <= 1, "left panel closed")
+                                        kluci(v) = k
+                                    End Sub)
+            Next
+        Finally
+            Pokreni.Sql("UPDATE KonfPL SET programopciimenija = '2';")
+        End Try
+        For Each v As String In kluci.Keys
+            Assert.IsTrue(kluci(v).Contains("|m:a-kraj|") AndAlso kluci(v).Contains("|m:a-akt-levo|") AndAlso kluci(v).Contains("|p:a-"), v & ": " & kluci(v))
+        Next
+        Assert.IsTrue(kluci("P").Contains("|t:a-plata|") AndAlso Not kluci("P").Contains("m:a-zdravpreglvrab"), "P: " & kluci("P"))
+        Assert.IsTrue(kluci("K").Contains("|m:a-zdravpreglvrab|") AndAlso Not kluci("K").Contains("a-plata|"), "K: " & kluci("K"))
+        Assert.IsTrue(kluci("2").Contains("|t:a-plata|") AndAlso kluci("2").Contains("|m:a-zdravpreglvrab|"), "2: " & kluci("2"))
+        Assert.IsTrue(kluci("R").Contains("|p:a-prisutnost|") AndAlso Not kluci("R").Contains("a-rabotnici|"), "R: " & kluci("R"))
+    End Sub
+
+    ' A form from each of the menu, a tile, the toolbar and the left menu (turned on by a-akt-levo and
+    ' filled by the form that became active); closing asks twice about dropping the new records.
+    Public Sub TestOtvoranje()
+        Dim formi As String = "", levo As String = "", sirina As Integer
+        Pokreni.Izvrsi(Pokreni.Najavi(), Pokreni.So(Of mdiPrv)(Sub(m)
+                                Stavka(m, "a-banki").PerformClick()
+                                Plocka(m, "a-opstini").PerformClick()
+                                Dim tlb As ToolBar = DirectCast(Clen(m, "tlbPrv"), ToolBar)
+                                For Each b As ToolBarButton In tlb.Buttons
+                                    If "a-plata".Equals(b.Tag) Then Klikni(tlb, "OnButtonClick", New ToolBarButtonClickEventArgs(b))
+                                Next
+                                Stavka(m, "a-akt-levo").PerformClick()
+                                Stavka(m, "a-zarabeden").PerformClick()
+                                Application.DoEvents()
+                                sirina = m.pnlLevoPrv.Width
+                                For Each l As LinkLabel In Kontroli(Of LinkLabel)(m.pnlLevoPrv)
+                                    levo &= CStr(l.Tag) & " "
+                                    If l.Tag = "a-zarab" Then Klikni(l, "OnLinkClicked", New LinkLabelLinkClickedEventArgs(l.Links(0)))
+                                Next
+                                Stavka(m, "a-akt-levo").PerformClick()
+                                Assert.IsTrue(m.pnlLevoPrv.Width <= 1, "left panel off again")
+                                For Each f As Form In m.MdiChildren
+                                    formi &= f.GetType().Name & " "
+                                Next
+                            End Sub), Pokreni.Posle(Sub() Array.ForEach(modPrv.oForm.MdiChildren, Sub(f) f.Close())),
+                       Pokreni.ZatvoriPoraka(), Pokreni.ZatvoriPoraka(), Pokreni.Kraj())
+        Assert.IsTrue(sirina >= 110 AndAlso levo = "a-zarabsite a-zarab ", "left menu of MaskVnZarab: " & sirina & " " & levo)
+        For Each f As String In {"MaskBanki", "MaskOpstini", "ObrPresmPlata", "MaskVnZarab", "MaskZarab"}
+            Assert.IsTrue(formi.Contains(f & " "), f & " opened: " & formi)
+        Next
+    End Sub
+
+    ' a-about shows the program's name and version; a-tekopc sets the server time-outs.
+    Public Sub TestZaNasITekOpcii()
+        Dim zaNas As String = ""
+        Pokreni.Izvrsi(Pokreni.Najavi(), Pokreni.Posle(Sub() Stavka(modPrv.oForm, "a-about").PerformClick()),
+                       Pokreni.So(Of frmAbout)(Sub(f)
+                                                   zaNas = Pokreni.Tekstovi(f)
+                                                   DirectCast(Clen(f, "Ok"), Button).PerformClick()
+                                               End Sub),
+                       Pokreni.Posle(Sub() Stavka(modPrv.oForm, "a-tekopc").PerformClick()),
+                       Pokreni.So(Of PromTekOpcii)(Sub(f)
+                                                       Clen(f, "txtTimeOut").Text = "45"
+                                                       Clen(f, "txtTimeOutIzv").Text = "90"
+                                                       DirectCast(Clen(f, "KopceDA"), Button).PerformClick()
+                                                   End Sub),
+                       Pokreni.Kraj())
+        Assert.IsTrue(zaNas Like "PLATA *Verzija*2.0*", "about: " & zaNas)
+        Assert.AreEqual(45, TekParam.DefTimeOut, "time-out")
+        Assert.AreEqual(90, TekParam.DefTimeOutIzv, "report time-out")
+    End Sub
+
+    ' The tile menu's end button asks (No keeps the program), the menu key a-kraj ends it at once.
+    Public Sub TestKraj()
+        Dim kraj As Func(Of Boolean) = Pokreni.Posle(Sub() Plocka(modPrv.oForm, MeniAktSite.MeniMapIme("a-kraj")).PerformClick())
+        Pokreni.Izvrsi(Pokreni.Najavi(), kraj, Pokreni.ZatvoriPoraka(False), kraj, Pokreni.ZatvoriPoraka(True))
+        Pokreni.Izvrsi(Pokreni.Najavi(), Pokreni.So(Of mdiPrv)(Sub(m) Stavka(m, "a-kraj").PerformClick()))
+    End Sub
+
+    ' Log-off/on from the tile menu signs in again; with KonfPL Paralelna_Baza it goes to that database
+    ' (a copy of the database loaded from db/, told apart by its firm name).
+    Public Sub TestOdjaviNajavi()
+        Dim db As String = IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "../../../../db")
+        Dim naslovi As New List(Of String)
+        Dim odjavi As Func(Of Boolean) = Pokreni.Posle(Sub() Plocka(modPrv.oForm, MeniAktSite.MeniMapIme("a-logoff-on")).PerformClick())
+        Dim prv As mdiPrv = Nothing
+        Dim nov As Func(Of Boolean) = Function()
+                                          If modPrv.oForm Is prv OrElse Not modPrv.oForm.Visible Then Return False
+                                          naslovi.Add(modPrv.oForm.Text & "@" & modPrv.ImeNaBazata)
+                                          modPrv.oForm.Close()
+                                          Return True
+                                      End Function
+        Dim sql As String = "DROP DATABASE IF EXISTS wtrg_par; CREATE DATABASE wtrg_par; USE wtrg_par;"
+        For Each f As String In IO.Directory.GetFiles(db, "*.sql").OrderBy(Function(x) x)
+            sql &= vbLf & "SOURCE " & f & ";"
+        Next
+        Pokreni.Sql(sql & vbLf & "UPDATE KonfPL SET imepret = 'Paralelna'; GRANT ALL PRIVILEGES ON wtrg_par.* TO ADMINI;" &
+                    "GRANT ALL PRIVILEGES ON wtrg_par.* TO 'admin'@'127.0.0.1';")
+        Try
+            Pokreni.Izvrsi(Pokreni.Najavi(), Pokreni.So(Of mdiPrv)(Sub(m) prv = m), odjavi, Pokreni.Najavi(), nov)
+            Pokreni.Sql("UPDATE KonfPL SET Paralelna_Baza = 'wtrg_par';")
+            Pokreni.Izvrsi(Pokreni.Najavi(), Pokreni.So(Of mdiPrv)(Sub(m) prv = m), odjavi, Pokreni.Najavi(), nov)
+        Finally
+            modPrv.ImeNaBazata = "wtrg"
+            Pokreni.Sql("UPDATE KonfPL SET Paralelna_Baza = ''; DROP DATABASE wtrg_par;")
+        End Try
+        Assert.IsTrue(naslovi(0).EndsWith("@wtrg") AndAlso Not naslovi(0).Contains("Paralelna"), "same database: " & naslovi(0))
+        Assert.IsTrue(naslovi(1).EndsWith("Paralelna@wtrg_par"), "parallel database: " & naslovi(1))
+    End Sub
+
+    ' Idle for KonfPL LogOutMinuti (a fraction here) asks for the password again: a wrong one keeps
+    ' the window locked, the right one goes on; the next idle answered with No ends the program.
+    Public Sub TestZakluciPriMiruvanje()
+        Dim am As ActivityMonitor = Nothing
+        Pokreni.Sql("UPDATE KonfPL SET LogOutMinuti = 1;")
+        Try
+            Pokreni.Izvrsi(Pokreni.Najavi(), Pokreni.So(Of mdiPrv)(Sub(m)
+                                                                      am = DirectCast(Clen(m, "_am"), ActivityMonitor)
+                                                                      am.MaxMinutesIdle = 0.005
+                                                                  End Sub),
+                           Pokreni.Najavi(Pokreni.Korisnik, "pogresna"), Pokreni.Najavi(),
+                           Pokreni.So(Of mdiPrv)(Sub(m) DirectCast(am, IMessageFilter).PreFilterMessage(Message.Create(m.Handle, &H100, IntPtr.Zero, IntPtr.Zero))),
+                           Pokreni.So(Of KorNajavi)(Sub(k) k.BeginInvoke(New Action(AddressOf DirectCast(Clen(k, "KopceNE"), Button).PerformClick))))
+        Finally
+            Pokreni.Sql("UPDATE KonfPL SET LogOutMinuti = 0;")
+        End Try
+        Assert.AreEqual(0.0, am.MaxMinutesIdle, "monitor stopped with its window")
+    End Sub
+End Module
