@@ -21,7 +21,7 @@ Public Module Konv
     Public Function ObjVoDec(ByVal Obj As Object) As Decimal
         If Obj Is Nothing OrElse IsDBNull(Obj) Then Return 0
         If TypeOf Obj Is String Then Return TxtVoDec(CStr(Obj))
-        Return CDec(Obj)
+        Return Convert.ToDecimal(Obj) ' True is 1: the grids' check boxes are compared with 1
     End Function
 
     Public Function ObjVoSingle(ByVal Obj As Object) As Single

@@ -6,11 +6,14 @@ Public Module Harness
     <STAThread()> _
     Public Function Main(ByVal args() As String) As Integer
         Dim passed, failed As Integer
+        Dim kultura As Globalization.CultureInfo = Threading.Thread.CurrentThread.CurrentCulture
         For Each t As Type In GetType(Harness).Assembly.GetTypes()
             If Not t.Name.EndsWith("Tests") Then Continue For
             For Each m As MethodInfo In t.GetMethods(BindingFlags.Public Or BindingFlags.Static)
                 If Not m.Name.StartsWith("Test") Then Continue For
                 If args.Length > 0 AndAlso Array.IndexOf(args, t.Name & "." & m.Name) < 0 AndAlso Array.IndexOf(args, t.Name) < 0 Then Continue For
+                ' Every test starts in the culture of the run, whatever the one before it left.
+                Threading.Thread.CurrentThread.CurrentCulture = kultura
                 Try
                     m.Invoke(Nothing, Nothing)
                     passed += 1

@@ -125,10 +125,11 @@ Public Module Pokreni
         Return t
     End Function
 
-    ''' <summary>Step: does something that opens a modal dialog, after the current tick has returned.</summary>
+    ''' <summary>Step: once no dialog is open over the main window, does something that opens a modal
+    ''' dialog, after the current tick has returned.</summary>
     Public Function Posle(ByVal sto As Action) As Func(Of Boolean)
         Return Function()
-                   Dim m As Form = Forma(Of mdiPrv)()
+                   Dim m As Form = GlavenProzorec()
                    If m Is Nothing Then Return False
                    m.BeginInvoke(sto)
                    Return True

@@ -170,7 +170,9 @@ Namespace Microsoft.Office.Interop.Excel
                 c = c * 26 + AscW(s(i)) - 64
                 i += 1
             End While
-            Dim r As Integer = Integer.Parse(s.Substring(i))
+            Dim r As Integer
+            ' Excel refuses an address it can't read (e.g. "@@1") with a COM error, which callers catch.
+            If c = 0 OrElse Not Integer.TryParse(s.Substring(i), r) Then Throw New System.Runtime.InteropServices.COMException("Exception from HRESULT: 0x800A03EC", &H800A03EC)
             Return New Range(Me, r, c, r, c)
         End Function
 
