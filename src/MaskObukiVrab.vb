@@ -144,8 +144,8 @@ Public Class MaskObukiVrab
             txtSif_Obuka.Text = Konv.ObjVoStr(.Sif_Obuka)
             txtIme_Obuka.Text = .Ime_Obuka
             txtMesto.Text = .Mesto
-            txtDatum_Od.Text = .Datum_Od.ToString
-            txtDatum_Do.Text = .Datum_Do.ToString
+            txtDatum_Od.Value = .Datum_Od
+            txtDatum_Do.Value = .Datum_Do
             txtVrsel_Obuka.Text = .Vrsel_Obuka
             txtOpis.Text = .Opis
             txtEksInt.Text = .EksInt

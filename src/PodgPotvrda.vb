@@ -295,8 +295,9 @@ Public Class PodgPotvrda
             Return False
         End Try
 
+        PostTekFirma(lstSifra_Firma.SelektiranaSifra)
         Return PopolniSablon(wApp, "C:\Potvrdi\Template\PotvPlata.doc", "C:\Potvrdi\" & strFileNameResenie & ".doc", _
-                             "Datum", DatumVoTekst(Today), "ImeFirma", lblIme_Firma.Text, "SifRabot", txtRabot.Text, _
+                             "Datum", DatumVoTekst(Today), "ImeFirma", LorriBex.TekImeFirma, "SifRabot", txtRabot.Text, _
                              "ImeRab", lblIme_Rabot.Text, "RabMesto", RabMesto, "Pocnal", Pocnal, _
                              "GodMesOd", txtDatOd.Text, "GodMesDo", txtDatDo.Text, "Meseci", Meseci.ToString(), _
                              "Vkupno", Vkupno.ToString("N2"), "ProsPlata", ProsPlata, "Zabeleska", txtZabeleska.Text)

@@ -293,7 +293,7 @@ Public Module HrTests
             Pokreni.Sql("UPDATE KonfPL SET potvplodtemplate = ''")
         End Try
         Dim d As String = IO.File.ReadAllText(Papka & "C:/Potvrdi/P5101.doc")
-        For Each t As String In {"Ana Petrova (sifra 5101) e vraboten od 01.01.2020", "Referent", "2032/01 - 2032/03", "Januari  / 2032", "Mart     / 2032", "Za banka"}
+        For Each t As String In {"Firma 51", "Ana Petrova (sifra 5101) e vraboten od 01.01.2020", "Referent", "2032/01 - 2032/03", "Januari  / 2032", "Mart     / 2032", "Za banka"}
             Assert.IsTrue(d.Contains(t), "certificate: " & t & " in " & d)
         Next
         Assert.IsTrue(d.Contains("Vkupno: " & (93000D).ToString("N2")) AndAlso d.Contains("Prosecna plata: 31000"), "total and average: " & d)
