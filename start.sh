@@ -6,6 +6,10 @@ cd "$(dirname "$0")"
 dotnet build -nologo -v q stubs/SqlServer/SqlServer.vbproj
 dotnet build -nologo -v q src/wPlata5.vbproj
 export MONO_IOMAP=all
+# The printer of the payment orders (Pret.xml: Virmani) is a CUPS PDF printer.
+pgrep -x cupsd > /dev/null || cupsd
+for i in 1 2 3 4 5; do lpstat -r > /dev/null 2>&1 && break; sleep 1; done
+lpstat -p Virmani > /dev/null 2>&1 || lpadmin -p Virmani -v cups-pdf:/ -E -P /usr/share/ppd/cups-pdf/CUPS-PDF_opt.ppd
 db/server.sh start
 mono stubs/SqlServer/bin/Debug/net48/SqlServer.exe > run/sqlserver.log 2>&1 &
 tds=$!

@@ -474,10 +474,18 @@ Public Module IzvestaiTests
         VoProgramot(Sub()
                         Dim f As Form = Otvori("a-virman", "txtNal", "941", "txtPrim", "942", "txtCel", "Faktura 1", "txtIznos", "1500",
                                                "txtSifra", "930", "txtMesto", "Skopje")
+                        ' The printer "Virmani" of Pret.xml is the CUPS PDF printer that tests/run.sh sets up.
+                        Dim pdf As String = IO.Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.UserProfile), "PDF")
+                        Dim pred As Integer = If(IO.Directory.Exists(pdf), IO.Directory.GetFiles(pdf).Length, 0)
                         DirectCast(Pokreni.Clen(f, "cmdPrikazi"), Button).PerformClick()
                         f.Close()
                         Dim n As Object = Vred("SELECT CONCAT(Ska_Nal, ' ', Ska_Prim, ' ', Iznos, ' ', Sifra_Virman) FROM Virmani WHERE Cel = 'Faktura 1' ORDER BY VirID DESC LIMIT 1")
                         Assert.AreEqual("210000000094100 300000000094202 1500.00 PP30", n, "the order")
+                        For k As Integer = 1 To 100
+                            If IO.Directory.Exists(pdf) AndAlso IO.Directory.GetFiles(pdf).Length > pred Then Exit For
+                            Threading.Thread.Sleep(100)
+                        Next
+                        Assert.IsTrue(IO.Directory.GetFiles(pdf).Length > pred, "the order printed")
                     End Sub)
     End Sub
 End Module

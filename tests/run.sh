@@ -11,6 +11,10 @@ export WPLATA_DATA="${WPLATA_DATA:-$PWD/run/mariadb-test}" MONO_IOMAP=all
 export WPLATA_MARIADB_PORT="${WPLATA_MARIADB_PORT:-3306}" WPLATA_TDS_PORT="${WPLATA_TDS_PORT:-1433}"
 export WPLATA_MARIADB="Server=127.0.0.1;Port=$WPLATA_MARIADB_PORT"
 export WPLATA_PRINT_DIR="$PWD/run/print" WPLATA_OFFICE_DIR="$PWD/run/office" DISPLAY="${WPLATA_DISPLAY:-:97}"
+# The printer of the payment orders (Pret.xml: Virmani) is a CUPS PDF printer.
+pgrep -x cupsd > /dev/null || cupsd
+for i in 1 2 3 4 5; do lpstat -r > /dev/null 2>&1 && break; sleep 1; done
+lpstat -p Virmani > /dev/null 2>&1 || lpadmin -p Virmani -v cups-pdf:/ -E -P /usr/share/ppd/cups-pdf/CUPS-PDF_opt.ppd
 rm -rf "$WPLATA_DATA"  # a fresh database for every run
 db/server.sh start
 mono stubs/SqlServer/bin/Debug/net48/SqlServer.exe > run/sqlserver.log 2>&1 &
