@@ -6,6 +6,8 @@ cd "$(dirname "$0")"
 dotnet build -nologo -v q stubs/SqlServer/SqlServer.vbproj
 dotnet build -nologo -v q src/wPlata5.vbproj
 export MONO_IOMAP=all
+# The regional format users run (mdiPrv.ProveriRegSettings): dd/MM/yyyy, HH:mm:ss, "." and ",".
+export LANG=en_GB.UTF-8
 # The printer of the payment orders (Pret.xml: Virmani) is a CUPS PDF printer.
 pgrep -x cupsd > /dev/null || cupsd
 for i in 1 2 3 4 5; do lpstat -r > /dev/null 2>&1 && break; sleep 1; done

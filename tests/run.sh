@@ -8,6 +8,8 @@ koren=$PWD
 dotnet build -nologo -v q stubs/SqlServer/SqlServer.vbproj
 dotnet build -nologo -v q tests/wPlata5.Tests.vbproj
 export WPLATA_DATA="${WPLATA_DATA:-$PWD/run/mariadb-test}" MONO_IOMAP=all
+# The regional format users run (mdiPrv.ProveriRegSettings): dd/MM/yyyy, HH:mm:ss, "." and ",".
+export LANG=en_GB.UTF-8
 export WPLATA_MARIADB_PORT="${WPLATA_MARIADB_PORT:-3306}" WPLATA_TDS_PORT="${WPLATA_TDS_PORT:-1433}"
 export WPLATA_MARIADB="Server=127.0.0.1;Port=$WPLATA_MARIADB_PORT"
 export WPLATA_PRINT_DIR="$PWD/run/print" WPLATA_OFFICE_DIR="$PWD/run/office" DISPLAY="${WPLATA_DISPLAY:-:97}"
