@@ -156,10 +156,12 @@ Public Class MeniDef
     If TekParam.ProgramOpciiMenija = LorriBex.OpcProgram.Plata Then
       If TekParam.Drzava = "KS" Then
         MeniMdi2 = New String() {"a-meni2", "a-podgod", "a-firmi", "a-primateli", "a-banki", "a-komint", _
-                      "a-opstini", "a-orged", "a-nacpresz", "a-zadrski", "a-zarab", "a-isplati", "a-programi"}
+                      "a-opstini", "a-orged", "a-nacpresz", "a-zadrski", "a-zarab", "a-isplati", "a-programi", _
+                      "-", "a-operac", "a-operacgr", "a-operaclistaart"}
       Else
         MeniMdi2 = New String() {"a-meni2", "a-podgod", "a-firmi", "a-primateli", "a-banki", "a-komint", _
-                      "a-opstini", "a-orged", "a-programi", "a-nacpresz", "a-zadrski", "a-zarab", "a-isplati"}
+                      "a-opstini", "a-orged", "a-programi", "a-nacpresz", "a-zadrski", "a-zarab", "a-isplati", _
+                      "-", "a-operac", "a-operacgr", "a-operaclistaart"}
       End If
     ElseIf TekParam.ProgramOpciiMenija = LorriBex.OpcProgram.Kadrovo Then
       MeniMdi2 = New String() {"a-meni2", "a-firmi", "a-banki", "a-opstini", "a-orged", "a-programi", "-", _
@@ -169,6 +171,7 @@ Public Class MeniDef
     Else
       MeniMdi2 = New String() {"a-meni2", "a-podgod", "a-firmi", "a-primateli", "a-banki", "a-komint", _
                       "a-opstini", "a-orged", "a-programi", "a-nacpresz", "a-zadrski", "a-zarab", "a-isplati", _
+                      "-", "a-operac", "a-operacgr", "a-operaclistaart", _
                       "-", "a-strsprema", "a-rabmesta", "a-obrazovanie", "a-stsrabmesto", "a-tipreseniavrab", "a-tipobuki", "a-oprema", "a-kritevalrab", "a-jazici"}
     End If
 
@@ -198,36 +201,39 @@ Public Class MeniDef
 
     If TekParam.ProgramOpciiMenija = LorriBex.OpcProgram.Plata Then
       If TekParam.Drzava = "KS" Then
-        MeniMdi4 = New String() {"a-meni4", "a-rabotnici", "a-promstaz", "-", "a-podmes", "a-mesparam", "a-zarabsite", "a-zarabeden", _
-                      "a-zadrzsite", "a-zardzeden", "-", _
-                      "a-vnprogr", "a-vndrisplatisite", "a-vndrisplati"}
+        MeniMdi4 = New String() {"a-meni4", "a-rabotnici", "a-rabotnicikr", "a-promstaz", "-", "a-podmes", "a-mesparam", "a-zarabsite", "a-zarabeden", _
+                      "a-zarabsiteodrab", "a-obrvnzarsitedopl", "a-zadrzsite", "a-zardzeden", "-", _
+                      "a-vnprogr", "a-vndrisplatisite", "a-vndrisplati", _
+                      "-", "a-izrabponorma"}
       Else
-        MeniMdi4 = New String() {"a-meni4", "a-rabotnici", "a-promstaz", "-", "a-podmes", "a-mesparam", "a-zarabsite", "a-zarabeden", _
-                      "a-zadrzsite", "a-zardzeden", "-", "a-akontacii+", "a-avansisite", "a-avansieden", _
+        MeniMdi4 = New String() {"a-meni4", "a-rabotnici", "a-rabotnicikr", "a-promstaz", "-", "a-podmes", "a-mesparam", "a-zarabsite", "a-zarabeden", _
+                      "a-zarabsiteodrab", "a-obrvnzarsitedopl", "a-zadrzsite", "a-zardzeden", "-", "a-akontacii+", "a-avansisite", "a-avansieden", _
                       "a-vnavansipresmzadr", _
                       "-", "a-vndrisplatisite", "a-vndrisplati", "a-vndrzadrski", _
-                      "-", "a-vnprogr"}
+                      "-", "a-vnprogr", _
+                      "-", "a-izrabponorma"}
       End If
     ElseIf TekParam.ProgramOpciiMenija = LorriBex.OpcProgram.Kadrovo Then
-      MeniMdi4 = New String() {"a-meni4", "a-rabotnici", "a-promstaz", "-", "a-zdravpreglvrab", "a-obukivrab", "a-resenijavrab", "a-clensemejstvo", "a-rabzadolzoprema", "a-evalrabot", "a-evpotrabot", "a-gododmori"}
+      MeniMdi4 = New String() {"a-meni4", "a-rabotnici", "a-rabotnicikr", "a-promstaz", "-", "a-zdravpreglvrab", "a-obukivrab", "a-resenijavrab", "a-clensemejstvo", "a-rabzadolzoprema", "a-evalrabot", "a-evpotrabot", "a-gododmori"}
     ElseIf TekParam.ProgramOpciiMenija = LorriBex.OpcProgram.RabVreme Then
       MeniMdi4 = New String() {"a-meni4"}
     Else
-      MeniMdi4 = New String() {"a-meni4", "a-rabotnici", "a-promstaz", "-", "a-podmes", "a-mesparam", "a-zarabsite", "a-zarabeden", _
-                    "a-zadrzsite", "a-zardzeden", "-", "a-akontacii+", "a-avansisite", "a-avansieden", _
+      MeniMdi4 = New String() {"a-meni4", "a-rabotnici", "a-rabotnicikr", "a-promstaz", "-", "a-podmes", "a-mesparam", "a-zarabsite", "a-zarabeden", _
+                    "a-zarabsiteodrab", "a-obrvnzarsitedopl", "a-zadrzsite", "a-zardzeden", "-", "a-akontacii+", "a-avansisite", "a-avansieden", _
                     "a-vnavansipresmzadr", _
                     "-", "a-vndrisplatisite", "a-vndrisplati", "a-vndrzadrski", _
                     "-", "a-vnprogr", _
+                    "-", "a-izrabponorma", _
                     "-", "a-zdravpreglvrab", "a-obukivrab", "a-resenijavrab", "a-clensemejstvo", "a-rabzadolzoprema", "a-evalrabot", "a-evpotrabot", "a-gododmori"}
     End If
 
     If TekParam.ProgramOpciiMenija = LorriBex.OpcProgram.Plata OrElse TekParam.ProgramOpciiMenija = LorriBex.OpcProgram.PlataIKadrovo Then
       If TekParam.Drzava = "SR" Then
-        MeniMdi5 = New String() {"a-meni5", "a-plata", "a-vndatisp", "a-expzadr"}
+        MeniMdi5 = New String() {"a-meni5", "a-plata", "a-koreksati", "a-korekprethstaz", "a-vndatisp", "a-expzadr", "a-expxml"}
       ElseIf TekParam.Drzava = "KS" Then
-        MeniMdi5 = New String() {"a-meni5", "a-plata", "a-vndatisp", "a-kniziplata"}
+        MeniMdi5 = New String() {"a-meni5", "a-plata", "a-koreksati", "a-korekprethstaz", "a-vndatisp", "a-kniziplata"}
       Else
-        MeniMdi5 = New String() {"a-meni5", "a-plata", "a-mppp", "a-vndatisp", "a-mpinavans", "a-pddgi", "a-expzadr", "a-procostv", "a-kniziplata", _
+        MeniMdi5 = New String() {"a-meni5", "a-plata", "a-koreksati", "a-korekprethstaz", "a-mppp", "a-vndatisp", "a-mpinavans", "a-pddgi", "a-expzadr", "a-procostv", "a-kniziplata", _
                           "a-prevzrabvreme", "a-obrvnzaraborged", "a-obrvlizlrab", "a-impxls"}
       End If
     Else
@@ -238,22 +244,29 @@ Public Class MeniDef
       If TekParam.Drzava = "SR" Then
         MeniMdi6 = New String() {"a-meni6", "a-ispllisti", "a-rekapplata", "a-preglvnzarab", "a-preglvnzadr", "a-spisbanka", _
                        "a-rekapzadrs", "a-potvrdav", "a-rekapavansi", "a-rekapdrisplati", "a-kartdrisplati", "-", "a-kartvrab", "a-spiszarab", "-", _
-                       "a-podgrekapobrasci", "-", "a-primrab", "a-preglpersdanok"}
+                       "a-podgrekapobrasci", "-", "a-primrab", "a-preglpersdanok", _
+                       "-", "a-spectrezor", "a-preglfiletrezor", "a-toplistaboled", "a-prosbrvrab", _
+                       "-", "a-preglizrabponorma", "a-pregloperaclistaart"}
       ElseIf TekParam.Drzava = "KS" Then
         MeniMdi6 = New String() {"a-meni6", "a-ispllisti", "a-rekapplata", "a-preglvnzarab", "a-preglvnzadr", "a-rekappddmp", _
                        "a-spisbanka", "a-rekapzadrs", "a-pregzadrOe", "a-preglpersdanok", "a-potvrdav", "a-spisokfzo", _
                        "a-kartdrisplati", "-", "a-kartvrab", "a-spiszarab", "a-primrab", "a-kartzadrs", _
-                       "a-danociknizi", "-", "a-rekapdrisplati", "a-izvstaz"}
+                       "a-danociknizi", _
+                       "-", "a-spectrezor", "a-preglfiletrezor", "a-toplistaboled", "a-prosbrvrab", _
+                       "-", "a-preglizrabponorma", "a-pregloperaclistaart", _
+                       "-", "a-rekapdrisplati", "a-izvstaz"}
       Else
         MeniMdi6 = New String() {"a-meni6", "a-ispllisti", "a-rekapplata", "a-preglvnzarab", "a-preglvnzadr", "a-rekappddmp", _
                        "a-spisbanka", "a-rekapzadrs", "a-pregzadrOe", "a-preglpersdanok", "a-potvrdav", "a-spisokfzo", _
                        "a-rekapavansi", "a-rekapdrisplati", "a-kartdrisplati", "a-obrazecnp", "-", "a-kartvrab", _
                        "a-prijavapddgi", "a-isplataobvrznik", "a-spiszarab", "a-primrab", "a-kartzadrs", "a-statizv", "a-virman", _
-                       "a-danociknizi", "-", _
-                       "a-izvstaz"}
+                       "a-danociknizi", _
+                       "-", "a-spectrezor", "a-preglfiletrezor", "a-toplistaboled", "a-prosbrvrab", _
+                       "-", "a-preglizrabponorma", "a-pregloperaclistaart", _
+                       "-", "a-izvstaz"}
       End If
     ElseIf TekParam.ProgramOpciiMenija = LorriBex.OpcProgram.Kadrovo Then
-      MeniMdi6 = New String() {"a-meni6", "a-dosievrab", "a-izvkadrovo", "a-preglzdravpregl", "a-preglobukivrab", "a-preglresvrab", "a-podgrabzadolzoprema", "a-pregclenovi", "a-podgevalrabot", "a-pregdogvrab", "a-pregevpotrabot", "a-izvstaz"}
+      MeniMdi6 = New String() {"a-meni6", "a-dosievrab", "a-izvkadrovo", "a-preglzdravpregl", "a-preglobukivrab", "a-preglresvrab", "a-pecresvrab", "a-podgrabzadolzoprema", "a-pregclenovi", "a-podgevalrabot", "a-pregdogvrab", "a-pregevpotrabot", "a-izvstaz"}
     ElseIf TekParam.ProgramOpciiMenija = LorriBex.OpcProgram.RabVreme Then
       MeniMdi6 = New String() {"a-meni6"}
     Else
@@ -262,8 +275,10 @@ Public Class MeniDef
                      "a-rekapavansi", "a-rekapdrisplati", "a-kartdrisplati", "a-obrazecnp", "a-virman", "a-danociknizi", _
                      "-", _
                      "a-kartvrab", "a-prijavapddgi", "a-isplataobvrznik", "a-spiszarab", "a-primrab", "a-kartzadrs", "a-statizv", _
+                     "-", "a-spectrezor", "a-preglfiletrezor", "a-toplistaboled", "a-prosbrvrab", _
+                     "-", "a-preglizrabponorma", "a-pregloperaclistaart", _
                      "-", _
-                     "a-dosievrab", "a-izvkadrovo", "a-preglzdravpregl", "a-preglobukivrab", "a-preglresvrab", "a-podgrabzadolzoprema", "a-pregclenovi", "a-podgevalrabot", "a-pregdogvrab", "a-pregevpotrabot", _
+                     "a-dosievrab", "a-izvkadrovo", "a-preglzdravpregl", "a-preglobukivrab", "a-preglresvrab", "a-pecresvrab", "a-podgrabzadolzoprema", "a-pregclenovi", "a-podgevalrabot", "a-pregdogvrab", "a-pregevpotrabot", _
                      "-", "a-izvstaz"}
     End If
 

@@ -37,12 +37,13 @@ Public Module StartTests
     End Sub
 
     ' Menu, tiles and toolbar of every variant (KonfPL programopciimenija): payroll (P), personnel (K),
-    ' both (2) and working time (R); the left panel starts closed.
+    ' both (2) and working time (R), payroll for SR and KS; the left panel starts closed. The jobs once in
+    ' no menu are in the menus of their variants, not in the tiles.
     Public Sub TestVarijanti()
         Dim kluci As New Dictionary(Of String, String)
         Try
-            For Each v As String In {"P", "K", "2", "R"}
-                Pokreni.Sql("UPDATE KonfPL SET programopciimenija = '" & v & "';")
+            For Each v As String In {"P", "K", "2", "R", "PSR", "PKS"}
+                Pokreni.Sql("UPDATE KonfPL SET programopciimenija = '" & v(0) & "', drzava = '" & If(v.Length > 1, v.Substring(1), "MK") & "';")
                 Pokreni.VoProgramot(Sub(m)
                                         Dim k As String = "|"
                                         For Each s As MenuItem In m.Menu.MenuItems
@@ -63,7 +64,7 @@ Public Module StartTests
                                     End Sub)
             Next
         Finally
-            Pokreni.Sql("UPDATE KonfPL SET programopciimenija = '2';")
+            Pokreni.Sql("UPDATE KonfPL SET programopciimenija = '2', drzava = 'MK';")
         End Try
         For Each v As String In kluci.Keys
             Assert.IsTrue(kluci(v).Contains("|m:a-kraj|") AndAlso kluci(v).Contains("|m:a-akt-levo|") AndAlso kluci(v).Contains("|p:a-"), v & ": " & kluci(v))
@@ -72,6 +73,16 @@ Public Module StartTests
         Assert.IsTrue(kluci("K").Contains("|m:a-zdravpreglvrab|") AndAlso Not kluci("K").Contains("a-plata|"), "K: " & kluci("K"))
         Assert.IsTrue(kluci("2").Contains("|t:a-plata|") AndAlso kluci("2").Contains("|m:a-zdravpreglvrab|"), "2: " & kluci("2"))
         Assert.IsTrue(kluci("R").Contains("|p:a-prisutnost|") AndAlso Not kluci("R").Contains("a-rabotnici|"), "R: " & kluci("R"))
+        Dim plata As String = "a-operac a-operacgr a-operaclistaart a-izrabponorma a-rabotnicikr a-zarabsiteodrab a-obrvnzarsitedopl " &
+                              "a-koreksati a-korekprethstaz a-preglizrabponorma a-pregloperaclistaart a-preglfiletrezor a-spectrezor a-toplistaboled a-prosbrvrab"
+        For Each vk As String In {"P", "2", "PSR", "PKS"}
+            For Each k As String In (plata & If(vk = "PSR", " a-expxml", "")).Split(" "c)
+                Assert.IsTrue(kluci(vk).Contains("|m:" & k & "|") AndAlso Not kluci(vk).Contains("|p:" & k & "|"), vk & ": " & k)
+            Next
+        Next
+        For Each vk As String In {"K", "2"}
+            Assert.IsTrue(kluci(vk).Contains("|m:a-pecresvrab|") AndAlso kluci(vk).Contains("|m:a-rabotnicikr|"), vk & ": " & kluci(vk))
+        Next
     End Sub
 
     ' A form from each of the menu, a tile, the toolbar and the left menu (turned on by a-akt-levo and
