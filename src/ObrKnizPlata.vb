@@ -440,7 +440,6 @@ Partial Public Class ObrKnizPlata
 
             cmdStrPlata.Connection = cnKniz
             For Rr = 0 To M
-                RbrZaKnz += (Rr + 1)
 
                 ' Template rows whose total is zero are not posted.
                 If StrTabela(Rr).Iznos <> 0 Then
@@ -514,6 +513,7 @@ Partial Public Class ObrKnizPlata
                             .Parameters.Add(New SqlParameter("@Sts_Kniz", "N"))
                             .Parameters.Add(New SqlParameter("@KolkuVrski", kolkuKol))
 
+                            RbrZaKnz += 1
                             .Parameters.Add(New SqlParameter("@RbrNalog", RbrZaKnz))
 
 

@@ -72,7 +72,7 @@ Public Class ObrPolniSite1Sif
                 .Parameters.Clear()
                 .ExecuteNonQuery()
                 ' Only the message language depends on Drzava.
-                If TekParam.Drzava = "KS" Then
+                If TekParam.Drzava <> "KS" Then
                     TekstPoraki.Text = "Gotovo"
                 Else
                     TekstPoraki.Text = "I përfunduar"

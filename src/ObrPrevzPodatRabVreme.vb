@@ -724,8 +724,8 @@ Partial Public Class ObrPrevzPodatRabVreme
         Try
 
 
-            ' Indexes run from 0 to UBound - 1 of the array built by the reader.
-            For i = 0 To UBound(wStavki) - 1
+            ' The reader fills slots 1 to UBound; slot 0 stays empty.
+            For i = 1 To UBound(wStavki)
                 Trans = cn.BeginTransaction()
                 With cmd
                     .Connection = cn

@@ -98,7 +98,7 @@ Public Module AdminTests
     End Sub
 
     ' a-site1sif: "N" leaves the lookup definitions alone, "D" rebuilds the missing column list, again
-    ' without doubling a row.
+    ' without doubling a row, and says so in the program's language.
     Public Sub TestPolniSite1Sif()
         Pokreni.Sql("DELETE FROM SITE11SI WHERE KPIME = 'BANKI'")
         Dim broj As New List(Of String)
@@ -109,10 +109,12 @@ Public Module AdminTests
                             Povikaj(f, "IzvrsiObrabotka")
                             broj.Add(Vred("SELECT GROUP_CONCAT(KIME ORDER BY REDICA) FROM SITE11SI WHERE KPIME = 'BANKI'") & "/" & Vred("SELECT COUNT(*) FROM SITE11SI"))
                         Next
+                        broj.Add(Pokreni.Clen(f, "TekstPoraki").Text)
                         f.Close()
                     End Sub)
         Assert.AreEqual("/" & (CInt(broj(1).Split("/"c)(1)) - 2), broj(0), "N: nothing")
         Assert.AreEqual(broj(1), broj(2), "rebuilt once")
+        Assert.AreEqual("Gotovo", broj(3), "closing message")
         Assert.IsTrue(broj(1).StartsWith("Sifra_Ban,ImeBanka/"), "bank columns: " & broj(1))
     End Sub
 

@@ -314,7 +314,7 @@ Public Module PlataTests
     End Sub
 
     ' The clock device's batch file and its Reg.txt (card 0-13, code 15-16, time 18-22, date 27-36):
-    ' arrival, then leaving nine hours later; an unknown card is skipped.
+    ' arrival, then leaving nine hours later (the file's last line); an unknown card is skipped, nothing else is stored.
     Public Sub TestPrevzRabVreme()
         Dim papka As String = Path.Combine(Path.GetTempPath(), "wplata-centrala")
         Directory.CreateDirectory(papka)
@@ -322,10 +322,11 @@ Public Module PlataTests
         Diagnostics.Process.Start("chmod", "+x " & Path.Combine(papka, "CITAJURED.BAT")).WaitForExit()
         Dim red = Function(k As String, v As String, d As String) k & " 01 " & v & "    " & d & "   "
         File.WriteAllLines(Path.Combine(papka, "Reg.txt"), {red("00000000009011", "07:58", "05.03.2037"), red("00000000009012", "08:00", "05.03.2037"),
-                           red("00000000000099", "08:01", "05.03.2037"), red("00000000009011", "16:05", "05.03.2037"), red("00000000009011", "16:05", "05.03.2037")})
+                           red("00000000000099", "08:01", "05.03.2037"), red("00000000009011", "16:05", "05.03.2037")})
         VoProgramot(Sub()
                         Pokreni.Sql("UPDATE KonfPL SET FirmaOzn = 'PKB'")
                         TekParam.PatekaCentrala = papka
+                        Dim pred As Integer = CInt(Vred("SELECT COUNT(*) FROM VlezIzlezRab"))
                         Try
                             Obrabotka(Otvori("a-prevzrabvreme", "lstSifra_Firma", "901", "txtDatIsp", New Date(2037, 3, 31)))
                         Finally
@@ -334,18 +335,20 @@ Public Module PlataTests
                         Assert.AreEqual("D", CStr(Vred("SELECT Kod FROM VlezIzlezRab WHERE Sifra_Rab = 9011 AND Datum = '2037-03-05 07:58'")), "arrival")
                         Assert.AreEqual("Z", CStr(Vred("SELECT Kod FROM VlezIzlezRab WHERE Sifra_Rab = 9011 AND Datum = '2037-03-05 16:05'")), "after 487 minutes")
                         Assert.AreEqual(1, CInt(Vred("SELECT COUNT(*) FROM VlezIzlezRab WHERE Sifra_Rab = 9012")), "second employee")
+                        Assert.AreEqual(pred + 3, CInt(Vred("SELECT COUNT(*) FROM VlezIzlezRab")), "three events")
                     End Sub)
     End Sub
 
     ' Posting the month into a journal through the posting rules (gross debit, net and tax credit), over a
-    ' second connection (KonfPL KniziVoDrBaza names the database).
+    ' second connection (KonfPL KniziVoDrBaza names the database); lines run 1, 2, 3, a rule with no amount
+    ' (water fee) takes none.
     Public Sub TestKniziPlata()
         VoProgramot(Sub()
                         Presmetaj("901")
                         Pokreni.Sql("DELETE FROM GStav WHERE Sifra_Nal = 40; DELETE FROM Nalozi WHERE Sifra_Nal = 40; " &
                                     "INSERT IGNORE INTO TipNal (Sifra_Nal, ImeNal) VALUES (40, 'Plati'); " &
                                     "INSERT IGNORE INTO Anal VALUES ('4200', 'Bruto plati'), ('2300', 'Neto plati'), ('2310', 'Danok'); " &
-                                    "DELETE FROM AvtKont; INSERT INTO AvtKont (Kto_Anal, KojIznos, DP) VALUES ('4200', 'A', 'D'), ('2300', '1', 'P'), ('2310', '2', 'P'); " &
+                                    "DELETE FROM AvtKont; INSERT INTO AvtKont (Kto_Anal, KojIznos, DP) VALUES ('4200', 'A', 'D'), ('2310', '9', 'P'), ('2300', '1', 'P'), ('2310', '2', 'P'); " &
                                     "UPDATE KonfPL SET KniziVoDrBaza = 'wtrg'")
                         Dim t As String
                         Try
@@ -359,6 +362,7 @@ Public Module PlataTests
                         Assert.AreEqual(Pm(9011, "Izn_Bruto") + Pm(9012, "Izn_Bruto"), k("4200", "Dolzi"), "gross debit")
                         Assert.AreEqual(Pm(9011, "Izn_Neto") + Pm(9012, "Izn_Neto"), k("2300", "Pobaruva"), "net credit")
                         Assert.AreEqual(Pm(9011, "Izn_PD") + Pm(9012, "Izn_PD"), k("2310", "Pobaruva"), "tax credit")
+                        Assert.AreEqual("4200:1,2300:2,2310:3", CStr(Vred("SELECT GROUP_CONCAT(Kto_Anal, ':', RbrNalog ORDER BY GStID) FROM GStav WHERE Sifra_Nal = 40 AND Broj_Nal = 37")), "line numbers")
                     End Sub)
     End Sub
 End Module
