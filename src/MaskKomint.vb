@@ -310,7 +310,7 @@ Public Class MaskKomint
     ''' Every tab change also clears bGridAktiven.
     ''' </summary>
     Private Sub MojTabCel_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles MojTabCel.SelectedIndexChanged
-        If MojTabCel.SelectedTab Is MojTabOsnPod Then
+        If MojTabCel.SelectedTab Is MojTabOsnPod AndAlso Me.Contains(txtIme) Then
             If txtIme.Enabled = True And txtIme.ReadOnly = False Then
                 Me.ActiveControl = txtIme
             ElseIf txtSifra.Enabled = True Then

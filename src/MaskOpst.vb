@@ -165,8 +165,9 @@ Public Class MaskOpst
 
         DodeliHandleri(Me)
 
-        ' Confirm and delete start disabled until the object reports a state through NovaSostojba.
-        DefDozvoli(SostDataObj.Nedefiniran, False, cmdPotv, cmdPotvPec, cmdBrisi)
+        ' Confirm and delete start disabled until the object reports a state through NovaSostojba;
+        ' a record DrugoLoad already raised keeps the state it reported (view-only stays so).
+        DefDozvoli(If(MozeDaEditira, MojObj.SostObj, SostDataObj.Nedefiniran), MojObj.CepnatObj, cmdPotv, cmdPotvPec, cmdBrisi)
     End Sub
 
 

@@ -243,6 +243,19 @@ Partial Public Class MaskPodMes : Inherits MaskOpst
                 txtProc_StopKom.Text = .Proc_StopKom.ToString()
                 txtProc_Komora_dr.Text = .Proc_Komora_dr.ToString()
                 txtMesProsPlata.Text = .MesProsPlata.ToString()
+            Else
+                ' A new record takes the percentages the boxes show.
+                .Proc_PD1 = Konv.TxtVoDec(txtProc_PD1.Text)
+                .Proc_PD2 = Konv.TxtVoDec(txtProc_PD2.Text)
+                .Proc_PD3 = Konv.TxtVoDec(txtProc_PD3.Text)
+                .Proc_PIO = Konv.TxtVoDec(txtProc_PIO.Text)
+                .Proc_ZDR = Konv.TxtVoDec(txtProc_ZDR.Text)
+                .Proc_Vrab = Konv.TxtVoDec(txtProc_Vrab.Text)
+                .Proc_DopolZdr = Konv.TxtVoDec(txtProc_DopolZdr.Text)
+                .Proc_Vodost = Konv.TxtVoDec(txtProc_Vodost.Text)
+                .Proc_StopKom = Konv.TxtVoDec(txtProc_StopKom.Text)
+                .Proc_Komora_dr = Konv.TxtVoDec(txtProc_Komora_dr.Text)
+                .MesProsPlata = Konv.ObjVoDec(txtMesProsPlata.Text)
             End If
 
         End With

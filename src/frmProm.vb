@@ -105,7 +105,7 @@ Private Sub NacrtajPrasanja(ByVal resPras As ResourceManager, ByRef OffY As Inte
 Dim fntPrasanja As New Font(LorriBex.fontTekNum, 10)
 'Prasanje1
 lblPoraka1.Location = New Point(65, 18)
-lblPoraka1.Size = New Size(75, 16)
+lblPoraka1.Size = New Size(75, 20)
 lblPoraka1.Font = fntPrasanja
 lblPoraka1.Text = resPras.GetString("korisnik")
 txtIzbor1.Location = New Point(160, 18)
@@ -114,7 +114,7 @@ txtIzbor1.TabIndex = 1
 txtIzbor1.Font = fntPrasanja
 'Prasanje2
 lblPoraka2.Location = New Point(65, 48)
-lblPoraka2.Size = New Size(75, 16)
+lblPoraka2.Size = New Size(75, 20)
 lblPoraka2.Font = fntPrasanja
 lblPoraka2.Text = resPras.GetString("lozinka")
 txtIzbor2.Location = New Point(160, 48)
@@ -265,7 +265,7 @@ Private Sub NacrtajPrasanja(ByVal resPras As ResourceManager)
 Dim fntPrasanja As New Font(LorriBex.fontTekNum, 10)
 'Prasanje1
 lblPoraka1.Location = New Point(5, 18)
-lblPoraka1.Size = New Size(150, 16)
+lblPoraka1.Size = New Size(150, 20)
 lblPoraka1.Font = fntPrasanja
 lblPoraka1.Text = resTek.GetString("m-stpwd")
 txtIzbor1.Location = New Point(160, 18)
@@ -275,7 +275,7 @@ txtIzbor1.Font = fntPrasanja
 txtIzbor1.PasswordChar = "*"c
 'Prasanje2
 lblPoraka2.Location = New Point(5, 48)
-lblPoraka2.Size = New Size(150, 16)
+lblPoraka2.Size = New Size(150, 20)
 lblPoraka2.Font = fntPrasanja
 lblPoraka2.Text = resTek.GetString("m-novpwd")
 txtIzbor2.Location = New Point(160, 48)
@@ -285,7 +285,7 @@ txtIzbor2.Font = fntPrasanja
 txtIzbor2.PasswordChar = "*"c
 'Prasanje3
 lblPoraka3.Location = New Point(5, 78)
-lblPoraka3.Size = New Size(150, 16)
+lblPoraka3.Size = New Size(150, 20)
 lblPoraka3.Font = fntPrasanja
 lblPoraka3.Text = resTek.GetString("m-novpwd-potv")
 txtIzbor3.Location = New Point(160, 78)

@@ -105,7 +105,7 @@ Public Class PromLozinkaIstecena
         Dim fontPras As New Font(LorriBex.fontTekNum, 10)
 
         lblPoraka2.Location = New System.Drawing.Point(5, 48)
-        lblPoraka2.Size = New System.Drawing.Size(150, 16)
+        lblPoraka2.Size = New System.Drawing.Size(150, 20)
         lblPoraka2.Font = fontPras
         lblPoraka2.Text = resTek.GetString("m-novpwd")
 
@@ -116,7 +116,7 @@ Public Class PromLozinkaIstecena
         txtIzbor2.PasswordChar = "*"c
 
         lblPoraka3.Location = New System.Drawing.Point(5, 78)
-        lblPoraka3.Size = New System.Drawing.Size(150, 16)
+        lblPoraka3.Size = New System.Drawing.Size(150, 20)
         lblPoraka3.Font = fontPras
         lblPoraka3.Text = resTek.GetString("m-novpwd-potv")
 

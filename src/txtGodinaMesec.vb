@@ -63,7 +63,8 @@ Public Class txtGodinaMesec
 			Dim iPoz As Integer
 			Dim tek, tekNovo As String
 			iPoz = SelectionStart
-			tek = Me.Text
+			' A blank box (a new record) is typed over as seven spaces; leaving it turns the gap into "/".
+			tek = Me.Text.PadRight(iDolz)
 			' A digit typed at the separator position goes to the first month digit, so the
 			' separator stays in place.
 			If iPoz = 4 AndAlso Char.IsDigit(e.KeyChar) Then iPoz = 5
