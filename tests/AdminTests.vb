@@ -249,36 +249,37 @@ Public Module AdminTests
                     End Sub)
     End Sub
 
-    ' a-podmesfile: two monthly postings of company 70, one changed; a posting of an unknown company is refused.
+    ' a-podmesfile: two monthly postings of company 70 typed in one after the other (the second into a blank
+    ' year/month box), the first then changed; a posting of an unknown company is refused.
     Public Sub TestPodMesFile()
         NovaGrupa()
         Pokreni.Sql("DELETE FROM PodMesFile WHERE Rbr IN (71, 72, 73)")
         VoProgramot(Sub()
-                        Dim gr As String = Zapis(GetType(BazaPodMesFile), "71", "GodMes", "2031/01", "Sifra_Firma", "70", "Opis", "Kirija", "Iznos", 1500) &
-                                           Zapis(GetType(BazaPodMesFile), "72", "GodMes", "2031/01", "Sifra_Firma", "70", "Opis", "Struja", "Iznos", 300) &
-                                           Zapis(GetType(BazaPodMesFile), "71", "Iznos", 1600)
-                        Assert.AreEqual("", gr, "saved")
+                        Dim f As Form = MeniAktSite.MeniAkt("a-podmesfile"), t As Keys = Keys.Tab
+                        ' Number, year/month, company, combined number, description, amount; F8 saves.
+                        Pokreni.Kucaj(f, "71", t, "203101", t, "70", t, t, "Kirija", t, "1500", Keys.F8,
+                                      "72", t, "203101", t, "70", t, t, "Struja", t, "300", Keys.F8, "71", t, t, t, t, t, "1600", Keys.F8)
+                        f.Close()
                         Assert.IsTrue(Zapis(GetType(BazaPodMesFile), "73", "GodMes", "2031/01", "Sifra_Firma", "79", "Iznos", 1) <> "", "unknown company refused")
-                        Assert.AreEqual("Kirija 1600.00,Struja 300.00", Vred("SELECT GROUP_CONCAT(Opis, ' ', Iznos ORDER BY Rbr) FROM PodMesFile WHERE Rbr IN (71, 72, 73)"), "postings")
+                        Assert.AreEqual("2031/01 Kirija 1600.00,2031/01 Struja 300.00", Vred("SELECT GROUP_CONCAT(GodMes, ' ', Opis, ' ', Iznos ORDER BY Rbr) FROM PodMesFile WHERE Rbr IN (71, 72, 73)"), "postings")
                     End Sub)
     End Sub
 
-    ' a-avtkont: two posting rules entered in the grid are saved as the whole set; two rows with the same
-    ' account and amount are refused and change nothing.
+    ' a-avtkont: two posting rules typed into the grid are saved as the whole set; a loaded rule changed into
+    ' a second row with the same account and amount is refused and changes nothing.
     Public Sub TestAvtKont()
         NovaGrupa()
         Pokreni.Sql("DELETE FROM AvtKont; INSERT IGNORE INTO Anal (Kto_Anal, ImeAnal) VALUES ('4700', 'Obvrski za plata'), ('4710', 'Obvrski za danok')")
-        Dim sostav As New List(Of String)
+        Dim sostav As New List(Of String), e As Keys = Keys.Enter
         VoProgramot(Sub()
-                        For Each redovi As String()() In {({({"4700", "", "1", "", "", "", "P", "70", ""}), ({"4710", "", "2", "", "", "", "P", "", ""})}),
-                                                          ({({"4700", "", "1", "", "", "", "P", "", ""}), ({"4700", "", "1", "", "", "", "D", "", ""})})}
+                        ' A row: account, amount, wage group, municipality, debit/credit, unit, each ended with Enter.
+                        For Each kucanje As Object() In {New Object() {"4700", e, "1", e, e, e, "P", e, "70", e, "4710", e, "2", e, e, e, "P", e, e},
+                                                         New Object() {Keys.Down, "4700", e, "1", e}}
                             Dim f As MaskAvtKont = MeniAktSite.MeniAkt("a-avtkont")
                             Dim lst As NasLstEd = Pokreni.Clen(f, "lstSostav")
-                            lst.BrisiLista()
-                            For Each r As String() In redovi
-                                lst.DodajRedica(r)
-                            Next
-                            f.PotvrdiBezClick()
+                            Pokreni.Klikni(lst, 5, lst.GetItemRect(0).Y + 5)
+                            Pokreni.Kucaj(f, kucanje)
+                            Pokreni.Klikni(Pokreni.Clen(f, "cmdPotv"))
                             f.Close()
                             sostav.Add(Vred("SELECT GROUP_CONCAT(Kto_Anal, KojIznos, DP, IFNULL(Sifra_Oe, '') ORDER BY ID) FROM AvtKont"))
                         Next

@@ -179,23 +179,19 @@ Public Module EmployeesTests
                                                   End Sub))
     End Sub
 
-    ' a-podmes: two months of a company's parameters, the second changed after saving.
+    ' a-podmes: two months of a company's parameters typed in, their rates left as the mask shows them (the
+    ' configured defaults), the second month's average wage typed.
     Public Sub TestPodMes()
         Podatoci()
         Pokreni.Sql("DELETE FROM PodMes WHERE Sifra_Firma = 71 AND GodMes IN ('2026/05', '2026/06');")
         Pokreni.VoProgramot(Sub(m)
-                                Dim f As MaskOpst = MeniAktSite.MeniAkt("a-podmes")
-                                Dim p As BazaPodMes = K(f, "MoiPodMes")
-                                For Each gm As String In {"2026/05", "2026/06", "2026/06"}
-                                    p.Sifra_Firma = 71 : p.GodMes = gm
-                                    p.Sati_Mes = If(p.Sati_Mes = 168, 176, 168) : p.Proc_PIO = 18.8D : p.Vred_Bod = 2
-                                    f.PotvrdiBezClick()
-                                Next
+                                Dim f As MaskOpst = MeniAktSite.MeniAkt("a-podmes"), t As Keys = Keys.Tab
+                                Dim zdr As Decimal = Konv.TxtVoDec(K(f, "txtProc_ZDR").Text)
+                                ' Year/month, company, hours (counted on entry), average wage; F8 saves.
+                                Pokreni.Kucaj(f, "202605", t, "71", t, Keys.F8, "202606", t, "71", t, t, "50000", Keys.F8)
                                 f.Dispose()
-                                Dim b As New BazaPodMes
-                                Assert.IsTrue(b.Podigni1("2026/06", "71", PodigniOpcii.Postoecki, Nothing), "saved")
-                                Assert.AreEqual(176, CInt(b.Sati_Mes), "changed")
-                                Assert.AreEqual(18.8D, CDec(b.Proc_PIO), "rate")
+                                Assert.IsTrue(zdr > 0, "health rate shown")
+                                Assert.AreEqual("2026/05 168 " & zdr & " 0.00,2026/06 176 " & zdr & " 50000.00", Skalar("SELECT GROUP_CONCAT(GodMes, ' ', Sati_Mes, ' ', Proc_ZDR, ' ', MesProsPlata ORDER BY GodMes) FROM PodMes WHERE Sifra_Firma = 71 AND GodMes IN ('2026/05', '2026/06')"), "months saved")
                             End Sub)
     End Sub
 

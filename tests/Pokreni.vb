@@ -56,11 +56,14 @@ Public Module Pokreni
         If i < koraci.Length Then Throw New Exception("the program ended at step " & i)
     End Sub
 
-    ' A member of an object by its (private) name: a WithEvents control or a field.
+    ' A member of an object by its (private) name, declared on its class or a base class: a WithEvents control or a field.
     Public Function Clen(ByVal o As Object, ByVal ime As String) As Object
-        Dim p As PropertyInfo = o.GetType().GetProperty(ime, BindingFlags.NonPublic Or BindingFlags.Public Or BindingFlags.Instance)
-        If p IsNot Nothing Then Return p.GetValue(o, Nothing)
-        Return o.GetType().GetField(ime, BindingFlags.NonPublic Or BindingFlags.Public Or BindingFlags.Instance).GetValue(o)
+        Dim t As Type = o.GetType(), b As BindingFlags = BindingFlags.NonPublic Or BindingFlags.Public Or BindingFlags.Instance Or BindingFlags.DeclaredOnly
+        Do Until t.GetProperty(ime, b) IsNot Nothing OrElse t.GetField(ime, b) IsNot Nothing
+            t = t.BaseType
+        Loop
+        If t.GetProperty(ime, b) IsNot Nothing Then Return t.GetProperty(ime, b).GetValue(o, Nothing)
+        Return t.GetField(ime, b).GetValue(o)
     End Function
 
     Public Function OtvoreniFormi() As List(Of Form)
@@ -146,9 +149,63 @@ Public Module Pokreni
                End Function
     End Function
 
+    ' The control's own message handler, as the message loop calls it.
+    Private ReadOnly ObrabotiPoraka As MethodInfo = GetType(Control).GetMethod("WndProc", BindingFlags.NonPublic Or BindingFlags.Instance)
+
+    ''' <summary>Types into the focused control of the form as the keyboard does: each key goes down, gives its
+    ''' character (WM_CHAR) unless taken as a dialog key (Tab moving on), and goes up (the form's key preview sees it).
+    ''' A string is typed character by character, a Keys value is one key.</summary>
+    Public Sub Kucaj(ByVal f As Form, ByVal ParamArray vlez() As Object)
+        For Each v As Object In vlez
+            If TypeOf v Is Keys Then
+                Pritisni(f, CInt(v), If(Array.IndexOf({Keys.Back, Keys.Tab, Keys.Enter, Keys.Escape}, v) >= 0, CInt(v), -1))
+            Else
+                For Each z As Char In CStr(v)
+                    Pritisni(f, If(Char.IsLetterOrDigit(z), AscW(Char.ToUpper(z)), 0), AscW(z))
+                Next
+            End If
+        Next
+    End Sub
+
+    Private Sub Pritisni(ByVal f As Form, ByVal kluc As Integer, ByVal znak As Integer)
+        Dim c As Control = f.ActiveControl
+        If Not Pusti(c, &H100, kluc) AndAlso znak >= 0 Then Pusti(c, &H102, znak)
+        Pusti(f.ActiveControl, &H101, kluc)
+        Application.DoEvents()
+    End Sub
+
+    ' One message to the control as the message loop hands it on; True when taken before the control saw it.
+    Private Function Pusti(ByVal c As Control, ByVal poraka As Integer, ByVal param As Integer) As Boolean
+        Dim m As Message = Message.Create(c.Handle, poraka, New IntPtr(param), IntPtr.Zero)
+        If c.PreProcessControlMessage(m) = PreProcessControlState.MessageProcessed Then Return True
+        ObrabotiPoraka.Invoke(c, {m})
+        Return False
+    End Function
+
+    ''' <summary>Clicks the control at a point of its client area (mouse down, which focuses it, and up).</summary>
+    Public Sub Klikni(ByVal c As Control, Optional ByVal x As Integer = 5, Optional ByVal y As Integer = 5)
+        For Each poraka As Integer In {&H201, &H202}
+            ObrabotiPoraka.Invoke(c, {Message.Create(c.Handle, poraka, New IntPtr(&H202 - poraka), New IntPtr(y << 16 Or x))})
+        Next
+        Application.DoEvents()
+    End Sub
+
+    ''' <summary>The texts of the form's labels that paint nothing (Mono leaves out a line taller than its label).</summary>
+    Public Function Neispisani(ByVal f As Form) As String
+        Dim t As String = ""
+        For Each l As Label In f.Controls.OfType(Of Label)()
+            Using b As New Drawing.Bitmap(l.Width, l.Height)
+                l.DrawToBitmap(b, New Drawing.Rectangle(0, 0, l.Width, l.Height))
+                If l.Text <> "" AndAlso Enumerable.Range(0, l.Width * l.Height).All(Function(i) b.GetPixel(i Mod l.Width, i \ l.Width) = b.GetPixel(0, 0)) Then t &= l.Text & " "
+            End Using
+        Next
+        Return t
+    End Function
+
     ''' <summary>Step: fills the three fields of a password dialog (old or user, new, new again) and presses OK.</summary>
     Public Function Lozinki(Of T As Form)(ByVal prvo As String, ByVal nova As String) As Func(Of Boolean)
         Return So(Of T)(Sub(f)
+                            Assert.AreEqual("", Neispisani(f), "labels that show no text")
                             If prvo IsNot Nothing Then Clen(f, "txtIzbor1").Text = prvo
                             Clen(f, "txtIzbor2").Text = nova
                             Clen(f, "txtIzbor3").Text = nova
