@@ -306,7 +306,8 @@ Public Class MaskKomint
     End Sub
 
     ''' <summary>
-    ''' On return to the basic tab, focus goes to the name if it is editable, otherwise to the code.
+    ''' On return to the basic tab, focus goes to the name if it is editable, otherwise to the code
+    ''' (not while the tabs are being built: Mono raises this when the first tab is added).
     ''' Every tab change also clears bGridAktiven.
     ''' </summary>
     Private Sub MojTabCel_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles MojTabCel.SelectedIndexChanged

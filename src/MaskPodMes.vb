@@ -230,7 +230,7 @@ Partial Public Class MaskPodMes : Inherits MaskOpst
             txtSifra_Firma.Text = .Sifra_Firma.ToString()
             ' Percentages and the monthly average wage are copied only for a record read from the
             ' database. Otherwise the boxes keep their current text, which after load holds the
-            ' config defaults from ZemiProcentiOdKonfig.
+            ' config defaults from ZemiProcentiOdKonfig, and the record takes what they show.
             If .SostObj = SostDataObj.DefiniranOdBaza Then
                 txtProc_PD1.Text = .Proc_PD1.ToString()
                 txtProc_PD2.Text = .Proc_PD2.ToString()
@@ -244,7 +244,6 @@ Partial Public Class MaskPodMes : Inherits MaskOpst
                 txtProc_Komora_dr.Text = .Proc_Komora_dr.ToString()
                 txtMesProsPlata.Text = .MesProsPlata.ToString()
             Else
-                ' A new record takes the percentages the boxes show.
                 .Proc_PD1 = Konv.TxtVoDec(txtProc_PD1.Text)
                 .Proc_PD2 = Konv.TxtVoDec(txtProc_PD2.Text)
                 .Proc_PD3 = Konv.TxtVoDec(txtProc_PD3.Text)
