@@ -306,11 +306,12 @@ Public Class MaskKomint
     End Sub
 
     ''' <summary>
-    ''' On return to the basic tab, focus goes to the name if it is editable, otherwise to the code.
+    ''' On return to the basic tab, focus goes to the name if it is editable, otherwise to the code
+    ''' (not while the tabs are being built: Mono raises this when the first tab is added).
     ''' Every tab change also clears bGridAktiven.
     ''' </summary>
     Private Sub MojTabCel_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles MojTabCel.SelectedIndexChanged
-        If MojTabCel.SelectedTab Is MojTabOsnPod Then
+        If MojTabCel.SelectedTab Is MojTabOsnPod AndAlso Me.Contains(txtIme) Then
             If txtIme.Enabled = True And txtIme.ReadOnly = False Then
                 Me.ActiveControl = txtIme
             ElseIf txtSifra.Enabled = True Then
