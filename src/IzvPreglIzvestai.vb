@@ -106,10 +106,10 @@ Partial Public Class IzvPreglIzvestai
     End Sub
     ''' <summary>
     ''' Values reach the report by parameter field name. Each name must match the report exactly or
-    ''' Item fails.
+    ''' Item fails. Output G has no report document, so it gets none of them.
     ''' </summary>
     Public Sub ObrazecNp1(ByVal NazivObvrznik As String, ByVal Adresa As String, ByVal RegBroj As String, ByVal SifraDejnost As String, ByVal PrezIme As String, ByVal AdresaRab As String, ByVal brZdrLeg As String, ByVal EMBG As String, ByVal BrBoda As String, ByVal Telefon As String, ByVal transSmetka As String, ByVal NaselMesto As String)
-        If sOutput = "E" Or sOutput = "P" Or sOutput = "G" Or sOutput = "XLS" Then
+        If sOutput = "E" Or sOutput = "P" Or sOutput = "XLS" Then
             Dim pInParam As New CrystalDecisions.Shared.ParameterDiscreteValue
             Dim pInParam1 As New CrystalDecisions.Shared.ParameterDiscreteValue
             Dim pInParam2 As New CrystalDecisions.Shared.ParameterDiscreteValue
@@ -218,7 +218,8 @@ Partial Public Class IzvPreglIzvestai
         End If
     End Sub
     Public Sub Stavki(ByVal Detalno As String)
-        If sOutput = "E" Or sOutput = "P" Or sOutput = "G" Or sOutput = "XLS" Then
+        ' Output G has no report document to take the parameter.
+        If sOutput = "E" Or sOutput = "P" Or sOutput = "XLS" Then
             Dim pInParam As New CrystalDecisions.Shared.ParameterDiscreteValue
             pInParam.Value = Detalno
             ' Clearing first means Detalno receives only this one value, whatever earlier

@@ -498,9 +498,9 @@ Partial Public Class IzvPreglOpst
 
         Dim pvParameter As CrystalDecisions.Shared.ParameterDiscreteValue
 
-        ' The Casovi parameter is set only for the E, P, G and XLS outputs; any other output
-        ' leaves the report's current value.
-        If sOutput = "E" Or sOutput = "P" Or sOutput = "G" Or sOutput = "XLS" Then
+        ' The Casovi parameter is set only for the E, P and XLS outputs; any other output leaves
+        ' the report's current value, and the grid (G) has no report document.
+        If sOutput = "E" Or sOutput = "P" Or sOutput = "XLS" Then
 
             pvParameter = New CrystalDecisions.Shared.ParameterDiscreteValue
 
