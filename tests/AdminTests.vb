@@ -37,14 +37,14 @@ Public Module AdminTests
         Return Convert.ToString(New SqlClient.SqlCommand(sql, modPrv.cn).ExecuteScalar())
     End Function
 
-    ' A report form shown on the screen: the rows in the viewer.
+    ' A report form shown on the screen: the rows in the grid.
     Private Function Izvestaj(ByVal f As Form) As DataTable
         DirectCast(Pokreni.Clen(f, "btnEkran"), RadioButton).Checked = True
         DirectCast(Pokreni.Clen(f, "cmdPrikazi"), Button).PerformClick()
         Dim v As IzvPreglOpst = Pokreni.Forma(Of IzvPreglOpst)()
+        Izvestaj = ReportTests.Redovi(v)
         f.Close()
         v.Close()
-        Return v.dsTek.Tables(0)
     End Function
 
     ' A record of a Baza* class under a code with the properties given (name, value pairs); the error, or "".

@@ -87,16 +87,17 @@ Public Module AttendanceTests
         Return f
     End Function
 
-    ' A report form of a menu key, filled, shown on the screen: the rows in the viewer.
+    ' A report form of a menu key, filled, shown where the form puts it (the viewer, or the grid for the
+    ' reports that open with it or force it): the rows.
     Private Function Izvestaj(ByVal kluc As String, ByVal ParamArray polinja() As Object) As DataTable
         Dim f As Form = Otvori(kluc, polinja)
-        DirectCast(Pokreni.Clen(f, "btnPreview"), RadioButton).Checked = True
+        Dim ekran As Boolean = DirectCast(Pokreni.Clen(f, "btnEkran"), RadioButton).Checked
         DirectCast(Pokreni.Clen(f, "cmdPrikazi"), Button).PerformClick()
         Dim v As IzvPreglOpst = Pokreni.Forma(Of IzvPreglOpst)()
         f.Close()
         If v Is Nothing Then Return Nothing
+        Izvestaj = If(ekran, ReportTests.Redovi(v), v.dsTek.Tables(0))
         v.Close()
-        Return v.dsTek.Tables(0)
     End Function
 
     Private Function Red(ByVal t As DataTable, ByVal uslov As String) As DataRow

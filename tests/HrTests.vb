@@ -98,7 +98,7 @@ Public Module HrTests
         Next
     End Sub
 
-    ' A report form of a menu key, filled, shown on the screen: the rows in the viewer.
+    ' A report form of a menu key, filled, shown on the screen: the rows in the grid.
     Private Function Izvestaj(ByVal kluc As String, ByVal ParamArray polinja() As Object) As DataTable
         Dim t As DataTable = Nothing
         VoProgramot(Sub(f)
@@ -107,7 +107,7 @@ Public Module HrTests
                         DirectCast(Pokreni.Clen(f, "cmdPrikazi"), Button).PerformClick()
                         Dim v As IzvPreglOpst = Pokreni.Forma(Of IzvPreglOpst)()
                         Assert.IsTrue(v IsNot Nothing, kluc & " shown")
-                        t = v.dsTek.Tables(0)
+                        t = ReportTests.Redovi(v)
                         v.Close()
                     End Sub, kluc)
         Return t
@@ -307,7 +307,7 @@ Public Module HrTests
 
     Public Sub TestIzvKadrovo()
         Dim t As DataTable = Izvestaj("a-izvkadrovo", "txtSifra_Rab", "5102", "lstRabotnik", 1)
-        ' The viewer lays the rows out by pl_Kadrovo.xml, which adds a total row and an empty one.
+        ' The grid lays the rows out by pl_Kadrovo.xml, the columns the form wrote.
         Dim r As DataRow() = t.Select("ImeRab <> ''")
         Assert.AreEqual("1Boris Ilievski Pogon Sef", r.Length & r(0)("ImeRab").ToString() & " " & r(0)("ImeORG").ToString() & " " & r(0)("Ime_RabMesto").ToString(), "staff row")
         Assert.IsTrue(IO.File.ReadAllText(Papka & "pl_Kadrovo.xml").Contains("ImeId=""ImeRab"""), "columns file")

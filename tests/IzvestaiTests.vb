@@ -252,6 +252,7 @@ Public Module IzvestaiTests
                         Dim t As Izvestaj = Edinstven(Otvori("a-preglvnzarab", "lstSifra_Firma", "941", "txtGodMes", M1), "G")
                         Assert.AreEqual(4, t.Redovi.Select("xxxsum12 IS NULL").Length, "entered lines (the grid adds its total rows)")
                         Assert.AreEqual(5000D, t.Suma("Iznos", "Sif_Zarab = '9402'"), "bonus")
+                        Assert.AreEqual(5320D, t.Suma("Iznos", "xxxsum12 = 'S'") + t.Suma("Sati", "xxxsum12 = 'S'"), "total row: amount 5000, hours 320")
                     End Sub)
     End Sub
 

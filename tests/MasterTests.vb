@@ -179,16 +179,21 @@ Public Module MasterTests
                             End Sub)
     End Sub
 
-    ' M3 (a-pregpodgod … a-pregkritevalrab) and each mask's list button: the table in the viewer.
+    ' M3 (a-pregpodgod … a-pregkritevalrab) and each mask's list button: the table in the viewer, and in the
+    ' grid by the list's layout (the mask's own name, last, goes to the viewer only).
     Public Sub TestListiM3()
         Pokreni.VoProgramot(Sub(m)
-                                For Each t As String In {"PodGod", "Firmi", "PodMes", "Primateli", "Banki", "Komint", "Opstini", "OrgEd", "Programi",
-                                                         "NacinPresmZ", "Zadrski", "Zarab", "StrSprema", "RabMesta", "Obrazovanie", "StsRabMesto",
-                                                         "TipResenijaVrab", "Oprema", "KritEvalRab", "Kriteriumi za evaluacija"}
-                                    IzvMatic.PregledMatic("E", t)
-                                    Dim v As IzvPreglOpst = Pokreni.Forma(Of IzvPreglOpst)()
-                                    Assert.IsTrue(v IsNot Nothing AndAlso v.dsTek.Tables.Count = 1, "list of " & t)
-                                    v.Close()
+                                For Each k As String In {"E", "G"}
+                                    For Each t As String In {"PodGod", "Firmi", "PodMes", "Primateli", "Banki", "Komint", "Opstini", "OrgEd", "Programi",
+                                                             "NacinPresmZ", "Zadrski", "Zarab", "StrSprema", "RabMesta", "Obrazovanie", "StsRabMesto",
+                                                             "TipResenijaVrab", "Oprema", "KritEvalRab", "Kriteriumi za evaluacija"}
+                                        If k = "G" AndAlso t.Contains(" ") Then Exit For
+                                        IzvMatic.PregledMatic(k, t)
+                                        Dim v As IzvPreglOpst = Pokreni.Forma(Of IzvPreglOpst)()
+                                        Assert.IsTrue(v IsNot Nothing AndAlso v.dsTek.Tables.Count = 1, "list of " & t)
+                                        If k = "G" Then ReportTests.Redovi(v)
+                                        v.Close()
+                                    Next
                                 Next
                             End Sub)
     End Sub

@@ -1,6 +1,6 @@
 ' Report jobs (issue 3) through the program's own report form (a-pregbanki: PodgBezParam, IzvMatic), the
 ' viewer IzvPreglOpst and the Crystal stand-in: the bank list (pl_Matic_Pregled) in the preview, on the
-' printer (the job file in WPLATA_PRINT_DIR) and in Excel (the file named in the save dialog).
+' printer (the job file in WPLATA_PRINT_DIR), in Excel (the file named in the save dialog) and in the grid.
 Imports System.IO
 Imports System.Reflection
 
@@ -58,6 +58,14 @@ Public Module ReportTests
                End Function
     End Function
 
+    ' The rows the grid of a report window shows (output G), without its empty and total rows; fails when
+    ' the grid was not laid out.
+    Public Function Redovi(ByVal v As IzvPreglOpst) As DataTable
+        Dim g As DataGrid = DirectCast(Pokreni.Clen(v, "dgIzv"), DataGrid)
+        Assert.IsTrue(g.TableStyles.Count = 1 AndAlso g.TableStyles(0).GridColumnStyles.Count > 1, "grid of " & v.Text & ": " & String.Join(" | ", Pokreni.Poraki))
+        Return New DataView(DirectCast(g.DataSource, DataSet).Tables(g.DataMember), "xxxsum12 IS NULL", "", DataViewRowState.CurrentRows).ToTable()
+    End Function
+
     Private Sub Banki()
         Pokreni.Sql("INSERT IGNORE INTO Banki (Sifra_Ban, ImeBanka) VALUES ('000071', 'Banka 71'), ('000072', 'Banka 72');")
     End Sub
@@ -79,6 +87,20 @@ Public Module ReportTests
         Assert.IsTrue(zaglavie.Contains("PREGLED NA BANKI") AndAlso zaglavie.Contains("IMEPRET = "), "title and parameters: " & zaglavie)
         Assert.AreEqual(vkupno, imiVoGrid.Count, "rows in the viewer")
         Assert.IsTrue(imiVoGrid.Contains("Banka 71") AndAlso imiVoGrid.Contains("Banka 72"), "the banks")
+    End Sub
+
+    ' a-pregbanki, grid: the list's layout gives the headings, the grid shows the banks.
+    Public Sub TestEkranBanki()
+        Banki()
+        Dim t As DataTable = Nothing, naslov As String = ""
+        Pokreni.Izvrsi(Pokreni.Najavi(), Prikazi("a-pregbanki", "btnEkran"), Gotov(),
+                       Pokreni.So(Of IzvPreglOpst)(Sub(v)
+                                                       t = Redovi(v)
+                                                       naslov = DirectCast(Pokreni.Clen(v, "dgIzv"), DataGrid).TableStyles(0).GridColumnStyles("ImeBanka").HeaderText
+                                                   End Sub),
+                       KrajKoga(Function() True))
+        Assert.AreEqual(2, t.Select("ImeBanka IN ('Banka 71', 'Banka 72')").Length, "the banks")
+        Assert.AreEqual("Ime na banka", naslov, "heading")
     End Sub
 
     ' a-pregbanki, printer (the default one: under Mono without CUPS a named printer fails in DajPaperID):
