@@ -12,6 +12,11 @@ export LANG=en_GB.UTF-8
 pgrep -x cupsd > /dev/null || cupsd
 for i in 1 2 3 4 5; do lpstat -r > /dev/null 2>&1 && break; sleep 1; done
 lpstat -p Virmani > /dev/null 2>&1 || lpadmin -p Virmani -v cups-pdf:/ -E -P /usr/share/ppd/cups-pdf/CUPS-PDF_opt.ppd
+# The employee labels (a-pregrabotnik): their printer, a CUPS PDF printer, and their template where Mono reads
+# PodgRabotnik.PatekaXML "C:\ib\plata\Etiketi\" from the working folder (the XML reader as C:/ib/plata/Etiketi/,
+# File.Exists by the name as written).
+lpstat -p Etiketi > /dev/null 2>&1 || lpadmin -p Etiketi -v cups-pdf:/ -E -P /usr/share/ppd/cups-pdf/CUPS-PDF_opt.ppd
+mkdir -p C:/ib/plata/Etiketi && cp src/bin/Debug/net48/Etiketi/Rab.xml C:/ib/plata/Etiketi/ && ln -sf C:/ib/plata/Etiketi/Rab.xml 'C:\ib\plata\Etiketi\Rab.xml'
 db/server.sh start
 mono stubs/SqlServer/bin/Debug/net48/SqlServer.exe > run/sqlserver.log 2>&1 &
 tds=$!

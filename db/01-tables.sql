@@ -519,7 +519,7 @@ CREATE TABLE DrIsplati (
   FOREIGN KEY (Sif_Isplata) REFERENCES Isplati (Sif_Isplata),
   FOREIGN KEY (Sif_Progr) REFERENCES Programi (Sif_Progr)
 );
--- One-off deductions of a month.
+-- One-off deductions of a month. The payee (Sif_Primatel) is a partner (Komint), as the forms look it up.
 CREATE TABLE DrZadrski (
   ID INT AUTO_INCREMENT PRIMARY KEY,
   Sifra_Firma INT NOT NULL, Sif_Rabot INT NOT NULL, GodMes CHAR(7) NOT NULL, Sif_Zadr INT NOT NULL,
@@ -527,9 +527,9 @@ CREATE TABLE DrZadrski (
   FOREIGN KEY (Sifra_Firma) REFERENCES Firmi (Sifra_Firma),
   FOREIGN KEY (Sif_Rabot) REFERENCES Rabotnik (Sifra_Rab),
   FOREIGN KEY (Sif_Zadr) REFERENCES Zadrski (Sif_Zadr),
-  FOREIGN KEY (Sif_Primatel) REFERENCES Primateli (Sif_Primatel)
+  FOREIGN KEY (Sif_Primatel) REFERENCES Komint (Sifra_Kup)
 );
--- Standing deductions (loans, instalments) from Poc_Mesec to Kr_Mesec.
+-- Standing deductions (loans, instalments) from Poc_Mesec to Kr_Mesec, to a partner (Komint).
 CREATE TABLE VnZadr (
   Sifra_Firma INT NOT NULL, Sif_Rabot INT NOT NULL, Sif_Zadr INT NOT NULL, Poc_Mesec CHAR(7) NOT NULL,
   Sif_Primatel INT, Dogovor_Br VARCHAR(30), Kr_Mesec CHAR(7), Vk_Iznos DECIMAL(18,2),
@@ -538,7 +538,7 @@ CREATE TABLE VnZadr (
   FOREIGN KEY (Sifra_Firma) REFERENCES Firmi (Sifra_Firma),
   FOREIGN KEY (Sif_Rabot) REFERENCES Rabotnik (Sifra_Rab),
   FOREIGN KEY (Sif_Zadr) REFERENCES Zadrski (Sif_Zadr),
-  FOREIGN KEY (Sif_Primatel) REFERENCES Primateli (Sif_Primatel)
+  FOREIGN KEY (Sif_Primatel) REFERENCES Komint (Sifra_Kup)
 );
 
 -- ---------------------------------------------------------------- payroll results (pl_PresmPlata, pl_PresmAvans)
@@ -571,7 +571,7 @@ CREATE TABLE Pres_mak (
   FOREIGN KEY (Sifra_Firma) REFERENCES Firmi (Sifra_Firma),
   FOREIGN KEY (Sif_Rabot) REFERENCES Rabotnik (Sifra_Rab)
 );
--- Deductions taken from the month's pay.
+-- Deductions taken from the month's pay, to their payee (a partner, Komint).
 CREATE TABLE PresmZadr (
   ID INT AUTO_INCREMENT PRIMARY KEY,
   Sifra_Firma INT NOT NULL, GodMes CHAR(7) NOT NULL, Sif_Rabot INT NOT NULL, Sif_Zadr INT NOT NULL,

@@ -1,6 +1,8 @@
 -- What a first start needs: the KonfPL row, the operations (menu keys, default right D as
 -- MeniDef.PoDefaultDozvolenaOpcija gives), the attendance-to-earning map rows, and a first user
 -- `admin` (password admin123) in the group (role) ADMINI.
+-- IgnorirajRbrVoMpin stays blank: the program leaves the sequence number out of the MPIN file for any
+-- other value.
 
 INSERT INTO KonfPL (imepret, adresa, smesto, edb, slednasifartdo, slednasifkupdo, slednasifrabdo,
   kirlatimeart, max_dni_nanazad, max_dni_nanapred, ekrandef, def_org, def_grorg, def_firma,
@@ -23,7 +25,7 @@ VALUES ('wPlata5', '', '', '', 0, 0, 0,
   'MK', 'N', '2', 'N', 'N', 'N',
   'C:\\ib', 'N', 'N', '',
   '08:00', '', '', '', 'N', 'N', 'N', 'N',
-  'N', '', '', '', '', 'N', 'N',
+  'N', '', '', '', '', '', 'N',
   'N', 'N', '', 'N', '', '',
   '', 'N', 'N', 0, 0, 'N',
   '', 'N', 'N',

@@ -706,6 +706,112 @@ BEGIN
   UPDATE Jazici SET ImeJazik = p_ImeJazik WHERE Sif_Jazik = p_Sif_Jazik;
 END$$
 
+-- ---------------------------------------------------------------- employee lists (M3)
+-- The employee list and its address labels (a-pregrabotnik: IzvIzvestai.PreglRabotnik, PecEtikNov): the
+-- employees of the company (all when NULL) and the checked org units (@Sifra_Oe "1, 2"), with their
+-- address, unit, programme and latest service period at the company (Staz: DatumOd, DatumDo). Each
+-- filter only when given: @Rab_Odnos R regular employment, D a fixed-term contract (the latest contract
+-- decision has an end date, as pl_Kadrovo); @Invalid D or N; @Sif_Progr; a service period at the company
+-- starting in @DatVrabOd..@DatVrabDo; one ending in @DatPresOd..@DatPresDo; added in
+-- @DatDodadeniOd..@DatDodadeniDo or changed in @DatDodIzmOd..@DatDodIzmDo.
+CREATE PROCEDURE pl_DajRabotnik (IN p_Sifra_Firma INT, IN p_Rab_Odnos VARCHAR(2), IN p_Sifra_Oe TEXT,
+  IN p_Sif_Progr VARCHAR(11), IN p_DatVrabOd DATETIME, IN p_DatVrabDo DATETIME, IN p_DatPresOd DATETIME,
+  IN p_DatPresDo DATETIME, IN p_DatDodadeniOd DATETIME, IN p_DatDodadeniDo DATETIME, IN p_DatDodIzmOd DATETIME,
+  IN p_DatDodIzmDo DATETIME, IN p_Invalid VARCHAR(2))
+BEGIN
+  SELECT r.Sifra_Rab, r.ImeRab, r.Sifra_Firma, f.ImeFirma, r.Sifra_Oe, o.ImeOrg, r.Mat_Br, r.Adresa, r.Adresa2,
+         op.Ime_Opstina AS ImeOpstZivee, r.Telefon_Mob, r.Rab_Smetka, IFNULL(r.Invalid, 'N') AS Invalid, r.Sif_Progr,
+         p.Ime_Progr, s.DatumOd, s.DatumDo, r.DatumDodaden, r.DatumIzmenet
+  FROM Rabotnik r
+  LEFT JOIN Firmi f ON f.Sifra_Firma = r.Sifra_Firma
+  LEFT JOIN OrgEd o ON o.Sifra_Oe = r.Sifra_Oe
+  LEFT JOIN Opstini op ON op.Sif_Opstina = r.Sif_Opst_Zivee
+  LEFT JOIN Programi p ON p.Sif_Progr = r.Sif_Progr
+  LEFT JOIN Staz s ON s.Sifra_Rab = r.Sifra_Rab AND s.DatumOd = (SELECT MAX(t.DatumOd) FROM Staz t
+    WHERE t.Sifra_Rab = r.Sifra_Rab AND IFNULL(t.Staz_DrFirma, 'N') <> 'D')
+  WHERE (p_Sifra_Firma IS NULL OR r.Sifra_Firma = p_Sifra_Firma) AND pl_fVoLista(p_Sifra_Oe, r.Sifra_Oe)
+    AND (NULLIF(p_Sif_Progr, '') IS NULL OR r.Sif_Progr = p_Sif_Progr)
+    AND (NULLIF(TRIM(p_Invalid), '') IS NULL OR IFNULL(r.Invalid, 'N') = TRIM(p_Invalid))
+    AND (NULLIF(TRIM(p_Rab_Odnos), '') IS NULL OR UPPER(TRIM(p_Rab_Odnos)) = IF((SELECT v.Datum_Do FROM ResenijaVrab v
+           JOIN TipResenijaVrab tr ON tr.Sif_TipResVrab = v.Sif_TipResVrab AND tr.Tip = 'G'
+           WHERE v.Sif_Rabot = r.Sifra_Rab ORDER BY v.Broj_Resenie DESC LIMIT 1) IS NULL, 'R', 'D'))
+    AND (p_DatVrabOd IS NULL AND p_DatVrabDo IS NULL OR EXISTS (SELECT 1 FROM Staz t WHERE t.Sifra_Rab = r.Sifra_Rab
+           AND IFNULL(t.Staz_DrFirma, 'N') <> 'D'
+           AND DATE(t.DatumOd) BETWEEN IFNULL(DATE(p_DatVrabOd), DATE(t.DatumOd)) AND IFNULL(DATE(p_DatVrabDo), DATE(t.DatumOd))))
+    AND (p_DatPresOd IS NULL AND p_DatPresDo IS NULL OR EXISTS (SELECT 1 FROM Staz t WHERE t.Sifra_Rab = r.Sifra_Rab
+           AND IFNULL(t.Staz_DrFirma, 'N') <> 'D'
+           AND DATE(t.DatumDo) BETWEEN IFNULL(DATE(p_DatPresOd), DATE(t.DatumDo)) AND IFNULL(DATE(p_DatPresDo), DATE(t.DatumDo))))
+    AND (p_DatDodadeniOd IS NULL
+         OR DATE(r.DatumDodaden) BETWEEN DATE(p_DatDodadeniOd) AND DATE(p_DatDodadeniDo)
+         OR DATE(r.DatumIzmenet) BETWEEN DATE(p_DatDodIzmOd) AND DATE(p_DatDodIzmDo))
+  ORDER BY r.Sifra_Rab;
+END$$
+
+-- The employees active in a month (a-pregaktrabotgodmes, also for the blank timesheets): working in it by
+-- their service periods (RabVoMesec), of the company and the checked org units, with the period that
+-- runs in the month; @Podred I orders by name, else by code.
+CREATE PROCEDURE pl_AktRabotGodMes (IN p_Sifra_Firma INT, IN p_Sifra_Oe TEXT, IN p_GodMes CHAR(7), IN p_Podred CHAR(1))
+BEGIN
+  SELECT r.Sifra_Rab, r.ImeRab, o.ImeOrg, r.Rab_Smetka, s.DatumOd, r.Mat_Br, s.DatumDo
+  FROM Rabotnik r
+  LEFT JOIN OrgEd o ON o.Sifra_Oe = r.Sifra_Oe
+  LEFT JOIN Staz s ON s.Sifra_Rab = r.Sifra_Rab AND s.DatumOd = (SELECT MAX(t.DatumOd) FROM Staz t
+    WHERE t.Sifra_Rab = r.Sifra_Rab AND IFNULL(t.Staz_DrFirma, 'N') <> 'D' AND t.DatumOd <= LAST_DAY(PrvDenMesec(p_GodMes)))
+  WHERE (p_Sifra_Firma IS NULL OR r.Sifra_Firma = p_Sifra_Firma) AND pl_fVoLista(p_Sifra_Oe, r.Sifra_Oe)
+    AND RabVoMesec(r.Sifra_Rab, p_GodMes, 'N') = 1
+  ORDER BY IF(p_Podred = 'I', r.ImeRab, NULL), r.Sifra_Rab;
+END$$
+
+-- The same in summary: the number of active employees per org unit.
+CREATE PROCEDURE pl_AktRabotGodMesZB (IN p_Sifra_Firma INT, IN p_Sifra_Oe TEXT, IN p_GodMes CHAR(7), IN p_Podred CHAR(1))
+BEGIN
+  SELECT r.Sifra_Oe, o.ImeOrg, COUNT(*) AS Br_Rabot
+  FROM Rabotnik r
+  LEFT JOIN OrgEd o ON o.Sifra_Oe = r.Sifra_Oe
+  WHERE (p_Sifra_Firma IS NULL OR r.Sifra_Firma = p_Sifra_Firma) AND pl_fVoLista(p_Sifra_Oe, r.Sifra_Oe)
+    AND RabVoMesec(r.Sifra_Rab, p_GodMes, 'N') = 1
+  GROUP BY r.Sifra_Oe, o.ImeOrg
+  ORDER BY IF(p_Podred = 'I', o.ImeOrg, NULL), r.Sifra_Oe;
+END$$
+
+-- ---------------------------------------------------------------- quick search and barcode of the code boxes
+-- The search panel of an employee code box (NasPanelPopUpRabotnik, End): only the criteria typed are
+-- sent: part of the name, position, org unit, ID card, the start of the EMBG. Columns as SITE11SI lists
+-- them for RABOTNIK (code, name).
+CREATE PROCEDURE pl_NajdiRabotnik (IN p_Ime VARCHAR(60), IN p_rabmes VARCHAR(10), IN p_OrgEd VARCHAR(10),
+  IN p_IdCArd VARCHAR(20), IN p_Mat_Br VARCHAR(13))
+BEGIN
+  SELECT r.Sifra_Rab, r.ImeRab
+  FROM Rabotnik r
+  WHERE (p_Ime IS NULL OR LOCATE(p_Ime, r.ImeRab) > 0) AND (p_rabmes IS NULL OR r.Sif_RabMesto = p_rabmes)
+    AND (p_OrgEd IS NULL OR r.Sifra_Oe = p_OrgEd) AND (p_IdCArd IS NULL OR r.Id_Card = p_IdCArd)
+    AND (p_Mat_Br IS NULL OR LEFT(r.Mat_Br, CHAR_LENGTH(p_Mat_Br)) = p_Mat_Br)
+  ORDER BY r.ImeRab, r.Sifra_Rab;
+END$$
+
+-- The search panel of a partner code box (NasPanelPopUpKomint, End): part of an account (the partner's
+-- or one of its banks, KBanki), the tax number, the registration number, part of the address or place.
+CREATE PROCEDURE sp_NajdiKomint (IN p_smetka VARCHAR(30), IN p_danocen VARCHAR(15), IN p_matbr VARCHAR(13),
+  IN p_adresa VARCHAR(60))
+BEGIN
+  SELECT k.Sifra_Kup, k.ImeKup
+  FROM Komint k
+  WHERE (p_smetka IS NULL OR LOCATE(p_smetka, IFNULL(k.Ziro, '')) > 0 OR LOCATE(p_smetka, IFNULL(k.Ziro2, '')) > 0
+         OR EXISTS (SELECT 1 FROM KBanki b WHERE b.Sifra_Kup = k.Sifra_Kup AND LOCATE(p_smetka, b.ZiroSka) > 0))
+    AND (p_danocen IS NULL OR k.Danocen = p_danocen) AND (p_matbr IS NULL OR k.Mat_Br = p_matbr)
+    AND (p_adresa IS NULL OR LOCATE(p_adresa, IFNULL(k.Adresa, '')) > 0 OR LOCATE(p_adresa, IFNULL(k.SMesto, '')) > 0)
+  ORDER BY k.ImeKup, k.Sifra_Kup;
+END$$
+
+-- An employee code read as a barcode ("+" or Ctrl+B in an employee code box, BarKod.NajdiSifraOdBar): the
+-- labels of the employee list carry the employee's code. Columns as BarKod reads them.
+CREATE PROCEDURE pl_RabKod (IN p_Nom VARCHAR(30))
+BEGIN
+  SELECT r.Sifra_Rab AS sifra_art, r.ImeRab AS imeart
+  FROM Rabotnik r
+  WHERE TRIM(p_Nom) REGEXP '^[0-9]+$' AND r.Sifra_Rab = TRIM(p_Nom);
+END$$
+
 DELIMITER ;
 
 -- ---------------------------------------------------------------- lookup browser (frmMatic)

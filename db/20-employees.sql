@@ -86,7 +86,7 @@ BEGIN
     email_adr = p_email_adr, Br_Obleka = p_Br_Obleka, Br_Cevli = p_Br_Cevli, Br_Kapa = p_Br_Kapa,
     Br_Dogovor_Rab = p_Br_Dogovor_Rab, Bracen_Sts = p_Bracen_Sts, Krvna_Grupa = p_Krvna_Grupa,
     Dog_brutoplata = p_Dog_brutoplata, Pol = p_Pol, Vid_Staz = p_Vid_Staz, Proc_0047 = p_Proc_0047,
-    Proc_BenStaz = p_Proc_BenStaz, Br_ZdrLeg = p_Br_ZdrLeg, Id_Card = p_Id_Card, Voz_Dozvol = p_Voz_Dozvol,
+    Proc_BenStaz = p_Proc_BenStaz, Br_ZdrLeg = p_Br_ZdrLeg, Id_Card = NULLIF(p_Id_Card, ''), Voz_Dozvol = p_Voz_Dozvol,
     Vero_Isp = p_Vero_Isp, Opis = p_Opis, KonfFile = p_KonfFile, Sif_Zarab = NULLIF(p_Sif_Zarab, 0),
     Stepen_Zgol = p_Stepen_Zgol, SatiPrekuvremeni = p_SatiPrekuvremeni, Bonovi = p_Bonovi, Prevoz = p_Prevoz,
     Redosled = p_Redosled, Prisuten_TekMesec = p_Prisuten_TekMesec, DaliRakov = p_DaliRakov,
@@ -533,9 +533,11 @@ BEGIN
 END$$
 
 -- ---------------------------------------------------------------- advances (BazaAvansi, ObrVnAvansiSiteRab)
+-- Bruto_Neto: N when the advance was entered as net (no gross, no percentage), as pl_PresmAvans takes it.
 CREATE PROCEDURE pl_PodigniAvansi (IN p_Sifra_Firma INT, IN p_Sif_Rabot INT, IN p_GodMes CHAR(7), IN p_Sif_Zadr INT)
 BEGIN
-  SELECT Sifra_Firma, Sif_Rabot, GodMes, Sif_Zadr AS sif_Zadr, Iznos, Iznos_Neto, Procent
+  SELECT Sifra_Firma, Sif_Rabot, GodMes, Sif_Zadr AS sif_Zadr, Iznos, Iznos_Neto, Procent,
+         IF(IFNULL(Iznos, 0) = 0 AND IFNULL(Procent, 0) = 0 AND IFNULL(Iznos_Neto, 0) <> 0, 'N', 'B') AS Bruto_Neto
   FROM Avansi WHERE Sifra_Firma = p_Sifra_Firma AND Sif_Rabot = p_Sif_Rabot AND GodMes = p_GodMes
     AND Sif_Zadr = p_Sif_Zadr;
 END$$
@@ -771,10 +773,10 @@ END$$
 CREATE PROCEDURE pl_PodigniDrZadrski (IN p_Sifra_Firma INT, IN p_Sif_Rabot INT, IN p_GodMes CHAR(7))
 BEGIN
   SELECT d.Sifra_Firma, d.Sif_Rabot, d.GodMes, d.Sifra_Oe, d.Sif_Zadr, z.Ime_Zadr, d.Sif_Primatel,
-         p.Ime_Primatel AS ImeKup, d.Dogovor, d.Iznos
+         k.ImeKup, d.Dogovor, d.Iznos
   FROM DrZadrski d
   JOIN Zadrski z ON z.Sif_Zadr = d.Sif_Zadr
-  LEFT JOIN Primateli p ON p.Sif_Primatel = d.Sif_Primatel
+  LEFT JOIN Komint k ON k.Sifra_Kup = d.Sif_Primatel
   WHERE d.Sifra_Firma = p_Sifra_Firma AND d.Sif_Rabot = p_Sif_Rabot AND d.GodMes = p_GodMes
   ORDER BY d.ID;
 END$$

@@ -606,8 +606,8 @@ BEGIN
          RPAD(IFNULL(r.Mat_Br, ''), 13, ' ') AS Mat_Br, RPAD(LEFT(IFNULL(r.ImeRab, ''), 35), 35, ' ') AS ImeRab,
          pl_fIznFix(z.Iznos, 13) AS Iznos, REPLACE(z.GodMes, '/', '') AS Period
     FROM PresmZadr z JOIN Rabotnik r ON r.Sifra_Rab = z.Sif_Rabot
-    LEFT JOIN Primateli pr ON pr.Sif_Primatel = z.Sif_Primatel
-    LEFT JOIN Banki b ON b.Sifra_Ban = pr.Banka
+    LEFT JOIN Komint k ON k.Sifra_Kup = z.Sif_Primatel
+    LEFT JOIN Banki b ON b.Sifra_Ban = k.Banka
     WHERE z.Sifra_Firma = p_Sifra_Firma AND z.GodMes = p_GodMes AND (p_Sifra_Oe IS NULL OR z.Sifra_Oe = p_Sifra_Oe)
       AND (NULLIF(TRIM(p_Sif_Zadr), '') IS NULL OR z.Sif_Zadr = p_Sif_Zadr)
       AND (IFNULL(TRIM(p_OznExp), '') = '' OR b.Oznaka = TRIM(p_OznExp))
@@ -663,12 +663,12 @@ BEGIN
             LEFT JOIN Primateli pr ON pr.Sif_Primatel = d.Sif_Prim
             GROUP BY d.Sif_Prim, d.Vid, pr.Smetka, pr.Ime_Primatel
           UNION ALL
-          SELECT 3, z.Sif_Primatel, pr.Smetka, IFNULL(pr.Ime_Primatel, zd.Ime_Zadr), SUM(z.Iznos)
+          SELECT 3, z.Sif_Primatel, k.Ziro, IFNULL(k.ImeKup, zd.Ime_Zadr), SUM(z.Iznos)
             FROM PresmZadr z JOIN Zadrski zd ON zd.Sif_Zadr = z.Sif_Zadr
-            LEFT JOIN Primateli pr ON pr.Sif_Primatel = z.Sif_Primatel
+            LEFT JOIN Komint k ON k.Sifra_Kup = z.Sif_Primatel
             WHERE vSto IN ('0', '3') AND z.Sifra_Firma = p_Sifra_Firma AND z.GodMes = p_GodMes
               AND (p_SamoVolonteri <> 'D' OR pl_fVolonter(z.Sif_Rabot) = 'D')
-            GROUP BY z.Sif_Primatel, zd.Ime_Zadr, pr.Smetka, pr.Ime_Primatel) x
+            GROUP BY z.Sif_Primatel, zd.Ime_Zadr, k.Ziro, k.ImeKup) x
     WHERE x.Iznos <> 0
     ORDER BY x.Red, x.Sifra;
 END$$
@@ -771,12 +771,12 @@ BEGIN
     ORDER BY r.Sifra_Rab, x.Karticka;
 END$$
 
--- The employee of an access card (KartKor, else the employee's card number).
+-- The employee of an access card (KartKor, else the employee's card number); an empty card is none.
 CREATE PROCEDURE pl_NajdiSifraRabotnikOdKarticka (IN p_Sifra VARCHAR(20))
 BEGIN
   SELECT x.Sifra_Rab AS Sifra_rab
-    FROM (SELECT Sifra_Rab, 1 AS Red FROM KartKor WHERE Broj_Kart = TRIM(p_Sifra)
-          UNION ALL SELECT Sifra_Rab, 2 FROM Rabotnik WHERE Id_Card = TRIM(p_Sifra)) x
+    FROM (SELECT Sifra_Rab, 1 AS Red FROM KartKor WHERE Broj_Kart = NULLIF(TRIM(p_Sifra), '')
+          UNION ALL SELECT Sifra_Rab, 2 FROM Rabotnik WHERE Id_Card = NULLIF(TRIM(p_Sifra), '')) x
     ORDER BY x.Red LIMIT 1;
 END$$
 

@@ -216,10 +216,10 @@ END$$
 CREATE PROCEDURE pl_PregVnZadr (IN p_Sifra_Firma INT, IN p_Sif_RabotOd INT, IN p_Sif_RabotDo INT, IN p_Sif_Zadr INT,
   IN p_GodMes CHAR(7))
 BEGIN
-  SELECT CAST(v.Sif_Zadr AS CHAR) AS Sif_Zadr, z.Ime_Zadr, r.ImeRab, v.Dogovor_Br AS Dogovor_br, pr.Ime_Primatel AS ImeKup,
+  SELECT CAST(v.Sif_Zadr AS CHAR) AS Sif_Zadr, z.Ime_Zadr, r.ImeRab, v.Dogovor_Br AS Dogovor_br, k.ImeKup,
          v.Vk_Iznos, v.Prva_Rata, v.Mes_Rata, v.Sif_Rabot AS sif_rabot
   FROM VnZadr v JOIN Rabotnik r ON r.Sifra_Rab = v.Sif_Rabot JOIN Zadrski z ON z.Sif_Zadr = v.Sif_Zadr
-  LEFT JOIN Primateli pr ON pr.Sif_Primatel = v.Sif_Primatel
+  LEFT JOIN Komint k ON k.Sifra_Kup = v.Sif_Primatel
   WHERE (p_Sifra_Firma IS NULL OR v.Sifra_Firma = p_Sifra_Firma) AND v.Poc_Mesec <= p_GodMes
     AND IFNULL(NULLIF(v.Kr_Mesec, ''), '9999/99') >= p_GodMes
     AND (p_Sif_RabotOd IS NULL OR v.Sif_Rabot >= p_Sif_RabotOd) AND (p_Sif_RabotDo IS NULL OR v.Sif_Rabot <= p_Sif_RabotDo)
@@ -395,14 +395,14 @@ CREATE PROCEDURE pl_zadrskizanalozi (IN p_Sifra_Firma VARCHAR(10), IN p_Sifra_Oe
 BEGIN
   SELECT CAST(d.Sif_Zadr AS CHAR) AS Sif_Zadr, z.Ime_Zadr, d.GodMes, IF(p_DaliZbirno = 'D', NULL, d.Dogovor_Br) AS Dogovor_Br,
          IF(p_DaliZbirno = 'D', NULL, CAST(d.Sif_Rabot AS CHAR)) AS Sif_Rabot, IF(p_DaliZbirno = 'D', NULL, r.ImeRab) AS ImeRab,
-         CAST(d.Sif_Primatel AS CHAR) AS Sif_Primatel, pr.Smetka, pr.Ime_Primatel AS ImeKup, SUM(d.Iznos) AS Iznos
+         CAST(d.Sif_Primatel AS CHAR) AS Sif_Primatel, k.Ziro AS Smetka, k.ImeKup, SUM(d.Iznos) AS Iznos
   FROM PresmZadr d JOIN Zadrski z ON z.Sif_Zadr = d.Sif_Zadr JOIN Rabotnik r ON r.Sifra_Rab = d.Sif_Rabot
-  LEFT JOIN Primateli pr ON pr.Sif_Primatel = d.Sif_Primatel
+  LEFT JOIN Komint k ON k.Sifra_Kup = d.Sif_Primatel
   WHERE d.GodMes = p_GodMes AND (NULLIF(p_Sifra_Firma, '') IS NULL OR d.Sifra_Firma = p_Sifra_Firma)
     AND (NULLIF(p_Sifra_Oe, '') IS NULL OR d.Sifra_Oe = p_Sifra_Oe)
     AND (NULLIF(p_Sif_Primatel, '') IS NULL OR d.Sif_Primatel = p_Sif_Primatel)
     AND (NULLIF(TRIM(p_Sif_zadr), '') IS NULL OR d.Sif_Zadr = p_Sif_zadr)
-  GROUP BY d.Sif_Zadr, z.Ime_Zadr, d.GodMes, d.Sif_Primatel, pr.Smetka, pr.Ime_Primatel,
+  GROUP BY d.Sif_Zadr, z.Ime_Zadr, d.GodMes, d.Sif_Primatel, k.Ziro, k.ImeKup,
            IF(p_DaliZbirno = 'D', NULL, d.ID)
   HAVING p_IznRazlOdNula <> 'D' OR SUM(d.Iznos) <> 0
   ORDER BY d.Sif_Zadr, d.Sif_Primatel, MIN(d.Sif_Rabot);
@@ -411,11 +411,11 @@ END$$
 -- The deductions taken in a month per org unit (@OrgEd: only those units; @Sif_Zadr: one kind).
 CREATE PROCEDURE pl_RekapZadrskiOe (IN p_Sifra_Firma INT, IN p_Sif_Zadr INT, IN p_GodMes CHAR(7), IN p_OrgEd TEXT)
 BEGIN
-  SELECT CAST(d.Sifra_Firma AS CHAR) AS Sifra_firma, CAST(d.Sif_Rabot AS CHAR) AS Sif_Rabot, pr.Ime_Primatel AS ImeKup,
+  SELECT CAST(d.Sifra_Firma AS CHAR) AS Sifra_firma, CAST(d.Sif_Rabot AS CHAR) AS Sif_Rabot, k.ImeKup,
          d.Iznos, CAST(d.Sif_Zadr AS CHAR) AS Sif_Zadr, z.Ime_Zadr, d.GodMes, CAST(d.Sifra_Oe AS CHAR) AS Sifra_Oe,
          o.ImeOrg AS ImeOrgEd
   FROM PresmZadr d JOIN Zadrski z ON z.Sif_Zadr = d.Sif_Zadr
-  LEFT JOIN Primateli pr ON pr.Sif_Primatel = d.Sif_Primatel LEFT JOIN OrgEd o ON o.Sifra_Oe = d.Sifra_Oe
+  LEFT JOIN Komint k ON k.Sifra_Kup = d.Sif_Primatel LEFT JOIN OrgEd o ON o.Sifra_Oe = d.Sifra_Oe
   WHERE d.GodMes = p_GodMes AND (p_Sifra_Firma IS NULL OR d.Sifra_Firma = p_Sifra_Firma)
     AND (p_Sif_Zadr IS NULL OR d.Sif_Zadr = p_Sif_Zadr) AND pl_fVoLista(p_OrgEd, d.Sifra_Oe)
   ORDER BY d.Sifra_Oe, d.Sif_Zadr, d.Sif_Rabot;
@@ -1176,11 +1176,11 @@ BEGIN
           LEFT JOIN Primateli pr ON pr.Sif_Primatel = d.Sif_Prim
           GROUP BY d.Sif_Prim, d.Vid, pr.Danocen, pr.Smetka, pr.Ime_Primatel
         UNION ALL
-        SELECT 3, z.Sif_Primatel, pr.Danocen, pr.Smetka, IFNULL(pr.Ime_Primatel, zd.Ime_Zadr), SUM(z.Iznos)
-          FROM PresmZadr z JOIN Zadrski zd ON zd.Sif_Zadr = z.Sif_Zadr LEFT JOIN Primateli pr ON pr.Sif_Primatel = z.Sif_Primatel
+        SELECT 3, z.Sif_Primatel, k.Danocen, k.Ziro, IFNULL(k.ImeKup, zd.Ime_Zadr), SUM(z.Iznos)
+          FROM PresmZadr z JOIN Zadrski zd ON zd.Sif_Zadr = z.Sif_Zadr LEFT JOIN Komint k ON k.Sifra_Kup = z.Sif_Primatel
           WHERE vSto IN ('0', '3') AND z.Sifra_Firma = p_Sifra_Firma AND z.GodMes = p_GodMes
             AND (IFNULL(p_SamoVolonteri, 'N') <> 'D' OR pl_fVolonter(z.Sif_Rabot) = 'D')
-          GROUP BY z.Sif_Primatel, zd.Ime_Zadr, pr.Danocen, pr.Smetka, pr.Ime_Primatel) x
+          GROUP BY z.Sif_Primatel, zd.Ime_Zadr, k.Danocen, k.Ziro, k.ImeKup) x
   JOIN Firmi f ON f.Sifra_Firma = p_Sifra_Firma
   WHERE x.Iznos <> 0
   ORDER BY x.Red, x.Sifra;

@@ -180,12 +180,13 @@ Public Class BazaAvansi
                 bGodMes = Convert.ToString(sqlRead("GodMes"))
                 bSif_Zadr = Convert.ToString(sqlRead("sif_Zadr"))
             End If
-            ' The gross amount comes from column "Iznos". Bruto_Neto is not read here and keeps
-            ' its previous value. If a column is missing, the error is shown in a message box and
-            ' the fields assigned before it keep their new values.
+            ' The gross amount comes from column "Iznos", the gross/net choice the advance was
+            ' entered with from "Bruto_Neto". If a column is missing, the error is shown in a message
+            ' box and the fields assigned before it keep their new values.
             bIznosBruto = Konv.ObjVoDec(sqlRead("Iznos"))
             bIznosNeto = Konv.ObjVoDec(sqlRead("Iznos_Neto"))
             bProcent = Konv.ObjVoDec(sqlRead("Procent"))
+            bBrutoNeto = Konv.ObjVoStr(sqlRead("Bruto_Neto"))
 
         Catch ex As Exception
             MsgBox(ex.Message & ex.Source & ex.GetBaseException().ToString)

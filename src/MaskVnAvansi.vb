@@ -114,8 +114,9 @@ Public Class MaskVnAvansi
             txtGodMes.Text = .GodMes
 
             ' Deduction types with calculation code "0090" or "0095" show the stored percentage.
-            ' Other types show net or gross per the B/N field. An unknown or empty deduction code
-            ' falls back to gross.
+            ' Other types show net or gross per the B/N field, which shows the choice of a loaded
+            ' advance. An unknown or empty deduction code falls back to gross.
+            If .Bruto_Neto <> "" Then txtBrutoNeto.Text = .Bruto_Neto
             If PrZadr.Podigni(txtSif_Zadr.Text, PodigniOpcii.Postoecki, greskaBib) Then
                 If PrZadr.NacinObr = "0090" OrElse PrZadr.NacinObr = "0095" Then
                     txtIznos.Text = .Procent.ToString

@@ -96,10 +96,6 @@ Partial Public Class PodgRabotnik
         btnSite.Checked = True
         chSiteDatVrab.Text = resTek.GetStrRob("p-check")
         chSiteDatPres.Text = resTek.GetStrRob("p-check")
-        ' With these boxes checked, the hire and leave ranges are not sent. Editing a date clears
-        ' the matching box.
-        chSiteDatVrab.Checked = True
-        chSiteDatPres.Checked = True
         lstSifra_Oe.Width = 205
         lstSifra_Oe.Height = 60
         lstSifra_Oe.PopolniLista("OrgEd")
@@ -109,6 +105,10 @@ Partial Public Class PodgRabotnik
         txtDatPresOd.Value = DatVre.PrvDatumMesec(Now)
         txtDatumOd.Value = DatVre.PrvDatumMesec(Now)
         txtDatVrabOd.Value = DatVre.PrvDatumMesec(Now)
+        ' With these boxes checked, the hire and leave ranges are not sent. Editing a date clears
+        ' the matching box, so they are checked after the defaults above.
+        chSiteDatVrab.Checked = True
+        chSiteDatPres.Checked = True
 
 
     End Sub

@@ -13,7 +13,7 @@ Public Module EmployeesTests
                     " (20, 'Praznik', 150, 'N'), (125, 'Dodatok', 20, 'N');" &
                     "INSERT IGNORE INTO Zadrski (Sif_Zadr, Ime_Zadr) VALUES (71, 'Kredit'), (72, 'Avans');" &
                     "INSERT IGNORE INTO Isplati VALUES (71, 'Honorar');" &
-                    "INSERT IGNORE INTO Primateli (Sif_Primatel, Ime_Primatel) VALUES (71, 'Banka');" &
+                    "INSERT IGNORE INTO Komint (Sifra_Kup, ImeKup) VALUES (71, 'Banka');" &
                     "REPLACE INTO PodMes (Sifra_Firma, GodMes, Sati_Mes, Vred_Bod, Proc_PD1, Proc_PIO, Proc_ZDR, Proc_Vrab, Proc_DopolZdr)" &
                     " SELECT Sifra_Firma, '2026/03', 176, 1, 10, 18.8, 7.5, 1.2, 0.5 FROM Firmi WHERE Sifra_Firma BETWEEN 71 AND 75;")
     End Sub
@@ -323,6 +323,7 @@ Public Module EmployeesTests
                                 Assert.AreEqual(5L, Skalar("SELECT COUNT(*) FROM VnZarab WHERE Sif_Rabot = 748 AND GodMes = '2026/03'"), "five kinds of hours")
                                 Assert.AreEqual(176, CInt(Skalar("SELECT Sati FROM VnZarab WHERE Sif_Rabot = 749 AND GodMes = '2026/03' AND Sif_Zarab = 10")), "rounded up")
                                 Assert.AreEqual(2L, Skalar("SELECT COUNT(*) FROM MesPodRab WHERE Sif_Rabot IN (748, 749) AND GodMes = '2026/03'"), "their months")
+                                Assert.AreEqual(0L, Skalar("SELECT COUNT(*) FROM Rabotnik WHERE Sifra_Rab IN (748, 749) AND Id_Card IS NOT NULL"), "no card made")
                             End Sub)
     End Sub
     ' a-zardzeden (MaskVnZadr): a loan of 10000 in a first and nine monthly instalments; a second loan of the same
@@ -390,7 +391,8 @@ Public Module EmployeesTests
                             End Sub)
     End Sub
 
-    ' a-avansieden, net to gross: a net advance of 10000 is grossed up with the month's rates and keeps its net.
+    ' a-avansieden, net to gross: a net advance of 10000 is grossed up with the month's rates and keeps its net;
+    ' opened again, it shows as net.
     Public Sub TestAvansNeto()
         Podatoci() : Rabotnici(772)
         Pokreni.Sql("DELETE FROM Pres_mak WHERE Sif_Rabot = 772; DELETE FROM Avansi WHERE Sif_Rabot = 772;")
@@ -404,6 +406,10 @@ Public Module EmployeesTests
                                 Assert.AreEqual(bruto, CDec(Skalar("SELECT Izn_Bruto FROM Pres_mak WHERE Sif_Rabot = 772 AND Sif_Zadr = 72")), "gross")
                                 Assert.AreEqual(bruto - prid - 10000D, CDec(Skalar("SELECT Izn_PD FROM Pres_mak WHERE Sif_Rabot = 772 AND Sif_Zadr = 72")), "tax")
                                 Assert.AreEqual(10000D, CDec(Skalar("SELECT Izn_Neto FROM Pres_mak WHERE Sif_Rabot = 772 AND Sif_Zadr = 72")), "net kept")
+                                f = MeniAktSite.MeniAkt("a-avansieden")
+                                Vnesi(f, "txtGodMes", "2026/03", "txtSif_Rabot", "772", "txtSif_Zadr", "72")
+                                Assert.AreEqual("N 10000", K(f, "txtBrutoNeto").Text & " " & CInt(Konv.TxtVoDec(K(f, "txtIznos").Text)), "re-opened as net")
+                                f.Dispose()
                             End Sub)
     End Sub
 
@@ -461,7 +467,7 @@ Public Module EmployeesTests
                             End Sub)
     End Sub
 
-    ' a-vndrzadrski: an employee's one-off deductions of a month, to payees.
+    ' a-vndrzadrski: an employee's one-off deductions of a month, to payees (partners), shown again with the payee's name.
     Public Sub TestDrZadrski()
         Podatoci() : Rabotnici(784)
         Pokreni.Sql("DELETE FROM DrZadrski WHERE Sif_Rabot = 784;")
@@ -475,6 +481,10 @@ Public Module EmployeesTests
                                 f.Dispose()
                                 Assert.AreEqual(2000D, CDec(Skalar("SELECT SUM(Iznos) FROM DrZadrski WHERE Sif_Rabot = 784 AND GodMes = '2026/03'")), "two deductions")
                                 Assert.AreEqual(71, CInt(Skalar("SELECT Sif_Primatel FROM DrZadrski WHERE Sif_Rabot = 784 AND Dogovor = 'D-5'")), "payee")
+                                f = MeniAktSite.MeniAkt("a-vndrzadrski")
+                                Vnesi(f, "txtSif_Rabot", "784", "txtGodMes", "2026/03")
+                                Assert.AreEqual("Banka", CStr(K(f, "dgVnDrZadrski").Rows(0).Cells("ImeKup").Value), "payee's name")
+                                f.Dispose()
                             End Sub)
     End Sub
 
@@ -494,6 +504,56 @@ Public Module EmployeesTests
                                 b.Sif_Rabot = "786" : b.Sif_Zarab = "10"
                                 Assert.AreEqual(2, b.Stavki.Length, "two programmes")
                                 Assert.AreEqual(100D, CDec(Skalar("SELECT SUM(Procent) FROM ProgramiRasp WHERE Sif_Rabot = 786")), "whole")
+                            End Sub)
+    End Sub
+
+    ' The quick search of the code boxes (End): an employee by part of the name (a-avansieden), a partner by
+    ' part of the address (in a partner code box as the partner mask has one: a-komint does not open under
+    ' Mono, issue 19); the row chosen in the list fills the box.
+    Public Sub TestBrzPrebar()
+        Podatoci() : Rabotnici(790)
+        Pokreni.Sql("INSERT IGNORE INTO Komint (Sifra_Kup, ImeKup, Adresa) VALUES (791, 'Partner 791', 'Ulica Skupi 5'), (792, 'Partner 792', 'Bul. Partizanski');")
+        Dim f As Form, rab As Control, kom As Kluc, redovi As New List(Of String)
+        ' Step: presses End in the code box, types into the panel's field, searches.
+        Dim baraj = Function(kutija As Func(Of Control), pole As String, tekst As String) Pokreni.Posle(
+                        Sub()
+                            GetType(Control).GetMethod("OnKeyDown", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(kutija(), {New KeyEventArgs(Keys.End)})
+                            Dim panel As Form = Pokreni.OtvoreniFormi().Last(Function(p) p.GetType().Name.StartsWith("NasPanelPopUp"))
+                            K(panel, pole).Text = tekst
+                            DirectCast(K(panel, "cmdBaraj"), Button).PerformClick()
+                        End Sub)
+        ' Step: what the list found; its first row is chosen (double click).
+        Dim izberi = Pokreni.So(Of frmMatic)(Sub(fm)
+                                                 Dim l As NasLstEd = K(fm, "lsvMatic")
+                                                 redovi.Add(l.BrojNaRedici & ":" & l.Pole(If(redovi.Count = 0, "Sifra_Rab", "Sifra_Kup"), 1))
+                                                 GetType(NasLstEd).GetMethod("OnDoubleClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(l, {EventArgs.Empty})
+                                             End Sub)
+        Pokreni.Izvrsi(Pokreni.Najavi(), Pokreni.Posle(Sub()
+                                                           f = MeniAktSite.MeniAkt("a-avansieden")
+                                                           rab = K(f, "txtSif_Rabot")
+                                                       End Sub),
+                       baraj(Function() rab, "txtDelImeRabotnik", "tor 79"), izberi, Function() rab.Text <> "",
+                       Pokreni.So(Of mdiPrv)(Sub(m)
+                                                 kom = New Kluc("Komint", 6, New BazaKomint, New Button, New Button, New Button, New Button)
+                                                 f = New EkranOpst("a-komint") With {.MdiParent = m}
+                                                 f.Controls.Add(kom)
+                                                 kom.VoForma = f
+                                                 f.Show()
+                                             End Sub),
+                       baraj(Function() kom, "txtAdresa", "skupi"), izberi, Function() kom.Text <> "", Pokreni.Kraj())
+        Assert.AreEqual("1:791 1:791", String.Join(" ", redovi), "one row found each")
+        Assert.AreEqual("791 791", rab.Text.Trim & " " & CInt(kom.Text), "the employee and the partner in their boxes")
+    End Sub
+
+    ' An employee code read as a barcode ("+" and the code on the label) in an employee code box.
+    Public Sub TestBarKod()
+        Podatoci() : Rabotnici(794)
+        Pokreni.VoProgramot(Sub(m)
+                                Dim f As Form = MeniAktSite.MeniAkt("a-avansieden")
+                                Vnesi(f, "txtSif_Rabot", "+795")
+                                Assert.AreEqual("795", K(f, "txtSif_Rabot").Text, "the code")
+                                Assert.AreEqual("Vtor 794", K(f, "lblImeRab").Text.Trim, "the employee")
+                                f.Dispose()
                             End Sub)
     End Sub
 End Module

@@ -40,7 +40,7 @@ Public Module IzvestaiTests
         Proc("pl_ZacuvajOE", "Sifra_OE", 941, "ImeOrg", "Uprava 941")
         Proc("pl_ZacuvajOE", "Sifra_OE", 942, "ImeOrg", "Proizvodstvo 942")
         Proc("pl_ZacuvajBanki", "Sifra_Ban", "000941", "ImeBanka", "Banka 941", "ZiroSkaNBRM", "300000000094101", "Oznaka", "B9")
-        Proc("pl_ZacuvajPrimateli", "Sif_Primatel", 941, "Ime_Primatel", "Banka 941 krediti", "Smetka", "300000000094102", "Banka", "000941")
+        Proc("pl_ZacuvajKomint", "Sifra_Kup", 943, "ImeKup", "Banka 941 krediti", "Ziro", "300000000094102", "Banka", "000941")
         Proc("pl_ZacuvajPrimateli", "Sif_Primatel", 942, "Ime_Primatel", "Trezor 941", "Smetka", "100000000063095", "Banka", "000941",
              "Upl_Sm", "84-123-456", "Prih_Sifra", "7111", "Sif_Vir", "930", "NacProcIspl", "1", "Cel_Upl1", "Personalen danok")
         Proc("pl_ZacuvajOpstini", "Sif_Opstina", "00941", "Ime_Opstina", "Opstina 941", "Sif_Prim_PD", "942", "Ozn_PD", "PD9")
@@ -71,7 +71,7 @@ Public Module IzvestaiTests
             Proc("pl_ZacuvajVnZarab", "Sifra_Firma", 941, "Sif_Rabot", v(0), "GODMES", v(1), "Br_Prijava", 1, "Sif_Zarab", v(2),
                  "Sati", v(3), "Iznos", v(4))
         Next
-        Proc("pl_ZacuvajVnZadr", "Sifra_Firma", 941, "Sif_Rabot", 9411, "Sif_Zadr", 9401, "Poc_Mesec", M1, "Sif_Primatel", "941",
+        Proc("pl_ZacuvajVnZadr", "Sifra_Firma", 941, "Sif_Rabot", 9411, "Sif_Zadr", 9401, "Poc_Mesec", M1, "Sif_Primatel", "943",
              "Dogovor_Br", "K-941", "Vk_Iznos", 6000, "Prva_Rata", 2000, "Mes_Rata", 1000)
         Proc("pl_ZacuvajDrIsplati", "Sifra_Firma", 941, "Sif_Rabot", 9411, "GodMes", M1, "Sif_Isplata", 941, "Iznos_Bruto", 10000, "Dan_Osl", 0)
         Proc("pl_ZacuvajDrIsplati", "Sifra_Firma", 941, "Sif_Rabot", 9412, "GodMes", M1, "Sif_Isplata", 941, "Iznos_Bruto", 8000, "Dan_Osl", 0)
@@ -83,7 +83,7 @@ Public Module IzvestaiTests
         Next
         Proc("pl_VnDatumIsp", "Sifra_Firma", 941, "GodMes", M1, "DatumIsp", New Date(2033, 2, 10))
         ' A second loan entered after February was calculated: due, not taken.
-        Proc("pl_ZacuvajVnZadr", "Sifra_Firma", 941, "Sif_Rabot", 9412, "Sif_Zadr", 9401, "Poc_Mesec", M2, "Sif_Primatel", "941",
+        Proc("pl_ZacuvajVnZadr", "Sifra_Firma", 941, "Sif_Rabot", 9412, "Sif_Zadr", 9401, "Poc_Mesec", M2, "Sif_Primatel", "943",
              "Dogovor_Br", "K-9412", "Vk_Iznos", 3000, "Prva_Rata", 500, "Mes_Rata", 500)
         Proc("pl_ZacuvajKomint", "Sifra_Kup", 941, "ImeKup", "Firma 941", "SMesto", "Skopje", "Ziro", "210000000094100", "Banka", "000941",
              "Danocen", "4030999094100")
@@ -486,6 +486,46 @@ Public Module IzvestaiTests
                             Threading.Thread.Sleep(100)
                         Next
                         Assert.IsTrue(IO.Directory.GetFiles(pdf).Length > pred, "the order printed")
+                    End Sub)
+    End Sub
+
+    ' a-pregrabotnik: the employee list of the company, by org unit and by hire dates (each filter leaves one
+    ' out), and the address labels printed from the template (the CUPS PDF printer "Etiketi" of Rab.xml).
+    Public Sub TestRabotnici()
+        VoProgramot(Sub()
+                        Dim t As Izvestaj = Edinstven(Otvori("a-pregrabotnik", "lstSifra_Firma", "941"))
+                        Assert.IsTrue(t.Redovi.Rows.Count = 2 AndAlso t.Redovi.Select("Sifra_Rab = 9412").Length = 1, "the company")
+                        t = Edinstven(Otvori("a-pregrabotnik", "lstSifra_Firma", "941", "lstSifra_Oe", {"941"}))
+                        Assert.IsTrue(t.Redovi.Rows.Count = 1 AndAlso CStr(t.Kol(0, "ImeOrg")) = "Uprava 941", "unit 941")
+                        t = Edinstven(Otvori("a-pregrabotnik", "lstSifra_Firma", "941", "txtDatVrabOd", #1/1/2033#, "txtDatVrabDo", #1/31/2033#))
+                        Assert.IsTrue(t.Redovi.Rows.Count = 1 AndAlso CInt(t.Kol(0, "Sifra_Rab")) = 9412, "hired in January 2033")
+                        Dim pdf As String = Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.UserProfile), "PDF")
+                        Dim pred As Integer = If(Directory.Exists(pdf), Directory.GetFiles(pdf).Length, 0)
+                        Dim f As Form = Otvori("a-pregrabotnik", "lstSifra_Firma", "941", "chPecEtik", True)
+                        DirectCast(Pokreni.Clen(f, "cmdPrikazi"), Button).PerformClick()
+                        f.Close()
+                        For k As Integer = 1 To 100
+                            If Directory.Exists(pdf) AndAlso Directory.GetFiles(pdf).Length > pred Then Exit For
+                            Threading.Thread.Sleep(100)
+                        Next
+                        Assert.IsTrue(Directory.GetFiles(pdf).Length > pred, "the labels printed " & String.Join(" | ", Pokreni.Poraki))
+                    End Sub)
+    End Sub
+
+    ' a-pregaktrabotgodmes: the employees active in December 2032 and January 2033 (9412 hired on 10 January),
+    ' the summary by org unit and the blank timesheets (printed).
+    Public Sub TestAktivniRabotnici()
+        VoProgramot(Sub()
+                        Dim t As Izvestaj = Edinstven(Otvori("a-pregaktrabotgodmes", "lstSifra_Firma", "941", "txtGodMes", "2032/12"))
+                        Assert.IsTrue(t.Redovi.Rows.Count = 1 AndAlso CInt(t.Kol(0, "Sifra_Rab")) = 9411, "December")
+                        t = Edinstven(Otvori("a-pregaktrabotgodmes", "lstSifra_Firma", "941", "txtGodMes", M1, "btnIme", True))
+                        Assert.AreEqual(#1/10/2033#, CDate(t.Redovi.Select("Sifra_Rab = 9412")(0)("DatumOd")), "January, his start")
+                        t = Edinstven(Otvori("a-pregaktrabotgodmes", "lstSifra_Firma", "941", "txtGodMes", M1, "chZbirno", True))
+                        Assert.AreEqual(2D, t.Suma("Br_Rabot"), "by unit")
+                        Dim pecati As String = Environment.GetEnvironmentVariable("WPLATA_PRINT_DIR")
+                        Prikazi(Otvori("a-pregaktrabotgodmes", "lstSifra_Firma", "941", "txtGodMes", M1, "chBlankoLista", True), "P")
+                        Dim s As String = File.ReadAllText(New DirectoryInfo(pecati).GetFiles("*plAktRabotGodMesBlankoListi*").OrderByDescending(Function(x) x.LastWriteTime).First().FullName)
+                        Assert.IsTrue(s.Contains("Prezime9411 Ime9411") AndAlso s.Contains("Prezime9412 Ime9412"), s)
                     End Sub)
     End Sub
 End Module

@@ -48,7 +48,7 @@ Public Module PlataTests
         Proc("pl_ZacuvajOE", "Sifra_OE", 901, "ImeOrg", "Uprava")
         Proc("pl_ZacuvajOE", "Sifra_OE", 902, "ImeOrg", "Proizvodstvo")
         Proc("pl_ZacuvajBanki", "Sifra_Ban", "000901", "ImeBanka", "Test banka", "Oznaka", "TB")
-        Proc("pl_ZacuvajPrimateli", "Sif_Primatel", 901, "Ime_Primatel", "Test banka", "Smetka", "300000000090101", "Banka", "000901")
+        Proc("pl_ZacuvajKomint", "Sifra_Kup", 901, "ImeKup", "Test banka", "Ziro", "300000000090101", "Banka", "000901")
         Proc("pl_ZacuvajZadrski", "Sif_Zadr", 9101, "Ime_Zadr", "Kredit", "Valuta", "1")
         Proc("pl_ZacuvajZadrski", "Sif_Zadr", 9102, "Ime_Zadr", "Avans", "Valuta", "1")
         Proc("pl_ZacuvajPodGod", "Godina", 2037, "Dan_Osl", 10270, "Mes_Bruto_Limit1", 90000, "Mes_Bruto_Limit2", 0)
@@ -244,7 +244,7 @@ Public Module PlataTests
                         Dim l() As String = Fajl(Izv, "MPIN_*101*.CSV").Trim().Split(ControlChars.Lf)
                         Assert.AreEqual(3, l.Length, "header and two employees")
                         Assert.IsTrue(l(0).StartsWith("40309990901;Firma 901;"), l(0))
-                        Assert.IsTrue(l(1).Contains("0101980490111;Prezime9011;Ime9011;176;153000.00;140000.00;26320.00;"), l(1))
+                        Assert.IsTrue(l(1).StartsWith("1;0101980490111;Prezime9011;Ime9011;176;153000.00;140000.00;26320.00;"), "with its sequence number: " & l(1))
                     End Sub)
     End Sub
 
@@ -314,7 +314,8 @@ Public Module PlataTests
     End Sub
 
     ' The clock device's batch file and its Reg.txt (card 0-13, code 15-16, time 18-22, date 27-36):
-    ' arrival, then leaving nine hours later; an unknown card is skipped.
+    ' arrival, then leaving nine hours later; an unknown card is skipped, and so is a blank one, even with an
+    ' employee whose card field is empty.
     Public Sub TestPrevzRabVreme()
         Dim papka As String = Path.Combine(Path.GetTempPath(), "wplata-centrala")
         Directory.CreateDirectory(papka)
@@ -322,9 +323,9 @@ Public Module PlataTests
         Diagnostics.Process.Start("chmod", "+x " & Path.Combine(papka, "CITAJURED.BAT")).WaitForExit()
         Dim red = Function(k As String, v As String, d As String) k & " 01 " & v & "    " & d & "   "
         File.WriteAllLines(Path.Combine(papka, "Reg.txt"), {red("00000000009011", "07:58", "05.03.2037"), red("00000000009012", "08:00", "05.03.2037"),
-                           red("00000000000099", "08:01", "05.03.2037"), red("00000000009011", "16:05", "05.03.2037"), red("00000000009011", "16:05", "05.03.2037")})
+                           red("00000000000099", "08:01", "05.03.2037"), red(Space(14), "08:02", "05.03.2037"), red("00000000009011", "16:05", "05.03.2037"), red("00000000009011", "16:05", "05.03.2037")})
         VoProgramot(Sub()
-                        Pokreni.Sql("UPDATE KonfPL SET FirmaOzn = 'PKB'")
+                        Pokreni.Sql("UPDATE KonfPL SET FirmaOzn = 'PKB'; UPDATE Rabotnik SET Id_Card = '' WHERE Sifra_Rab = 9013")
                         TekParam.PatekaCentrala = papka
                         Try
                             Obrabotka(Otvori("a-prevzrabvreme", "lstSifra_Firma", "901", "txtDatIsp", New Date(2037, 3, 31)))
@@ -334,6 +335,7 @@ Public Module PlataTests
                         Assert.AreEqual("D", CStr(Vred("SELECT Kod FROM VlezIzlezRab WHERE Sifra_Rab = 9011 AND Datum = '2037-03-05 07:58'")), "arrival")
                         Assert.AreEqual("Z", CStr(Vred("SELECT Kod FROM VlezIzlezRab WHERE Sifra_Rab = 9011 AND Datum = '2037-03-05 16:05'")), "after 487 minutes")
                         Assert.AreEqual(1, CInt(Vred("SELECT COUNT(*) FROM VlezIzlezRab WHERE Sifra_Rab = 9012")), "second employee")
+                        Assert.AreEqual(0, CInt(Vred("SELECT COUNT(*) FROM VlezIzlezRab WHERE Sifra_Rab = 9013")), "no event for a blank card")
                     End Sub)
     End Sub
 
