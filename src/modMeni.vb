@@ -1,6 +1,8 @@
 ''' <summary>
 ''' Builds the main menu of the MDI window from the menu definitions. Each item carries its key in
-''' Tag, and a click goes to MeniAktSite.MeniAkt, which checks the right and opens the window.
+''' Tag and in its click handler, which goes to MeniAktSite.MeniAkt, which checks the right and opens
+''' the window. The handler holds the key because Mono shows copies of the items while an MDI child is
+''' maximized (menu merge), and the copies get the handler but not the Tag.
 ''' </summary>
 Module modMeni
 
@@ -31,16 +33,13 @@ Module modMeni
                     mi.MenuItems.Add(NapraviMeni(aDod))
                 End If
             Else
-                stavka = New MenuItem(MeniAktSite.MeniMapIme(aM(i)), AddressOf Meni_Click)
-                stavka.Tag = aM(i)
+                Dim kluc As String = aM(i)
+                stavka = New MenuItem(MeniAktSite.MeniMapIme(kluc), Sub() MeniAktSite.MeniAkt(kluc))
+                stavka.Tag = kluc
                 mi.MenuItems.Add(stavka)
             End If
         Next
         Return mi
     End Function
-
-    Private Sub Meni_Click(ByVal sender As Object, ByVal e As EventArgs)
-        MeniAktSite.MeniAkt(CType(sender, MenuItem).Tag)
-    End Sub
 
 End Module

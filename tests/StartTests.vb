@@ -3,10 +3,11 @@
 Imports System.Reflection
 
 Public Module StartTests
-    ' The main menu's item with this key, searched through the submenus.
+    ' The main menu's item with this key, searched through the submenus; in Mono's copies of the menu
+    ' (no Tag) the item with its caption.
     Private Function Stavka(ByVal stavki As Menu.MenuItemCollection, ByVal kluc As String) As MenuItem
         For Each s As MenuItem In stavki
-            If kluc.Equals(s.Tag) Then Return s
+            If kluc.Equals(s.Tag) OrElse s.Tag Is Nothing AndAlso s.Text = MeniAktSite.MeniMapIme(kluc) Then Return s
             Dim d As MenuItem = Stavka(s.MenuItems, kluc)
             If d IsNot Nothing Then Return d
         Next
@@ -115,6 +116,20 @@ Public Module StartTests
         For Each f As String In {"MaskBanki", "MaskOpstini", "ObrPresmPlata", "MaskVnZarab", "MaskZarab"}
             Assert.IsTrue(formi.Contains(f & " "), f & " opened: " & formi)
         Next
+    End Sub
+
+    ' With a form maximized the main window shows Mono's copy of its menu (merged with the form's); a job
+    ' picked there opens as from the menu itself.
+    Public Sub TestMeniSoMaksimiziranaForma()
+        Dim formi As String = ""
+        Pokreni.Izvrsi(Pokreni.Najavi(), Pokreni.So(Of mdiPrv)(Sub(m)
+                                Stavka(m, "a-banki").PerformClick()
+                                m.ActiveMdiChild.WindowState = FormWindowState.Maximized
+                                Stavka(DirectCast(Clen(m, "ActiveMenu"), Menu).MenuItems, "a-opstini").PerformClick()
+                                formi = m.ActiveMdiChild.GetType().Name
+                            End Sub), Pokreni.Posle(Sub() Array.ForEach(modPrv.oForm.MdiChildren, Sub(f) f.Close())),
+                       Pokreni.ZatvoriPoraka(), Pokreni.Kraj())
+        Assert.AreEqual("MaskOpstini", formi, "opened from the menu of the maximized form")
     End Sub
 
     ' a-about shows the program's name and version; a-tekopc sets the server time-outs.
