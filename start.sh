@@ -18,4 +18,10 @@ tds=$!
 trap 'kill $tds 2>/dev/null; db/server.sh stop' EXIT
 sleep 1
 exe=$PWD/src/bin/Debug/net48
-mono "$exe/wPlata5.exe" S=127.0.0.1 DS=127.0.0.1 A="$exe/" "$@"
+# Drive-letter folders the program writes to (README): under MONO_IOMAP, C:\X\f opens <current folder>/C:/X/f,
+# while Directory.Exists/CreateDirectory take "C:\X" as one name; so each folder is made and that name links to it.
+for p in FileTrezor GodOdmori Potvrdi Plata Plata/Isplati Plata/PDDGI Plata/Zadrski trgstori ib/plata/Etiketi; do
+  mkdir -p "$exe/C:/$p" && rm -rf "$exe/C:\\${p//\//\\}" && ln -s "C:/$p" "$exe/C:\\${p//\//\\}"
+done
+# The program runs in its own folder, as on Windows: its C:\ folders (with the Word templates) are there.
+(cd "$exe" && mono wPlata5.exe S=127.0.0.1 DS=127.0.0.1 A="$exe/" "$@")

@@ -295,11 +295,11 @@ Public Module PlataTests
                     End Sub)
     End Sub
 
-    ' Net payouts for the treasury, fixed width, into C:\FileTrezor: under Mono the file goes to
-    ' C:/FileTrezor below the current folder, while the program's CreateDirectory makes "C:\FileTrezor".
+    ' Net payouts for the treasury, fixed width, into C:\FileTrezor (C:/FileTrezor in the program's folder,
+    ' as tests/run.sh and start.sh set it up).
     Public Sub TestFileTrezor()
         Dim papka As String = Path.Combine(Environment.CurrentDirectory, "C:", "FileTrezor")
-        Directory.CreateDirectory(papka)
+        File.Delete(Path.Combine(papka, "N1004371.FZM"))
         VoProgramot(Sub()
                         Presmetaj("901")
                         Dim f As Form = Otvori("a-preglfiletrezor", "lstSifra_Firma", "901", "txtDatDo", Mes, "txtFolio", "F901",

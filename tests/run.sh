@@ -25,4 +25,10 @@ Xvfb "$DISPLAY" -screen 0 1280x1024x24 -nolisten tcp > /dev/null 2>&1 &
 xvfb=$!
 trap 'kill $tds $xvfb 2>/dev/null; "$koren"/db/server.sh stop' EXIT
 sleep 2
-cd tests/bin/Debug/net48 && mono wPlata5.Tests.exe "$@"
+exe=$PWD/tests/bin/Debug/net48
+# Drive-letter folders the program writes to (README): under MONO_IOMAP, C:\X\f opens <current folder>/C:/X/f,
+# while Directory.Exists/CreateDirectory take "C:\X" as one name; so each folder is made and that name links to it.
+for p in FileTrezor GodOdmori Potvrdi Plata Plata/Isplati Plata/PDDGI Plata/Zadrski trgstori ib/plata/Etiketi; do
+  mkdir -p "$exe/C:/$p" && rm -rf "$exe/C:\\${p//\//\\}" && ln -s "C:/$p" "$exe/C:\\${p//\//\\}"
+done
+cd "$exe" && mono wPlata5.Tests.exe "$@"
