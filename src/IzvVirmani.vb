@@ -634,8 +634,9 @@ Public Class IzvVirmani
         Dim x1 As Single = iCelX + MargHor, y1 As Single = iCelY + MargVert,
             sirina As Single = 268, visina As Single = 40, rct As New Drawing.RectangleF(x1, y1, sirina, visina)
         Dim rect2 As New Drawing.RectangleF(iIznosX + MargHor, iIznosY + MargVert, 185, 19)
-        Dim formatd As New Drawing.StringFormat
-        Dim formatl As New Drawing.StringFormat
+        ' NoClip: libgdiplus clips the boxed text on a printer page at another scale than it draws it, so nothing shows.
+        Dim formatd As New Drawing.StringFormat(Drawing.StringFormatFlags.NoClip)
+        Dim formatl As New Drawing.StringFormat(Drawing.StringFormatFlags.NoClip)
         Dim sVr As String = sText, iX As Single = xKoord, iZ As Integer
         Dim sVr1 As String = sText
         Dim siz As New Drawing.SizeF

@@ -468,24 +468,31 @@ Public Module IzvestaiTests
                     End Sub)
     End Sub
 
-    ' A payment order: kept in Virmani with the parties' accounts (then printed on the Pret.xml printer:
-    ' Mono has none here and reports the error).
+    ' A payment order: kept in Virmani with the parties' accounts and the dates as typed (day-first), then
+    ' printed on the Pret.xml printer "Virmani", the CUPS PDF printer of tests/run.sh, amount and purpose too.
     Public Sub TestVirman()
+        Dim cel As String = "Faktura " & Diagnostics.Process.GetCurrentProcess().Id, pocetok As Date = Now
         VoProgramot(Sub()
-                        Dim f As Form = Otvori("a-virman", "txtNal", "941", "txtPrim", "942", "txtCel", "Faktura 1", "txtIznos", "1500",
-                                               "txtSifra", "930", "txtMesto", "Skopje")
-                        ' The printer "Virmani" of Pret.xml is the CUPS PDF printer that tests/run.sh sets up.
-                        Dim pdf As String = IO.Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.UserProfile), "PDF")
-                        Dim pred As Integer = If(IO.Directory.Exists(pdf), IO.Directory.GetFiles(pdf).Length, 0)
+                        Dim f As Form = Otvori("a-virman", "txtNal", "941", "txtPrim", "942", "txtCel", cel, "txtIznos", "1500",
+                                               "txtSifra", "930", "txtMesto", "Skopje", "txtDatUpl", #11/13/2031#, "txtDatVal", #11/14/2031#)
                         DirectCast(Pokreni.Clen(f, "cmdPrikazi"), Button).PerformClick()
                         f.Close()
-                        Dim n As Object = Vred("SELECT CONCAT(Ska_Nal, ' ', Ska_Prim, ' ', Iznos, ' ', Sifra_Virman) FROM Virmani WHERE Cel = 'Faktura 1' ORDER BY VirID DESC LIMIT 1")
-                        Assert.AreEqual("210000000094100 300000000094202 1500.00 PP30", n, "the order")
-                        For k As Integer = 1 To 100
-                            If IO.Directory.Exists(pdf) AndAlso IO.Directory.GetFiles(pdf).Length > pred Then Exit For
-                            Threading.Thread.Sleep(100)
-                        Next
-                        Assert.IsTrue(IO.Directory.GetFiles(pdf).Length > pred, "the order printed")
+                        Dim n As Object = Vred("SELECT CONCAT(Ska_Nal, ' ', Ska_Prim, ' ', Iznos, ' ', Sifra_Virman, ' ', Dat_Upl, ' ', Dat_Val) FROM Virmani WHERE Cel = '" & cel & "'")
+                        Assert.AreEqual("210000000094100 300000000094202 1500.00 PP30 2031-11-13 00:00:00 2031-11-14 00:00:00", n, "the order")
                     End Sub)
+        ' The PDF of this order (other runs may print there too).
+        Dim pdf As String = Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.UserProfile), "PDF"), t As String = ""
+        For k As Integer = 1 To 300
+            For Each d As String In If(Directory.Exists(pdf), Directory.GetFiles(pdf, "*.pdf"), New String() {})
+                If File.GetLastWriteTime(d) < pocetok Then Continue For
+                Dim p As Diagnostics.Process = Diagnostics.Process.Start(New Diagnostics.ProcessStartInfo("pdftotext", """" & d & """ -") With {.UseShellExecute = False, .RedirectStandardOutput = True})
+                Dim s As String = p.StandardOutput.ReadToEnd()
+                p.WaitForExit()
+                If s.Contains(cel) Then t = s
+            Next
+            If t <> "" Then Exit For
+            Threading.Thread.Sleep(100)
+        Next
+        Assert.IsTrue(t.Contains(cel) AndAlso t.Contains("1,500") AndAlso t.Contains(".00") AndAlso t.Contains("13112031") AndAlso t.Contains("14112031"), "printed: " & t)
     End Sub
 End Module
