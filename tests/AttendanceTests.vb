@@ -142,8 +142,8 @@ Public Module AttendanceTests
                                          Pokreni.Clen(f, "txtkod").Text = kod : Povikaj(f, "txtKod_Validated")
                                          DirectCast(f, MaskOpst).PotvrdiBezClick()
                                      End Sub
-                        Period(#2/2/2029#, #3/3/2029#, "G")
-                        Period(#3/3/2029#, #3/3/2029#, "N")
+                        Period(#12/1/2029#, #12/3/2029#, "G")
+                        Period(#12/2/2029#, #12/4/2029#, "N")
                         Period(#1/1/2029#, #1/1/2029#, "G")
                         Assert.AreEqual("G,N", CStr(Vred("SELECT GROUP_CONCAT(Kod ORDER BY Datum_Od) FROM EvPrisutnost WHERE Sifra_Rab = 6101 AND Datum_Od >= '2029-02-01'")), "saved periods")
                         Assert.AreEqual(0L, CLng(Vred("SELECT COUNT(*) FROM EvPrisutnost WHERE Sifra_Rab = 6101 AND Datum_Od = '2029-01-01'")), "leave over worked day")

@@ -57,6 +57,8 @@ Public Module StartTests
                                         For Each b As ToolBarButton In DirectCast(Clen(m, "tlbPrv"), ToolBar).Buttons
                                             If b.Tag IsNot Nothing Then k &= "t:" & CStr(b.Tag) & "|"
                                         Next
+                                        ' The run's regional format (LANG of tests/run.sh and start.sh) is the one the program asks for.
+                                        Assert.IsTrue(Not m.sbpPrv.Text.StartsWith("Proveri"), "status: " & m.sbpPrv.Text)
                                         ' Mono keeps a window at least 1 pixel wide.
                                         Assert.IsTrue(m.Controls.Contains(m.pnlLevoPrv) AndAlso m.pnlLevoPrv.Width <= 1, "left panel closed")
                                         kluci(v) = k
@@ -166,6 +168,7 @@ Public Module StartTests
 
     ' Idle for KonfPL LogOutMinuti (a fraction here) asks for the password again: a wrong one keeps
     ' the window locked, the right one goes on; the next idle answered with No ends the program.
+    ' Each step waits for the state it needs (the lock shown, the lock gone), not for a time.
     Public Sub TestZakluciPriMiruvanje()
         Dim am As ActivityMonitor = Nothing
         Pokreni.Sql("UPDATE KonfPL SET LogOutMinuti = 1;")
@@ -174,8 +177,16 @@ Public Module StartTests
                                                                       am = DirectCast(Clen(m, "_am"), ActivityMonitor)
                                                                       am.MaxMinutesIdle = 0.005
                                                                   End Sub),
-                           Pokreni.Najavi(Pokreni.Korisnik, "pogresna"), Pokreni.Najavi(),
-                           Pokreni.So(Of mdiPrv)(Sub(m) DirectCast(am, IMessageFilter).PreFilterMessage(Message.Create(m.Handle, &H100, IntPtr.Zero, IntPtr.Zero))),
+                           Pokreni.So(Of KorNajavi)(Sub(k)
+                                                        Clen(k, "txtIzbor2").Text = "pogresna"
+                                                        DirectCast(Clen(k, "KopceDA"), Button).PerformClick()
+                                                        Assert.IsTrue(k.Visible, "still locked")
+                                                    End Sub), Pokreni.Najavi(),
+                           Function()
+                               Dim m As mdiPrv = Pokreni.GlavenProzorec()
+                               If m IsNot Nothing Then DirectCast(am, IMessageFilter).PreFilterMessage(Message.Create(m.Handle, &H100, IntPtr.Zero, IntPtr.Zero))
+                               Return m IsNot Nothing
+                           End Function,
                            Pokreni.So(Of KorNajavi)(Sub(k) k.BeginInvoke(New Action(AddressOf DirectCast(Clen(k, "KopceNE"), Button).PerformClick))))
         Finally
             Pokreni.Sql("UPDATE KonfPL SET LogOutMinuti = 0;")
