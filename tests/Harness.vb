@@ -25,8 +25,14 @@ Public Module Harness
             Next
         Next
         Console.WriteLine(passed & " passed, " & failed & " failed")
+        Console.Out.Flush()
+        ' Ends the process here: Mono's shutdown would finalize the fonts left, and libgdiplus was seen to
+        ' abort there once (double free in GdipDeleteFont), after which Mono's crash report hung the run.
+        KrajNaProces(If(failed > 0, 1, 0))
         Return If(failed > 0, 1, 0)
     End Function
+
+    Private Declare Sub KrajNaProces Lib "libc" Alias "_exit" (ByVal status As Integer)
 End Module
 
 Public Module Assert
