@@ -17,11 +17,8 @@ export WPLATA_PRINT_DIR="$PWD/run/print" WPLATA_OFFICE_DIR="$PWD/run/office" DIS
 pgrep -x cupsd > /dev/null || cupsd
 for i in 1 2 3 4 5; do lpstat -r > /dev/null 2>&1 && break; sleep 1; done
 lpstat -p Virmani > /dev/null 2>&1 || lpadmin -p Virmani -v cups-pdf:/ -E -P /usr/share/ppd/cups-pdf/CUPS-PDF_opt.ppd
-# The employee labels (a-pregrabotnik): their printer, a CUPS PDF printer, and their template where Mono reads
-# PodgRabotnik.PatekaXML "C:\ib\plata\Etiketi\" from the working folder (the XML reader as C:/ib/plata/Etiketi/,
-# File.Exists by the name as written).
+# The employee labels (a-pregrabotnik) print to a CUPS PDF printer too.
 lpstat -p Etiketi > /dev/null 2>&1 || lpadmin -p Etiketi -v cups-pdf:/ -E -P /usr/share/ppd/cups-pdf/CUPS-PDF_opt.ppd
-(cd tests/bin/Debug/net48 && mkdir -p C:/ib/plata/Etiketi && cp Etiketi/Rab.xml C:/ib/plata/Etiketi/ && ln -sf C:/ib/plata/Etiketi/Rab.xml 'C:\ib\plata\Etiketi\Rab.xml')
 rm -rf "$WPLATA_DATA"  # a fresh database for every run
 db/server.sh start
 mono stubs/SqlServer/bin/Debug/net48/SqlServer.exe > run/sqlserver.log 2>&1 &
@@ -30,4 +27,12 @@ Xvfb "$DISPLAY" -screen 0 1280x1024x24 -nolisten tcp > /dev/null 2>&1 &
 xvfb=$!
 trap 'kill $tds $xvfb 2>/dev/null; "$koren"/db/server.sh stop' EXIT
 sleep 2
-cd tests/bin/Debug/net48 && mono wPlata5.Tests.exe "$@"
+exe=$PWD/tests/bin/Debug/net48
+# Drive-letter folders the program writes to (README): under MONO_IOMAP, C:\X\f opens <current folder>/C:/X/f,
+# while Directory.Exists/CreateDirectory take "C:\X" as one name; so each folder is made and that name links to it.
+for p in FileTrezor GodOdmori Potvrdi Plata Plata/Isplati Plata/PDDGI Plata/Zadrski trgstori ib/plata/Etiketi; do
+  mkdir -p "$exe/C:/$p" && rm -rf "$exe/C:\\${p//\//\\}" && ln -s "C:/$p" "$exe/C:\\${p//\//\\}"
+done
+# File.Exists takes the label template's path (PodgRabotnik.PatekaXML) as one name too.
+ln -sf C:/ib/plata/Etiketi/Rab.xml "$exe/C:\\ib\\plata\\Etiketi\\Rab.xml"
+cd "$exe" && mono wPlata5.Tests.exe "$@"
