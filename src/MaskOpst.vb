@@ -129,6 +129,7 @@ Public Class MaskOpst
             CloseIscisti()
             Me.Dispose()
         End If
+        Return Zavrsi
     End Function
 
     'Nared da gi iscisti glavinite ot tek-maska

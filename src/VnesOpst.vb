@@ -143,6 +143,7 @@ Public Class VnesOpst
             CloseIscisti()
             Me.Dispose()
         End If
+        Return bBezUslovno
     End Function
     Public Overridable Sub CloseIscisti()
 

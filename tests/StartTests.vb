@@ -120,8 +120,23 @@ Public Module StartTests
         Next
     End Sub
 
+    ' A click on Mono's close button (x) at the right end of the menu bar with a form maximized, as the main
+    ' window gets it from the message loop: button down and up at that place on the screen, under the mouse.
+    Private Sub KlikniX(ByVal m As mdiPrv)
+        Application.DoEvents()
+        Dim r As Drawing.Rectangle = Clen(Clen(Clen(Clen(m.ActiveMdiChild, "WindowManager"), "maximized_title_buttons"), "CloseButton"), "Rectangle")
+        Dim xplat As Type = GetType(Form).Assembly.GetType("System.Windows.Forms.XplatUI"), b As BindingFlags = BindingFlags.NonPublic Or BindingFlags.Static
+        Dim xy() As Object = {m.Handle, r.X + r.Width \ 2, r.Y + r.Height \ 2}, msg As Type = xplat.Assembly.GetType("System.Windows.Forms.Msg")
+        xplat.GetMethod("MenuToScreen", b).Invoke(Nothing, xy)
+        Cursor.Position = New Drawing.Point(xy(1), xy(2))
+        For Each poraka As Integer In {&HA1, &HA2}
+            xplat.GetMethod("PostMessage", b, Nothing, {GetType(IntPtr), msg, GetType(IntPtr), GetType(IntPtr)}, Nothing).Invoke(Nothing, {m.Handle, [Enum].ToObject(msg, poraka), IntPtr.Zero, New IntPtr(CInt(xy(2)) << 16 Or CInt(xy(1)))})
+        Next
+    End Sub
+
     ' With a form maximized the main window shows Mono's copy of its menu (merged with the form's); a job
-    ' picked there opens as from the menu itself.
+    ' picked there opens as from the menu itself. The close button of that menu bar closes the form (asking
+    ' about the new record) and the program goes on.
     Public Sub TestMeniSoMaksimiziranaForma()
         Dim formi As String = ""
         Pokreni.Izvrsi(Pokreni.Najavi(), Pokreni.So(Of mdiPrv)(Sub(m)
@@ -129,8 +144,9 @@ Public Module StartTests
                                 m.ActiveMdiChild.WindowState = FormWindowState.Maximized
                                 Stavka(DirectCast(Clen(m, "ActiveMenu"), Menu).MenuItems, "a-opstini").PerformClick()
                                 formi = m.ActiveMdiChild.GetType().Name
-                            End Sub), Pokreni.Posle(Sub() Array.ForEach(modPrv.oForm.MdiChildren, Sub(f) f.Close())),
-                       Pokreni.ZatvoriPoraka(), Pokreni.Kraj())
+                            End Sub), Pokreni.So(Of mdiPrv)(AddressOf KlikniX), Pokreni.ZatvoriPoraka(),
+                       Function() Pokreni.GlavenProzorec() IsNot Nothing AndAlso Array.TrueForAll(modPrv.oForm.MdiChildren, Function(f) Not TypeOf f Is MaskOpstini),
+                       Pokreni.Kraj())
         Assert.AreEqual("MaskOpstini", formi, "opened from the menu of the maximized form")
     End Sub
 
