@@ -2,7 +2,7 @@ Option Strict On
 Imports System.Data.SqlClient
 
 Public Class DataGridViewBridanoSifra
-    Inherits DataGridView
+    Inherits DataGridViewOsnova
 
 
     ''' <summary>
@@ -1032,12 +1032,13 @@ Public Class DataGridViewBridanoSifra
         Return True
     End Function
     ''' <summary>
-    ''' If bRutinaHandleNapustiRed returns False, the row change is cancelled and focus stays on the
-    ''' row. The handler must be assigned before any row is validated.
+    ''' The row left is handed to bRutinaHandleNapustiRed. If it returns False, the focus stays in the
+    ''' grid (DataGridViewOsnova validates a row after the move to the other row). The handler must be
+    ''' assigned before any row is validated.
     ''' </summary>
     Private Sub DataGridViewOpas_RowValidating(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellCancelEventArgs) Handles Me.RowValidating
         Dim NoviRed As DataGridViewRow
-        NoviRed = Me.CurrentRow
+        NoviRed = Rows(e.RowIndex)
         e.Cancel = Not bRutinaHandleNapustiRed.Invoke(NoviRed)
     End Sub
     ''' <summary>

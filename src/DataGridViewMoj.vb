@@ -1,5 +1,5 @@
 Public Class DataGridViewMoj
-    Inherits DataGridView
+    Inherits DataGridViewOsnova
 
 #Region "Svojstva"
     Private bDviziDesnoNaEnter As Boolean

@@ -56,11 +56,13 @@ Public Module Pokreni
         If i < koraci.Length Then Throw New Exception("the program ended at step " & i)
     End Sub
 
-    ' A member of an object by its (private) name: a WithEvents control or a field.
-    Public Function Clen(ByVal o As Object, ByVal ime As String) As Object
-        Dim p As PropertyInfo = o.GetType().GetProperty(ime, BindingFlags.NonPublic Or BindingFlags.Public Or BindingFlags.Instance)
+    ' A member of an object by its (private) name: a WithEvents control or a field, of its class or a base class.
+    Public Function Clen(ByVal o As Object, ByVal ime As String, Optional ByVal t As Type = Nothing) As Object
+        t = If(t, o.GetType())
+        Dim p As PropertyInfo = t.GetProperty(ime, BindingFlags.NonPublic Or BindingFlags.Public Or BindingFlags.Instance)
         If p IsNot Nothing Then Return p.GetValue(o, Nothing)
-        Return o.GetType().GetField(ime, BindingFlags.NonPublic Or BindingFlags.Public Or BindingFlags.Instance).GetValue(o)
+        Dim f As FieldInfo = t.GetField(ime, BindingFlags.NonPublic Or BindingFlags.Public Or BindingFlags.Instance)
+        Return If(f Is Nothing, Clen(o, ime, t.BaseType), f.GetValue(o))
     End Function
 
     Public Function OtvoreniFormi() As List(Of Form)
@@ -201,6 +203,78 @@ Public Module Pokreni
     Public Function Kraj() As Func(Of Boolean)
         Return VoGlavniotProzorec(Sub(m)
                                   End Sub)
+    End Function
+
+    Private Declare Function XOpenDisplay Lib "libX11" (ByVal ime As IntPtr) As IntPtr
+    Private Declare Function XSetInputFocus Lib "libX11" (ByVal d As IntPtr, ByVal w As IntPtr, ByVal vrati As Integer, ByVal vreme As IntPtr) As Integer
+    Private Declare Function XFlush Lib "libX11" (ByVal d As IntPtr) As Integer
+    Private bDisplej As IntPtr, bPrazno As Integer
+
+    ''' <summary>Step: the user's inputs one by one, each posted (a dialog it opens is answered by a later step)
+    ''' once the program has handled the one before (its message queue ran empty). Xvfb has no window manager
+    ''' to give the main window the X input focus: it is given here first.</summary>
+    Private Function PoRed(ByVal vlezovi As IEnumerator(Of Action)) As Func(Of Boolean)
+        Dim prazno As Integer = -1
+        Return Function()
+                   Dim gore As Form = OtvoreniFormi().LastOrDefault(Function(x) x.Modal AndAlso x.Visible)
+                   If Form.ActiveForm IsNot gore Then
+                       If bDisplej = IntPtr.Zero Then
+                           bDisplej = XOpenDisplay(IntPtr.Zero)
+                           AddHandler Application.Idle, Sub() bPrazno += 1
+                       End If
+                       XSetInputFocus(bDisplej, gore.Handle, 0, IntPtr.Zero)
+                       XFlush(bDisplej)
+                       Return False
+                   End If
+                   If bPrazno <= prazno Then Return False
+                   If Not vlezovi.MoveNext() Then Return True
+                   Dim vlez As Action = vlezovi.Current
+                   prazno = Integer.MaxValue
+                   Forma(Of mdiPrv)().BeginInvoke(Sub()
+                                                     prazno = bPrazno
+                                                     vlez()
+                                                 End Sub)
+                   Return False
+               End Function
+    End Function
+
+    ''' <summary>Step: types keys (SendKeys text, e.g. "12{TAB}") one by one into the control that has the focus.</summary>
+    Public Function Kluci(ByVal tekst As String) As Func(Of Boolean)
+        Return PoRed(Text.RegularExpressions.Regex.Matches(tekst, "\{[^}]+\}|.").Cast(Of Text.RegularExpressions.Match)() _
+                     .Select(Function(k) New Action(Sub() SendKeys.Send(k.Value))).GetEnumerator())
+    End Function
+
+    ''' <summary>Step: once no dialog is open over the main window, clicks a grid's cell with the left mouse button
+    ''' (the messages a click sends the grid).</summary>
+    Public Function Klik(ByVal mreza As Func(Of DataGridView), ByVal kol As Integer, ByVal red As Integer) As Func(Of Boolean)
+        Dim pocna As Boolean
+        Dim klikni As Func(Of Boolean) = PoRed(New List(Of Action) From {Sub()
+                                                                            Dim g As DataGridView = mreza(), r As Drawing.Rectangle = g.GetCellDisplayRectangle(kol, red, False)
+                                                                            For Each p As Integer In {&H201, &H202}
+                                                                                GetType(DataGridView).GetMethod("WndProc", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(g, {Message.Create(g.Handle, p, New IntPtr(&H202 - p), New IntPtr((r.Y + 5) << 16 Or (r.X + 5)))})
+                                                                            Next
+                                                                        End Sub}.GetEnumerator())
+        Return Function()
+                   pocna = pocna OrElse GlavenProzorec() IsNot Nothing
+                   Return pocna AndAlso klikni()
+               End Function
+    End Function
+
+    ''' <summary>Step: once no dialog is open over the main window, presses a form's button as a click does (the focus
+    ''' moves to it, so the control left is validated, then its Click); done when the press is over or has opened a dialog.</summary>
+    Public Function Pritisni(ByVal f As Func(Of Form), ByVal kopce As String) As Func(Of Boolean)
+        Dim pocna, gotovo As Boolean
+        Return Function()
+                   If pocna Then Return gotovo OrElse GlavenProzorec() Is Nothing
+                   If GlavenProzorec() Is Nothing Then Return False
+                   pocna = True
+                   GlavenProzorec().BeginInvoke(Sub()
+                                                    DirectCast(Clen(f(), kopce), Button).Focus()
+                                                    DirectCast(Clen(f(), kopce), Button).PerformClick()
+                                                    gotovo = True
+                                                End Sub)
+                   Return False
+               End Function
     End Function
 
     ''' <summary>Signs in as the seeded user and runs the body in the signed-in program.</summary>
