@@ -7,14 +7,18 @@
 Public Class DataGridViewOsnova
     Inherits DataGridView
 
-    Private bKrajNaNovRed As DataGridViewCellEventArgs
+    Private bProverenaKelija, bKrajNaNovRed As DataGridViewCellEventArgs
 
     Protected Overrides Function SetCurrentCellAddressCore(ByVal columnIndex As Integer, ByVal rowIndex As Integer, _
     ByVal setAnchorCellAddress As Boolean, ByVal validateCurrentCell As Boolean, ByVal throughMouseClick As Boolean) As Boolean
         If bKrajNaNovRed IsNot Nothing Then
             Dim e As DataGridViewCellEventArgs = bKrajNaNovRed
             bKrajNaNovRed = Nothing
-            If e.RowIndex < NewRowIndex Then MyBase.OnCellEndEdit(e)
+            If e.RowIndex < NewRowIndex Then
+                ZavrsiEdit(e)
+                OnRowsAdded(New DataGridViewRowsAddedEventArgs(NewRowIndex, 1))
+                Return False
+            End If
         End If
         Dim Red As DataGridViewRow = CurrentRow
         SetCurrentCellAddressCore = MyBase.SetCurrentCellAddressCore(columnIndex, rowIndex, setAnchorCellAddress, validateCurrentCell, throughMouseClick)
@@ -22,11 +26,25 @@ Public Class DataGridViewOsnova
     End Function
 
     ''' <summary>
-    ''' Mono ends the edit of a cell of the new row before it makes that row one of the rows (until then its
-    ''' cells read empty), then moves to the next new row: CellEndEdit is raised at that move.
+    ''' Mono raises CellValidated before it puts the edited value into the cell (.NET after), and ends the
+    ''' edit of a cell of the new row before it makes that row one of the rows (until then its cells read
+    ''' empty), then moves the current cell to the next new row. CellValidated and CellEndEdit are raised
+    ''' once the value is in: with CellEndEdit, and for the new row instead of that move (with RowsAdded for
+    ''' the next new row); the current cell stays in the row, as with .NET.
     ''' </summary>
+    Protected Overrides Sub OnCellValidated(ByVal e As DataGridViewCellEventArgs)
+        bProverenaKelija = e
+    End Sub
+
     Protected Overrides Sub OnCellEndEdit(ByVal e As DataGridViewCellEventArgs)
-        If e.RowIndex = NewRowIndex Then bKrajNaNovRed = e Else MyBase.OnCellEndEdit(e)
+        If e.RowIndex = NewRowIndex Then bKrajNaNovRed = e Else ZavrsiEdit(e)
+    End Sub
+
+    Private Sub ZavrsiEdit(ByVal e As DataGridViewCellEventArgs)
+        Dim Proverena As DataGridViewCellEventArgs = bProverenaKelija
+        bProverenaKelija = Nothing
+        If Proverena IsNot Nothing Then MyBase.OnCellValidated(Proverena)
+        MyBase.OnCellEndEdit(e)
     End Sub
 
     ''' <summary>

@@ -21,10 +21,10 @@ Public Module AttendanceTests
             "INSERT INTO EvPrisutnost VALUES (6101, '2029-01-01 17:00', '2029-01-01 19:00', 'O', 0, 'Popis'), (6101, '2029-01-04', '2029-01-05', 'G', 0, NULL), (6101, '2029-01-08', '2029-01-08', 'B', 0.5, NULL);" &
             "CALL pl_ZacuvajPrisutnost(NULL, NULL, '6102', '2029-01-01', '2029-01-05', '2029-01-01 08:00', '2029-01-01 16:00');" &
             "DELETE FROM VnZarab WHERE Sifra_Firma = 61; DELETE FROM MesPodRab WHERE Sifra_Firma = 61;" &
-            "DELETE FROM IzrabPoNorma WHERE Sif_Rabot IN (6101, 6102); DELETE FROM OperacListaArt WHERE Sifra_Art IN ('610001', '610002');" &
+            "DELETE FROM IzrabPoNorma WHERE Sif_Rabot IN (6101, 6102); DELETE FROM OperacListaArt WHERE Sifra_Art IN ('610001', '610002', '610003');" &
             "DELETE FROM Operac WHERE Sif_Oper IN (61, 62); DELETE FROM OperacGR WHERE Sif_OperGr = 61;" &
             "INSERT INTO OperacGR VALUES (61, 2, 5400); INSERT INTO Operac VALUES (61, 'Secenje', 60, 110, 61), (62, 'Sivenje', 30, 0, NULL);" &
-            "INSERT IGNORE INTO Katart (Sifra_Art, ImeArt) VALUES ('610001', 'Kosula'), ('610002', 'Bluza'); INSERT IGNORE INTO RabNal VALUES (610, 61, '610001', 100);" &
+            "INSERT IGNORE INTO Katart (Sifra_Art, ImeArt) VALUES ('610001', 'Kosula'), ('610002', 'Bluza'), ('610003', 'Fustan'); INSERT IGNORE INTO Smeni (Sifra_Smena, ImeSmena) VALUES (1, 'Prva'); INSERT IGNORE INTO RabNal VALUES (610, 61, '610001', 100);" &
             "INSERT INTO OperacListaArt VALUES ('610001', 61, NULL, 60, 110, 1), ('610001', 62, 'Sivenje rakav', 30, 0, 1);" &
             "INSERT INTO IzrabPoNorma (Sif_Rabot, Sifra_Smena, Datum, Sifra_Oe, Broj_RabN, Sifra_Art, Sif_Oper, IzrabKolic, VremeZastoj, PresmIznos)" &
             " VALUES (6101, 1, '2029-01-01', 61, 610, '610001', 61, 80, 0.5, 266.67), (6102, 1, '2029-01-01', 61, 610, '610001', 61, 30, 0, 100);")
@@ -302,37 +302,49 @@ Public Module AttendanceTests
                     End Sub)
     End Sub
 
-    ' a-operaclistaart: a new article copies the operations list of another (PrasKojArt).
+    ' a-operaclistaart: an article's operations typed in the grid (the first left with Enter, the second with the mouse)
+    ' are saved with the operation's name, norm and time; a new article copies the operations list of another (PrasKojArt).
     Public Sub TestOperacListaArt()
+        Podatoci()
+        Dim f As MaskOpst = Nothing, g As DataGridView = Nothing
+        Pokreni.VoMaska(Of MaskOperacListaArt)("a-operaclistaart", "txtSifra_Art", Sub(m)
+                                                                                    f = m
+                                                                                    g = DirectCast(Pokreni.Clen(m, "dgVnOperac"), DataGridView)
+                                                                                End Sub,
+                        Sub() Assert.AreEqual("61 Secenje 60.0000 110.0000 2,62 Sivenje 30.0000 0.0000 0", CStr(Vred("SELECT GROUP_CONCAT(Sif_Oper, ' ', ImeOper, ' ', Br_Norma, ' ', Vreme_Izrab, ' ', Povtor ORDER BY Sif_Oper) FROM OperacListaArt WHERE Sifra_Art = '610002'")), "typed list"),
+                        Pokreni.Kluci("610002{TAB}"), Pokreni.Klik(Function() g, 0, 0), Pokreni.Kluci("61{ENTER}{ENTER}{ENTER}2{ENTER}62"), Pokreni.Klik(Function() g, 4, 0),
+                        Pokreni.Pritisni(Function() f, "cmdPotv"))
         VoProgramot(Sub()
-                        Dim f As Form = MeniAktSite.MeniAkt("a-operaclistaart")
-                        Pokreni.Clen(f, "txtSifra_Art").Text = "610002" : Povikaj(f, "txtSifra_Art_Validated")
-                        Povikaj(f, "cmdOdArt_Click")
-                        DirectCast(f, MaskOpst).PotvrdiBezClick()
-                        f.Close()
-                        Assert.AreEqual("61,62", CStr(Vred("SELECT GROUP_CONCAT(Sif_Oper ORDER BY Sif_Oper) FROM OperacListaArt WHERE Sifra_Art = '610002'")), "copied list")
-                    End Sub)
+                        Dim k As Form = MeniAktSite.MeniAkt("a-operaclistaart")
+                        Pokreni.Clen(k, "txtSifra_Art").Text = "610003" : Povikaj(k, "txtSifra_Art_Validated")
+                        Povikaj(k, "cmdOdArt_Click")
+                        DirectCast(k, MaskOpst).PotvrdiBezClick()
+                        k.Close()
+                        Assert.AreEqual("61,62", CStr(Vred("SELECT GROUP_CONCAT(Sif_Oper ORDER BY Sif_Oper) FROM OperacListaArt WHERE Sifra_Art = '610003'")), "copied list")
+                    End Sub, False)
     End Sub
 
-    ' a-izrabponorma: the article comes from the work order (an unknown order gives none); leaving the row
-    ' computes the amount: 80 pieces x 2 points / norm 60 x rate 5400 / (27 x 2) = 266.67.
+    ' a-izrabponorma: a day's output typed in the grid: the unit typed, the work order gives its article, the operation
+    ' its norm, leaving the row computes the amount (80 pieces x 2 points / norm 60 x rate 5400 / (27 x 2) = 266.67); an
+    ' unknown work order is refused; in the next row the unit comes by default (DefOrgEdZaRabNal) and the order's article
+    ' with it; the first row's quantity changed to 90 and left with the mouse gives 300.
     Public Sub TestIzrabPoNorma()
-        VoProgramot(Sub()
-                        Pokreni.Sql("DELETE FROM IzrabPoNorma WHERE Sif_Rabot = 6101")
-                        Dim f As Form = Otvori("a-izrabponorma", "txtSif_Rabot", "6101", "txtSifra_Smena", "1", "txtDatum", #1/2/2029#)
-                        For Each h As String In {"txtSif_Rabot_Validated", "txtSifra_Smena_Validated", "txtDatum_Validated"}
-                            Povikaj(f, h)
-                        Next
-                        Dim dg As DataGridView = DirectCast(Pokreni.Clen(f, "dgVnIzrabPoNorma"), DataGridView)
-                        dg.Rows.Add("61", "", "610", "", "", "61", "", "", "", "", "", "", "80", "0", "", "")
-                        Dim art As String = "", ime As String = ""
-                        Assert.IsTrue(Not CBool(Povikaj(f, "NajdiRabotenNalog", 0, "611", art, ime)), "unknown work order")
-                        Assert.IsTrue(CBool(Povikaj(f, "ObrabotiRabotenNalog", 0, "610", False)) AndAlso CStr(dg.Rows(0).Cells("Sifra_Art").Value) = "610001", "article of the order")
-                        Povikaj(f, "RutHandleNapustiRed", dg.Rows(0))
-                        DirectCast(f, MaskOpst).PotvrdiBezClick()
-                        f.Close()
-                        Assert.AreEqual(266.67D, CDec(Vred("SELECT PresmIznos FROM IzrabPoNorma WHERE Sif_Rabot = 6101 AND Datum = '2029-01-02'")), "amount")
-                    End Sub)
+        Podatoci()
+        Pokreni.Sql("DELETE FROM IzrabPoNorma WHERE Sif_Rabot = 6101; UPDATE KonfPL SET DefOrgEdZaRabNal = '61'")
+        Dim f As MaskOpst = Nothing, g As DataGridView = Nothing
+        Try
+            Pokreni.VoMaska(Of MaskIzrabPoNorma)("a-izrabponorma", "txtSif_Rabot", Sub(m)
+                                                                                    f = m
+                                                                                    g = DirectCast(Pokreni.Clen(m, "dgVnIzrabPoNorma"), DataGridView)
+                                                                                End Sub,
+                            Sub() Assert.AreEqual("61 610 610001 61 90.0000 300.00,61 610 610001 62 30.0000 0.00", CStr(Vred("SELECT GROUP_CONCAT(Sifra_Oe, ' ', Broj_RabN, ' ', Sifra_Art, ' ', Sif_Oper, ' ', IzrabKolic, ' ', PresmIznos ORDER BY IzrabKolic DESC) FROM IzrabPoNorma WHERE Sif_Rabot = 6101 AND Datum = '2029-01-02'")), "output"),
+                            Pokreni.Kluci("6101{TAB}1{TAB}"), Pokreni.So(Of MaskIzrabPoNorma)(Sub(m) DirectCast(Pokreni.Clen(m, "txtDatum"), DateTimePicker).Value = #1/2/2029#),
+                            Pokreni.Kluci("{TAB}"), Pokreni.Klik(Function() g, 0, 0), Pokreni.Kluci("61{ENTER}610{ENTER}{ENTER}61{ENTER}80{ENTER}{ENTER}{ENTER}{ENTER}611{ENTER}"),
+                            Pokreni.Zatvori(Of IzborPrazen)(), Pokreni.Kluci("610{ENTER}{ENTER}62{ENTER}30"), Pokreni.Klik(Function() g, 12, 0), Pokreni.Kluci("90"),
+                            Pokreni.Klik(Function() g, 13, 1), Pokreni.Pritisni(Function() f, "cmdPotv"))
+        Finally
+            Pokreni.Sql("UPDATE KonfPL SET DefOrgEdZaRabNal = ''")
+        End Try
     End Sub
 
     ' a-preglizrabponorma: without a company nothing; the rows, the totals, the orders reported over.

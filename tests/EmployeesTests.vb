@@ -143,22 +143,18 @@ Public Module EmployeesTests
                             End Sub)
         Pokreni.Sql("DELETE FROM Rabotnik WHERE ImeRab LIKE 'Nov %';")
     End Sub
-    ' a-promstaz: two service periods of an employee, saved from the grid and loaded back.
+    ' a-promstaz: the loaded period's note typed over and left with Tab, an earlier period typed in the new row with
+    ' Enter between the cells, saved with the button.
     Public Sub TestStaz()
         Podatoci() : Rabotnici(720)
-        Pokreni.VoProgramot(Sub(m)
-                                Dim f As Form = MeniAktSite.MeniAkt("a-promstaz")
-                                Vnesi(f, "txtSifra_Rab", "720")
-                                Dim g As DataGridView = K(f, "dgStaz")
-                                g.Rows.Clear()
-                                Red(g, "datumod", #1/1/2010#, "datumdo", #12/31/2019#, "Zabeleska", "Prva firma")
-                                Red(g, "datumod", #1/1/2020#, "Zabeleska", "Ovde")
-                                CType(f, MaskOpst).PotvrdiBezClick()
-                                f.Dispose()
-                                Dim b As New BazaStaz With {.Sifra_Rab = "720"}
-                                Assert.AreEqual(2, b.StavkiStaz.Length, "two periods")
-                                Assert.AreEqual(#12/31/2019#, b.StavkiStaz(0).DatumDo, "end of the first")
-                            End Sub)
+        Dim f As MaskStaz = Nothing, g As DataGridView = Nothing
+        Pokreni.VoMaska(Of MaskStaz)("a-promstaz", "txtSifra_Rab", Sub(m)
+                                                                   f = m
+                                                                   g = K(m, "dgStaz")
+                                                               End Sub,
+                        Sub() Assert.AreEqual("2010-01-01 2019-12-31 Prva firma,2020-01-01 1900-01-01 Ovde", Skalar("SELECT GROUP_CONCAT(DATE(DatumOd), ' ', DATE(IFNULL(DatumDo, '1900-01-01')), ' ', Zabeleska ORDER BY DatumOd) FROM Staz WHERE Sifra_Rab = 720"), "periods"),
+                        Pokreni.Kluci("720{TAB}"), Pokreni.Klik(Function() g, 4, 0), Pokreni.Kluci("Ovde{TAB}"),
+                        Pokreni.Klik(Function() g, 1, 1), Pokreni.Kluci("01012010{ENTER}31122019{ENTER}Prva firma{ENTER}"), Pokreni.Pritisni(Function() f, "cmdPotv"))
     End Sub
 
     ' The overlap check: two periods starting the same day are refused with a message, nothing is saved.
@@ -438,27 +434,19 @@ Public Module EmployeesTests
                             End Sub)
     End Sub
 
-    ' a-vndrisplati: an employee's payments of a kind by date, one entered as net, one as gross.
+    ' a-vndrisplati: an employee's payments of a kind by date, typed in the grid: one as net, left with Enter, one as
+    ' gross, left with the mouse; gross, tax and net are computed when a row is left.
     Public Sub TestDrIsplati()
         Podatoci() : Rabotnici(782)
         Pokreni.Sql("DELETE FROM DrIsplati WHERE Sif_Rabot = 782;")
-        Pokreni.VoProgramot(Sub(m)
-                                Dim f As MaskOpst = MeniAktSite.MeniAkt("a-vndrisplati")
-                                Vnesi(f, "txtSif_Rabot", "782", "txtGodMes", "2026/03", "txtSif_Isplata", "71")
-                                Dim g As DataGridView = K(f, "dgVnDrIsplatiDat")
-                                Red(g, "Datum", #3/5/2026#, "BrutoNeto", "N", "Iznos", 9000D, "Dan_Osl", 0D)
-                                Red(g, "Datum", #3/20/2026#, "BrutoNeto", "B", "Iznos", 5000D, "Dan_Osl", 0D)
-                                For Each r As DataGridViewRow In g.Rows
-                                    If Not r.IsNewRow Then Povikaj(f, "RutHandleNapustiRed", r)
-                                Next
-                                f.PotvrdiBezClick()
-                                f.Dispose()
-                                Dim b As New BazaVnDrIsplatiDat
-                                b.Sifra_Firma = "71" : b.Sif_Rabot = "782" : b.GodMes = "2026/03" : b.Sif_Isplata = "71"
-                                Assert.AreEqual(2, b.Stavki.Length, "two payments")
-                                Assert.AreEqual(10000D, b.Stavki(0).Iznos_Bruto, "net 9000 grossed up")
-                                Assert.AreEqual(4500D, b.Stavki(1).Iznos_Neto, "gross 5000 less tax")
-                            End Sub)
+        Dim f As MaskOpst = Nothing, g As DataGridView = Nothing
+        Pokreni.VoMaska(Of MaskVnDrIsplatiDat)("a-vndrisplati", "txtSif_Rabot", Sub(m)
+                                                                                f = m
+                                                                                g = K(m, "dgVnDrIsplatiDat")
+                                                                            End Sub,
+                        Sub() Assert.AreEqual("2026-03-05 10000.00 1000.00 9000.00,2026-03-20 5000.00 500.00 4500.00", Skalar("SELECT GROUP_CONCAT(DATE(Datum), ' ', Iznos_Bruto, ' ', Izn_PD, ' ', Iznos_Neto ORDER BY Datum) FROM DrIsplati WHERE Sif_Rabot = 782"), "payments"),
+                        Pokreni.Kluci("782{TAB}2026/03{TAB}71{TAB}"), Pokreni.Klik(Function() g, 0, 0), Pokreni.Kluci("05032026{ENTER}N{ENTER}9000{ENTER}0{ENTER}{ENTER}{ENTER}"),
+                        Pokreni.Kluci("20032026{TAB}{TAB}5000"), Pokreni.Klik(Function() g, 2, 0), Pokreni.Pritisni(Function() f, "cmdPotv"))
     End Sub
 
     ' a-vndrzadrski: an employee's one-off deductions of a month, to payees.
@@ -478,22 +466,19 @@ Public Module EmployeesTests
                             End Sub)
     End Sub
 
-    ' a-vnprogr: an employee's earning split 60/40 over two programmes.
+    ' a-vnprogr: an employee's earning split over two programmes typed in the grid; 60 % and 50 % are refused when
+    ' saved (the total follows the rows as they are left), 60 % and 40 % are saved.
     Public Sub TestVnProgr()
         Podatoci() : Rabotnici(786)
         Pokreni.Sql("DELETE FROM ProgramiRasp WHERE Sif_Rabot = 786;")
-        Pokreni.VoProgramot(Sub(m)
-                                Dim f As MaskOpst = MeniAktSite.MeniAkt("a-vnprogr")
-                                Vnesi(f, "txtSif_Rabot", "786", "txtSif_Zarab", "10")
-                                Dim g As DataGridView = K(f, "dgVnProgr")
-                                Red(g, "Sif_Progr", "P71", "procent", 60D)
-                                Red(g, "Sif_Progr", "P72", "procent", 40D)
-                                f.PotvrdiBezClick()
-                                f.Dispose()
-                                Dim b As New BazaVnProgr
-                                b.Sif_Rabot = "786" : b.Sif_Zarab = "10"
-                                Assert.AreEqual(2, b.Stavki.Length, "two programmes")
-                                Assert.AreEqual(100D, CDec(Skalar("SELECT SUM(Procent) FROM ProgramiRasp WHERE Sif_Rabot = 786")), "whole")
-                            End Sub)
+        Dim f As MaskOpst = Nothing, g As DataGridView = Nothing
+        Pokreni.VoMaska(Of MaskVnProgr)("a-vnprogr", "txtSif_Rabot", Sub(m)
+                                                                      f = m
+                                                                      g = K(m, "dgVnProgr")
+                                                                  End Sub,
+                        Sub() Assert.AreEqual("P71:60.0000,P72:40.0000", Skalar("SELECT GROUP_CONCAT(Sif_Progr, ':', Procent ORDER BY Sif_Progr) FROM ProgramiRasp WHERE Sif_Rabot = 786"), "split"),
+                        Pokreni.Kluci("786{TAB}10{TAB}"), Pokreni.Klik(Function() g, 0, 0), Pokreni.Kluci("P71{ENTER}{ENTER}60{ENTER}{ENTER}P72{ENTER}{ENTER}50"),
+                        Pokreni.Klik(Function() g, 5, 0), Pokreni.Pritisni(Function() f, "cmdPotv"), Pokreni.Odgovori("pogolem od 100"),
+                        Pokreni.Klik(Function() g, 4, 1), Pokreni.Kluci("40{TAB}"), Pokreni.Pritisni(Function() f, "cmdPotv"))
     End Sub
 End Module

@@ -197,27 +197,28 @@ Public Module HrTests
                     End Sub, "a-resenijavrab")
     End Sub
 
-    ' a-clensemejstvo: Ana's two family members, the registration date typed as text; two members of one
-    ' name are refused; the ZO-1 print shows both.
+    ' a-clensemejstvo: Ana's family members typed in the grid, numbered as they are added (the sex m taken as M, the
+    ' registration date typed as text); two members of one name are refused; the second renamed, both are saved; the
+    ' ZO-1 print shows both.
     Public Sub TestClenSemejstvo()
-        VoProgramot(Sub(f)
-                        Vnesi(f, "txtSifra", "5101")
-                        Dim dg As DataGridView = DirectCast(Pokreni.Clen(f, "dgClenovi"), DataGridView)
-                        dg.Rows.Add(1, "Ivan", "0101015450001", "M", "sin", #1/1/2015#, True, "01.02.2031", "")
-                        dg.Rows.Add(2, "Ivan", "0101017455002", "@", "cerka", #1/1/2017#, False, "", "")
-                        DirectCast(f, MaskOpst).PotvrdiBezClick()
-                        Assert.AreEqual(0L, CLng(Vred("SELECT COUNT(*) FROM ClenSemejstvo WHERE Sif_Rabot = 5101")), "same name refused")
-                        Vnesi(f, "txtSifra", "5101")
-                        dg.Rows.Add(1, "Ivan", "0101015450001", "M", "sin", #1/1/2015#, True, "01.02.2031", "")
-                        dg.Rows.Add(2, "Elena", "0101017455002", "@", "cerka", #1/1/2017#, False, "", "")
-                        DirectCast(f, MaskOpst).PotvrdiBezClick()
-                        Assert.AreEqual("Ivan 2031-02-01,Elena -", CStr(Vred("SELECT GROUP_CONCAT(Ime_Clen, ' ', IFNULL(DATE(DatumPrijava), '-') ORDER BY RbrClen) FROM ClenSemejstvo WHERE Sif_Rabot = 5101")), "saved")
-                        Vnesi(f, "txtSifra", "5101")
-                        Povikaj(f, "cmdPecPrijavaOdjava_Click")
-                        Dim v As IzvPreglOpst = Pokreni.Forma(Of IzvPreglOpst)()
-                        Assert.AreEqual("Ivan,Elena", Zapisi(v.dsTek.Tables(0), "Ime_Clen"), "ZO-1")
-                        v.Close()
-                    End Sub, "a-clensemejstvo")
+        Podatoci()
+        Dim f As MaskOpst = Nothing, g As DataGridView = Nothing
+        Pokreni.VoMaska(Of MaskClenSemejstvo)("a-clensemejstvo", "txtSifra", Sub(m)
+                                                                              f = m
+                                                                              g = DirectCast(Pokreni.Clen(m, "dgClenovi"), DataGridView)
+                                                                          End Sub,
+                        Sub()
+                            Assert.AreEqual("1 Ivan M sin 2031-02-01,2 Elena @ cerka -", CStr(Vred("SELECT GROUP_CONCAT(RbrClen, ' ', Ime_Clen, ' ', Pol, ' ', Srodstvo, ' ', IFNULL(DATE(DatumPrijava), '-') ORDER BY RbrClen) FROM ClenSemejstvo WHERE Sif_Rabot = 5101")), "saved")
+                            Vnesi(f, "txtSifra", "5101")
+                            Povikaj(f, "cmdPecPrijavaOdjava_Click")
+                            Dim v As IzvPreglOpst = Pokreni.Forma(Of IzvPreglOpst)()
+                            Assert.AreEqual("Ivan,Elena", Zapisi(v.dsTek.Tables(0), "Ime_Clen"), "ZO-1")
+                            v.Close()
+                        End Sub,
+                        Pokreni.Kluci("5101{TAB}"), Pokreni.Klik(Function() g, 1, 0), Pokreni.Kluci("Ivan{ENTER}0101015450003{ENTER}m{ENTER}sin{ENTER}01012015{ENTER}{ENTER}01.02.2031{ENTER}"),
+                        Pokreni.Klik(Function() g, 1, 1), Pokreni.Kluci("Ivan{ENTER}0101017455002{ENTER}z{ENTER}cerka"), Pokreni.Klik(Function() g, 1, 0),
+                        Pokreni.Pritisni(Function() f, "cmdPotv"), Pokreni.Odgovori("Ista vrednost"), Pokreni.Klik(Function() g, 1, 1), Pokreni.Kluci("Elena{TAB}"),
+                        Pokreni.Pritisni(Function() f, "cmdPotv"))
     End Sub
 
     ' a-rabzadolzoprema: two items handed to Ana; the same item twice is refused.
@@ -235,19 +236,21 @@ Public Module HrTests
                     End Sub, "a-rabzadolzoprema")
     End Sub
 
-    ' a-evalrabot: Ana's evaluation by two criteria (a number and a text); the same criterion twice is refused.
+    ' a-evalrabot: Ana's evaluation typed in the grid: a grade of 9 for a criterion allowed 1 to 5 is refused when the
+    ' cell is left with Enter and typed again; the same criterion twice is refused when saved; corrected to a text
+    ' criterion (after the message Mono's first click only selects the cell), both are saved.
     Public Sub TestEvalRabot()
-        VoProgramot(Sub(f)
-                        Dim dg As DataGridView = DirectCast(Pokreni.Clen(f, "dgEval"), DataGridView)
-                        For Each dvojno As Boolean In {True, False}
-                            Vnesi(f, "txtSif_Rabot", "5101", "txtDatum_Eval", #6/1/2031#)
-                            dg.Rows.Add("51", "", "", 4, "Sef")
-                            dg.Rows.Add(If(dvojno, "51", "52"), "", "A", Nothing, "Sef")
-                            DirectCast(f, MaskOpst).PotvrdiBezClick()
-                            dg.Rows.Clear()
-                        Next
-                        Assert.AreEqual("51:4.0000,52:A", CStr(Vred("SELECT GROUP_CONCAT(Sif_KritEval, ':', IFNULL(OcenaC, OcenaN) ORDER BY Sif_KritEval) FROM EvalRabot WHERE Sif_Rabot = 5101")), "scores")
-                    End Sub, "a-evalrabot")
+        Podatoci()
+        Dim f As MaskOpst = Nothing, g As DataGridView = Nothing
+        Pokreni.VoMaska(Of MaskEvalRabot)("a-evalrabot", "txtSif_Rabot", Sub(m)
+                                                                          f = m
+                                                                          g = DirectCast(Pokreni.Clen(m, "dgEval"), DataGridView)
+                                                                      End Sub,
+                        Sub() Assert.AreEqual("51:4.0000:Sef,52:B:Sef", CStr(Vred("SELECT GROUP_CONCAT(Sif_KritEval, ':', IFNULL(OcenaC, OcenaN), ':', Ocenuvac ORDER BY Sif_KritEval) FROM EvalRabot WHERE Sif_Rabot = 5101")), "scores"),
+                        Pokreni.Kluci("5101{TAB}"), Pokreni.So(Of MaskEvalRabot)(Sub(m) DirectCast(Pokreni.Clen(m, "txtDatum_Eval"), DateTimePicker).Value = #6/1/2031#),
+                        Pokreni.Kluci("{TAB}"), Pokreni.Klik(Function() g, 0, 0), Pokreni.Kluci("51{ENTER}9{ENTER}"), Pokreni.Zatvori(Of IzborPrazen)(),
+                        Pokreni.Kluci("4{ENTER}Sef{ENTER}51{ENTER}3{ENTER}Sef"), Pokreni.Pritisni(Function() f, "cmdPotv"), Pokreni.Odgovori("Ist kriterium"),
+                        Pokreni.Klik(Function() g, 0, 1), Pokreni.Klik(Function() g, 0, 1), Pokreni.Kluci("52{ENTER}B{ENTER}"), Pokreni.Pritisni(Function() f, "cmdPotv"))
     End Sub
 
     ' a-evpotrabot: two staffing needs; one for an unknown company is refused by the database.
@@ -262,23 +265,29 @@ Public Module HrTests
                     End Sub, "a-evpotrabot")
     End Sub
 
-    ' a-gododmori: Ana's leave for 2032: a period outside the year is refused; a period gets its working
-    ' days by the work calendar (Saturdays, Sundays and the 6th off); the Word leave decision under
-    ' C:\GodOdmori (the exe folder's C: folder under Mono) lists it.
+    ' a-gododmori: Ana's leave for 2032 typed in the grid: a period outside the year is refused; typed over, a period
+    ' gets its working days by the work calendar (Saturdays, Sundays and the 6th off); a second period, left with the
+    ' mouse, adds to the used days shown; the Word leave decision under C:\GodOdmori (the exe folder's C: folder under
+    ' Mono) lists them.
     Public Sub TestGodOdmor()
-        VoProgramot(Sub(f)
-                        Dim dg As DataGridView = DirectCast(Pokreni.Clen(f, "dgGodOdmor"), DataGridView)
-                        For Each p As Date() In {New Date() {#12/28/2032#, #1/4/2033#}, New Date() {#7/5/2032#, #7/16/2032#}}
-                            Vnesi(f, "txtSif_Rabot", "5101", "txtGodina", "2032", "txtSleduva", "20")
-                            dg.Rows.Add(Nothing, p(0), p(1), Povikaj(f, "OdrediRabotniDenovi", p(0), p(1)), 1, "")
-                            DirectCast(f, MaskOpst).PotvrdiBezClick()
-                        Next
-                        Assert.AreEqual("20:2032-07-05 9", CStr(Vred("SELECT GROUP_CONCAT(g.Sleduva, ':', DATE(s.DatumOd), ' ', s.Iskoristeno) FROM GodOdmor g JOIN GodOdmorS s ON s.ID = g.ID WHERE g.Sif_Rabot = 5101")), "period")
-                        Vnesi(f, "txtSif_Rabot", "5101", "txtGodina", "2032")
-                        Povikaj(f, "cmdResGodOdmor_Click")
-                        Dim d As String = IO.File.ReadAllText(Papka & "C:/GodOdmori/2032_5101_Ana Petrova.doc")
-                        Assert.IsTrue(d.Contains("Ana Petrova (sifra 5101)") AndAlso d.Contains("05.07.2032 - 16.07.2032: 9 rabotni dena") AndAlso d.Contains("Sleduvaat denovi odmor: 20"), "leave decision: " & d)
-                    End Sub, "a-gododmori")
+        Podatoci()
+        Dim f As MaskOpst = Nothing, g As DataGridView = Nothing, iskoristeni As String = ""
+        Dim godina As Func(Of Boolean) = Pokreni.So(Of MaskGodOdmor)(Sub(m) Pokreni.Clen(m, "txtGodina").Text = "2032")
+        Pokreni.VoMaska(Of MaskGodOdmor)("a-gododmori", "txtSif_Rabot", Sub(m)
+                                                                         f = m
+                                                                         g = DirectCast(Pokreni.Clen(m, "dgGodOdmor"), DataGridView)
+                                                                     End Sub,
+                        Sub()
+                            Assert.AreEqual("14", iskoristeni, "used days shown")
+                            Assert.AreEqual("20:2032-07-05 9,20:2032-08-02 5", CStr(Vred("SELECT GROUP_CONCAT(g.Sleduva, ':', DATE(s.DatumOd), ' ', s.Iskoristeno ORDER BY s.DatumOd) FROM GodOdmor g JOIN GodOdmorS s ON s.ID = g.ID WHERE g.Sif_Rabot = 5101")), "periods")
+                            Dim d As String = IO.File.ReadAllText(Papka & "C:/GodOdmori/2032_5101_Ana Petrova.doc")
+                            Assert.IsTrue(d.Contains("Ana Petrova (sifra 5101)") AndAlso d.Contains("05.07.2032 - 16.07.2032: 9 rabotni dena") AndAlso d.Contains("Sleduvaat denovi odmor: 20"), "leave decision: " & d)
+                        End Sub,
+                        Pokreni.Kluci("5101{TAB}"), godina, Pokreni.Kluci("{TAB}20{TAB}"), Pokreni.Klik(Function() g, 1, 0), Pokreni.Kluci("28122032{ENTER}04012033{ENTER}"),
+                        Pokreni.Pritisni(Function() f, "cmdPotv"), Pokreni.Odgovori(""), Pokreni.Klik(Function() g, 1, 0), Pokreni.Kluci("05072032{ENTER}16072032{ENTER}1{ENTER}{ENTER}02082032{ENTER}06082032"),
+                        Pokreni.Klik(Function() g, 5, 0), Pokreni.So(Of MaskGodOdmor)(Sub(m) iskoristeni = Pokreni.Clen(m, "lblIskoristeni").Text), Pokreni.Pritisni(Function() f, "cmdPotv"),
+                        Pokreni.Kluci("5101{TAB}"), Pokreni.So(Of MaskGodOdmor)(Sub(m) Pokreni.Clen(m, "txtGodina").Text = "2032"), Pokreni.Kluci("{TAB}"),
+                        Pokreni.Pritisni(Function() f, "cmdResGodOdmor"), Pokreni.ZatvoriPoraka(False))
     End Sub
 
     ' a-potvrdav: Ana's salary certificate for 2032/01-03 in Word (template mode), one line per month.

@@ -212,7 +212,7 @@ Public Module Pokreni
 
     ''' <summary>Step: the user's inputs one by one, each posted (a dialog it opens is answered by a later step)
     ''' once the program has handled the one before (its message queue ran empty). Xvfb has no window manager
-    ''' to give the main window the X input focus: it is given here first.</summary>
+    ''' to give the window on top (the main window or a dialog) the X input focus: it is given here first.</summary>
     Private Function PoRed(ByVal vlezovi As IEnumerator(Of Action)) As Func(Of Boolean)
         Dim prazno As Integer = -1
         Return Function()
@@ -276,6 +276,36 @@ Public Module Pokreni
                    Return False
                End Function
     End Function
+
+    ''' <summary>Step: once a message saying this is open (a message box or a Msg* form), answers it with Enter (its
+    ''' default button), keeping its text in Poraki.</summary>
+    Public Function Odgovori(ByVal tekst As String) As Func(Of Boolean)
+        Dim enter As Func(Of Boolean) = Kluci("{ENTER}"), videna As Boolean
+        Return Function()
+                   Dim f As Form = OtvoreniFormi().LastOrDefault(Function(x) x.Modal AndAlso (x.GetType().Name = "MessageBoxForm" OrElse x.GetType().Name Like "Msg*") AndAlso TekstNaPoraka(x).Contains(tekst))
+                   If Not videna AndAlso f IsNot Nothing Then Poraki.Add(TekstNaPoraka(f)) : videna = True
+                   Return videna AndAlso enter()
+               End Function
+    End Function
+
+    ''' <summary>Step: closes the open dialog of type T (Mono's SendKeys cannot type Escape) and is done once it is gone.</summary>
+    Public Function Zatvori(Of T As Form)() As Func(Of Boolean)
+        Dim zatvoren As Boolean
+        Return Function()
+                   Dim d As T = Forma(Of T)()
+                   If d IsNot Nothing AndAlso Not zatvoren Then d.Close() : zatvoren = True
+                   Return zatvoren AndAlso d Is Nothing
+               End Function
+    End Function
+
+    ''' <summary>Signs in, opens a menu key's form with the focus in its first field (the window manager's part),
+    ''' runs the user's steps, then the checks in the main window.</summary>
+    Public Sub VoMaska(Of T As Form)(ByVal kluc As String, ByVal pole As String, ByVal zemi As Action(Of T), ByVal proveri As Action, ByVal ParamArray koraci() As Func(Of Boolean))
+        Izvrsi({Najavi(), Posle(Sub() MeniAktSite.MeniAkt(kluc)), So(Of T)(Sub(f)
+                                                                           zemi(f)
+                                                                           DirectCast(Clen(f, pole), Control).Focus()
+                                                                       End Sub)}.Concat(koraci).Concat({VoGlavniotProzorec(Sub(m) proveri())}).ToArray())
+    End Sub
 
     ''' <summary>Signs in as the seeded user and runs the body in the signed-in program.</summary>
     Public Sub VoProgramot(ByVal telo As Action(Of mdiPrv))
