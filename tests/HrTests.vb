@@ -238,7 +238,7 @@ Public Module HrTests
 
     ' a-evalrabot: Ana's evaluation typed in the grid: a grade of 9 for a criterion allowed 1 to 5 is refused when the
     ' cell is left with Enter and typed again; the same criterion twice is refused when saved; corrected to a text
-    ' criterion (after the message Mono's first click only selects the cell), both are saved.
+    ' criterion, both are saved.
     Public Sub TestEvalRabot()
         Podatoci()
         Dim f As MaskOpst = Nothing, g As DataGridView = Nothing
@@ -250,7 +250,7 @@ Public Module HrTests
                         Pokreni.Kluci("5101{TAB}"), Pokreni.So(Of MaskEvalRabot)(Sub(m) DirectCast(Pokreni.Clen(m, "txtDatum_Eval"), DateTimePicker).Value = #6/1/2031#),
                         Pokreni.Kluci("{TAB}"), Pokreni.Klik(Function() g, 0, 0), Pokreni.Kluci("51{ENTER}9{ENTER}"), Pokreni.Zatvori(Of IzborPrazen)(),
                         Pokreni.Kluci("4{ENTER}Sef{ENTER}51{ENTER}3{ENTER}Sef"), Pokreni.Pritisni(Function() f, "cmdPotv"), Pokreni.Odgovori("Ist kriterium"),
-                        Pokreni.Klik(Function() g, 0, 1), Pokreni.Klik(Function() g, 0, 1), Pokreni.Kluci("52{ENTER}B{ENTER}"), Pokreni.Pritisni(Function() f, "cmdPotv"))
+                        Pokreni.Klik(Function() g, 0, 1), Pokreni.Kluci("52{ENTER}B{ENTER}"), Pokreni.Pritisni(Function() f, "cmdPotv"))
     End Sub
 
     ' a-evpotrabot: two staffing needs; one for an unknown company is refused by the database.

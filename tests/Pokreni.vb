@@ -206,24 +206,33 @@ Public Module Pokreni
     End Function
 
     Private Declare Function XOpenDisplay Lib "libX11" (ByVal ime As IntPtr) As IntPtr
-    Private Declare Function XSetInputFocus Lib "libX11" (ByVal d As IntPtr, ByVal w As IntPtr, ByVal vrati As Integer, ByVal vreme As IntPtr) As Integer
+    Private Declare Function XInternAtom Lib "libX11" (ByVal d As IntPtr, ByVal ime As String, ByVal samoAkoIma As Boolean) As IntPtr
+    Private Declare Function XDefaultRootWindow Lib "libX11" (ByVal d As IntPtr) As IntPtr
+    Private Declare Function XChangeProperty Lib "libX11" (ByVal d As IntPtr, ByVal w As IntPtr, ByVal svojstvo As IntPtr, ByVal tip As IntPtr,
+        ByVal format As Integer, ByVal nacin As Integer, ByRef podatok As IntPtr, ByVal broj As Integer) As Integer
     Private Declare Function XFlush Lib "libX11" (ByVal d As IntPtr) As Integer
     Private bDisplej As IntPtr, bPrazno As Integer
 
+    ''' <summary>Makes a form the active window (Nothing: none) as a window manager does, which Xvfb has not: Mono
+    ''' follows the root window's _NET_ACTIVE_WINDOW.</summary>
+    Private Sub Aktiviraj(ByVal f As Form)
+        If bDisplej = IntPtr.Zero Then
+            bDisplej = XOpenDisplay(IntPtr.Zero)
+            AddHandler Application.Idle, Sub() bPrazno += 1
+        End If
+        XChangeProperty(bDisplej, XDefaultRootWindow(bDisplej), XInternAtom(bDisplej, "_NET_ACTIVE_WINDOW", False), New IntPtr(33), 32, 0, If(f Is Nothing, IntPtr.Zero, f.Handle), 1)
+        XFlush(bDisplej)
+    End Sub
+
     ''' <summary>Step: the user's inputs one by one, each posted (a dialog it opens is answered by a later step)
-    ''' once the program has handled the one before (its message queue ran empty). Xvfb has no window manager
-    ''' to give the window on top (the main window or a dialog) the X input focus: it is given here first.</summary>
+    ''' once the program has handled the one before (its message queue ran empty), the window on top (the main
+    ''' window or a dialog) made active first.</summary>
     Private Function PoRed(ByVal vlezovi As IEnumerator(Of Action)) As Func(Of Boolean)
         Dim prazno As Integer = -1
         Return Function()
                    Dim gore As Form = OtvoreniFormi().LastOrDefault(Function(x) x.Modal AndAlso x.Visible)
                    If Form.ActiveForm IsNot gore Then
-                       If bDisplej = IntPtr.Zero Then
-                           bDisplej = XOpenDisplay(IntPtr.Zero)
-                           AddHandler Application.Idle, Sub() bPrazno += 1
-                       End If
-                       XSetInputFocus(bDisplej, gore.Handle, 0, IntPtr.Zero)
-                       XFlush(bDisplej)
+                       Aktiviraj(gore)
                        Return False
                    End If
                    If bPrazno <= prazno Then Return False
@@ -299,12 +308,15 @@ Public Module Pokreni
     End Function
 
     ''' <summary>Signs in, opens a menu key's form with the focus in its first field (the window manager's part),
-    ''' runs the user's steps, then the checks in the main window.</summary>
+    ''' runs the user's steps, then, with no window active again, the checks in the main window.</summary>
     Public Sub VoMaska(Of T As Form)(ByVal kluc As String, ByVal pole As String, ByVal zemi As Action(Of T), ByVal proveri As Action, ByVal ParamArray koraci() As Func(Of Boolean))
         Izvrsi({Najavi(), Posle(Sub() MeniAktSite.MeniAkt(kluc)), So(Of T)(Sub(f)
                                                                            zemi(f)
                                                                            DirectCast(Clen(f, pole), Control).Focus()
-                                                                       End Sub)}.Concat(koraci).Concat({VoGlavniotProzorec(Sub(m) proveri())}).ToArray())
+                                                                       End Sub)}.Concat(koraci).Concat({Function()
+                                                                                                           If Form.ActiveForm IsNot Nothing Then Aktiviraj(Nothing)
+                                                                                                           Return Form.ActiveForm Is Nothing
+                                                                                                       End Function, VoGlavniotProzorec(Sub(m) proveri())}).ToArray())
     End Sub
 
     ''' <summary>Signs in as the seeded user and runs the body in the signed-in program.</summary>
