@@ -260,6 +260,120 @@ Public Module Pokreni
                                   End Sub)
     End Function
 
+    Private Declare Function XOpenDisplay Lib "libX11" (ByVal ime As IntPtr) As IntPtr
+    Private Declare Function XInternAtom Lib "libX11" (ByVal d As IntPtr, ByVal ime As String, ByVal samoAkoIma As Boolean) As IntPtr
+    Private Declare Function XDefaultRootWindow Lib "libX11" (ByVal d As IntPtr) As IntPtr
+    Private Declare Function XChangeProperty Lib "libX11" (ByVal d As IntPtr, ByVal w As IntPtr, ByVal svojstvo As IntPtr, ByVal tip As IntPtr,
+        ByVal format As Integer, ByVal nacin As Integer, ByRef podatok As IntPtr, ByVal broj As Integer) As Integer
+    Private Declare Function XFlush Lib "libX11" (ByVal d As IntPtr) As Integer
+    Private bDisplej As IntPtr, bPrazno As Integer
+
+    ''' <summary>Makes a form the active window (Nothing: none) as a window manager does, which Xvfb has not: Mono
+    ''' follows the root window's _NET_ACTIVE_WINDOW.</summary>
+    Private Sub Aktiviraj(ByVal f As Form)
+        If bDisplej = IntPtr.Zero Then
+            bDisplej = XOpenDisplay(IntPtr.Zero)
+            AddHandler Application.Idle, Sub() bPrazno += 1
+        End If
+        XChangeProperty(bDisplej, XDefaultRootWindow(bDisplej), XInternAtom(bDisplej, "_NET_ACTIVE_WINDOW", False), New IntPtr(33), 32, 0, If(f Is Nothing, IntPtr.Zero, f.Handle), 1)
+        XFlush(bDisplej)
+    End Sub
+
+    ''' <summary>Step: the user's inputs one by one, each posted (a dialog it opens is answered by a later step)
+    ''' once the program has handled the one before (its message queue ran empty), the window on top (the main
+    ''' window or a dialog) made active first.</summary>
+    Private Function PoRed(ByVal vlezovi As IEnumerator(Of Action)) As Func(Of Boolean)
+        Dim prazno As Integer = -1
+        Return Function()
+                   Dim gore As Form = OtvoreniFormi().LastOrDefault(Function(x) x.Modal AndAlso x.Visible)
+                   If Form.ActiveForm IsNot gore Then
+                       Aktiviraj(gore)
+                       Return False
+                   End If
+                   If bPrazno <= prazno Then Return False
+                   If Not vlezovi.MoveNext() Then Return True
+                   Dim vlez As Action = vlezovi.Current
+                   prazno = Integer.MaxValue
+                   Forma(Of mdiPrv)().BeginInvoke(Sub()
+                                                     prazno = bPrazno
+                                                     vlez()
+                                                 End Sub)
+                   Return False
+               End Function
+    End Function
+
+    ''' <summary>Step: types keys (SendKeys text, e.g. "12{TAB}") one by one into the control that has the focus.</summary>
+    Public Function Kluci(ByVal tekst As String) As Func(Of Boolean)
+        Return PoRed(Text.RegularExpressions.Regex.Matches(tekst, "\{[^}]+\}|.").Cast(Of Text.RegularExpressions.Match)() _
+                     .Select(Function(k) New Action(Sub() SendKeys.Send(k.Value))).GetEnumerator())
+    End Function
+
+    ''' <summary>Step: once no dialog is open over the main window, clicks a grid's cell with the left mouse button
+    ''' (the messages a click sends the grid).</summary>
+    Public Function Klik(ByVal mreza As Func(Of DataGridView), ByVal kol As Integer, ByVal red As Integer) As Func(Of Boolean)
+        Dim pocna As Boolean
+        Dim klikni As Func(Of Boolean) = PoRed(New List(Of Action) From {Sub()
+                                                                            Dim g As DataGridView = mreza(), r As Drawing.Rectangle = g.GetCellDisplayRectangle(kol, red, False)
+                                                                            For Each p As Integer In {&H201, &H202}
+                                                                                GetType(DataGridView).GetMethod("WndProc", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(g, {Message.Create(g.Handle, p, New IntPtr(&H202 - p), New IntPtr((r.Y + 5) << 16 Or (r.X + 5)))})
+                                                                            Next
+                                                                        End Sub}.GetEnumerator())
+        Return Function()
+                   pocna = pocna OrElse GlavenProzorec() IsNot Nothing
+                   Return pocna AndAlso klikni()
+               End Function
+    End Function
+
+    ''' <summary>Step: once no dialog is open over the main window, presses a form's button as a click does (the focus
+    ''' moves to it, so the control left is validated, then its Click); done when the press is over or has opened a dialog.</summary>
+    Public Function Pritisni(ByVal f As Func(Of Form), ByVal kopce As String) As Func(Of Boolean)
+        Dim pocna, gotovo As Boolean
+        Return Function()
+                   If pocna Then Return gotovo OrElse GlavenProzorec() Is Nothing
+                   If GlavenProzorec() Is Nothing Then Return False
+                   pocna = True
+                   GlavenProzorec().BeginInvoke(Sub()
+                                                    DirectCast(Clen(f(), kopce), Button).Focus()
+                                                    DirectCast(Clen(f(), kopce), Button).PerformClick()
+                                                    gotovo = True
+                                                End Sub)
+                   Return False
+               End Function
+    End Function
+
+    ''' <summary>Step: once a message saying this is open (a message box or a Msg* form), answers it with Enter (its
+    ''' default button), keeping its text in Poraki.</summary>
+    Public Function Odgovori(ByVal tekst As String) As Func(Of Boolean)
+        Dim enter As Func(Of Boolean) = Kluci("{ENTER}"), videna As Boolean
+        Return Function()
+                   Dim f As Form = OtvoreniFormi().LastOrDefault(Function(x) x.Modal AndAlso (x.GetType().Name = "MessageBoxForm" OrElse x.GetType().Name Like "Msg*") AndAlso TekstNaPoraka(x).Contains(tekst))
+                   If Not videna AndAlso f IsNot Nothing Then Poraki.Add(TekstNaPoraka(f)) : videna = True
+                   Return videna AndAlso enter()
+               End Function
+    End Function
+
+    ''' <summary>Step: closes the open dialog of type T (Mono's SendKeys cannot type Escape) and is done once it is gone.</summary>
+    Public Function Zatvori(Of T As Form)() As Func(Of Boolean)
+        Dim zatvoren As Boolean
+        Return Function()
+                   Dim d As T = Forma(Of T)()
+                   If d IsNot Nothing AndAlso Not zatvoren Then d.Close() : zatvoren = True
+                   Return zatvoren AndAlso d Is Nothing
+               End Function
+    End Function
+
+    ''' <summary>Signs in, opens a menu key's form with the focus in its first field (the window manager's part),
+    ''' runs the user's steps, then, with no window active again, the checks in the main window.</summary>
+    Public Sub VoMaska(Of T As Form)(ByVal kluc As String, ByVal pole As String, ByVal zemi As Action(Of T), ByVal proveri As Action, ByVal ParamArray koraci() As Func(Of Boolean))
+        Izvrsi({Najavi(), Posle(Sub() MeniAktSite.MeniAkt(kluc)), So(Of T)(Sub(f)
+                                                                           zemi(f)
+                                                                           DirectCast(Clen(f, pole), Control).Focus()
+                                                                       End Sub)}.Concat(koraci).Concat({Function()
+                                                                                                           If Form.ActiveForm IsNot Nothing Then Aktiviraj(Nothing)
+                                                                                                           Return Form.ActiveForm Is Nothing
+                                                                                                       End Function, VoGlavniotProzorec(Sub(m) proveri())}).ToArray())
+    End Sub
+
     ''' <summary>Signs in as the seeded user and runs the body in the signed-in program.</summary>
     Public Sub VoProgramot(ByVal telo As Action(Of mdiPrv))
         Izvrsi(Najavi(), VoGlavniotProzorec(telo))
