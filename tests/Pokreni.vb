@@ -314,9 +314,7 @@ Public Module Pokreni
         Dim pocna As Boolean
         Dim klikni As Func(Of Boolean) = PoRed(New List(Of Action) From {Sub()
                                                                             Dim g As DataGridView = mreza(), r As Drawing.Rectangle = g.GetCellDisplayRectangle(kol, red, False)
-                                                                            For Each p As Integer In {&H201, &H202}
-                                                                                GetType(DataGridView).GetMethod("WndProc", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(g, {Message.Create(g.Handle, p, New IntPtr(&H202 - p), New IntPtr((r.Y + 5) << 16 Or (r.X + 5)))})
-                                                                            Next
+                                                                            Pokreni.Klikni(g, r.X + 5, r.Y + 5)
                                                                         End Sub}.GetEnumerator())
         Return Function()
                    pocna = pocna OrElse GlavenProzorec() IsNot Nothing
