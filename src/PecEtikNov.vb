@@ -253,8 +253,8 @@ Public Class PecEtikNov
         sOrientation = Konv.ObjVoStr(ProcitajXML.ZemiOdXML_Nov(ImeXML, "Orientation"))
         If sOrientation = "" Then sOrientation = "P"
 
-        ' Multiplying by 3.937 (100 / 25.4) turns a millimetre value into hundredths of an inch,
-        ' the default unit of print Graphics. Example: 10 becomes 39.37.
+        ' Multiplying by 3.937 (100 / 25.4) turns a millimetre value into hundredths of an inch.
+        ' Example: 10 becomes 39.37. PrintPage draws in points, so Rab.xml holds 0.72 of each mm.
         TopMarg = Konv.ObjVoSingle(Konv.TxtVoSingle(ProcitajXML.ZemiOdXML_Nov(ImeXML, "TopMarg")) * 3.937)
         LeftMarg = Konv.ObjVoSingle(Konv.TxtVoSingle(ProcitajXML.ZemiOdXML_Nov(ImeXML, "LeftMarg")) * 3.937)
         BrEtikHor = Konv.ObjVoInt(ProcitajXML.ZemiOdXML_Nov(ImeXML, "BrEtikHor"))
@@ -445,6 +445,8 @@ Public Class PecEtikNov
     Private Sub pd_PrintPage(ByVal sender As Object, ByVal e As System.Drawing.Printing.PrintPageEventArgs) Handles pd.PrintPage
         Dim ef As System.Drawing.Font
         Dim gr As Graphics = e.Graphics
+        ' In points: libgdiplus draws a printer page's text at 1 point per unit in any page unit, its bars by the unit.
+        gr.PageUnit = GraphicsUnit.Point
         'Draw using the Graphics object: gr
         'graphics functions - Void DrawRectangle(nekoja olovka, x,y,sirineBroj,visinaBroj)
         Dim MultiplePages As Boolean = False, i As Integer, imax As Integer

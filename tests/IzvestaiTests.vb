@@ -497,28 +497,55 @@ Public Module IzvestaiTests
         Assert.IsTrue(t.Contains(cel) AndAlso t.Contains("1,500") AndAlso t.Contains(".00") AndAlso t.Contains("13112031") AndAlso t.Contains("14112031"), "printed: " & t)
     End Sub
 
-    ' a-pregrabotnik: the employee list of the company, by org unit and by hire dates (each filter leaves one
-    ' out), and the address labels printed from the template (the CUPS PDF printer "Etiketi" of Rab.xml).
+    ' a-pregrabotnik: the employee list of the company, by employment and disability typed (blank: D in
+    ' employment, 9412 starts in 2033, and S all), by org unit and by hire dates (each filter leaves one out),
+    ' and the address labels printed from the template (the CUPS PDF printer "Etiketi" of Rab.xml), 70 mm apart.
     Public Sub TestRabotnici()
+        Dim pocetok As Date = Now
         VoProgramot(Sub()
                         Dim t As Izvestaj = Edinstven(Otvori("a-pregrabotnik", "lstSifra_Firma", "941"))
                         Assert.IsTrue(t.Redovi.Rows.Count = 2 AndAlso t.Redovi.Select("Sifra_Rab = 9412").Length = 1, "the company")
+                        For Each v As String() In {({"", "", "9411"}), ({"S", "D", "9412"}), ({"S", "N", "9411"}), ({"N", "S", "9412"})}
+                            Dim g As Form = Otvori("a-pregrabotnik", "lstSifra_Firma", "941")
+                            g.ActiveControl = Pokreni.Clen(g, "txtRabOdnos")
+                            Pokreni.Kucaj(g, v(0), Keys.Tab, v(1), Keys.Tab)
+                            t = Edinstven(g)
+                            Assert.AreEqual(v(2), String.Join(" ", t.Redovi.Rows.Cast(Of DataRow)().Select(Function(r) r("Sifra_Rab"))), String.Join("/", v))
+                        Next
                         t = Edinstven(Otvori("a-pregrabotnik", "lstSifra_Firma", "941", "lstSifra_Oe", {"941"}))
                         Assert.IsTrue(t.Redovi.Rows.Count = 1 AndAlso CStr(t.Kol(0, "ImeOrg")) = "Uprava 941", "unit 941")
                         t = Edinstven(Otvori("a-pregrabotnik", "lstSifra_Firma", "941", "txtDatVrabOd", #1/1/2033#, "txtDatVrabDo", #1/31/2033#))
                         Assert.IsTrue(t.Redovi.Rows.Count = 1 AndAlso CInt(t.Kol(0, "Sifra_Rab")) = 9412, "hired in January 2033")
-                        Dim pdf As String = Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.UserProfile), "PDF")
-                        Dim pred As Integer = If(Directory.Exists(pdf), Directory.GetFiles(pdf).Length, 0)
                         Dim f As Form = Otvori("a-pregrabotnik", "lstSifra_Firma", "941", "chPecEtik", True)
                         DirectCast(Pokreni.Clen(f, "cmdPrikazi"), Button).PerformClick()
                         f.Close()
-                        For k As Integer = 1 To 100
-                            If Directory.Exists(pdf) AndAlso Directory.GetFiles(pdf).Length > pred Then Exit For
-                            Threading.Thread.Sleep(100)
-                        Next
-                        Assert.IsTrue(Directory.GetFiles(pdf).Length > pred, "the labels printed " & String.Join(" | ", Pokreni.Poraki))
                     End Sub)
+        ' The labels' PDF (other runs may print there too): its words' boxes, then the bars under the second name.
+        Dim pdf As String = Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.UserProfile), "PDF"), s As String = "", d As String = ""
+        For k As Integer = 1 To 300
+            For Each d In If(Directory.Exists(pdf), Directory.GetFiles(pdf, "*.pdf"), New String() {}).Where(Function(n) File.GetLastWriteTime(n) >= pocetok)
+                s = Izlez("pdftotext", "-bbox """ & d & """ -")
+                If s.Contains(">PREZIME9411<") Then Exit For
+            Next
+            If s.Contains(">PREZIME9411<") Then Exit For
+            Threading.Thread.Sleep(100)
+        Next
+        Dim x = Function(w As String) Text.RegularExpressions.Regex.Match(s, "xMin=""([\d.]+)"" yMin=""[\d.]+"" xMax=""[\d.]+"" yMax=""([\d.]+)"">" & w & "<").Groups
+        Assert.IsTrue(s.Contains(">IME9412<") AndAlso s.Contains(">wPlata5<"), "printed: " & s)
+        Dim x1 As Double = CDbl(x("PREZIME9411")(1).Value), x2 As Double = CDbl(x("PREZIME9412")(1).Value), y2 As Double = CDbl(x("PREZIME9412")(2).Value)
+        Assert.IsTrue(Math.Abs(x2 - x1 - 198.4) < 2, "the second label 70 mm right of the first: " & (x2 - x1))
+        Izlez("pdftoppm", String.Format("-r 72 -gray -singlefile -x {0} -y {1} -W 50 -H 40 ""{2}"" ""{3}""", CInt(x2), CInt(y2), d, Path.GetTempPath() & pocetok.Ticks))
+        Dim b() As Byte = File.ReadAllBytes(Path.GetTempPath() & pocetok.Ticks & ".pgm")
+        File.Delete(Path.GetTempPath() & pocetok.Ticks & ".pgm")
+        Assert.IsTrue(b.Skip(b.Length - 2000).Count(Function(c) c < 128) > 100, "the second label's bars under its name")
     End Sub
+
+    ' What a program prints.
+    Private Function Izlez(ByVal program As String, ByVal arg As String) As String
+        Using p As Diagnostics.Process = Diagnostics.Process.Start(New Diagnostics.ProcessStartInfo(program, arg) With {.UseShellExecute = False, .RedirectStandardOutput = True})
+            Return p.StandardOutput.ReadToEnd()
+        End Using
+    End Function
 
     ' a-pregaktrabotgodmes: the employees active in December 2032 and January 2033 (9412 hired on 10 January),
     ' the summary by org unit and the blank timesheets (printed).
