@@ -544,7 +544,7 @@ Public Class MaskGodOdmor
         ' only when none exists. Word stays open when the file opens, and is closed when the user
         ' declines or opening fails.
         If MojGodOdmor.SostObj = SostDataObj.DefiniranNov Then
-            If Not File.Exists(strFilePathResenie & "\" & strFileNameResenie & ".doc") Then
+            If Not File.Exists(Path.Combine(strFilePathResenie, strFileNameResenie & ".doc")) Then
                 If GenerirajResGodOdmor(objApp) Then
                     If Msg.Pras("zacuvano", strFilePathResenie & "\" & strFileNameResenie, DaNe.Da, False, "otvori", "izlez") Then
                         objDoc3 = New Word.Document
@@ -582,7 +582,7 @@ Public Class MaskGodOdmor
                 End If
             End If
         ElseIf MojGodOdmor.SostObj = SostDataObj.DefiniranOdBaza Then
-            If File.Exists(strFilePathResenie & "\" & strFileNameResenie & ".doc") Then
+            If File.Exists(Path.Combine(strFilePathResenie, strFileNameResenie & ".doc")) Then
                 If Msg.Pras("postoi", strFilePathResenie & "\" & strFileNameResenie, DaNe.Da, False, "otvori", "izlez") Then
                     objDoc1 = New Word.Document
                     objApp.Visible = True

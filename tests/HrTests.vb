@@ -268,9 +268,10 @@ Public Module HrTests
     ' a-gododmori: Ana's leave for 2032 typed in the grid: a period outside the year is refused; typed over, a period
     ' gets its working days by the work calendar (Saturdays, Sundays and the 6th off); a second period, left with the
     ' mouse, adds to the used days shown; the Word leave decision under C:\GodOdmori (the exe folder's C: folder under
-    ' Mono) lists them.
+    ' Mono) lists them; asked for again, the decision is found there.
     Public Sub TestGodOdmor()
         Podatoci()
+        IO.File.Delete(Papka & "C:/GodOdmori/2032_5101_Ana Petrova.doc")
         Dim f As MaskOpst = Nothing, g As DataGridView = Nothing, iskoristeni As String = ""
         Dim godina As Func(Of Boolean) = Pokreni.So(Of MaskGodOdmor)(Sub(m) Pokreni.Clen(m, "txtGodina").Text = "2032")
         Pokreni.VoMaska(Of MaskGodOdmor)("a-gododmori", "txtSif_Rabot", Sub(m)
@@ -282,12 +283,13 @@ Public Module HrTests
                             Assert.AreEqual("20:2032-07-05 9,20:2032-08-02 5", CStr(Vred("SELECT GROUP_CONCAT(g.Sleduva, ':', DATE(s.DatumOd), ' ', s.Iskoristeno ORDER BY s.DatumOd) FROM GodOdmor g JOIN GodOdmorS s ON s.ID = g.ID WHERE g.Sif_Rabot = 5101")), "periods")
                             Dim d As String = IO.File.ReadAllText(Papka & "C:/GodOdmori/2032_5101_Ana Petrova.doc")
                             Assert.IsTrue(d.Contains("Ana Petrova (sifra 5101)") AndAlso d.Contains("05.07.2032 - 16.07.2032: 9 rabotni dena") AndAlso d.Contains("Sleduvaat denovi odmor: 20"), "leave decision: " & d)
+                            Assert.IsTrue(Pokreni.Poraki.Last().Contains("vekje postoi"), "asked again: " & String.Join(" | ", Pokreni.Poraki))
                         End Sub,
                         Pokreni.Kluci("5101{TAB}"), godina, Pokreni.Kluci("{TAB}20{TAB}"), Pokreni.Klik(Function() g, 1, 0), Pokreni.Kluci("28122032{ENTER}04012033{ENTER}"),
                         Pokreni.Pritisni(Function() f, "cmdPotv"), Pokreni.Odgovori(""), Pokreni.Klik(Function() g, 1, 0), Pokreni.Kluci("05072032{ENTER}16072032{ENTER}1{ENTER}{ENTER}02082032{ENTER}06082032"),
                         Pokreni.Klik(Function() g, 5, 0), Pokreni.So(Of MaskGodOdmor)(Sub(m) iskoristeni = Pokreni.Clen(m, "lblIskoristeni").Text), Pokreni.Pritisni(Function() f, "cmdPotv"),
                         Pokreni.Kluci("5101{TAB}"), Pokreni.So(Of MaskGodOdmor)(Sub(m) Pokreni.Clen(m, "txtGodina").Text = "2032"), Pokreni.Kluci("{TAB}"),
-                        Pokreni.Pritisni(Function() f, "cmdResGodOdmor"), Pokreni.ZatvoriPoraka(False))
+                        Pokreni.Pritisni(Function() f, "cmdResGodOdmor"), Pokreni.ZatvoriPoraka(False), Pokreni.Pritisni(Function() f, "cmdResGodOdmor"), Pokreni.ZatvoriPoraka(False))
     End Sub
 
     ' a-potvrdav: Ana's salary certificate for 2032/01-03 in Word (template mode), one line per month.

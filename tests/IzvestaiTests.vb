@@ -136,6 +136,7 @@ Public Module IzvestaiTests
             Dim iz As New Izvestaj
             If kade = "G" Then
                 iz.Redovi = DirectCast(o, IzvPreglOpst).dsTek.Tables(0)
+                iz.Naslov = String.Join("|", DirectCast(Pokreni.Clen(o, "dgIzv"), DataGrid).TableStyles(0).GridColumnStyles.Cast(Of DataGridColumnStyle)().Select(Function(k) k.HeaderText))
                 Assert.IsTrue(DirectCast(Pokreni.Clen(o, "dgIzv"), DataGrid).DataSource IsNot Nothing, "the grid shows the rows")
             Else
                 Dim v As Object = GetType(IzvPreglOpst).GetProperty("crViewer", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(o, Nothing)
@@ -246,13 +247,16 @@ Public Module IzvestaiTests
                     End Sub)
     End Sub
 
-    ' Entered earnings in the program's own grid.
+    ' Entered earnings in the program's own grid, its headings on one line; the average employees' grid headings.
     Public Sub TestPreglVnZarab()
         VoProgramot(Sub()
                         Dim t As Izvestaj = Edinstven(Otvori("a-preglvnzarab", "lstSifra_Firma", "941", "txtGodMes", M1), "G")
                         Assert.AreEqual(4, t.Redovi.Select("xxxsum12 IS NULL").Length, "entered lines (the grid adds its total rows)")
                         Assert.AreEqual(5000D, t.Suma("Iznos", "Sif_Zarab = '9402'"), "bonus")
                         Assert.AreEqual(5320D, t.Suma("Iznos", "xxxsum12 = 'S'") + t.Suma("Sati", "xxxsum12 = 'S'"), "total row: amount 5000, hours 320")
+                        Assert.IsTrue(t.Naslov.Contains("|Org. ed.|Prijava|Zarabotka|"), t.Naslov)
+                        t = Edinstven(Otvori("a-prosbrvrab", "lstSifra_Firma", "941", "txtDatOd", M1, "txtDatDo", M2), "G")
+                        Assert.IsTrue(t.Naslov.EndsWith("|Prosecni plateni sati|Prosecni sati vo mesec"), t.Naslov)
                     End Sub)
     End Sub
 
@@ -521,7 +525,7 @@ Public Module IzvestaiTests
     End Sub
 
     ' a-pregaktrabotgodmes: the employees active in December 2032 and January 2033 (9412 hired on 10 January),
-    ' the summary by org unit and the blank timesheets (printed).
+    ' the summary by org unit and the blank timesheets (printed, dates day-first as the program shows them).
     Public Sub TestAktivniRabotnici()
         VoProgramot(Sub()
                         Dim t As Izvestaj = Edinstven(Otvori("a-pregaktrabotgodmes", "lstSifra_Firma", "941", "txtGodMes", "2032/12"))
@@ -533,7 +537,7 @@ Public Module IzvestaiTests
                         Dim pecati As String = Environment.GetEnvironmentVariable("WPLATA_PRINT_DIR")
                         Prikazi(Otvori("a-pregaktrabotgodmes", "lstSifra_Firma", "941", "txtGodMes", M1, "chBlankoLista", True), "P")
                         Dim s As String = File.ReadAllText(New DirectoryInfo(pecati).GetFiles("*plAktRabotGodMesBlankoListi*").OrderByDescending(Function(x) x.LastWriteTime).First().FullName)
-                        Assert.IsTrue(s.Contains("Prezime9411 Ime9411") AndAlso s.Contains("Prezime9412 Ime9412"), s)
+                        Assert.IsTrue(s.Contains("Prezime9411 Ime9411") AndAlso s.Contains("Prezime9412 Ime9412") AndAlso s.Contains(vbTab & "10/01/2033"), s)
                     End Sub)
     End Sub
 End Module

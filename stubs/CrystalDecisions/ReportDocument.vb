@@ -184,7 +184,7 @@ Namespace CrystalDecisions.CrystalReports.Engine
 
         Friend Shared Function Tekst(ByVal o As Object) As String
             If o Is Nothing OrElse IsDBNull(o) Then Return ""
-            Return Convert.ToString(o, CultureInfo.InvariantCulture)
+            Return Convert.ToString(o, If(TypeOf o Is Date, CultureInfo.CurrentCulture, CultureInfo.InvariantCulture))
         End Function
     End Class
 

@@ -325,7 +325,7 @@ Namespace Microsoft.Office.Interop.Excel
                     If TypeOf v Is Date Then Return CDate(v).ToString(cel.Format.Replace("m", "M"), CultureInfo.InvariantCulture)
                     If TypeOf v Is IFormattable AndAlso Not TypeOf v Is String Then Return DirectCast(v, IFormattable).ToString(cel.Format, CultureInfo.InvariantCulture)
                 End If
-                Return Convert.ToString(v, CultureInfo.InvariantCulture)
+                Return Convert.ToString(v, If(TypeOf v Is Date, CultureInfo.CurrentCulture, CultureInfo.InvariantCulture))
             End Get
         End Property
 
