@@ -109,7 +109,11 @@ Public Class ListViewPrint
     ''' </summary>
     Private Sub bDok_PrintPage(ByVal sender As Object, ByVal e As PrintPageEventArgs) Handles bDok.PrintPage
         Dim g As Graphics = e.Graphics
-        Dim Mar As Rectangle = e.MarginBounds
+        ' On a printer page libgdiplus places text in points whatever the page unit (and clips it in the unit), so a
+        ' printed page is laid out in points; the preview keeps the page's unit.
+        Dim k As Single = If(bDok.PrintController.IsPreview, 1, 0.72F)
+        If k < 1 Then g.PageUnit = GraphicsUnit.Point
+        Dim Mar As New RectangleF(e.MarginBounds.X * k, e.MarginBounds.Y * k, e.MarginBounds.Width * k, e.MarginBounds.Height * k)
         Dim FntNsl As Font = If(bNslKoloniFont, bLw.Font)
         Dim FntTit As Font = If(bTitleFont, FntNsl)
         Dim y As Single = Mar.Top
@@ -137,8 +141,8 @@ Public Class ListViewPrint
         For Each ch As ColumnHeader In bLw.Columns
             Vkupno += ch.Width
         Next
-        Dim Faktor As Single = 1
-        If Vkupno > Mar.Width Then Faktor = CSng(Mar.Width / Vkupno)
+        Dim Faktor As Single = k
+        If Vkupno * k > Mar.Width Then Faktor = CSng(Mar.Width / Vkupno)
 
         ' Headings
         Dim VisNsl As Single = FntNsl.GetHeight(g)

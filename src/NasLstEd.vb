@@ -7,7 +7,7 @@
 ''' the row. Rows are numbered from 1.
 ''' Keys in a box: Enter and Tab go to the next column that is not read-only and not zero-wide
 ''' (after the last one to the next row, and a new empty row is added below a filled last row),
-''' Shift+Tab goes back, Up and Down change the row, Left and Right change the column at the ends
+''' Shift+Tab goes back, Up and Down change the row (an empty one is entered at its first column), Left and Right change the column at the ends
 ''' of the text, Ctrl+Delete deletes the row when MozeBrisenjeRed is set. Before the cell is left
 ''' the box must be in order (VoRed) and the column's IzlezOdPole may refuse; before the row is left
 ''' the routine given to PostaviCallBackRutini may refuse. A list made with DaliEdit False only
@@ -359,6 +359,7 @@ Public Class NasLstEd
             End If
         End If
         If Red >= Items.Count Then Exit Sub
+        If bDaliEdit AndAlso Red <> bTekRed AndAlso PrazenRed(Red) Then Kol = Math.Max(SlednaKol(-1, 1), 0)
         OdiNa(Red, Kol, True)
     End Sub
 

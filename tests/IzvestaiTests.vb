@@ -481,21 +481,26 @@ Public Module IzvestaiTests
                         Dim n As Object = Vred("SELECT CONCAT(Ska_Nal, ' ', Ska_Prim, ' ', Iznos, ' ', Sifra_Virman, ' ', Dat_Upl, ' ', Dat_Val) FROM Virmani WHERE Cel = '" & cel & "'")
                         Assert.AreEqual("210000000094100 300000000094202 1500.00 PP30 2031-11-13 00:00:00 2031-11-14 00:00:00", n, "the order")
                     End Sub)
-        ' The PDF of this order (other runs may print there too).
-        Dim pdf As String = Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.UserProfile), "PDF"), t As String = ""
+        Dim t As String = Pdf(pocetok, cel)
+        Assert.IsTrue(t.Contains(cel) AndAlso t.Contains("1,500") AndAlso t.Contains(".00") AndAlso t.Contains("13112031") AndAlso t.Contains("14112031"), "printed: " & t)
+    End Sub
+
+    ' The text of a PDF printed since pocetok on a CUPS PDF printer (into ~/PDF, where other runs print too) that holds
+    ' this text; "" when none comes within 30 seconds.
+    Public Function Pdf(ByVal pocetok As Date, ByVal tekst As String) As String
+        Dim papka As String = Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.UserProfile), "PDF")
         For k As Integer = 1 To 300
-            For Each d As String In If(Directory.Exists(pdf), Directory.GetFiles(pdf, "*.pdf"), New String() {})
+            For Each d As String In If(Directory.Exists(papka), Directory.GetFiles(papka, "*.pdf"), New String() {})
                 If File.GetLastWriteTime(d) < pocetok Then Continue For
                 Dim p As Diagnostics.Process = Diagnostics.Process.Start(New Diagnostics.ProcessStartInfo("pdftotext", """" & d & """ -") With {.UseShellExecute = False, .RedirectStandardOutput = True})
                 Dim s As String = p.StandardOutput.ReadToEnd()
                 p.WaitForExit()
-                If s.Contains(cel) Then t = s
+                If s.Contains(tekst) Then Return s
             Next
-            If t <> "" Then Exit For
             Threading.Thread.Sleep(100)
         Next
-        Assert.IsTrue(t.Contains(cel) AndAlso t.Contains("1,500") AndAlso t.Contains(".00") AndAlso t.Contains("13112031") AndAlso t.Contains("14112031"), "printed: " & t)
-    End Sub
+        Return ""
+    End Function
 
     ' a-pregrabotnik: the employee list of the company, by org unit and by hire dates (each filter leaves one
     ' out), and the address labels printed from the template (the CUPS PDF printer "Etiketi" of Rab.xml).

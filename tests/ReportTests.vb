@@ -89,18 +89,22 @@ Public Module ReportTests
         Assert.IsTrue(imiVoGrid.Contains("Banka 71") AndAlso imiVoGrid.Contains("Banka 72"), "the banks")
     End Sub
 
-    ' a-pregbanki, grid: the list's layout gives the headings, the grid shows the banks.
+    ' a-pregbanki, grid: the list's layout gives the headings, the grid shows the banks; its Pecati prints them on the
+    ' default printer (a CUPS PDF printer of tests/run.sh) under the title and the headings.
     Public Sub TestEkranBanki()
         Banki()
-        Dim t As DataTable = Nothing, naslov As String = ""
+        Dim t As DataTable = Nothing, naslov As String = "", pocetok As Date = Now
         Pokreni.Izvrsi(Pokreni.Najavi(), Prikazi("a-pregbanki", "btnEkran"), Gotov(),
                        Pokreni.So(Of IzvPreglOpst)(Sub(v)
                                                        t = Redovi(v)
                                                        naslov = DirectCast(Pokreni.Clen(v, "dgIzv"), DataGrid).TableStyles(0).GridColumnStyles("ImeBanka").HeaderText
+                                                       DirectCast(Pokreni.Clen(v, "btnPecati"), Button).PerformClick()
                                                    End Sub),
                        KrajKoga(Function() True))
         Assert.AreEqual(2, t.Select("ImeBanka IN ('Banka 71', 'Banka 72')").Length, "the banks")
         Assert.AreEqual("Ime na banka", naslov, "heading")
+        Dim pecateno As String = IzvestaiTests.Pdf(pocetok, "PREGLED NA BANKI")
+        Assert.IsTrue(pecateno.Contains("Ime na banka") AndAlso pecateno.Contains("Banka 71") AndAlso pecateno.Contains("Banka 72"), "printed: " & pecateno & String.Join(" | ", Pokreni.Poraki))
     End Sub
 
     ' a-pregbanki, printer (the default one: under Mono without CUPS a named printer fails in DajPaperID):
