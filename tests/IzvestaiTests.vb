@@ -489,16 +489,15 @@ Public Module IzvestaiTests
         Assert.IsTrue(t.Contains(cel) AndAlso t.Contains("1,500") AndAlso t.Contains(".00") AndAlso t.Contains("13112031") AndAlso t.Contains("14112031"), "printed: " & t)
     End Sub
 
-    ' The text of a PDF printed since pocetok on a CUPS PDF printer (into ~/PDF, where other runs print too) that holds
-    ' this text; "" when none comes within 30 seconds.
-    Public Function Pdf(ByVal pocetok As Date, ByVal tekst As String) As String
+    ' The text (pdftotext with opcii) of a PDF printed since pocetok on a CUPS PDF printer (into ~/PDF, where other runs
+    ' print too) that holds this text, and its file in dat; "" when none comes within 30 seconds.
+    Public Function Pdf(ByVal pocetok As Date, ByVal tekst As String, Optional ByVal opcii As String = "", Optional ByRef dat As String = Nothing) As String
         Dim papka As String = Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.UserProfile), "PDF")
         For k As Integer = 1 To 300
             For Each d As String In If(Directory.Exists(papka), Directory.GetFiles(papka, "*.pdf"), New String() {})
                 If File.GetLastWriteTime(d) < pocetok Then Continue For
-                Dim p As Diagnostics.Process = Diagnostics.Process.Start(New Diagnostics.ProcessStartInfo("pdftotext", """" & d & """ -") With {.UseShellExecute = False, .RedirectStandardOutput = True})
-                Dim s As String = p.StandardOutput.ReadToEnd()
-                p.WaitForExit()
+                Dim s As String = Izlez("pdftotext", opcii & " """ & d & """ -")
+                dat = d
                 If s.Contains(tekst) Then Return s
             Next
             Threading.Thread.Sleep(100)
@@ -530,15 +529,7 @@ Public Module IzvestaiTests
                         f.Close()
                     End Sub)
         ' The labels' PDF (other runs may print there too): its words' boxes, then the bars under the second name.
-        Dim pdf As String = Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.UserProfile), "PDF"), s As String = "", d As String = ""
-        For k As Integer = 1 To 300
-            For Each d In If(Directory.Exists(pdf), Directory.GetFiles(pdf, "*.pdf"), New String() {}).Where(Function(n) File.GetLastWriteTime(n) >= pocetok)
-                s = Izlez("pdftotext", "-bbox """ & d & """ -")
-                If s.Contains(">PREZIME9411<") Then Exit For
-            Next
-            If s.Contains(">PREZIME9411<") Then Exit For
-            Threading.Thread.Sleep(100)
-        Next
+        Dim d As String = "", s As String = Pdf(pocetok, ">PREZIME9411<", "-bbox", d)
         Dim x = Function(w As String) Text.RegularExpressions.Regex.Match(s, "xMin=""([\d.]+)"" yMin=""[\d.]+"" xMax=""[\d.]+"" yMax=""([\d.]+)"">" & w & "<").Groups
         Assert.IsTrue(s.Contains(">IME9412<") AndAlso s.Contains(">wPlata5<"), "printed: " & s)
         Dim x1 As Double = CDbl(x("PREZIME9411")(1).Value), x2 As Double = CDbl(x("PREZIME9412")(1).Value), y2 As Double = CDbl(x("PREZIME9412")(2).Value)
