@@ -277,11 +277,9 @@ CREATE TABLE Firmi (
   FOREIGN KEY (Sif_ZarabStaz) REFERENCES Zarab (Sif_Zarab)
 );
 CREATE TABLE Komint (
-  Sifra_Kup INT PRIMARY KEY, ImeKup VARCHAR(60), SMesto VARCHAR(40), Ziro VARCHAR(20), Banka CHAR(6),
-  Ziro2 VARCHAR(20), Banka2 CHAR(6), Danocen VARCHAR(15), Adresa VARCHAR(60), Posta VARCHAR(10),
-  ImaBanka CHAR(1), Mat_Br VARCHAR(13),
-  FOREIGN KEY (Banka) REFERENCES Banki (Sifra_Ban),
-  FOREIGN KEY (Banka2) REFERENCES Banki (Sifra_Ban)
+  Sifra_Kup INT PRIMARY KEY, ImeKup VARCHAR(60), SMesto VARCHAR(40), Ziro VARCHAR(20), Banka VARCHAR(30),
+  Ziro2 VARCHAR(20), Banka2 VARCHAR(30), Danocen VARCHAR(15), Adresa VARCHAR(60), Posta VARCHAR(10),
+  ImaBanka CHAR(1), Mat_Br VARCHAR(13)
 );
 -- Bank accounts of a business partner.
 CREATE TABLE KBanki (

@@ -19,7 +19,7 @@ INSERT INTO KonfPL (imepret, adresa, smesto, edb, slednasifartdo, slednasifkupdo
   programvorabotnik, SifBolCas16, SifBolCas8, SifDobZennovo, Sif_ZarabVoRab, SlikaRabPodigni,
   VnesiKorVoZar, vnzadr3, PoslDatPrevz)
 VALUES ('wPlata5', '', '', '', 0, 0, 0,
-  'K', 0, 0, '', NULL, NULL, NULL,
+  'K', 4000, 5, '', NULL, NULL, NULL,
   'N', 'N', 2, 30, 60, 0, 0,
   '', '', YEAR(CURDATE()), 6, '', '', 0, '',
   'MK', 'N', '2', 'N', 'N', 'N',

@@ -393,7 +393,7 @@ END$$
 
 -- Business partners; their bank accounts (KBanki) are saved row by row after the partner.
 CREATE PROCEDURE pl_ZacuvajKomint (IN p_Sifra_Kup INT, IN p_ImeKup VARCHAR(60), IN p_SMesto VARCHAR(40),
-  IN p_Ziro VARCHAR(20), IN p_Banka VARCHAR(6), IN p_Ziro2 VARCHAR(20), IN p_Banka2 VARCHAR(6),
+  IN p_Ziro VARCHAR(20), IN p_Banka VARCHAR(30), IN p_Ziro2 VARCHAR(20), IN p_Banka2 VARCHAR(30),
   IN p_Danocen VARCHAR(15), IN p_Adresa VARCHAR(60), IN p_Posta VARCHAR(10), IN p_ImaBanka CHAR(1))
 BEGIN
   INSERT INTO Komint (Sifra_Kup, ImeKup, SMesto, Ziro, Banka, Ziro2, Banka2, Danocen, Adresa, Posta, ImaBanka)
@@ -402,7 +402,7 @@ BEGIN
 END$$
 
 CREATE PROCEDURE pl_IzmeniKomint (IN p_Sifra_Kup INT, IN p_ImeKup VARCHAR(60), IN p_SMesto VARCHAR(40),
-  IN p_Ziro VARCHAR(20), IN p_Banka VARCHAR(6), IN p_Ziro2 VARCHAR(20), IN p_Banka2 VARCHAR(6),
+  IN p_Ziro VARCHAR(20), IN p_Banka VARCHAR(30), IN p_Ziro2 VARCHAR(20), IN p_Banka2 VARCHAR(30),
   IN p_Danocen VARCHAR(15), IN p_Adresa VARCHAR(60), IN p_Posta VARCHAR(10), IN p_ImaBanka CHAR(1))
 BEGIN
   UPDATE Komint SET ImeKup = p_ImeKup, SMesto = p_SMesto, Ziro = p_Ziro, Banka = NULLIF(p_Banka, ''),

@@ -598,7 +598,7 @@ END$$
 
 -- Deductions of a month for a bank's file, fixed width: the bank's export mark (4), contract (20),
 -- EMBG (13), name (35), amount in cents (13), period YYYYMM. With a mark, only deductions whose payee
--- banks there.
+-- banks there (the partner's bank as typed: the bank's code or name).
 CREATE PROCEDURE pl_ExportZadr (IN p_Sifra_Firma INT, IN p_GodMes CHAR(7), IN p_Sifra_Oe INT, IN p_Sif_Zadr VARCHAR(10),
   IN p_OznExp VARCHAR(10))
 BEGIN
@@ -607,7 +607,7 @@ BEGIN
          pl_fIznFix(z.Iznos, 13) AS Iznos, REPLACE(z.GodMes, '/', '') AS Period
     FROM PresmZadr z JOIN Rabotnik r ON r.Sifra_Rab = z.Sif_Rabot
     LEFT JOIN Komint k ON k.Sifra_Kup = z.Sif_Primatel
-    LEFT JOIN Banki b ON b.Sifra_Ban = k.Banka
+    LEFT JOIN Banki b ON k.Banka IN (b.Sifra_Ban, b.ImeBanka)
     WHERE z.Sifra_Firma = p_Sifra_Firma AND z.GodMes = p_GodMes AND (p_Sifra_Oe IS NULL OR z.Sifra_Oe = p_Sifra_Oe)
       AND (NULLIF(TRIM(p_Sif_Zadr), '') IS NULL OR z.Sif_Zadr = p_Sif_Zadr)
       AND (IFNULL(TRIM(p_OznExp), '') = '' OR b.Oznaka = TRIM(p_OznExp))

@@ -195,6 +195,15 @@ Public Module AttendanceTests
                     End Sub)
     End Sub
 
+    ' a-prisutnost: overtime typed for the 1st of this month, 17:00 to 19:00, within the date boxes' limits (KonfPL).
+    Public Sub TestPrisutnostKucana()
+        Podatoci()
+        Dim f As MaskOpst = Nothing, d As Date = Date.Today.AddDays(1 - Date.Today.Day)
+        Pokreni.VoMaska(Of MaskEvPrisutnost)("a-prisutnost", "txtSifra_Rab", Sub(m) f = m,
+                        Sub() Assert.AreEqual(d.AddHours(17), Vred("SELECT Datum_Od FROM EvPrisutnost WHERE Sifra_Rab = 6101 AND Kod = 'O' AND Datum_Do = '" & d.ToString("yyyy-MM-dd") & " 19:00'"), "overtime"),
+                        Pokreni.Kluci("6101{TAB}{RIGHT}01{RIGHT}{RIGHT}{RIGHT}17{TAB}{RIGHT}01{RIGHT}{RIGHT}{RIGHT}19{TAB}O{TAB}"), Pokreni.Pritisni(Function() f, "cmdPotv"))
+    End Sub
+
     ' a-zarabmap: the mask loads the 13 kinds of hours; an earning is mapped; an unknown earning is refused.
     Public Sub TestZarabMap()
         VoProgramot(Sub()

@@ -470,31 +470,37 @@ Public Module IzvestaiTests
     End Sub
 
     ' A payment order: kept in Virmani with the parties' accounts and the dates as typed (day-first), then
-    ' printed on the Pret.xml printer "Virmani", the CUPS PDF printer of tests/run.sh, amount and purpose too.
+    ' printed on the Pret.xml printer "Virmani", the CUPS PDF printer of tests/run.sh, amount and purpose too;
+    ' a PP50 order too, with the parts of its payment and budget accounts apart.
     Public Sub TestVirman()
         Dim cel As String = "Faktura " & Diagnostics.Process.GetCurrentProcess().Id, pocetok As Date = Now
         VoProgramot(Sub()
-                        Dim f As Form = Otvori("a-virman", "txtNal", "941", "txtPrim", "942", "txtCel", cel, "txtIznos", "1500",
-                                               "txtSifra", "930", "txtMesto", "Skopje", "txtDatUpl", #11/13/2031#, "txtDatVal", #11/14/2031#)
-                        DirectCast(Pokreni.Clen(f, "cmdPrikazi"), Button).PerformClick()
-                        f.Close()
-                        Dim n As Object = Vred("SELECT CONCAT(Ska_Nal, ' ', Ska_Prim, ' ', Iznos, ' ', Sifra_Virman, ' ', Dat_Upl, ' ', Dat_Val) FROM Virmani WHERE Cel = '" & cel & "'")
+                        For Each v As String In {"PP30", "PP50"}
+                            Dim f As Form = Otvori("a-virman", "txtVirman", v, "txtNal", "941", "txtPrim", "942", "txtCel", cel & v, "txtIznos", "1500",
+                                                   "txtSifra", "930", "txtMesto", "Skopje", "txtDatUpl", #11/13/2031#, "txtDatVal", #11/14/2031#,
+                                                   "txtUplSm", "840-0140314-13", "txtBudzSm", "630-0100019630-19", "txtPrihSm", "722315-00")
+                            DirectCast(Pokreni.Clen(f, "cmdPrikazi"), Button).PerformClick()
+                            f.Close()
+                        Next
+                        Dim n As Object = Vred("SELECT CONCAT(Ska_Nal, ' ', Ska_Prim, ' ', Iznos, ' ', Sifra_Virman, ' ', Dat_Upl, ' ', Dat_Val) FROM Virmani WHERE Cel = '" & cel & "PP30'")
                         Assert.AreEqual("210000000094100 300000000094202 1500.00 PP30 2031-11-13 00:00:00 2031-11-14 00:00:00", n, "the order")
                     End Sub)
-        ' The PDF of this order (other runs may print there too).
+        ' The PDFs of these orders (other runs may print there too).
         Dim pdf As String = Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.UserProfile), "PDF"), t As String = ""
         For k As Integer = 1 To 300
+            t = ""
             For Each d As String In If(Directory.Exists(pdf), Directory.GetFiles(pdf, "*.pdf"), New String() {})
                 If File.GetLastWriteTime(d) < pocetok Then Continue For
-                Dim p As Diagnostics.Process = Diagnostics.Process.Start(New Diagnostics.ProcessStartInfo("pdftotext", """" & d & """ -") With {.UseShellExecute = False, .RedirectStandardOutput = True})
+                Dim p As Diagnostics.Process = Diagnostics.Process.Start(New Diagnostics.ProcessStartInfo("pdftotext", "-layout """ & d & """ -") With {.UseShellExecute = False, .RedirectStandardOutput = True})
                 Dim s As String = p.StandardOutput.ReadToEnd()
                 p.WaitForExit()
-                If s.Contains(cel) Then t = s
+                If s.Contains(cel) Then t &= s
             Next
-            If t <> "" Then Exit For
+            If t.Contains(cel & "PP30") AndAlso t.Contains(cel & "PP50") Then Exit For
             Threading.Thread.Sleep(100)
         Next
         Assert.IsTrue(t.Contains(cel) AndAlso t.Contains("1,500") AndAlso t.Contains(".00") AndAlso t.Contains("13112031") AndAlso t.Contains("14112031"), "printed: " & t)
+        Assert.IsTrue(Text.RegularExpressions.Regex.IsMatch(t, "840 +0140314 +13 +630 +0100019630 +19"), "PP50: the accounts' parts apart: " & t)
     End Sub
 
     ' a-pregrabotnik: the employee list of the company, by org unit and by hire dates (each filter leaves one

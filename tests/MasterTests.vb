@@ -81,8 +81,8 @@ Public Module MasterTests
         Zapis(GetType(BazaJazici), "31", "ImeJazik", "Angliski", "Germanski")
     End Sub
 
-    ' a-komint: a partner typed in with two bank accounts in its grid; loaded again by its code, the second
-    ' account's code is cleared and the list replaced.
+    ' a-komint: a partner typed in with its bank's name and two bank accounts in its grid; loaded again by its code,
+    ' the second account's code is cleared and the list replaced.
     Public Sub TestKomint()
         Pokreni.Sql("INSERT IGNORE INTO Banki (Sifra_Ban, ImeBanka) VALUES ('000041', 'Banka 41'), ('000042', 'Banka 42');" &
                     "DELETE FROM KBanki WHERE Sifra_Kup = 41; DELETE FROM Komint WHERE Sifra_Kup = 41;")
@@ -91,14 +91,14 @@ Public Module MasterTests
                                 Dim f As MaskKomint = MeniAktSite.MeniAkt("a-komint")
                                 Dim tab As TabControl = Pokreni.Clen(f, "MojTabCel"), lst As NasLstEd = Pokreni.Clen(f, "lstBanki")
                                 Dim banki As Func(Of String) = Function() Convert.ToString(New SqlClient.SqlCommand("SELECT GROUP_CONCAT(Sifra_Ban, ':', ZiroSka ORDER BY RbrBan) FROM KBanki WHERE Sifra_Kup = 41", modPrv.cn).ExecuteScalar())
-                                Pokreni.Kucaj(f, "41", Keys.Tab, "Partner", Keys.Tab)
+                                Pokreni.Kucaj(f, "41", Keys.Tab, "Partner", Keys.Tab, Keys.Tab, Keys.Tab, Keys.Tab, Keys.Tab, "Komercijalna banka", Keys.Tab)
                                 Pokreni.Klikni(tab, tab.GetTabRect(1).X + 5)
                                 Pokreni.Klikni(lst, 5, lst.GetItemRect(0).Y + 5)
                                 Pokreni.Kucaj(f, "000041", Keys.Enter, "300", Keys.Enter, Keys.Enter, "000042", Keys.Enter, "200", Keys.Enter, Keys.Enter, Keys.F8)
                                 sostav.Add(banki())
                                 Pokreni.Klikni(tab, tab.GetTabRect(0).X + 5)
                                 Pokreni.Kucaj(f, "41", Keys.Tab)
-                                sostav.Add(Pokreni.Clen(f, "txtIme").Text & "/" & lst.Pole("Ime", 2))
+                                sostav.Add(Pokreni.Clen(f, "txtIme").Text & "/" & Pokreni.Clen(f, "txtBanka").Text & "/" & lst.Pole("Ime", 2))
                                 Pokreni.Klikni(tab, tab.GetTabRect(1).X + 5)
                                 Pokreni.Klikni(lst, 5, lst.GetItemRect(1).Y + 5)
                                 Pokreni.Kucaj(f, Keys.Back, Keys.Enter)
@@ -106,7 +106,7 @@ Public Module MasterTests
                                 sostav.Add(banki())
                                 f.Close()
                             End Sub)
-        Assert.AreEqual("000041:300,000042:200|Partner/Banka 42|000041:300", String.Join("|", sostav), "accounts saved, loaded, replaced")
+        Assert.AreEqual("000041:300,000042:200|Partner/Komercijalna banka/Banka 42|000041:300", String.Join("|", sostav), "accounts saved, loaded, replaced")
     End Sub
 
     ' a-zarab: a derived earning keeps its base earnings; a base in use cannot be deleted.
