@@ -474,19 +474,24 @@ Public Module IzvestaiTests
     End Sub
 
     ' A payment order: kept in Virmani with the parties' accounts and the dates as typed (day-first), then
-    ' printed on the Pret.xml printer "Virmani", the CUPS PDF printer of tests/run.sh, amount and purpose too.
+    ' printed on the Pret.xml printer "Virmani", the CUPS PDF printer of tests/run.sh, amount and purpose too;
+    ' a PP50 order too, with the parts of its payment and budget accounts apart.
     Public Sub TestVirman()
         Dim cel As String = "Faktura " & Diagnostics.Process.GetCurrentProcess().Id, pocetok As Date = Now
         VoProgramot(Sub()
-                        Dim f As Form = Otvori("a-virman", "txtNal", "941", "txtPrim", "942", "txtCel", cel, "txtIznos", "1500",
-                                               "txtSifra", "930", "txtMesto", "Skopje", "txtDatUpl", #11/13/2031#, "txtDatVal", #11/14/2031#)
-                        DirectCast(Pokreni.Clen(f, "cmdPrikazi"), Button).PerformClick()
-                        f.Close()
-                        Dim n As Object = Vred("SELECT CONCAT(Ska_Nal, ' ', Ska_Prim, ' ', Iznos, ' ', Sifra_Virman, ' ', Dat_Upl, ' ', Dat_Val) FROM Virmani WHERE Cel = '" & cel & "'")
+                        For Each v As String In {"PP30", "PP50"}
+                            Dim f As Form = Otvori("a-virman", "txtVirman", v, "txtNal", "941", "txtPrim", "942", "txtCel", cel & v, "txtIznos", "1500",
+                                                   "txtSifra", "930", "txtMesto", "Skopje", "txtDatUpl", #11/13/2031#, "txtDatVal", #11/14/2031#,
+                                                   "txtUplSm", "840-0140314-13", "txtBudzSm", "630-0100019630-19", "txtPrihSm", "722315-00")
+                            DirectCast(Pokreni.Clen(f, "cmdPrikazi"), Button).PerformClick()
+                            f.Close()
+                        Next
+                        Dim n As Object = Vred("SELECT CONCAT(Ska_Nal, ' ', Ska_Prim, ' ', Iznos, ' ', Sifra_Virman, ' ', Dat_Upl, ' ', Dat_Val) FROM Virmani WHERE Cel = '" & cel & "PP30'")
                         Assert.AreEqual("210000000094100 300000000094202 1500.00 PP30 2031-11-13 00:00:00 2031-11-14 00:00:00", n, "the order")
                     End Sub)
-        Dim t As String = Pdf(pocetok, cel)
+        Dim t As String = Pdf(pocetok, cel & "PP30", "-layout") & Pdf(pocetok, cel & "PP50", "-layout")
         Assert.IsTrue(t.Contains(cel) AndAlso t.Contains("1,500") AndAlso t.Contains(".00") AndAlso t.Contains("13112031") AndAlso t.Contains("14112031"), "printed: " & t)
+        Assert.IsTrue(Text.RegularExpressions.Regex.IsMatch(t, "840 +0140314 +13 +630 +0100019630 +19"), "PP50: the accounts' parts apart: " & t)
     End Sub
 
     ' The text (pdftotext with opcii) of a PDF printed since pocetok on a CUPS PDF printer (into ~/PDF, where other runs
