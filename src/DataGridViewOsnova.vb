@@ -11,6 +11,9 @@ Public Class DataGridViewOsnova
 
     Protected Overrides Function SetCurrentCellAddressCore(ByVal columnIndex As Integer, ByVal rowIndex As Integer, _
     ByVal setAnchorCellAddress As Boolean, ByVal validateCurrentCell As Boolean, ByVal throughMouseClick As Boolean) As Boolean
+        ' The rows cleared (F2, the reset after a save) with a cell of the new row in edit: Mono would make that row
+        ' one of the rows in the middle of the clearing; .NET drops it with the others, so its edit is dropped.
+        If rowIndex < 0 AndAlso IsCurrentCellInEditMode AndAlso CurrentCell.RowIndex = NewRowIndex Then CancelEdit()
         If bKrajNaNovRed IsNot Nothing Then
             Dim e As DataGridViewCellEventArgs = bKrajNaNovRed
             bKrajNaNovRed = Nothing
@@ -55,6 +58,14 @@ Public Class DataGridViewOsnova
         If TypeOf e.Control Is IDataGridViewEditingControl AndAlso GetContainerControl() IsNot Nothing _
         AndAlso GetContainerControl().ActiveControl Is e.Control Then Focus()
         MyBase.OnControlRemoved(e)
+    End Sub
+
+    ''' <summary>
+    ''' Mono's grid entered with no current cell keeps none; .NET's makes the first cell of its first row current.
+    ''' </summary>
+    Protected Overrides Sub OnEnter(ByVal e As EventArgs)
+        MyBase.OnEnter(e)
+        If CurrentCell Is Nothing AndAlso Rows.Count > 0 Then CurrentCell = Rows(0).Cells.Cast(Of DataGridViewCell)().FirstOrDefault(Function(k) k.Visible)
     End Sub
 
     Protected Overrides Sub OnValidating(ByVal e As System.ComponentModel.CancelEventArgs)

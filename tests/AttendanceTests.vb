@@ -303,7 +303,8 @@ Public Module AttendanceTests
                     End Sub)
     End Sub
 
-    ' a-operaclistaart: an article's operations typed in the grid (the first left with Enter, the second with the mouse)
+    ' a-operaclistaart: an article's operations typed in the grid entered with Tab (Esc there ends nothing; the first
+    ' left with Enter, the second with the mouse)
     ' are saved with the operation's name, norm and time; a new article copies the operations list of another (PrasKojArt).
     Public Sub TestOperacListaArt()
         Podatoci()
@@ -313,7 +314,7 @@ Public Module AttendanceTests
                                                                                     g = DirectCast(Pokreni.Clen(m, "dgVnOperac"), DataGridView)
                                                                                 End Sub,
                         Sub() Assert.AreEqual("61 Secenje 60.0000 110.0000 2,62 Sivenje 30.0000 0.0000 0", CStr(Vred("SELECT GROUP_CONCAT(Sif_Oper, ' ', ImeOper, ' ', Br_Norma, ' ', Vreme_Izrab, ' ', Povtor ORDER BY Sif_Oper) FROM OperacListaArt WHERE Sifra_Art = '610002'")), "typed list"),
-                        Pokreni.Kluci("610002{TAB}"), Pokreni.Klik(Function() g, 0, 0), Pokreni.Kluci("61{ENTER}{ENTER}{ENTER}2{ENTER}62"), Pokreni.Klik(Function() g, 4, 0),
+                        Pokreni.Kluci("610002{TAB}"), Pokreni.So(Of MaskOperacListaArt)(Sub(m) Pokreni.Kucaj(m, Keys.Escape)), Pokreni.Kluci("61{ENTER}{ENTER}{ENTER}2{ENTER}62"), Pokreni.Klik(Function() g, 4, 0),
                         Pokreni.Pritisni(Function() f, "cmdPotv"))
         VoProgramot(Sub()
                         Dim k As Form = MeniAktSite.MeniAkt("a-operaclistaart")
@@ -325,10 +326,11 @@ Public Module AttendanceTests
                     End Sub, False)
     End Sub
 
-    ' a-izrabponorma: a day's output typed in the grid: the unit typed, the work order gives its article, the operation
-    ' its norm, leaving the row computes the amount (80 pieces x 2 points / norm 60 x rate 5400 / (27 x 2) = 266.67); an
-    ' unknown work order is refused; in the next row the unit comes by default (DefOrgEdZaRabNal) and the order's article
-    ' with it; the first row's quantity changed to 90 and left with the mouse gives 300.
+    ' a-izrabponorma: a day's output typed in the grid entered with Tab (Esc there ends nothing): the unit typed, the work
+    ' order gives its article, the operation its norm, leaving the row computes the amount (80 pieces x 2 points / norm 60
+    ' x rate 5400 / (27 x 2) = 266.67); an unknown work order is refused; in the next row the unit comes by default
+    ' (DefOrgEdZaRabNal) and the order's article with it; the first row's quantity changed to 90 and left with the mouse
+    ' gives 300.
     Public Sub TestIzrabPoNorma()
         Podatoci()
         Pokreni.Sql("DELETE FROM IzrabPoNorma WHERE Sif_Rabot = 6101; UPDATE KonfPL SET DefOrgEdZaRabNal = '61'")
@@ -340,7 +342,7 @@ Public Module AttendanceTests
                                                                                 End Sub,
                             Sub() Assert.AreEqual("61 610 610001 61 90.0000 300.00,61 610 610001 62 30.0000 0.00", CStr(Vred("SELECT GROUP_CONCAT(Sifra_Oe, ' ', Broj_RabN, ' ', Sifra_Art, ' ', Sif_Oper, ' ', IzrabKolic, ' ', PresmIznos ORDER BY IzrabKolic DESC) FROM IzrabPoNorma WHERE Sif_Rabot = 6101 AND Datum = '2029-01-02'")), "output"),
                             Pokreni.Kluci("6101{TAB}1{TAB}"), Pokreni.So(Of MaskIzrabPoNorma)(Sub(m) DirectCast(Pokreni.Clen(m, "txtDatum"), DateTimePicker).Value = #1/2/2029#),
-                            Pokreni.Kluci("{TAB}"), Pokreni.Klik(Function() g, 0, 0), Pokreni.Kluci("61{ENTER}610{ENTER}{ENTER}61{ENTER}80{ENTER}{ENTER}{ENTER}{ENTER}611{ENTER}"),
+                            Pokreni.Kluci("{TAB}"), Pokreni.So(Of MaskIzrabPoNorma)(Sub(m) Pokreni.Kucaj(m, Keys.Escape)), Pokreni.Kluci("61{ENTER}610{ENTER}{ENTER}61{ENTER}80{ENTER}{ENTER}{ENTER}{ENTER}611{ENTER}"),
                             Pokreni.Zatvori(Of IzborPrazen)(), Pokreni.Kluci("610{ENTER}{ENTER}62{ENTER}30"), Pokreni.Klik(Function() g, 12, 0), Pokreni.Kluci("90"),
                             Pokreni.Klik(Function() g, 13, 1), Pokreni.Pritisni(Function() f, "cmdPotv"))
         Finally

@@ -267,8 +267,8 @@ Public Module HrTests
 
     ' a-gododmori: Ana's leave for 2032 typed in the grid: a period outside the year is refused; typed over, a period
     ' gets its working days by the work calendar (Saturdays, Sundays and the 6th off); a second period, left with the
-    ' mouse, adds to the used days shown; the Word leave decision under C:\GodOdmori (the exe folder's C: folder under
-    ' Mono) lists them.
+    ' mouse, adds to the used days shown; F8 with a note still in edit saves and resets; the Word leave decision under
+    ' C:\GodOdmori (the exe folder's C: folder under Mono) lists them; F2 with a new period in edit resets, unsaved.
     Public Sub TestGodOdmor()
         Podatoci()
         Dim f As MaskOpst = Nothing, g As DataGridView = Nothing, iskoristeni As String = ""
@@ -279,15 +279,17 @@ Public Module HrTests
                                                                      End Sub,
                         Sub()
                             Assert.AreEqual("14", iskoristeni, "used days shown")
-                            Assert.AreEqual("20:2032-07-05 9,20:2032-08-02 5", CStr(Vred("SELECT GROUP_CONCAT(g.Sleduva, ':', DATE(s.DatumOd), ' ', s.Iskoristeno ORDER BY s.DatumOd) FROM GodOdmor g JOIN GodOdmorS s ON s.ID = g.ID WHERE g.Sif_Rabot = 5101")), "periods")
+                            Assert.AreEqual(2, Pokreni.Poraki.Count, "messages: " & String.Join(" | ", Pokreni.Poraki))
+                            Assert.AreEqual("20:2032-07-05 9 Leto,20:2032-08-02 5 ", CStr(Vred("SELECT GROUP_CONCAT(g.Sleduva, ':', DATE(s.DatumOd), ' ', s.Iskoristeno, ' ', IFNULL(s.Zabeleska, '') ORDER BY s.DatumOd) FROM GodOdmor g JOIN GodOdmorS s ON s.ID = g.ID WHERE g.Sif_Rabot = 5101")), "periods")
                             Dim d As String = IO.File.ReadAllText(Papka & "C:/GodOdmori/2032_5101_Ana Petrova.doc")
                             Assert.IsTrue(d.Contains("Ana Petrova (sifra 5101)") AndAlso d.Contains("05.07.2032 - 16.07.2032: 9 rabotni dena") AndAlso d.Contains("Sleduvaat denovi odmor: 20"), "leave decision: " & d)
                         End Sub,
                         Pokreni.Kluci("5101{TAB}"), godina, Pokreni.Kluci("{TAB}20{TAB}"), Pokreni.Klik(Function() g, 1, 0), Pokreni.Kluci("28122032{ENTER}04012033{ENTER}"),
                         Pokreni.Pritisni(Function() f, "cmdPotv"), Pokreni.Odgovori(""), Pokreni.Klik(Function() g, 1, 0), Pokreni.Kluci("05072032{ENTER}16072032{ENTER}1{ENTER}{ENTER}02082032{ENTER}06082032"),
-                        Pokreni.Klik(Function() g, 5, 0), Pokreni.So(Of MaskGodOdmor)(Sub(m) iskoristeni = Pokreni.Clen(m, "lblIskoristeni").Text), Pokreni.Pritisni(Function() f, "cmdPotv"),
+                        Pokreni.Klik(Function() g, 5, 0), Pokreni.So(Of MaskGodOdmor)(Sub(m) iskoristeni = Pokreni.Clen(m, "lblIskoristeni").Text), Pokreni.Kluci("Leto"), Pokreni.So(Of MaskGodOdmor)(Sub(m) Pokreni.Kucaj(m, Keys.F8)),
                         Pokreni.Kluci("5101{TAB}"), Pokreni.So(Of MaskGodOdmor)(Sub(m) Pokreni.Clen(m, "txtGodina").Text = "2032"), Pokreni.Kluci("{TAB}"),
-                        Pokreni.Pritisni(Function() f, "cmdResGodOdmor"), Pokreni.ZatvoriPoraka(False))
+                        Pokreni.Pritisni(Function() f, "cmdResGodOdmor"), Pokreni.ZatvoriPoraka(False),
+                        Pokreni.Klik(Function() g, 1, 2), Pokreni.Kluci("01092032"), Pokreni.So(Of MaskGodOdmor)(Sub(m) Pokreni.Kucaj(m, Keys.F2)))
     End Sub
 
     ' a-potvrdav: Ana's salary certificate for 2032/01-03 in Word (template mode), one line per month.
