@@ -710,7 +710,7 @@ END$$
 -- The employee list and its address labels (a-pregrabotnik: IzvIzvestai.PreglRabotnik, PecEtikNov): the
 -- employees of the company (all when NULL) and the checked org units (@Sifra_Oe "1, 2"), with their
 -- address, unit, programme and latest service period at the company (Staz: DatumOd, DatumDo). Each
--- filter only when given: @Rab_Odnos D in employment today (pl_fVrabotenNa), N not, S all; @Invalid D or N,
+-- filter only when given: @Rab_Odnos D in employment today, N not, S all (pl_fRabOdnos); @Invalid D or N,
 -- S all; @Sif_Progr; a service period at the company
 -- starting in @DatVrabOd..@DatVrabDo; one ending in @DatPresOd..@DatPresDo; added in
 -- @DatDodadeniOd..@DatDodadeniDo or changed in @DatDodIzmOd..@DatDodIzmDo.
@@ -732,7 +732,7 @@ BEGIN
   WHERE (p_Sifra_Firma IS NULL OR r.Sifra_Firma = p_Sifra_Firma) AND pl_fVoLista(p_Sifra_Oe, r.Sifra_Oe)
     AND (NULLIF(p_Sif_Progr, '') IS NULL OR r.Sif_Progr = p_Sif_Progr)
     AND (IFNULL(TRIM(p_Invalid), 'S') IN ('', 'S') OR IFNULL(r.Invalid, 'N') = TRIM(p_Invalid))
-    AND (IFNULL(TRIM(p_Rab_Odnos), 'S') IN ('', 'S') OR (UPPER(TRIM(p_Rab_Odnos)) = 'D') = pl_fVrabotenNa(r.Sifra_Rab, CURDATE()))
+    AND pl_fRabOdnos(p_Rab_Odnos, r.Sifra_Rab)
     AND (p_DatVrabOd IS NULL AND p_DatVrabDo IS NULL OR EXISTS (SELECT 1 FROM Staz t WHERE t.Sifra_Rab = r.Sifra_Rab
            AND IFNULL(t.Staz_DrFirma, 'N') <> 'D'
            AND DATE(t.DatumOd) BETWEEN IFNULL(DATE(p_DatVrabOd), DATE(t.DatumOd)) AND IFNULL(DATE(p_DatVrabDo), DATE(t.DatumOd))))

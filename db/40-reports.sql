@@ -933,6 +933,10 @@ BEGIN
                    AND s.DatumOd <= p_Datum AND (s.DatumDo IS NULL OR s.DatumDo >= p_Datum));
 END$$
 
+-- The "Raboten odnos" filter of the employee lists (m-rabodopis): D in employment today, N not, S or blank all.
+CREATE FUNCTION pl_fRabOdnos (p_Rab_Odnos VARCHAR(2), p_Sifra_Rab INT) RETURNS INT READS SQL DATA
+  RETURN IFNULL(TRIM(p_Rab_Odnos), 'S') IN ('', 'S') OR (UPPER(TRIM(p_Rab_Odnos)) = 'D') = pl_fVrabotenNa(p_Sifra_Rab, CURDATE())$$
+
 -- The statistical form (tables 4 and 5): the month's gross and net, employees at the month's end and
 -- paid, paid hours, hours of annual leave and holidays (the earnings listed in @ZarZaGodOrmor and
 -- @ZarZaDrPraznik, KonfPL koizarzagododmor / koizarzadrpraznik) and sick-leave hours; table 4 for the

@@ -390,7 +390,7 @@ BEGIN
 END$$
 
 -- Staff overview: every column the form offers in pl_Kadrovo.xml, for the employees that pass the
--- checked filters (lists of codes). @RabOdnos D = in employment today (pl_fVrabotenNa), N = not, S = all.
+-- checked filters (lists of codes). @RabOdnos D = in employment today, N = not, S = all (pl_fRabOdnos).
 CREATE PROCEDURE pl_Kadrovo (IN p_Firma TEXT, IN p_StrSprema TEXT, IN p_RabMesto TEXT, IN p_Obraz TEXT, IN p_StsRabMesto TEXT,
   IN p_Banka TEXT, IN p_Opstina TEXT, IN p_OrgEd TEXT, IN p_Pol TEXT, IN p_RabOdnos VARCHAR(2), IN p_Danok TEXT,
   IN p_Veroispoved TEXT, IN p_VozDozv TEXT, IN p_Jazici TEXT, IN p_Sifra_rab VARCHAR(10))
@@ -421,7 +421,7 @@ BEGIN
     AND (NULLIF(p_VozDozv, '') IS NULL OR EXISTS (SELECT 1 FROM (SELECT 'A' AS k UNION SELECT 'B' UNION SELECT 'C' UNION SELECT 'D'
            UNION SELECT 'E') l WHERE hr_VoLista(l.k, p_VozDozv) AND INSTR(IFNULL(r.Voz_Dozvol, ''), l.k) > 0))
     AND (NULLIF(p_Jazici, '') IS NULL OR EXISTS (SELECT 1 FROM RabJazici j WHERE j.Sifra_Rab = r.Sifra_Rab AND hr_VoLista(j.Sif_Jazik, p_Jazici)))
-    AND (IFNULL(TRIM(p_RabOdnos), 'S') IN ('', 'S') OR (UPPER(TRIM(p_RabOdnos)) = 'D') = pl_fVrabotenNa(r.Sifra_Rab, CURDATE()))
+    AND pl_fRabOdnos(p_RabOdnos, r.Sifra_Rab)
     AND (NULLIF(p_Sifra_rab, '') IS NULL OR r.Sifra_Rab = p_Sifra_rab)
   ORDER BY r.Sifra_Rab;
 END$$

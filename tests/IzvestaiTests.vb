@@ -502,8 +502,9 @@ Public Module IzvestaiTests
             For Each d As String In If(Directory.Exists(papka), Directory.GetFiles(papka, "*.pdf"), New String() {})
                 If File.GetLastWriteTime(d) < pocetok Then Continue For
                 Dim s As String = Izlez("pdftotext", opcii & " """ & d & """ -")
+                If Not s.Contains(tekst) Then Continue For
                 dat = d
-                If s.Contains(tekst) Then Return s
+                Return s
             Next
             Threading.Thread.Sleep(100)
         Next
