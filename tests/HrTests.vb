@@ -325,6 +325,11 @@ Public Module HrTests
         Dim r As DataRow() = t.Select("ImeRab <> ''")
         Assert.AreEqual("1Boris Ilievski Pogon Sef", r.Length & r(0)("ImeRab").ToString() & " " & r(0)("ImeORG").ToString() & " " & r(0)("Ime_RabMesto").ToString(), "staff row")
         Assert.IsTrue(IO.File.ReadAllText(Papka & "pl_Kadrovo.xml").Contains("ImeId=""ImeRab"""), "columns file")
+        ' The description of "Raboten odnos" reads whole in its label.
+        VoProgramot(Sub(f)
+                        Dim l As Label = DirectCast(Pokreni.Clen(f, "lblOpisRabOdnos"), Label)
+                        Assert.IsTrue(TextRenderer.MeasureText(l.Text, l.Font).Width <= l.Width, l.Text & " in " & l.Width)
+                    End Sub, "a-izvkadrovo")
     End Sub
 
     Public Sub TestPreglZdravPregl()

@@ -5,7 +5,7 @@ Imports System.IO
 
 Public Module OfficeTests
     ' a-pregpodgod in the grid, its Excel button: the sheet holds the title, the column captions, the rows
-    ' and the total.
+    ' and the total; afterwards the session's dates are day-first again.
     Public Sub TestGridVoExcel()
         ControlTests.RasporedPodGod()
         Dim list As String = Path.Combine(Environment.GetEnvironmentVariable("WPLATA_OFFICE_DIR"), "Petko.csv")
@@ -20,5 +20,7 @@ Public Module OfficeTests
         Assert.AreEqual("Godina,Dnevno osl.,Limit", redovi(4), "captions")
         Assert.IsTrue(redovi.Contains("2061,1000.50,") AndAlso redovi.Contains("2062,2000.25,"), "rows: " & String.Join(" | ", redovi))
         Assert.AreEqual("," & vkupno.ToString("0.00", Globalization.CultureInfo.InvariantCulture) & ",", redovi.Last(), "total row")
+        ' The session reads and shows dates day-first again once the workbook is made.
+        Assert.AreEqual("13/12/2026", #12/13/2026#.ToString("d"), "dates after the export")
     End Sub
 End Module

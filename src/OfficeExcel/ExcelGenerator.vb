@@ -352,6 +352,8 @@ Public Class ExcelGenerator
 
         Next liCnt
         lxlAppl = Nothing
+        ' The workbook is made: the session goes back to its own culture.
+        System.Threading.Thread.CurrentThread.CurrentCulture = New System.Globalization.CultureInfo(lsNeKulturType)
     End Sub
 
 
