@@ -68,6 +68,7 @@ Public Class MaskEvalRabot
         dgEval.RutinaSodrzinaZeskoPoleStavi = AddressOf RutSodrzinaZeskoPole
         dgEval.RutinaStuffKodStavi = AddressOf RutStuffKod
         dgEval.RutinaSpecKeyStavi = AddressOf RutSpecKey
+        dgEval.RutinaBaraBrisenjeRedStavi = AddressOf RutBaraBrisenjeRed
 
     End Sub
 

@@ -70,6 +70,7 @@ Public Class MaskIzrabPoNorma
         dgVnIzrabPoNorma.RutinaSodrzinaZeskoPoleStavi = New DataGridViewBridanoSifra.RutinaSodrzinaZeskoPole(AddressOf RutSodrzinaZeskoPole)
         dgVnIzrabPoNorma.RutinaStuffKodStavi = New DataGridViewBridanoSifra.RutinaStuffKod(AddressOf RutStuffKod)
         dgVnIzrabPoNorma.RutinaSpecKeyStavi = New DataGridViewBridanoSifra.RutinaSpecKey(AddressOf RutSpecKey)
+        dgVnIzrabPoNorma.RutinaBaraBrisenjeRedStavi = New DataGridViewBridanoSifra.RutinaBaraBrisenjeRed(AddressOf RutBaraBrisenjeRed)
     End Sub
 
     Private Sub FormatirajDataGrid()
@@ -205,11 +206,14 @@ Public Class MaskIzrabPoNorma
             With MojIzrabPoNorma
                 For i = 0 To RIndex
                     ' Values are positional and must match the 16 columns added in
-                    ' FormatirajDataGrid, in the same order. ImeOrg, Bodovi, IznosGR and Povtor
+                    ' FormatirajDataGrid, in the same order. Bodovi, IznosGR and Povtor
                     ' are not stored on the item, so they load blank until the row is left or the
-                    ' operation is re-entered.
+                    ' operation is re-entered. ImeOrg (column 1) is looked up, as Esc removes only a
+                    ' row whose column 1 holds something.
+                    Dim ImeOrg As String = ""
+                    DataGridViewBridanoSifra.NajdiImeOdSifraTugoPole(CStr(.Stavki(i).Sifra_Oe), ImeOrg, KoloniSoBridanoSifra(0).ImeTabela, KoloniSoBridanoSifra(0).PoleSifra, KoloniSoBridanoSifra(0).PoleIme, KoloniSoBridanoSifra(0).DaliAlfaSifra)
                     dgVnIzrabPoNorma.Rows.Add( _
-                             .Stavki(i).Sifra_Oe, "", _
+                             .Stavki(i).Sifra_Oe, ImeOrg, _
                              .Stavki(i).Broj_RabN, .Stavki(i).Sifra_Art, .Stavki(i).ImeArt, .Stavki(i).Sif_Oper, .Stavki(i).ImeOper, _
                              .Stavki(i).Norma, .Stavki(i).Vreme_Izrab, "", "", "", .Stavki(i).IzrabKolic, .Stavki(i).VremeZastoj, .Stavki(i).PricinaZastoj, .Stavki(i).PresmIznos)
                 Next

@@ -50,6 +50,7 @@ Public Class MaskObukiVrab
         dgObukaVrab.RutinaSodrzinaZeskoPoleStavi = AddressOf RutSodrzinaZeskoPole
         dgObukaVrab.RutinaStuffKodStavi = AddressOf RutStuffKod
         dgObukaVrab.RutinaSpecKeyStavi = AddressOf RutSpecKey
+        dgObukaVrab.RutinaBaraBrisenjeRedStavi = AddressOf RutBaraBrisenjeRed
     End Sub
     Private Sub FormatirajDataGrid()
         With dgObukaVrab

@@ -51,6 +51,7 @@ Partial Public Class MaskOperacListaArt
         dgVnOperac.RutinaSodrzinaZeskoPoleStavi = AddressOf RutSodrzinaZeskoPole
         dgVnOperac.RutinaStuffKodStavi = AddressOf RutStuffKod
         dgVnOperac.RutinaSpecKeyStavi = AddressOf RutSpecKey
+        dgVnOperac.RutinaBaraBrisenjeRedStavi = AddressOf RutBaraBrisenjeRed
     End Sub
 
     Private Sub FormatirajDataGrid()

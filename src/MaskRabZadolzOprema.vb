@@ -52,6 +52,7 @@ Public Class MaskRabZadolzOprema
         dgOprema.RutinaSodrzinaZeskoPoleStavi = New DataGridViewBridanoSifra.RutinaSodrzinaZeskoPole(AddressOf RutSodrzinaZeskoPole)
         dgOprema.RutinaStuffKodStavi = New DataGridViewBridanoSifra.RutinaStuffKod(AddressOf RutStuffKod)
         dgOprema.RutinaSpecKeyStavi = New DataGridViewBridanoSifra.RutinaSpecKey(AddressOf RutSpecKey)
+        dgOprema.RutinaBaraBrisenjeRedStavi = New DataGridViewBridanoSifra.RutinaBaraBrisenjeRed(AddressOf RutBaraBrisenjeRed)
     End Sub
     Private Sub FormatirajDataGrid()
         With dgOprema

@@ -60,6 +60,7 @@ Partial Public Class MaskVnDrIsplatiDat
         dgVnDrIsplatiDat.RutinaSodrzinaZeskoPoleStavi = AddressOf RutSodrzinaZeskoPole
         dgVnDrIsplatiDat.RutinaStuffKodStavi = AddressOf RutStuffKod
         dgVnDrIsplatiDat.RutinaSpecKeyStavi = AddressOf RutSpecKey
+        dgVnDrIsplatiDat.RutinaBaraBrisenjeRedStavi = AddressOf RutBaraBrisenjeRed
     End Sub
 
     Private Sub FormatirajDataGrid()

@@ -77,6 +77,7 @@ Public Class MaskVnProgr
 
         dgVnProgr.RutinaStuffKodStavi = AddressOf RutStuffKod
         dgVnProgr.RutinaSpecKeyStavi = AddressOf RutSpecKey
+        dgVnProgr.RutinaBaraBrisenjeRedStavi = AddressOf RutBaraBrisenjeRed
 
     End Sub
 

@@ -335,6 +335,16 @@ Public Module AttendanceTests
                     End Sub, False)
     End Sub
 
+    ' a-operaclistaart: Esc on a row hands it to the mask's routine, which removes it (without that, column 1, the
+    ' name, was cleared and saved empty); F8 saves the rest.
+    Public Sub TestOperacListaArtEsc()
+        Podatoci()
+        Pokreni.VoMaska(Of MaskOperacListaArt)("a-operaclistaart", "txtSifra_Art", Sub(m)
+                                                                                End Sub,
+                        Sub() Assert.AreEqual("62 Sivenje rakav", CStr(Vred("SELECT GROUP_CONCAT(CONCAT_WS(' ', Sif_Oper, ImeOper)) FROM OperacListaArt WHERE Sifra_Art = '610001'")), "the rest"),
+                        Pokreni.Kluci("610001{TAB}"), Pokreni.So(Of MaskOperacListaArt)(Sub(m) Pokreni.Kucaj(m, Keys.Escape, Keys.F8)))
+    End Sub
+
     ' a-izrabponorma: a day's output typed in the grid entered with Tab (Esc there ends nothing): the unit typed, the work
     ' order gives its article, the operation its norm, leaving the row computes the amount (80 pieces x 2 points / norm 60
     ' x rate 5400 / (27 x 2) = 266.67); an unknown work order is refused; in the next row the unit comes by default
@@ -357,6 +367,18 @@ Public Module AttendanceTests
         Finally
             Pokreni.Sql("UPDATE KonfPL SET DefOrgEdZaRabNal = ''")
         End Try
+    End Sub
+
+    ' a-izrabponorma: Esc on a loaded row removes it (its column 1, the unit's name, was left blank on load, so Esc
+    ' did nothing); F8 saves the rest.
+    Public Sub TestIzrabPoNormaEsc()
+        Podatoci()
+        Pokreni.Sql("INSERT INTO IzrabPoNorma (Sif_Rabot, Sifra_Smena, Datum, Sifra_Oe, Broj_RabN, Sifra_Art, Sif_Oper, IzrabKolic) VALUES (6101, 1, '2029-01-01', 61, 610, '610001', 62, 10)")
+        Pokreni.VoMaska(Of MaskIzrabPoNorma)("a-izrabponorma", "txtSif_Rabot", Sub(m)
+                                                                            End Sub,
+                        Sub() Assert.AreEqual("62", CStr(Vred("SELECT GROUP_CONCAT(Sif_Oper) FROM IzrabPoNorma WHERE Sif_Rabot = 6101")), "the rest"),
+                        Pokreni.Kluci("6101{TAB}1{TAB}"), Pokreni.So(Of MaskIzrabPoNorma)(Sub(m) DirectCast(Pokreni.Clen(m, "txtDatum"), DateTimePicker).Value = #1/1/2029#),
+                        Pokreni.Kluci("{TAB}"), Pokreni.So(Of MaskIzrabPoNorma)(Sub(m) Pokreni.Kucaj(m, Keys.Escape, Keys.F8)))
     End Sub
 
     ' a-preglizrabponorma: without a company nothing; the rows, the totals, the orders reported over.
