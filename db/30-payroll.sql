@@ -175,9 +175,9 @@ BEGIN
     FETCH cRab INTO vRab;
     IF vKraj = 1 THEN LEAVE rab; END IF;
 
-    -- The employee's month: points, point value, coefficient, achievement %, exemptions, correction.
+    -- The employee's month: points, point value, coefficient, achievement % (each 0: not given), exemptions, correction.
     SELECT r.Sifra_Oe, IFNULL(NULLIF(m.Br_Boda, 0), IFNULL(r.Br_Boda, 0)), IFNULL(NULLIF(m.Vred_Bod, 0), vVredBodMes),
-           IFNULL(NULLIF(r.Koef_Sloz, 0), 1), IFNULL(m.Proc_Ostv, 100), IFNULL(m.Proc_Osl, 0), IFNULL(m.Korekcija, 0),
+           IFNULL(NULLIF(r.Koef_Sloz, 0), 1), IFNULL(NULLIF(m.Proc_Ostv, 0), 100), IFNULL(m.Proc_Osl, 0), IFNULL(m.Korekcija, 0),
            IF(r.Dali_Danok = 'N' OR m.Celo_Osl = 'D', 'D', 'N'), IFNULL(r.Staz_Vk, 0),
            IF(IFNULL(r.Dog_brutoplata, 0) > 0 AND p_Nacin <> 'NETO', r.Dog_brutoplata, NULL)
       INTO vOeRab, vBrBoda, vVredBod, vKoef, vOstv, vProcOsl, vKorekc, vBezDanok, vStaz, vPlata

@@ -11,7 +11,7 @@ Public Module AttendanceTests
     Private Sub Podatoci()
         Pokreni.Sql("INSERT IGNORE INTO Firmi (Sifra_Firma, ImeFirma) VALUES (61, 'Firma 61'); INSERT IGNORE INTO OrgEd (Sifra_Oe, ImeOrg) VALUES (61, 'Pogon');" &
             "INSERT IGNORE INTO Rabotnik (Sifra_Rab, ImeRab, Sifra_Firma, Sifra_Oe, Br_Boda) VALUES (6101, 'Rab A', 61, 61, 10), (6102, 'Rab B', 61, 61, 10), (6103, 'Rab C', 61, 61, 0);" &
-            "INSERT IGNORE INTO Zarab (Sif_Zarab, Ime_Zarab, Procent) VALUES (6101, 'Redovna', 100), (6105, 'Bez karticka', 100), (6110, 'Godisen', 100);" &
+            "INSERT IGNORE INTO Zarab (Sif_Zarab, Ime_Zarab, Procent, Vid_Sati) VALUES (6101, 'Redovna', 100, 'P'), (6105, 'Bez karticka', 100, NULL), (6110, 'Godisen', 100, NULL);" &
             "UPDATE ZarabMap SET Sif_Zarab = CASE Sifra WHEN '01' THEN 6101 WHEN '05' THEN 6105 WHEN '10' THEN 6110 END;" &
             "DELETE FROM VlezIzlezRab WHERE Sifra_Rab IN (6101, 6102); DELETE FROM EvPrisutnost WHERE Sifra_Rab IN (6101, 6102);" &
             "DELETE FROM Prisutnost WHERE Sifra_Rab IN (6101, 6102); DELETE FROM RabKalendar WHERE Datum >= '2029-01-01' AND Datum < '2029-02-01';" &
@@ -266,6 +266,11 @@ Public Module AttendanceTests
                         Assert.AreEqual("32", Red(t, "Sif_Rabot = 6102")("RedSatiBezKart").ToString(), "without a card")
                         Assert.AreEqual("6101:6101:16,6101:6110:16,6102:6105:32", CStr(Vred("SELECT GROUP_CONCAT(Sif_Rabot, ':', Sif_Zarab, ':', Sati ORDER BY Sif_Rabot, Sif_Zarab) FROM VnZarab WHERE Sifra_Firma = 61 AND GodMes = '2029/01'")), "posted")
                         Assert.AreEqual(2L, CLng(Vred("SELECT COUNT(*) FROM MesPodRab WHERE Sifra_Firma = 61 AND GodMes = '2029/01'")), "months of the employees")
+                        ' a-plata pays the posted regular hours (the month's achievement % is posted as 0, not given).
+                        Pokreni.Sql("INSERT IGNORE INTO PodMes (Sifra_Firma, GodMes, Sati_Mes, Vred_Bod) VALUES (61, '2029/01', 176, 1000)")
+                        Dim f As Form = Otvori("a-plata", "lstSifra_Firma", "61", "txtMesec", "2029/01", "txtSifra_RabOd", "6101")
+                        DirectCast(Pokreni.Clen(f, "cmdObrabotka"), Button).PerformClick() : f.Close()
+                        Assert.AreEqual(909.09D, CDec(Vred("SELECT Iznos FROM PresmZarab WHERE Sif_Rabot = 6101 AND GodMes = '2029/01' AND Sif_Zarab = 6101")), "16 h x 10 points x 1000 / 176")
                     End Sub)
     End Sub
 

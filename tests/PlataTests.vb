@@ -209,6 +209,22 @@ Public Module PlataTests
                     End Sub)
     End Sub
 
+    ' a-zarabeden: a new employee-month typed in (its achievement % saved as 0, not given); a-plata pays its hours in full.
+    Public Sub TestZarabEdenPlata()
+        Dim bruto As Decimal
+        Pokreni.VoMaska(Of MaskVnZarab)("a-zarabeden", "txtSifra_Rab", Sub(f)
+                                                                          Podatoci()
+                                                                          Pokreni.Sql("INSERT INTO Zarab (Sif_Zarab, Ime_Zarab, Sif_NacPresZ, Procent, Vo_MesFondSati, Vid_Sati) VALUES (910, 'Redovna', '0001', 100, 'D', 'P');" &
+                                                                                      "INSERT INTO Rabotnik (Sifra_Rab, ImeRab, Sifra_Firma, Sifra_Oe, Br_Boda) VALUES (9032, 'Rab 9032', 903, 901, 10000)")
+                                                                      End Sub,
+                        Sub()
+                            Obrabotka(Otvori("a-plata", "lstSifra_Firma", "903", "txtMesec", "2037/04", "txtSifra_RabOd", "9032"))
+                            bruto = CDec(Vred("SELECT Izn_Bruto FROM Pres_mak WHERE GodMes = '2037/04' AND Sif_Zadr = 0 AND Sif_Rabot = 9032"))
+                        End Sub,
+                        Pokreni.Kluci("9032{TAB}2037/04{TAB}{ENTER}910{ENTER}168{DOWN}"), Pokreni.So(Of MaskVnZarab)(Sub(f) Pokreni.Kucaj(f, Keys.F8)))
+        Assert.AreEqual(R(168 * 20000D / 176), bruto, "hours at 100 %")
+    End Sub
+
     Public Sub TestKorekSati()
         VoProgramot(Sub()
                         Presmetaj("901")
