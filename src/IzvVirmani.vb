@@ -297,9 +297,10 @@ Public Class IzvVirmani
     Public Shared Sub Koordinati(ByVal KojaTabela As Integer)
 
         fontGolem = Konv.TxtVoSingle(ZemiVirman.ZemiKoordVirman("FontGolem", KojaTabela))
-        ' Both fonts take the same size, FontGolem, and replace the defaults declared above.
-        fLatinica = New Drawing.Font(ZemiVirman.ZemiKoordVirman("FontLat", KojaTabela).ToString, fontGolem, FontStyle.Regular)
-        fKirilica = New Drawing.Font(ZemiVirman.ZemiKoordVirman("FontKir", KojaTabela).ToString, fontGolem, FontStyle.Regular)
+        ' Both fonts take the same size, FontGolem, and replace the defaults declared above. They are made in pixels:
+        ' libgdiplus sets a printer page's font at its size in pixels taken as points (4/3 of a size in points).
+        fLatinica = New Drawing.Font(ZemiVirman.ZemiKoordVirman("FontLat", KojaTabela).ToString, fontGolem, FontStyle.Regular, GraphicsUnit.Pixel)
+        fKirilica = New Drawing.Font(ZemiVirman.ZemiKoordVirman("FontKir", KojaTabela).ToString, fontGolem, FontStyle.Regular, GraphicsUnit.Pixel)
 
         ' Configured values are multiplied by 4 before use as drawing coordinates. A stored 25
         ' becomes 100.

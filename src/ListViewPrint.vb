@@ -105,7 +105,7 @@ Public Class ListViewPrint
     ''' <summary>
     ''' One page: on the first page the company line, the title and the two description lines,
     ''' then on every page the column headings and as many rows as fit, and the page number at
-    ''' the bottom. Columns keep their ListView widths, narrowed together when wider than the page.
+    ''' the bottom. Columns keep their ListView widths, narrowed together with their text when wider than the page.
     ''' </summary>
     Private Sub bDok_PrintPage(ByVal sender As Object, ByVal e As PrintPageEventArgs) Handles bDok.PrintPage
         Dim g As Graphics = e.Graphics
@@ -114,8 +114,13 @@ Public Class ListViewPrint
         Dim k As Single = If(bDok.PrintController.IsPreview, 1, 0.72F)
         If k < 1 Then g.PageUnit = GraphicsUnit.Point
         Dim Mar As New RectangleF(e.MarginBounds.X * k, e.MarginBounds.Y * k, e.MarginBounds.Width * k, e.MarginBounds.Height * k)
-        Dim FntNsl As Font = If(bNslKoloniFont, bLw.Font)
-        Dim FntTit As Font = If(bTitleFont, FntNsl)
+        ' There it sets a font at its size in pixels (96 dpi) taken as points, 4/3 of its size: so the print's fonts are
+        ' made in pixels and their heights taken in pixels (GetHeight()), which it prints as points. Mera narrows the
+        ' fonts with the columns.
+        Dim Mera As Single = 1
+        Dim Fnt As Func(Of Font, Font) = Function(f) New Font(f.FontFamily, f.SizeInPoints * Mera, f.Style, If(k < 1, GraphicsUnit.Pixel, GraphicsUnit.Point))
+        Dim FntNsl As Font = Fnt(If(bNslKoloniFont, bLw.Font))
+        Dim FntTit As Font = Fnt(If(bTitleFont, If(bNslKoloniFont, bLw.Font)))
         Dim y As Single = Mar.Top
         bStrana += 1
 
@@ -124,17 +129,17 @@ Public Class ListViewPrint
             Centar.Alignment = StringAlignment.Center
             If bImePret <> "" Then
                 g.DrawString(bImePret, FntNsl, Brushes.Black, Mar.Left, y)
-                y += FntNsl.GetHeight(g) * 2
+                y += FntNsl.GetHeight() * 2
             End If
-            g.DrawString(bReportTitle, FntTit, Brushes.Black, New RectangleF(Mar.Left, y, Mar.Width, FntTit.GetHeight(g)), Centar)
-            y += FntTit.GetHeight(g) * 1.5F
+            g.DrawString(bReportTitle, FntTit, Brushes.Black, New RectangleF(Mar.Left, y, Mar.Width, FntTit.GetHeight()), Centar)
+            y += FntTit.GetHeight() * 1.5F
             For Each Opis As String In New String() {bReportOpis, bReportOpisD}
                 If Opis <> "" Then
-                    g.DrawString(Opis, FntNsl, Brushes.Black, New RectangleF(Mar.Left, y, Mar.Width, FntNsl.GetHeight(g)), Centar)
-                    y += FntNsl.GetHeight(g)
+                    g.DrawString(Opis, FntNsl, Brushes.Black, New RectangleF(Mar.Left, y, Mar.Width, FntNsl.GetHeight()), Centar)
+                    y += FntNsl.GetHeight()
                 End If
             Next
-            y += FntNsl.GetHeight(g) / 2
+            y += FntNsl.GetHeight() / 2
         End If
 
         Dim Vkupno As Integer = 0
@@ -143,13 +148,15 @@ Public Class ListViewPrint
         Next
         Dim Faktor As Single = k
         If Vkupno * k > Mar.Width Then Faktor = CSng(Mar.Width / Vkupno)
+        Mera = Faktor / k
+        FntNsl = Fnt(If(bNslKoloniFont, bLw.Font))
 
         ' Headings
-        Dim VisNsl As Single = FntNsl.GetHeight(g)
+        Dim VisNsl As Single = FntNsl.GetHeight()
         Dim x As Single = Mar.Left
         For Each ch As ColumnHeader In bLw.Columns
             Dim Sir As Single = ch.Width * Faktor
-            g.DrawString(ch.Text, FntNsl, Brushes.Black, New RectangleF(x + 2, y, Sir - 4, VisNsl), Poravnuvanje(ch))
+            g.DrawString(ch.Text, Smesti(g, ch.Text, FntNsl, Sir - 4), Brushes.Black, New RectangleF(x + 2, y, Sir - 4, VisNsl), Poravnuvanje(ch))
             x += Sir
         Next
         y += VisNsl
@@ -157,12 +164,12 @@ Public Class ListViewPrint
         y += 2
 
         ' Rows
-        Dim VisDolu As Single = Mar.Bottom - FntNsl.GetHeight(g)
+        Dim VisDolu As Single = Mar.Bottom - FntNsl.GetHeight()
         Do While bSledenRed < bLw.Items.Count
             Dim it As ListViewItem = bLw.Items(bSledenRed)
             Dim VisRed As Single = 0
             For Each s As ListViewItem.ListViewSubItem In it.SubItems
-                VisRed = Math.Max(VisRed, If(s.Font, it.Font).GetHeight(g))
+                VisRed = Math.Max(VisRed, Fnt(If(s.Font, it.Font)).GetHeight())
             Next
             If y + VisRed > VisDolu AndAlso bSledenRed > 0 Then Exit Do
             x = Mar.Left
@@ -170,7 +177,7 @@ Public Class ListViewPrint
                 Dim Sir As Single = bLw.Columns(i).Width * Faktor
                 If i < it.SubItems.Count Then
                     Dim s As ListViewItem.ListViewSubItem = it.SubItems(i)
-                    g.DrawString(s.Text, If(s.Font, it.Font), Brushes.Black, New RectangleF(x + 2, y, Sir - 4, VisRed), Poravnuvanje(bLw.Columns(i)))
+                    g.DrawString(s.Text, Smesti(g, s.Text, Fnt(If(s.Font, it.Font)), Sir - 4), Brushes.Black, New RectangleF(x + 2, y, Sir - 4, VisRed), Poravnuvanje(bLw.Columns(i)))
                 End If
                 x += Sir
             Next
@@ -180,9 +187,19 @@ Public Class ListViewPrint
 
         Dim Desno As New StringFormat
         Desno.Alignment = StringAlignment.Far
-        g.DrawString(bStrana.ToString, FntNsl, Brushes.Black, New RectangleF(Mar.Left, VisDolu, Mar.Width, FntNsl.GetHeight(g)), Desno)
+        g.DrawString(bStrana.ToString, FntNsl, Brushes.Black, New RectangleF(Mar.Left, VisDolu, Mar.Width, FntNsl.GetHeight()), Desno)
         e.HasMorePages = bSledenRed < bLw.Items.Count
     End Sub
+
+    ''' <summary>
+    ''' The font, made smaller while the text is wider than its column, so that the text is printed whole.
+    ''' </summary>
+    Private Function Smesti(ByVal g As Graphics, ByVal Tekst As String, ByVal f As Font, ByVal Sir As Single) As Font
+        Do While g.MeasureString(Tekst, f).Width > Sir AndAlso f.Size > 1
+            f = New Font(f.FontFamily, f.Size * 0.9F, f.Style, f.Unit)
+        Loop
+        Return f
+    End Function
 
     Private Function Poravnuvanje(ByVal ch As ColumnHeader) As StringFormat
         Dim f As New StringFormat(StringFormatFlags.NoWrap)

@@ -445,7 +445,8 @@ Public Class PecEtikNov
     Private Sub pd_PrintPage(ByVal sender As Object, ByVal e As System.Drawing.Printing.PrintPageEventArgs) Handles pd.PrintPage
         Dim ef As System.Drawing.Font
         Dim gr As Graphics = e.Graphics
-        ' In points: libgdiplus draws a printer page's text at 1 point per unit in any page unit, its bars by the unit.
+        ' In points: libgdiplus draws a printer page's text at 1 point per unit in any page unit, its bars by the unit, and
+        ' sets a font at its size in pixels as points, so the label's fonts are made in pixels (DajFont and the captions).
         gr.PageUnit = GraphicsUnit.Point
         'Draw using the Graphics object: gr
         'graphics functions - Void DrawRectangle(nekoja olovka, x,y,sirineBroj,visinaBroj)
@@ -524,17 +525,17 @@ Public Class PecEtikNov
         e.HasMorePages = MultiplePages
     End Sub
     ''' <summary>
-    ''' GolFont is in points. On failure a message is shown and a 10-point LorriBex.fontTek font is
-    ''' used; in PrintPage that can happen once per label.
+    ''' GolFont is in points; the font is made in pixels of that size, which libgdiplus prints as points. On failure a
+    ''' message is shown and a 10-point LorriBex.fontTek font is used; in PrintPage that can happen once per label.
     ''' </summary>
     Private Function DajFont(ByVal ImeFont As String, ByVal GolFont As Integer, ByVal FontSt As String) As Font
         Dim ef As Font, efs As FontStyle
         Try
             efs = DajStyle(FontSt)
-            ef = New Font(ImeFont, GolFont, efs)
+            ef = New Font(ImeFont, GolFont, efs, GraphicsUnit.Pixel)
             Return ef
         Catch ex As Exception
-            MessageBox.Show(ex.Message) : ef = New Font(LorriBex.fontTek, 10, FontStyle.Regular) : Return ef
+            MessageBox.Show(ex.Message) : ef = New Font(LorriBex.fontTek, 10, FontStyle.Regular, GraphicsUnit.Pixel) : Return ef
         End Try
     End Function
     ''' <summary>
@@ -617,7 +618,7 @@ Public Class PecEtikNov
         PecElement(gr, wX, wY, Me.aStop, 0, 0)
         PecElement(gr, wX, wY, Me.aTerm, 0, 0)
         If BarKodBroj.ToLower = "d" Then
-            Dim ef As New Font("Tahoma", GFontBarKod, FontStyle.Regular)
+            Dim ef As New Font("Tahoma", GFontBarKod, FontStyle.Regular, GraphicsUnit.Pixel)
             gr.DrawString(Kodot, ef, Brushes.Black, x, y + VisinaBar + 2)
         End If
     End Sub
@@ -683,7 +684,7 @@ Public Class PecEtikNov
         ' The first digit is never drawn as bars. It picks the odd/even pattern for digits 2-7 and
         ' is printed as text to the left.
         LfHand = Parity(CInt(Mid(xstr, 1, 1)))
-        gr.DrawString(Mid(bStr, 1, 1), New Font("Tahoma", 7, FontStyle.Bold), Brushes.Black, x, y + VisinaBar)
+        gr.DrawString(Mid(bStr, 1, 1), New Font("Tahoma", 7, FontStyle.Bold, GraphicsUnit.Pixel), Brushes.Black, x, y + VisinaBar)
         ' Moves 10 units right to leave room for the first digit's text.
         x += 10
         PecatiEAN("101", gr, x, y, True) : tempx = x
@@ -721,8 +722,8 @@ Public Class PecEtikNov
         PecatiEAN("101", gr, x, y, True)
         If BarKodBroj.ToLower = "d" Then
             ' Mid(bStr, 8, 6) includes the appended check digit.
-            gr.DrawString(Mid(bStr, 2, 6), New Font("Tahoma", 7, FontStyle.Bold), Brushes.Black, tempx, y + VisinaBar)
-            gr.DrawString(Mid(bStr, 8, 6), New Font("Tahoma", 7, FontStyle.Bold), Brushes.Black, tempy, y + VisinaBar)
+            gr.DrawString(Mid(bStr, 2, 6), New Font("Tahoma", 7, FontStyle.Bold, GraphicsUnit.Pixel), Brushes.Black, tempx, y + VisinaBar)
+            gr.DrawString(Mid(bStr, 8, 6), New Font("Tahoma", 7, FontStyle.Bold, GraphicsUnit.Pixel), Brushes.Black, tempy, y + VisinaBar)
         End If
     End Sub
     Private Sub KreirajEAN8(ByVal gr As Graphics, ByVal xstr As String, ByVal x As Integer, ByVal y As Integer, ByVal Sirina As Integer, ByVal Visina As Integer)
@@ -773,7 +774,7 @@ Public Class PecEtikNov
             End If
             x += Sirina
         Next i
-        gr.DrawString(BarKodot, New Font(SifArtFont, GFontBarKod, FontStyle.Bold), Brushes.Black, temp, y + Visina)
+        gr.DrawString(BarKodot, New Font(SifArtFont, GFontBarKod, FontStyle.Bold, GraphicsUnit.Pixel), Brushes.Black, temp, y + Visina)
     End Sub
     Private Sub PecLentaSing(ByVal gr As Graphics, ByVal x As Single, ByVal y As Single, ByVal Sirina As Single, ByVal Visina As Single)
         If Sirina > 0 Then
@@ -810,7 +811,7 @@ Public Class PecEtikNov
             gr.DrawString(cad, ef1, Brushes.Black, x, y)
             ' The caption is placed just below the measured height of the barcode text.
             xBarKodot = gr.MeasureString(cad, ef1).Height
-            gr.DrawString(xstrZagr, New Font("Tahoma", 7, FontStyle.Bold), Brushes.Black, x + 10, y + xBarKodot + 1)
+            gr.DrawString(xstrZagr, New Font("Tahoma", 7, FontStyle.Bold, GraphicsUnit.Pixel), Brushes.Black, x + 10, y + xBarKodot + 1)
         End If
     End Sub
     ''' <summary>

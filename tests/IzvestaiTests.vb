@@ -494,6 +494,63 @@ Public Module IzvestaiTests
         Assert.IsTrue(Text.RegularExpressions.Regex.IsMatch(t, "840 +0140314 +13 +630 +0100019630 +19"), "PP50: the accounts' parts apart: " & t)
     End Sub
 
+    ' A screen grid's Pecati and Preview (ListViewPrint): the recap, the bank list (13 columns, narrowed to the page) and
+    ' the entered earnings. The preview shows no text cut at the edge of its column; the print holds every heading
+    ' and value whole (read back from its PDF), the 9-point title at its own size.
+    Public Sub TestPecatiGrid()
+        Dim pocetok As Date = Now, tekstovi As New List(Of String), zaseceni As String = ""
+        VoProgramot(Sub()
+                        For Each o As Object() In {New Object() {"a-rekapplata", "txtDatDo", M1}, New Object() {"a-spisbanka", "txtDatDo", M1, "txtBanka", "000941"},
+                                                   New Object() {"a-preglvnzarab", "txtGodMes", M1}}
+                            Dim pred As List(Of Form) = Pokreni.OtvoreniFormi(), f As Form = Otvori(CStr(o(0)), New Object() {"lstSifra_Firma", "941"}.Concat(o.Skip(1)).ToArray())
+                            Pokreni.Clen(f, "btnEkran").Checked = True
+                            DirectCast(Pokreni.Clen(f, "cmdPrikazi"), Button).PerformClick()
+                            Dim v As IzvPreglOpst = Pokreni.OtvoreniFormi().OfType(Of IzvPreglOpst)().First(Function(x) Not pred.Contains(x))
+                            Using t As New Timer With {.Interval = 300}
+                                AddHandler t.Tick, Sub()
+                                                       Dim dl As Form = Pokreni.OtvoreniFormi().FirstOrDefault(Function(x) x.Visible AndAlso x.GetType().Name = "DialogForm")
+                                                       If dl IsNot Nothing Then DirectCast(Pokreni.Clen(Pokreni.Clen(dl, "owner"), "button_ok"), Button).PerformClick()
+                                                       Dim p As PrintPreviewDialog = Pokreni.Forma(Of PrintPreviewDialog)()
+                                                       If p Is Nothing OrElse Pokreni.Clen(Pokreni.Clen(p, "print_preview"), "page_infos") Is Nothing Then Exit Sub
+                                                       zaseceni &= Preseceni(p, tekstovi)
+                                                       p.Close()
+                                                   End Sub
+                                t.Start()
+                                DirectCast(Pokreni.Clen(v, "btnPreview"), Button).PerformClick()
+                            End Using
+                            DirectCast(Pokreni.Clen(v, "btnPecati"), Button).PerformClick()
+                            v.Close()
+                            f.Close()
+                        Next
+                    End Sub)
+        Assert.AreEqual("", zaseceni, "cut in the preview")
+        Dim s As String = Pdf(pocetok, ">REKAPITULACIJA<", "-bbox") & Pdf(pocetok, "SPISOK ZA BANKA") & Pdf(pocetok, "PREGLED NA VNESENI ZARABOTKI")
+        Dim visina As Text.RegularExpressions.Match = Text.RegularExpressions.Regex.Match(s, "yMin=""([\d.]+)"" xMax=""[\d.]+"" yMax=""([\d.]+)"">REKAPITULACIJA<")
+        Assert.IsTrue(Math.Abs(CDbl(visina.Groups(2).Value) - CDbl(visina.Groups(1).Value) - 8.3) < 0.3, "the 9-point title's height: " & visina.Value)
+        s = Text.RegularExpressions.Regex.Replace(s, "<[^>]*>|\s", "")
+        Assert.IsTrue(tekstovi.Contains("0101980494111") AndAlso tekstovi.Contains("Casovi"), "the previews' texts")
+        Assert.AreEqual("", String.Join(" | ", tekstovi.Where(Function(x) Not s.Contains(x.Replace(" ", "")))), "not whole in the print")
+    End Sub
+
+    ' The texts of the grid in a ListViewPrint preview (added to tekstovi) whose ink reaches the edge of its column where it
+    ' would be cut (the left edge when aligned right), in the page's rows around the headings' underline.
+    Private Function Preseceni(ByVal p As PrintPreviewDialog, ByVal tekstovi As List(Of String)) As String
+        Dim lw As ListView = Pokreni.Clen(DirectCast(Pokreni.Clen(p.Document, "PrintPage"), [Delegate]).Target, "bLw"), z As String = ""
+        Dim b As Drawing.Bitmap = Pokreni.Clen(Pokreni.Clen(p, "print_preview"), "page_infos")(0).Image
+        Dim tamno = Function(x As Integer, y As Integer) b.GetPixel(x, y).GetBrightness() < 0.4
+        Dim yL As Integer = Enumerable.Range(0, b.Height).First(Function(y) Enumerable.Range(0, b.Width).Count(Function(x) tamno(x, y)) > 400)
+        Dim xL As Integer = Enumerable.Range(0, b.Width).First(Function(x) tamno(x, yL)), xD As Integer = Enumerable.Range(0, b.Width).Last(Function(x) tamno(x, yL))
+        Dim m As Double = (xD - xL + 1) / lw.Columns.Cast(Of ColumnHeader)().Sum(Function(c) c.Width), x0 As Double = xL
+        For Each c As ColumnHeader In lw.Columns
+            Dim rab As Integer = CInt(If(c.TextAlign = HorizontalAlignment.Right, Math.Ceiling(x0 + 2), Math.Floor(x0 + c.Width * m - 2) - 1))
+            If Enumerable.Range(yL - 12, 200).Any(Function(y) (y < yL OrElse y > yL + 1) AndAlso tamno(rab, y)) Then z &= c.Text & " "
+            x0 += c.Width * m
+        Next
+        tekstovi.AddRange(lw.Columns.Cast(Of ColumnHeader)().Select(Function(c) c.Text))
+        tekstovi.AddRange(lw.Items.Cast(Of ListViewItem)().SelectMany(Function(i) i.SubItems.Cast(Of ListViewItem.ListViewSubItem)().Select(Function(u) u.Text)).Where(Function(u) u <> ""))
+        Return z
+    End Function
+
     ' The text (pdftotext with opcii) of a PDF printed since pocetok on a CUPS PDF printer (into ~/PDF, where other runs
     ' print too) that holds this text, and its file in dat; "" when none comes within 30 seconds.
     Public Function Pdf(ByVal pocetok As Date, ByVal tekst As String, Optional ByVal opcii As String = "", Optional ByRef dat As String = Nothing) As String
@@ -544,6 +601,27 @@ Public Module IzvestaiTests
         Dim b() As Byte = File.ReadAllBytes(Path.GetTempPath() & pocetok.Ticks & ".pgm")
         File.Delete(Path.GetTempPath() & pocetok.Ticks & ".pgm")
         Assert.IsTrue(b.Skip(b.Length - 2000).Count(Function(c) c < 128) > 100, "the second label's bars under its name")
+    End Sub
+
+    ' A long name on its label (Rab.xml: a name box of two lines at 10 points) prints whole: its first two words on the
+    ' first line, the third under them, at the name's own size.
+    Public Sub TestEtiketaDolgoIme()
+        Dim pocetok As Date = Now
+        VoProgramot(Sub()
+                        Proc("pl_ZacuvajFirmi", "Sifra_Firma", 943, "ImeFirma", "Firma 943", "Mesto", "Skopje", "Danocen", "4030999094300",
+                             "Smetka", "210000000094300", "Sifra_Ban", "000941", "Proc_Staz", 0, "PatekaExport", Papka, "Konto_Zadolz", "4000")
+                        Proc("pl_ZacuvajRabotnik", "Sifra_Rab", 9431, "ImeRab", "Trajkovski-Stojanovski Hristijan", "Sifra_Firma", 943, "Sifra_Oe", 941,
+                             "Dog_brutoplata", 30000, "Koef_Sloz", 1, "Staz_Vk", 0, "Dali_Danok", "D", "Mat_Br", "0101980494311", "Rab_Smetka", "2100000009431",
+                             "Sif_Banka", "000941", "Sif_Opst_Rab", "00941", "Sif_Opst_Zivee", "00941", "DatumRag", New Date(1980, 1, 1), "Invalid", "N")
+                        Dim f As Form = Otvori("a-pregrabotnik", "lstSifra_Firma", "943", "txtRabOdnos", "S", "chPecEtik", True)
+                        DirectCast(Pokreni.Clen(f, "cmdPrikazi"), Button).PerformClick()
+                        f.Close()
+                    End Sub)
+        Dim s As String = Pdf(pocetok, ">TRAJKOVSKI-", "-bbox")
+        Assert.IsTrue(s.Contains(">TRAJKOVSKI-STOJANOVSKI<") AndAlso s.Contains(">HRISTIJAN<"), "printed: " & s)
+        Dim y = Function(w As String) Text.RegularExpressions.Regex.Match(s, "yMin=""([\d.]+)"" xMax=""[\d.]+"" yMax=""([\d.]+)"">" & w & "<").Groups
+        Dim y1 As Double = CDbl(y("TRAJKOVSKI-STOJANOVSKI")(2).Value), y2 As Double = CDbl(y("HRISTIJAN")(1).Value)
+        Assert.IsTrue(y2 >= y1 AndAlso Math.Abs(y1 - CDbl(y("TRAJKOVSKI-STOJANOVSKI")(1).Value) - 9.3) < 0.5, "two lines of 10 points: " & s)
     End Sub
 
     ' What a program prints.
