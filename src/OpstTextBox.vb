@@ -93,6 +93,15 @@ Public Class OpstTextBox
         Return True
     End Function
 
+    ''' <summary>
+    ''' A click right on the end of the text leaves Mono's caret one past the text, where BackSpace or a typed
+    ''' key ends the program; selecting the same again puts it back at the end.
+    ''' </summary>
+    Protected Overrides Sub OnMouseUp(ByVal e As MouseEventArgs)
+        MyBase.OnMouseUp(e)
+        If SelectionStart + SelectionLength > TextLength Then Me.Select(SelectionStart, SelectionLength)
+    End Sub
+
     Private Sub OpstTextBox_Enter(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Enter
         ' With the parameterless constructor, bDefKeyb holds the zero value of Tastaturi.
         FlexKeyb(bDefKeyb)

@@ -46,4 +46,20 @@ Public Module ControlTests
         Assert.AreEqual("811:1:160:100.0000:81,812:1:8:35.0000:81", vneseno, "earnings of the list")
         Assert.AreEqual(1L, mesec, "the month's record")
     End Sub
+
+    ' a-pregrabotnik: S typed into the code box 'Raboten odnos', Tab, a click back in right at the end of its text (Mono put
+    ' the caret one past the text there), End and BackSpace empty the box, and the program goes on (issue 31).
+    Public Sub TestKlikNaKrajot()
+        Dim tekst As String = Nothing
+        Pokreni.VoMaska(Of PodgRabotnik)("a-pregrabotnik", "txtRabOdnos", Sub(f)
+                                                                          End Sub,
+                        Sub() Assert.AreEqual("", tekst, "the code box after BackSpace"),
+                        Pokreni.Kluci("S{TAB}"),
+                        Pokreni.So(Of PodgRabotnik)(Sub(f)
+                                                        Dim t As TextBox = Pokreni.Clen(f, "txtRabOdnos")
+                                                        Pokreni.Klikni(t, t.GetPositionFromCharIndex(t.TextLength).X)
+                                                    End Sub),
+                        Pokreni.Kluci("{END}{BACKSPACE}"),
+                        Pokreni.So(Of PodgRabotnik)(Sub(f) tekst = Pokreni.Clen(f, "txtRabOdnos").Text))
+    End Sub
 End Module
