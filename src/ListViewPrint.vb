@@ -117,10 +117,10 @@ Public Class ListViewPrint
         ' There it sets a font at its size in pixels (96 dpi) taken as points, 4/3 of its size: so the print's fonts are
         ' made in pixels and their heights taken in pixels (GetHeight()), which it prints as points. Mera narrows the
         ' fonts with the columns.
-        Dim Mera As Single = 1
-        Dim Fnt As Func(Of Font, Font) = Function(f) New Font(f.FontFamily, f.SizeInPoints * Mera, f.Style, If(k < 1, GraphicsUnit.Pixel, GraphicsUnit.Point))
-        Dim FntNsl As Font = Fnt(If(bNslKoloniFont, bLw.Font))
-        Dim FntTit As Font = Fnt(If(bTitleFont, If(bNslKoloniFont, bLw.Font)))
+        Dim Fnt As Func(Of Font, Single, Font) = Function(f, m) New Font(f.FontFamily, f.SizeInPoints * m, f.Style, If(k < 1, GraphicsUnit.Pixel, GraphicsUnit.Point))
+        Dim Osnova As Font = If(bNslKoloniFont, bLw.Font)
+        Dim FntNsl As Font = Fnt(Osnova, 1)
+        Dim FntTit As Font = Fnt(If(bTitleFont, Osnova), 1)
         Dim y As Single = Mar.Top
         bStrana += 1
 
@@ -148,8 +148,8 @@ Public Class ListViewPrint
         Next
         Dim Faktor As Single = k
         If Vkupno * k > Mar.Width Then Faktor = CSng(Mar.Width / Vkupno)
-        Mera = Faktor / k
-        FntNsl = Fnt(If(bNslKoloniFont, bLw.Font))
+        Dim Mera As Single = Faktor / k
+        FntNsl = Fnt(Osnova, Mera)
 
         ' Headings
         Dim VisNsl As Single = FntNsl.GetHeight()
@@ -167,9 +167,10 @@ Public Class ListViewPrint
         Dim VisDolu As Single = Mar.Bottom - FntNsl.GetHeight()
         Do While bSledenRed < bLw.Items.Count
             Dim it As ListViewItem = bLw.Items(bSledenRed)
-            Dim VisRed As Single = 0
+            Dim Fontovi As New List(Of Font), VisRed As Single = 0
             For Each s As ListViewItem.ListViewSubItem In it.SubItems
-                VisRed = Math.Max(VisRed, Fnt(If(s.Font, it.Font)).GetHeight())
+                Fontovi.Add(Fnt(If(s.Font, it.Font), Mera))
+                VisRed = Math.Max(VisRed, Fontovi(Fontovi.Count - 1).GetHeight())
             Next
             If y + VisRed > VisDolu AndAlso bSledenRed > 0 Then Exit Do
             x = Mar.Left
@@ -177,7 +178,7 @@ Public Class ListViewPrint
                 Dim Sir As Single = bLw.Columns(i).Width * Faktor
                 If i < it.SubItems.Count Then
                     Dim s As ListViewItem.ListViewSubItem = it.SubItems(i)
-                    g.DrawString(s.Text, Smesti(g, s.Text, Fnt(If(s.Font, it.Font)), Sir - 4), Brushes.Black, New RectangleF(x + 2, y, Sir - 4, VisRed), Poravnuvanje(bLw.Columns(i)))
+                    g.DrawString(s.Text, Smesti(g, s.Text, Fontovi(i), Sir - 4), Brushes.Black, New RectangleF(x + 2, y, Sir - 4, VisRed), Poravnuvanje(bLw.Columns(i)))
                 End If
                 x += Sir
             Next
