@@ -525,8 +525,8 @@ Public Module IzvestaiTests
                     End Sub)
         Assert.AreEqual("", zaseceni, "cut in the preview")
         Dim s As String = Pdf(pocetok, ">REKAPITULACIJA<", "-bbox") & Pdf(pocetok, "SPISOK ZA BANKA") & Pdf(pocetok, "PREGLED NA VNESENI ZARABOTKI")
-        Dim visina As Text.RegularExpressions.Match = Text.RegularExpressions.Regex.Match(s, "yMin=""([\d.]+)"" xMax=""[\d.]+"" yMax=""([\d.]+)"">REKAPITULACIJA<")
-        Assert.IsTrue(Math.Abs(CDbl(visina.Groups(2).Value) - CDbl(visina.Groups(1).Value) - 8.3) < 0.3, "the 9-point title's height: " & visina.Value)
+        Dim r() As Double = Ramka(s, "REKAPITULACIJA")
+        Assert.IsTrue(Math.Abs(r(3) - r(1) - 8.3) < 0.3, "the 9-point title's height: " & String.Join(" ", r))
         s = Text.RegularExpressions.Regex.Replace(s, "<[^>]*>|\s", "")
         Assert.IsTrue(tekstovi.Contains("0101980494111") AndAlso tekstovi.Contains("Casovi"), "the previews' texts")
         Assert.AreEqual("", String.Join(" | ", tekstovi.Where(Function(x) Not s.Contains(x.Replace(" ", "")))), "not whole in the print")
@@ -549,6 +549,12 @@ Public Module IzvestaiTests
         tekstovi.AddRange(lw.Columns.Cast(Of ColumnHeader)().Select(Function(c) c.Text))
         tekstovi.AddRange(lw.Items.Cast(Of ListViewItem)().SelectMany(Function(i) i.SubItems.Cast(Of ListViewItem.ListViewSubItem)().Select(Function(u) u.Text)).Where(Function(u) u <> ""))
         Return z
+    End Function
+
+    ' The box of a word in the text of pdftotext -bbox: xMin, yMin, xMax, yMax.
+    Private Function Ramka(ByVal s As String, ByVal zbor As String) As Double()
+        Dim m As Text.RegularExpressions.Match = Text.RegularExpressions.Regex.Match(s, "xMin=""([\d.]+)"" yMin=""([\d.]+)"" xMax=""([\d.]+)"" yMax=""([\d.]+)"">" & zbor & "<")
+        Return Enumerable.Range(1, 4).Select(Function(i) CDbl(m.Groups(i).Value)).ToArray()
     End Function
 
     ' The text (pdftotext with opcii) of a PDF printed since pocetok on a CUPS PDF printer (into ~/PDF, where other runs
@@ -593,9 +599,8 @@ Public Module IzvestaiTests
                     End Sub)
         ' The labels' PDF (other runs may print there too): its words' boxes, then the bars under the second name.
         Dim d As String = "", s As String = Pdf(pocetok, ">PREZIME9411<", "-bbox", d)
-        Dim x = Function(w As String) Text.RegularExpressions.Regex.Match(s, "xMin=""([\d.]+)"" yMin=""[\d.]+"" xMax=""[\d.]+"" yMax=""([\d.]+)"">" & w & "<").Groups
         Assert.IsTrue(s.Contains(">IME9412<") AndAlso s.Contains(">wPlata5<"), "printed: " & s)
-        Dim x1 As Double = CDbl(x("PREZIME9411")(1).Value), x2 As Double = CDbl(x("PREZIME9412")(1).Value), y2 As Double = CDbl(x("PREZIME9412")(2).Value)
+        Dim x1 As Double = Ramka(s, "PREZIME9411")(0), r2() As Double = Ramka(s, "PREZIME9412"), x2 As Double = r2(0), y2 As Double = r2(3)
         Assert.IsTrue(Math.Abs(x2 - x1 - 198.4) < 2, "the second label 70 mm right of the first: " & (x2 - x1))
         Izlez("pdftoppm", String.Format("-r 72 -gray -singlefile -x {0} -y {1} -W 50 -H 40 ""{2}"" ""{3}""", CInt(x2), CInt(y2), d, Path.GetTempPath() & pocetok.Ticks))
         Dim b() As Byte = File.ReadAllBytes(Path.GetTempPath() & pocetok.Ticks & ".pgm")
@@ -619,9 +624,8 @@ Public Module IzvestaiTests
                     End Sub)
         Dim s As String = Pdf(pocetok, ">TRAJKOVSKI-", "-bbox")
         Assert.IsTrue(s.Contains(">TRAJKOVSKI-STOJANOVSKI<") AndAlso s.Contains(">HRISTIJAN<"), "printed: " & s)
-        Dim y = Function(w As String) Text.RegularExpressions.Regex.Match(s, "yMin=""([\d.]+)"" xMax=""[\d.]+"" yMax=""([\d.]+)"">" & w & "<").Groups
-        Dim y1 As Double = CDbl(y("TRAJKOVSKI-STOJANOVSKI")(2).Value), y2 As Double = CDbl(y("HRISTIJAN")(1).Value)
-        Assert.IsTrue(y2 >= y1 AndAlso Math.Abs(y1 - CDbl(y("TRAJKOVSKI-STOJANOVSKI")(1).Value) - 9.3) < 0.5, "two lines of 10 points: " & s)
+        Dim r1() As Double = Ramka(s, "TRAJKOVSKI-STOJANOVSKI"), y2 As Double = Ramka(s, "HRISTIJAN")(1)
+        Assert.IsTrue(y2 >= r1(3) AndAlso Math.Abs(r1(3) - r1(1) - 9.3) < 0.5, "two lines of 10 points: " & s)
     End Sub
 
     ' What a program prints.
