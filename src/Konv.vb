@@ -17,11 +17,12 @@ Public Module Konv
         Return CInt(ObjVoDec(Obj))
     End Function
 
-    ' NULL and text that is not a number give 0.
+    ' NULL and text that is not a number give 0. A column's trailing zeros are dropped (DECIMAL(9,4) 80.0000 is 80), so
+    ' the masks' narrow number boxes show a value as it was typed.
     Public Function ObjVoDec(ByVal Obj As Object) As Decimal
         If Obj Is Nothing OrElse IsDBNull(Obj) Then Return 0
         If TypeOf Obj Is String Then Return TxtVoDec(CStr(Obj))
-        Return Convert.ToDecimal(Obj) ' True is 1: the grids' check boxes are compared with 1
+        Return Convert.ToDecimal(Obj) / 1.0000000000000000000000000000D ' True is 1: the grids' check boxes are compared with 1
     End Function
 
     Public Function ObjVoSingle(ByVal Obj As Object) As Single

@@ -62,4 +62,60 @@ Public Module ControlTests
                         Pokreni.Kluci("{END}{BACKSPACE}"),
                         Pokreni.So(Of PodgRabotnik)(Sub(f) tekst = Pokreni.Clen(f, "txtRabOdnos").Text))
     End Sub
+
+    ' a-rabotnici's coefficient and a-zarabeden's achievement %, held with four decimals, read whole in their boxes of four
+    ' characters (issue 34): the stored 1.25 and 80 come back as typed, and F8 saves them again unchanged.
+    Public Sub TestBroeviVoKutii()
+        Pokreni.Sql("INSERT IGNORE INTO Firmi (Sifra_Firma, ImeFirma) VALUES (82, 'Firma 82'); INSERT IGNORE INTO OrgEd (Sifra_Oe, ImeOrg) VALUES (82, 'Pogon 82');" &
+                    "INSERT IGNORE INTO Zarab (Sif_Zarab, Ime_Zarab, Procent, Vo_MesFondSati) VALUES (821, 'Redovna', 100, 'D');" &
+                    "DELETE FROM VnZarab WHERE Sif_Rabot = 8201; DELETE FROM MesPodRab WHERE Sif_Rabot = 8201;" &
+                    "INSERT INTO Rabotnik (Sifra_Rab, ImeRab, Sifra_Firma, Sifra_Oe, Br_Boda, Koef_Sloz, Dali_Danok, Invalid, Nacin_Ispl, Pol)" &
+                    " VALUES (8201, 'Rab 82', 82, 82, 100, 1.25, 'D', 'N', '1', 'M') ON DUPLICATE KEY UPDATE Koef_Sloz = 1.25;" &
+                    "INSERT INTO MesPodRab (Sifra_Firma, Sif_Rabot, GodMes, Proc_Ostv) VALUES (82, 8201, '2033/06', 80);" &
+                    "INSERT INTO VnZarab (Sifra_Firma, Sif_Rabot, GodMes, Br_Prijava, Sif_Zarab, Sifra_Oe, Sati, Procent) VALUES (82, 8201, '2033/06', 1, 821, 82, 160, 100)")
+        Dim kutija As String = "", zacuvano As String = ""
+        Pokreni.VoMaska(Of MaskRabotnik)("a-rabotnici", "txtSifra", Sub(f)
+                                                                   End Sub,
+                        Sub() zacuvano = Convert.ToString(New SqlClient.SqlCommand("SELECT Koef_Sloz FROM Rabotnik WHERE Sifra_Rab = 8201", modPrv.cn).ExecuteScalar()),
+                        Pokreni.Kluci("8201{TAB}"), Pokreni.So(Of MaskRabotnik)(Sub(f)
+                                                                                   kutija = Pokreni.Clen(f, "txtKoef_Sloz").Text
+                                                                                   Pokreni.Kucaj(f, Keys.F8)
+                                                                               End Sub))
+        Pokreni.VoMaska(Of MaskVnZarab)("a-zarabeden", "txtSifra_Rab", Sub(f)
+                                                                       End Sub,
+                        Sub() zacuvano &= " " & Convert.ToString(New SqlClient.SqlCommand("SELECT Proc_Ostv FROM MesPodRab WHERE Sif_Rabot = 8201", modPrv.cn).ExecuteScalar()),
+                        Pokreni.Kluci("8201{TAB}2033/06{TAB}"), Pokreni.So(Of MaskVnZarab)(Sub(f)
+                                                                                              kutija &= " " & Pokreni.Clen(f, "txtProc_Ostv").Text
+                                                                                              Pokreni.Kucaj(f, Keys.F8)
+                                                                                          End Sub))
+        Assert.AreEqual("1.25 80", kutija, "the boxes")
+        Assert.AreEqual("1.2500 80.0000", zacuvano, "saved again")
+    End Sub
+
+    ' Captions read whole (issue 34): no caption of a-rabotnici or a-zarabeden is wider than its label (as drawn, without
+    ' padding), and a report dialog's output choice "preview" leaves its radio's circle room (20 px) beside its text.
+    Public Sub TestNatpisi()
+        Dim tesni As String = ""
+        Pokreni.Izvrsi(Pokreni.Najavi(), Pokreni.Posle(Sub() MeniAktSite.MeniAkt("a-pregbanki")),
+                       Pokreni.So(Of PodgOpst)(Sub(f)
+                                                   Dim r As RadioButton = Pokreni.Clen(f, "btnPreview")
+                                                   If TextRenderer.MeasureText(r.Text, r.Font).Width + 20 > r.Width Then tesni = r.Text & " | "
+                                                   f.Close()
+                                               End Sub),
+                       Pokreni.VoGlavniotProzorec(Sub(m)
+                                                      For Each kluc As String In {"a-rabotnici", "a-zarabeden"}
+                                                          Dim f As Form = MeniAktSite.MeniAkt(kluc)
+                                                          For Each l As Label In Site(f).OfType(Of Label)().Where(Function(x) Not x.AutoSize)
+                                                              If TextRenderer.MeasureText(l.Text, l.Font, Nothing, TextFormatFlags.NoPadding).Width > l.Width Then tesni &= l.Text & " (" & l.Width & ") | "
+                                                          Next
+                                                          f.Dispose()
+                                                      Next
+                                                  End Sub))
+        Assert.AreEqual("", tesni, "captions cut")
+    End Sub
+
+    ' A control and every control inside it.
+    Private Function Site(ByVal c As Control) As IEnumerable(Of Control)
+        Return {c}.Concat(c.Controls.Cast(Of Control)().SelectMany(Function(k) Site(k)))
+    End Function
 End Module
