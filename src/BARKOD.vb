@@ -58,7 +58,6 @@ Public Class BarKod
                 .Parameters("@Greska").Direction = ParameterDirection.ReturnValue
                 r = cmd.ExecuteReader()
 
-                If Convert.ToInt64(.Parameters("@Greska").Value) = 0 Then
                     While r.Read
                         If r.Item("sifra_art") IsNot DBNull.Value Then
                             sifra = Convert.ToString(r.Item("sifra_art"))
@@ -68,7 +67,7 @@ Public Class BarKod
                             If BrNajdeni = 0 Then
                                 ReDim societkaSifra(BrNajdeni)
                                 ReDim daliImaSifra(BrNajdeni)
-                            ElseIf BrNajdeni < 100 Then
+                            Else
                                 ReDim Preserve societkaSifra(BrNajdeni)
                                 ReDim Preserve daliImaSifra(BrNajdeni)
                             End If
@@ -77,8 +76,11 @@ Public Class BarKod
                             societkaSifra(BrNajdeni) = imeArt
                         End If
                     End While
-                End If
                 r.Close()
+
+                If Convert.ToInt64(.Parameters("@Greska").Value) <> 0 Then
+                    sifra = ""
+                End If
 
                 If BrNajdeni > 0 Then
                 End If
