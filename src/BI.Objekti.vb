@@ -135,6 +135,7 @@ Public Class BazaStaz
         End With
         sqlRead = MojCmd.ExecuteReader
 
+        Try
         While sqlRead.Read
 
             MaxStav += 1
@@ -157,7 +158,9 @@ Public Class BazaStaz
             End With
         End While
 
-        sqlRead.Close()
+        Finally
+            sqlRead.Close()
+        End Try
         ' Trims the spare slots. With no rows, MaxStav stays -1 and the array ends empty.
         ReDim Preserve bStavki(MaxStav)
     End Sub
@@ -191,6 +194,7 @@ Public Class BazaStaz
         With MojCmd
 
             'Smesti gi site stavki
+            If Not bStavki Is Nothing Then
             For IndexStav = 0 To UBound(bStavki)
 
                 .CommandText = "pl_ZacuvajStaz"
@@ -208,6 +212,7 @@ Public Class BazaStaz
 
                 .ExecuteNonQuery()
             Next
+            End If
         End With
         Return True
 
@@ -294,8 +299,9 @@ Public Class BazaStaz
             Array.Copy(Value, pStavki, MaxStav + 1)
 
             ' A size change clears bStavki, so each new element is compared against a default
-            ' value. An empty array leaves no element to compare, so ObrabCepnat is not called.
+            ' value. A size change of existing rows, including to an empty array, calls ObrabCepnat.
             If (bStavki Is Nothing) OrElse (pStavki.Length <> bStavki.Length) Then
+                If Not bStavki Is Nothing Then Me.ObrabCepnat(True)
                 ReDim bStavki(MaxStav)
             End If
 
