@@ -125,7 +125,7 @@ Public Class BazaStrSprema
         Try
             If DaliSifra = True Then bSif_StrSprema = CStr(sqlRead("Sif_StrSprema")).Trim
             bIme_StrSprema = CStr(sqlRead("Ime_StrSprema")).Trim
-            bKoef_Sloz = Konv.ObjVoInt(sqlRead("Koef_Sloz"))
+            bKoef_Sloz = Konv.ObjVoDec(sqlRead("Koef_Sloz"))
 
         Catch e As Exception
             ' A read error is shown rather than thrown. Fields read before the failing column keep
