@@ -59,7 +59,7 @@ Public Class BazaAvansi
             If SebePodigni Then
                 ParamOpst(MojCmd)
             Else
-                ParamOpst(MojCmd)
+                ParamKluc_OdParam(MojCmd)
             End If
         End With
     End Sub
