@@ -187,10 +187,10 @@ Public Class BazaAvtKont
                     .Parameters.Add(New SqlParameter("@KojIznos", bStavki(i).KojIznos))
                     ' Codes that are blank after Trim go as DBNull, so they are stored as NULL and
                     ' not as empty text.
-                    .Parameters.Add(New SqlParameter("@Sif_GrupaZarab", IIf(bStavki(i).Sif_GrupaZarab.Trim = "", DBNull.Value, bStavki(i).Sif_GrupaZarab.Trim)))
-                    .Parameters.Add(New SqlParameter("@Sif_Opstina", IIf(bStavki(i).Sif_Opstina.Trim = "", DBNull.Value, bStavki(i).Sif_Opstina.Trim)))
+                    .Parameters.Add(New SqlParameter("@Sif_GrupaZarab", IIf(Trim(bStavki(i).Sif_GrupaZarab) = "", DBNull.Value, Trim(bStavki(i).Sif_GrupaZarab))))
+                    .Parameters.Add(New SqlParameter("@Sif_Opstina", IIf(Trim(bStavki(i).Sif_Opstina) = "", DBNull.Value, Trim(bStavki(i).Sif_Opstina))))
                     .Parameters.Add(New SqlParameter("@DP", bStavki(i).DP))
-                    .Parameters.Add(New SqlParameter("@Sifra_Oe", IIf(bStavki(i).Sifra_Oe.Trim = "", DBNull.Value, bStavki(i).Sifra_Oe.Trim)))
+                    .Parameters.Add(New SqlParameter("@Sifra_Oe", IIf(Trim(bStavki(i).Sifra_Oe) = "", DBNull.Value, Trim(bStavki(i).Sifra_Oe))))
 
                     ' Изврши ја
                     .ExecuteNonQuery()
@@ -259,6 +259,7 @@ Public Class BazaAvtKont
                 ' Валидираме дека низите имаат ист ранг
                 If bStavki Is Nothing OrElse LokStav.Length <> bStavki.Length Then
                     ' Потребно е да се зголеми рангот на низата
+                    If bStavki IsNot Nothing Then ObrabCepnat(True)
                     ReDim bStavki(nH)
                 End If
 
