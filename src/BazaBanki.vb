@@ -134,9 +134,9 @@ Public Class BazaBanki
             bOznaka = Konv.ObjVoStr(sqlRead("Oznaka")).Trim()
 
         Catch vErr As Exception
-            ' The error is shown and not rethrown. Fields read before the failure keep their new
-            ' values.
+            ' The error is shown and rethrown, so the caller does not go on with a partly read row.
             MsgBox(vErr.Message & vErr.Source & vErr.GetBaseException.ToString())
+            Throw
         End Try
     End Sub
 
