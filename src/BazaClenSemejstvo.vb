@@ -211,6 +211,7 @@ Public Class BazaClenSemejstvo
     Private Function CistoDodatnoNov(ByVal MojCmd As SqlClient.SqlCommand) As Boolean
         Dim i, j As Int32
         Dim dDate1900 As Date = Convert.ToDateTime("1900-01-01")
+        If bStaClenovi Is Nothing Then Return True
 
         With MojCmd
             For i = 0 To UBound(bStaClenovi)
@@ -259,7 +260,7 @@ Public Class BazaClenSemejstvo
             MsgBox("DodBrs: " & vErr.Message())
 
         End Try
-        Return True
+        Return Izlaz
 
     End Function
 
