@@ -74,7 +74,7 @@ Public Class BazaDrIsplati
             If SebePodigni Then
                 ParamOpst(MojCmd)
             Else
-                ParamOpst(MojCmd)
+                ParamKluc_OdParam(MojCmd)
             End If
         End With
     End Sub
@@ -277,7 +277,7 @@ Public Class BazaDrIsplati
         pSifra_Firma = Sifra_Firma
         pGodMes = GodMes
         pSif_Rabot = Sif_Rabot
-        pSif_Isplata = Sif_Isplata
+        pSif_Isplata = Sif_Zadr
         Podigni = Podigni(False, OpcPostoi, NasaGreska)
         RaiseEvent DodeliOdObj()
     End Function
