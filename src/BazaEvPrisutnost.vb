@@ -4,7 +4,7 @@ Public Class BazaEvPrisutnost
     Inherits BazaOpstObj
 
     Private bSifra_Rab As String
-    Private bDatum_Od As Date = Date.Now
+    Private bDatum_Od As Date = Date.Today
     Private bDatum_Do As Date
     Private bKod As String
     Private bKoef As Decimal
@@ -22,7 +22,7 @@ Public Class BazaEvPrisutnost
 
     Protected Overrides Sub KlucReset()
         bSifra_Rab = ""
-        bDatum_Od = Date.Now
+        bDatum_Od = Date.Today
     End Sub
 
     Protected Overrides Sub SmestiKluc(ByVal Sifra As String)
@@ -203,7 +203,8 @@ Public Class BazaEvPrisutnost
     End Sub
 
     Public Overrides Function KompletenKluc(ByVal GledajBroj As Boolean) As Boolean
-        If bSifra_Rab = "" And bDatum_Od <> Date.Now Then Return False
+        ' The start date defaults to today, as the mask shows it, so the code alone completes the key.
+        If bSifra_Rab = "" Then Return False
         Return True
     End Function
 
