@@ -257,7 +257,7 @@ Public Class BazaEvalRabot
                     .ImeKritEval = Konv.ObjVoStr(sqlRead("ImeKritEval"))
 
                     .OcenaC = Konv.ObjVoStr(sqlRead("OcenaC"))
-                    .OcenaN = Konv.ObjVoInt(sqlRead("OcenaN"))
+                    .OcenaN = Konv.ObjVoDec(sqlRead("OcenaN"))
                     .Ocenuvac = Konv.ObjVoStr(sqlRead("Ocenuvac"))
                 End With
 
