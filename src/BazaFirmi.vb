@@ -103,7 +103,7 @@ Public Class BazaFirmi
         bKartNsl1Kol = "" : bKartNsl2Kol = "" : bKartNsl3Kol = ""
         bKartNsl4Kol = "" : bKartNsl5Kol = ""
         bKartDopNsl1Kol = "" : bKartDopNsl2Kol = "" : bKartDopNsl3Kol = ""
-        bSif_ZarabStaz = ""
+        bSif_ZarabStaz = "" : bTek_GodMes_Pres = ""
 
         bProc_Staz = 0D
         bMaxProc_Staz = 0D
@@ -305,8 +305,8 @@ Public Class BazaFirmi
             bAdresa = Convert.ToString(sqlRead("Adresa")).Trim
             bBroj = Convert.ToString(sqlRead("Broj")).Trim
 
-            bMesto = Convert.ToString(sqlRead("Mesto"))
-            bOpstina = Convert.ToString(sqlRead("Opstina"))
+            bMesto = Convert.ToString(sqlRead("Mesto")).Trim
+            bOpstina = Convert.ToString(sqlRead("Opstina")).Trim
             bPosta = Convert.ToString(sqlRead("Posta")).Trim
 
             bKod_Opstina = Convert.ToString(sqlRead("Kod_Opstina")).Trim
