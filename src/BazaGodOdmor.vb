@@ -299,15 +299,15 @@ Public Class BazaGodOdmor
 
             sqlRead = sqlCmd.ExecuteReader(CommandBehavior.Default)
 
+            DodeliStavkiOdReader(sqlRead)
+
+            sqlRead.Close()
+
             Greska = Convert.ToInt32(sqlCmd.Parameters("@Greska").Value)
             If Greska <> 0 Then
                 MsgBox("Greska - Stavki")
                 Exit Sub
             End If
-
-            DodeliStavkiOdReader(sqlRead)
-
-            sqlRead.Close()
 
         Catch ex As Exception
             Uspeh = False
@@ -435,8 +435,10 @@ Public Class BazaGodOdmor
             ' On a length change the array is recreated with default items, so every non-default
             ' incoming item then counts as changed. For example, with 3 items stored and 4 given,
             ' the array becomes 4 defaults and each non-empty item is copied.
-            If bGodOdmorStavki Is Nothing OrElse TSta.Length <> bGodOdmorStavki.Length Then _
-                        ReDim bGodOdmorStavki(Ub)
+            If bGodOdmorStavki Is Nothing OrElse TSta.Length <> bGodOdmorStavki.Length Then
+                If bGodOdmorStavki IsNot Nothing Then ObrabCepnat(True)
+                ReDim bGodOdmorStavki(Ub)
+            End If
 
             For i = 0 To Ub
                 ' Structures compare field by field, so only differing items are replaced, and
