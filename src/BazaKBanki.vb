@@ -120,6 +120,7 @@ Public Class BazaKBanki
 
     Catch ex As Exception
       MsgBox(ex.Message & ex.Source & ex.GetBaseException.ToString)
+      Throw
     End Try
   End Sub
 
