@@ -236,11 +236,11 @@ Public Class BazaKomint
       bIme_Komint = CStr(sqlRead("ImeKup")).Trim
       bMesto = CStr(sqlRead("SMesto")).Trim
       bSmetka = CStr(sqlRead("Ziro")).Trim
-      bBanka = CStr(sqlRead("Banka")).Trim
+      bBanka = Konv.ObjVoStr(sqlRead("Banka")).Trim
       bDanocen = CStr(sqlRead("Danocen")).Trim
       bAdresa = CStr(sqlRead("Adresa")).Trim
       bPosta = CStr(sqlRead("Posta")).Trim
-      bBanka2 = CStr(sqlRead("Banka2")).Trim
+      bBanka2 = Konv.ObjVoStr(sqlRead("Banka2")).Trim
       bSmetka2 = CStr(sqlRead("Ziro2")).Trim
       bImaBanka = Konv.ObjVoStr(sqlRead("ImaBanka")).Trim
       bPosta = Konv.ObjVoStr(sqlRead("Posta")).Trim
