@@ -90,11 +90,7 @@ Public Class BazaObukiVrab
         With MojCmd
             .CommandText = "pl_PodigniObukiVrab"
             .Parameters.Clear()
-            If SebePodigni() Then
-                ParamKluc(MojCmd)
-            Else
-                ParamKluc_OdParam(MojCmd)
-            End If
+            .Parameters.Add(New System.Data.SqlClient.SqlParameter("@Sif_Obuka", ObjVoInt(Sifra)))
         End With
     End Sub
     Protected Overrides Sub DodatnoRaise()
@@ -286,13 +282,13 @@ Public Class BazaObukiVrab
                 .Parameters("@Greska").Direction = Data.ParameterDirection.ReturnValue
             End With
             Citac = NovComm.ExecuteReader(Data.CommandBehavior.Default)
+            DodeliStavkiOdReader(Citac)
+            Citac.Close()
             BrGr = CInt(NovComm.Parameters("@Greska").Value)
             If BrGr <> 0 Then
                 MsgBox("Greska - Dodaj ")
                 Exit Sub
             End If
-            DodeliStavkiOdReader(Citac)
-            Citac.Close()
 
         Catch er As Exception
             Uspeh = False
