@@ -88,6 +88,10 @@ Public Class BazaOperacGR
             sVoRed = resTek.GetString("m-ImeOperac")
             bGreska = True
         End If
+        If bGreska Then
+            NasaGreska.Poraka = snevneseno & " " & spole & " " & sVoRed
+            Return False
+        End If
         Return True
     End Function
     Protected Overrides Sub Smesti(ByVal sqlRead As SqlClient.SqlDataReader, ByVal DaliSifra As Boolean)
