@@ -154,7 +154,11 @@ Public Class BazaOperacListaArt
             With MojCmd
                 .CommandText = "pl_BrisiOperacListaArt"
                 .Parameters.Clear()
-                ParamKluc(MojCmd)
+                If (sOdart = "") Then
+                    ParamKluc(MojCmd)
+                Else
+                    .Parameters.Add(New SqlClient.SqlParameter("@Sifra_Art", sOdart))
+                End If
                 ' A ReturnValue parameter receives the procedure's RETURN code whatever its name.
                 .Parameters.Add(New SqlClient.SqlParameter("@Greska", SqlDbType.Int))
                 .Parameters("@Greska").Direction = ParameterDirection.ReturnValue
