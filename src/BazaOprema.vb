@@ -122,9 +122,8 @@ Public Class BazaOprema
       ' failing column keep their new values.
       Try
          If DaliSifra Then bSif_Oprema = Convert.ToString(sqlRead("Sif_Oprema")).Trim
-         bSif_Oprema = Convert.ToString(sqlRead("Sif_Oprema")).Trim
          bIme = Convert.ToString(sqlRead("Ime")).Trim
-         bTekCena = New Decimal(Konv.ObjVoInt(sqlRead("TekCena")))
+         bTekCena = Konv.ObjVoDec(sqlRead("TekCena"))
          bRokTraenjeMes = Konv.ObjVoInt(sqlRead("RokTraenjeMes"))
          bOpis = Konv.ObjVoStr(sqlRead("Opis"))
 
