@@ -606,6 +606,14 @@ Public MustInherit Class BazaOpstObj
             MessageBox.Show("Server:       " & SqlEx.Server & vbCr & _
                             "Greska Broj:  " & SqlEx.Number & vbCr & _
                             "Greska Tekst: " & Poraka & SqlEx.Message)
+        Catch ex As Exception
+            If Not NemaZasebnaTrans Then
+                Try
+                    GolemTrans.Rollback()
+                Catch
+                End Try
+            End If
+            Throw
         End Try
         If RezultatTrans AndAlso GolTrans Is Nothing Then
             ' This runs only for an owned transaction and after the commit. A False result is
@@ -641,6 +649,7 @@ Public MustInherit Class BazaOpstObj
         ByRef NasaGreska As Greski, _
         ByVal cnTek As SqlClient.SqlConnection) As Boolean
         Dim SqlKomanda As New SqlClient.SqlCommand
+        Dim SqlCit As SqlClient.SqlDataReader = Nothing
 
         If Not ImaKon() Then Return False
 
@@ -687,23 +696,23 @@ Public MustInherit Class BazaOpstObj
                 '''''''''''''''''''''''
             End With
 
-            Dim SqlCit As SqlClient.SqlDataReader = SqlKomanda.ExecuteReader(CommandBehavior.SingleRow)
-            If Convert.ToInt32(SqlKomanda.Parameters("@Greska").Value) <> 0 Then
-                RezTran = False
-                Return RezTran
-            End If
+            SqlCit = SqlKomanda.ExecuteReader(CommandBehavior.SingleRow)
 
             If Not SqlCit.Read Then
                 SqlCit.Close()
+                If Convert.ToInt32(SqlKomanda.Parameters("@Greska").Value) <> 0 Then
+                    RezTran = False
+                    Return RezTran
+                End If
                 If OpcPostoi = PodigniOpcii.PostoiNepostoi OrElse OpcPostoi = PodigniOpcii.Nepostoecki Then
-                    ' DrugoReset runs before the checks below, so the other fields are cleared
-                    ' even when the switch to a new record is then refused.
-                    If bResetirajDrugoPriNov Then DrugoReset()
                     ' A loaded record with unsaved changes is never turned into a new one.
                     If eSostojba = SostDataObj.DefiniranOdBaza And eCepnat Then
                         RezTran = False
                         NasaGreska.Poraka = "Ne postoi-A"
                     Else
+                        ' DrugoReset runs only here, so a loaded record with unsaved changes
+                        ' keeps its other fields.
+                        If bResetirajDrugoPriNov Then DrugoReset()
                         ' A fixed state of OdBaza forbids creating a new record.
                         If Me.bFiksiranaSostojba = FiksiraniSostojbi.OdBaza Then
                             RezTran = False
@@ -770,6 +779,7 @@ Public MustInherit Class BazaOpstObj
         Catch ex As Exception
             RezTran = False
             NasaGreska.ImaException = True
+            If Not SqlCit Is Nothing AndAlso Not SqlCit.IsClosed Then SqlCit.Close()
 
             MessageBox.Show(ex.GetBaseException().ToString & " " & ex.Message)
         End Try
