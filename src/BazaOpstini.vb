@@ -56,10 +56,18 @@ Public Class BazaOpstini
    '=============================================================================
    ' da vrati drugi-sifri(Deklaracii) na objektot(sekoj objekt ke go pregazi)
    Public Overrides Sub DrugoReset()
-      ' This clears the name, contract, markers, city code and looked-up recipient names, then
-      ' raises DodeliOdObj. The key is left to KlucReset.
+      ' This clears the name, contract, recipient codes, markers, city code and looked-up recipient
+      ' names, then raises DodeliOdObj. The key is left to KlucReset.
       bIme_Opstina = ""
       bRed_Dogovor = ""
+      bSif_Prim_PD = ""
+      bSif_Prim_PIO = ""
+      bSif_Prim_Zdr = ""
+      bSif_Prim_Vrab = ""
+      bSif_Prim_DopolZdr = ""
+      bSif_Prim_Vodostop = ""
+      bSif_Prim_KomoraRM = ""
+      bSif_Prim_KomoraDr = ""
       bOzn_FZO = ""
       bOzn_PD = ""
       bSifra_Grad = ""
