@@ -95,6 +95,7 @@ Public Class BazaOrgEd
 
         If bImeOrgEd = "" Then sVoRedGreska = resTek.GetString("m-ImeOE") : bGreska = True
 
+        If bGreska Then NasaGreska.Poraka = sNevneseno & sPole & sVoRedGreska : Return False
         Return True
     End Function
     Protected Overrides Sub Smesti(ByVal sqlRead As SqlClient.SqlDataReader, ByVal DaliSifra As Boolean)
