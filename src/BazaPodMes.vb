@@ -158,7 +158,7 @@ Public Class BazaPodMes
             Return False
         ElseIf bSati_Mes = 0 Then
             InterGreska = resTek.GetString("m-satimes")
-        ElseIf bGodMes.Trim = "" Then
+        ElseIf bGodMes Is Nothing OrElse bGodMes.Trim = "" Then
             InterGreska = resTek.GetString("m-godmes")
         End If
         If InterGreska <> "" Then
@@ -204,6 +204,7 @@ Public Class BazaPodMes
             bMaxPlataPrid = Konv.ObjVoDec(sqlRead.Item("MaxPlataPrid"))
         Catch err As Exception
             MsgBox(err.Message & err.Source & err.GetBaseException.ToString)
+            Throw
         End Try
     End Sub
 
@@ -237,14 +238,14 @@ Public Class BazaPodMes
     End Sub
 
     Public Overrides Function KompletenKluc(ByVal GledajBroj As Boolean) As Boolean
-        If bGodMes = "" AndAlso bSifra_Firma <= 0 Then Return False
+        If bGodMes = "" OrElse bSifra_Firma <= 0 Then Return False
         Return True
     End Function
 
     Public Overloads Function Podigni(ByVal Sifra_Kup As String, ByVal Sifra_Obj As String, _
             ByVal OpcPostoi As PodigniOpcii, ByRef NasaGreska As Greski) As Boolean
-        bGodMes = GodMes
-        bSifra_Firma = Sifra_Firma
+        bGodMes = Sifra_Kup
+        bSifra_Firma = Konv.ObjVoInt(Sifra_Obj)
 
         Podigni = Podigni(False, OpcPostoi, NasaGreska)
         RaiseEvent DodeliOdObj()
