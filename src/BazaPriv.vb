@@ -269,7 +269,9 @@ Public Class BazaPriv
                 For j = 1 To UBound(acPriv)
                     With acPriv(j)
 
-                        If (.Operac_DefMoze = .Gener_Moze) And (.Operac_DefMoze = "D" Or .Operac_DefMoze = "N") Then
+                        If (.Operac_DefMoze = .Gener_Moze) And (.Operac_DefMoze = "D" Or .Operac_DefMoze = "N") _
+                                And Not (.Gener_Moze = "N" And .Gener_NeMoze = "N" _
+                                And (.Vnes = "D" Or .Izmena = "D" Or .Brisenje = "D" Or .Pregled = "D")) Then
                             'Ako e default neka vrednost,
                             ' i nema da.  vo Privilegii
                         Else
@@ -356,7 +358,7 @@ Public Class BazaPriv
         'Otvori gi granitie so:	
         'OpcPostoi = AkoIzgubi 
 
-        pGrupa = Grupa
+        bGrupa = Grupa
         Podigni = Podigni(False, OpcPostoi, NasaGreska)
     End Function
 
