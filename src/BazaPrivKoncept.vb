@@ -117,14 +117,15 @@ Public Class BazaPrivKoncept
 
         Try
 
-            ' DaliSifra decides whether the key is also read from the row. An exception is only
-            ' shown in a message box, so a field set before it keeps its new value.
+            ' DaliSifra decides whether the key is also read from the row. An exception is shown
+            ' in a message box and then passed on, so the load does not count as successful.
             If DaliSifra = True Then bSifra_GrKor = ObjVoStr(sqlRead("Sifra_GrKor"))
             bVnesPlata = ObjVoStr(sqlRead("VnesPlata"))
 
 
         Catch t As Exception
             MsgBox(t.Message & t.Source & t.GetBaseException.ToString)
+            Throw
         End Try
     End Sub
 
