@@ -60,8 +60,8 @@ Public Class BazaPrivOrgTip
     ''' Sets every unit and company to deny all, with no database read.
     ''' </summary>
     Public Overrides Sub DrugoReset()
-        RaiseEvent DodeliOdObj()
         DefaultPrivilegii()
+        RaiseEvent DodeliOdObj()
     End Sub
 
     Protected Overrides Sub DodatnoRaise()
@@ -296,7 +296,7 @@ Public Class BazaPrivOrgTip
         Return True
     End Function
     Public Overloads Function Podigni(ByVal Grupa As String, ByVal StaviPrazniSamoZaMesto As String, ByVal OpcPostoi As PodigniOpcii, ByRef NasaGreska As Greski) As Boolean
-        pGrupa = Grupa
+        bGrupa = Grupa
         Return Podigni(False, OpcPostoi, NasaGreska)
     End Function
     ''' <summary>
