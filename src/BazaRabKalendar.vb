@@ -95,9 +95,12 @@ Public Class BazaRabKalendar
                 bDatum = Konv.ObjVoDate(sqlRead.Item("Datum"))
             End If
 
-            ' A NULL Sto makes CStr throw. The message box is shown and bSto keeps its previous
-            ' value.
-            bSto = CStr(sqlRead.Item("Sto")).Trim
+            ' A NULL Sto is read as an empty string.
+            If IsDBNull(sqlRead.Item("Sto")) Then
+                bSto = ""
+            Else
+                bSto = CStr(sqlRead.Item("Sto")).Trim
+            End If
 
         Catch E As Exception
             MsgBox(E.Message & E.Source & E.GetBaseException.ToString)
