@@ -157,10 +157,10 @@ Public Class BazaRabMesto
         Try
             If DaliSifra Then bSif_RabMesto = Convert.ToString(sqlRead.Item("Sif_RabMesto")).Trim
             bIme_RabMesto = Convert.ToString(sqlRead.Item("Ime_RabMesto")).Trim
-            bKoef_Sloz = Konv.ObjVoInt(sqlRead.Item("Koef_Sloz"))
+            bKoef_Sloz = Konv.ObjVoDec(sqlRead.Item("Koef_Sloz"))
             bSif_StrSprema = Convert.ToString(sqlRead.Item("Sif_StrSprema")).Trim
             bBr_Boda = Konv.ObjVoInt(sqlRead.Item("Br_Boda"))
-            bProc_BenStaz = Konv.ObjVoInt(sqlRead.Item("Proc_BenStaz"))
+            bProc_BenStaz = Konv.ObjVoDec(sqlRead.Item("Proc_BenStaz"))
             bMes_BenStaz = Convert.ToString(sqlRead.Item("Mes_BenStaz")).Trim
             bDen_GodOdm = Convert.ToString(sqlRead.Item("Den_GodOdm")).Trim
             bMes_SistPregl = Convert.ToString(sqlRead.Item("Mes_SistPregl")).Trim
