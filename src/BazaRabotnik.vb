@@ -123,7 +123,8 @@ Public Class BazaRabotnik
     ''' when bSlika is set.
     ''' </summary>
     Protected Overrides Function DodatnoIzm(ByVal MojCmd As SqlCommand) As Boolean
-        DodatnoBrisi(MojCmd)
+        BrisiRabSliki(MojCmd)
+        BrisiJazici(MojCmd)
         DodatnoNov(MojCmd)
         Return True
     End Function
@@ -263,7 +264,8 @@ Public Class BazaRabotnik
     End Sub
 
     Protected Overrides Function DodatnoBrisi(ByVal MojCmd As SqlCommand) As Boolean
-        BrisiRabSliki(MojCmd)
+        ' On delete the photo row is removed whether or not it was loaded.
+        BrisiRabSliki(MojCmd, True)
         BrisiJazici(MojCmd)
 
         Return True
@@ -463,12 +465,12 @@ Public Class BazaRabotnik
         End With
         Return True
     End Function
-    Private Function BrisiRabSliki(ByVal MojCmd As SqlCommand) As Boolean
+    Private Function BrisiRabSliki(ByVal MojCmd As SqlCommand, Optional ByVal Sekogas As Boolean = False) As Boolean
         ' bImaseSlika is True only after PodigniSlika actually read a row. Example: a photo is
         ' loaded, Slika is set to Nothing and the record is saved. This deletes the photo and
         ' ZacuvajSlika then writes nothing, so the employee ends up with no photo. If the photo
-        ' was never loaded (DigniSlikaDali False), no delete runs here.
-        If bImaseSlika = False Then
+        ' was never loaded (DigniSlikaDali False), no delete runs here on an update.
+        If bImaseSlika = False And Not Sekogas Then
             Return True
         End If
 
@@ -633,8 +635,8 @@ Public Class BazaRabotnik
     End Function
 
     ''' <summary>
-    ''' Returns 0 for an empty or blank code and also for any failure of the procedure, since the
-    ''' Catch discards the error. A 0 result cannot be told apart from a real zero days.
+    ''' Returns 0 for an empty or blank code. A failure of the procedure is passed on to the
+    ''' caller.
     ''' </summary>
     Public Shared Function DenoviOdmorOdStaz(ByVal Sif_Rabot As String) As Integer
         Dim myCmd As New SqlCommand
@@ -656,6 +658,7 @@ Public Class BazaRabotnik
                     Odgovor = Konv.ObjVoInt(.Parameters("@Denovi").Value)
                 End With
             Catch
+                Throw
             End Try
         End If
         Return Odgovor
