@@ -111,11 +111,7 @@ Public Class BazaResenijaVrab
             .CommandText = "pl_PodigniResenijaVrab"
             .Parameters.Clear()
 
-            If SebePodigni() Then
-                ParamKluc(MojCmd)
-            Else
-                ParamKluc_OdParam(MojCmd)
-            End If
+            .Parameters.Add(New SqlClient.SqlParameter("@Broj_Resenie", Konv.ObjVoInt(Sifra)))
         End With
     End Sub
     Protected Overrides Sub ParamNov(ByVal MojCmd As SqlClient.SqlCommand)
