@@ -175,9 +175,10 @@ Public Class BazaTipNal
 
             Me.bPredlNarNal = Konv.ObjVoStr(sqlRead.Item("Predl_Nar_Nal"))
         Catch ex As Exception
-            ' An exception is shown and swallowed. Fields assigned before the failing column keep
-            ' their new values, and the rest keep their old ones.
+            ' An exception is shown and then passed on to the caller, so a partly loaded record is
+            ' not used as if the load had succeeded.
             MsgBox(ex.Message & ex.Source & ex.GetBaseException.ToString)
+            Throw
         End Try
     End Sub
 
