@@ -30,7 +30,7 @@ Public Class BazaTipObuki
 
     Protected Overrides Sub ParamPodigni(ByVal MojCmd As System.Data.SqlClient.SqlCommand, ByRef pSif_TipResVrab As String)
         With MojCmd
-            Sifrovnici.SifraAdj("TipResenijaVrab", pSif_TipResVrab)
+            Sifrovnici.SifraAdj(Me.InternoIme(), pSif_TipResVrab)
             ' This load uses its own procedure keyed by @Sif_TipObuka alone, unlike the shared
             ' pl_PodigniMatic with @Tabela.
             .CommandText = "pl_PodigniTipObuki"
