@@ -121,7 +121,7 @@ Public Class BazaVnProgr
                     .Parameters.Clear()
                     ParamKluc(MojCmd)
                     .Parameters.Add(New SqlClient.SqlParameter("@Sif_Progr", bStaVnProgr(I).Sif_Progr))
-                    .Parameters.Add(New SqlClient.SqlParameter("@Sifra_Prj", IIf(bStaVnProgr(I).Sifra_Prj.Trim = "", DBNull.Value, bStaVnProgr(I).Sifra_Prj)))
+                    .Parameters.Add(New SqlClient.SqlParameter("@Sifra_Prj", IIf(Trim(bStaVnProgr(I).Sifra_Prj) = "", DBNull.Value, bStaVnProgr(I).Sifra_Prj)))
                     .Parameters.Add(New SqlClient.SqlParameter("@Procent", bStaVnProgr(I).Procent))
 					.Parameters.Add(New SqlClient.SqlParameter("@PoleN", bStaVnProgr(I).Gt_Broj))
                     .ExecuteNonQuery()
