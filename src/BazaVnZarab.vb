@@ -169,7 +169,7 @@ Public Class BazaVnZarab
     End Function
     Protected Overrides Function DodatnoIzm(ByVal MojCmd As SqlCommand) As Boolean
         'Čistina, ak nema stavki vo vnzarab odnosniot zapis vo mespodrab šte bide zabrišan od okidarot
-        DodBrs(MojCmd)
+        If Not DodBrs(MojCmd) Then Return False
         Return DodatnoNov(MojCmd)
     End Function
     ''' <summary>
@@ -355,8 +355,8 @@ Public Class BazaVnZarab
     End Property
     ''' <summary>
     ''' The incoming array is copied first, so later changes to the caller's array do not reach
-    ''' this object. ObrabCepnat is called only for positions whose contents differ. An empty
-    ''' array leaves nothing to compare, so ObrabCepnat is not called for it.
+    ''' this object. ObrabCepnat is called when the length changes and for positions whose
+    ''' contents differ.
     ''' </summary>
     Public Property StavkiVnZarab() As VnZarab()
         Get
@@ -373,8 +373,10 @@ Public Class BazaVnZarab
             Array.Copy(Value, TmpNiza, TmpU + 1)
             ' When the length changes, bStavki is reallocated with default elements, so every
             ' new element compares as different and is stored.
-            If bStavki Is Nothing OrElse TmpNiza.Length <> bStavki.Length Then _
-               ReDim bStavki(TmpU)
+            If bStavki Is Nothing OrElse TmpNiza.Length <> bStavki.Length Then
+                ReDim bStavki(TmpU)
+                ObrabCepnat(True)
+            End If
             For i = 0 To TmpU
                 If Not TmpNiza(i).Equals(bStavki(i)) Then
                     bStavki(i) = TmpNiza(i)
