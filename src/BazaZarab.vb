@@ -302,6 +302,7 @@ Public Class BazaZarab
 
         Catch exc As Exception
             MsgBox(exc.Message() & exc.Source() & exc.GetBaseException.ToString)
+            Throw
         End Try
     End Sub
 
@@ -309,11 +310,12 @@ Public Class BazaZarab
 
         Dim Cnt As Integer = -1
 
-        ' The buffer holds at most 51 rows (indices 0 to 50). It is then cut to the rows read, so
-        ' 3 rows leave indices 0 to 2.
+        ' The buffer starts with 51 rows (indices 0 to 50) and grows when more are read. It is
+        ' then cut to the rows read, so 3 rows leave indices 0 to 2.
         ReDim bSifZarabOsn(50)
         Do While sqlReadZ.Read()
             Cnt += 1
+            If Cnt > UBound(bSifZarabOsn) Then ReDim Preserve bSifZarabOsn(Cnt * 2)
             bSifZarabOsn(Cnt) = Convert.ToString(sqlReadZ("Sif_ZarabOsn"))
         Loop
         ' With no rows, the array keeps one empty element, the same shape DrugoReset leaves.
