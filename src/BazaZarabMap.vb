@@ -218,7 +218,7 @@ Public Class BazaZarabMap
 
             ' ReDim drops the old items when the length changes, so every non-default new item
             ' then counts as a change.
-            If bStavki Is Nothing OrElse StaraValue.Length <> bStavki.Length Then ReDim bStavki(Raz)
+            If bStavki Is Nothing OrElse StaraValue.Length <> bStavki.Length Then ReDim bStavki(Raz) : ObrabCepnat(True)
 
             For I = 0 To Raz
                 ' Structures compare field by field. ObrabCepnat runs once per differing item.
