@@ -34,6 +34,7 @@ Public Class Biraj
                 If ProveriAktivnaKonekcija() Then
                     Return KonekcijaStatus.VekePovrzan
                 End If
+                Prekini()
             End If
             ' 0 means success. The handle is written into Konekcijata.
             status = InternetDial(hWnd, ImeKonekcija, INTERNET_AUTODIAL_FORCE_UNATTENDED, Konekcijata, 0)
