@@ -10,7 +10,7 @@ Public Class Boi
     Public Function Kreiraj() As Boolean
         ' Loads the NasiBoi table and writes it with its schema at most once per instance, and
         ' only when the file is missing.
-        If Not bKreiraj And Not System.IO.File.Exists(System.Windows.Forms.Application.StartupPath & "\NasiBoi.xml") Then
+        If Not bKreiraj And Not System.IO.File.Exists("NasiBoi.xml") Then
             With KonfigCmd
                 .CommandText = "SELECT * FROM NasiBoi"
                 .CommandType = System.Data.CommandType.Text
