@@ -160,7 +160,7 @@ Public Class BridanoSifra
 
     Private Function NarPodigni(ByVal sBaraj As String, ByVal KojaNasoka As String, ByVal PoIme As Boolean, _
                                  ByRef NasaGreska As Greski) As Boolean
-        Dim cmdSl As New SqlCommand
+        Using cmdSl As New SqlCommand
         Dim sCmd As String
         sCmd = "N"  'komanda
         ' Without a connection the function returns False and leaves the box and the error
@@ -278,6 +278,7 @@ Public Class BridanoSifra
                 opstoImeSif.Text = ""
             End If
         End With
+        End Using
 
     End Function
     Private Sub JaviImamPrivrVrednost()
@@ -444,6 +445,7 @@ Public Class BridanoSifra
                 MaxLength = 0 'Neograniceno
             End If
         End If
+        MyBase.OnTextChanged(e)
     End Sub
 
 
@@ -727,6 +729,7 @@ Public Class BridanoSifra
         ' False.
         If TextotReadOnly Then PrebText = ""
         Maticna.Close()
+        Maticna.Dispose()
         Dim ImaVrateno As Boolean = False
         If PrebText <> "" Then
             ImaVrateno = True
