@@ -147,7 +147,7 @@ Public Class CProcenti
 
     Public ReadOnly Property Proc_Komora_dr() As Decimal
         Get
-            Dim rez As Decimal = Konv.ObjVoDec(TekParam.ZemiStr("Proc_StopKom"))
+            Dim rez As Decimal = Konv.ObjVoDec(TekParam.ZemiStr("Proc_Komora_dr"))
             If rez <> 0 Then
                 Me.bProc_Komora_dr = rez
                 Return rez
