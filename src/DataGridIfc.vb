@@ -128,6 +128,7 @@ Public Class DataGridIfc
         Dim reader As New System.Xml.XmlTextReader(modPrv.PatekaKonfig & sImeProc & ".xml")
         ' Stops the reader from fetching external DTDs or entities named in the settings file.
         reader.XmlResolver = Nothing
+        Try
         While reader.Read
             If reader.NodeType = System.Xml.XmlNodeType.Element Then
                 ' Each element is handled by the first attribute in this ElseIf chain that it
@@ -441,8 +442,9 @@ Public Class DataGridIfc
                 reader.MoveToElement()
             End If
         End While
-
-        reader.Close()
+        Finally
+            reader.Close()
+        End Try
 
         ' True when the file had at least one ImeId element, even if MozeKolona rejected all of
         ' them.
