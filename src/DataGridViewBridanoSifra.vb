@@ -748,6 +748,7 @@ Public Class DataGridViewBridanoSifra
         If CistoOdiNaPrethodnoEditabilnoPole() Then
             e.Handled = True
         End If
+        Return e.Handled
     End Function
 
     Dim bZabraniDesnoPrivremeno As Boolean = False
@@ -796,7 +797,7 @@ Public Class DataGridViewBridanoSifra
             CurrentCell = Me(iNewCol, CurrentCell.RowIndex + 1)
             If CurrentCell.ReadOnly Then
                 iNewCol = NajdiSlednoEditabilnoPole(iNewCol, True)
-                CurrentCell = Me(iNewCol, CurrentCell.RowIndex + 1)
+                CurrentCell = Me(iNewCol, CurrentCell.RowIndex)
             End If
         End If
         Return True
