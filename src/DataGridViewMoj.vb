@@ -269,12 +269,20 @@ Public Class DataGridViewMoj
 
     Private Sub DataGridViewMoj_CellEnter(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles Me.CellEnter
         ' Each read-only cell that is entered sends another Tab, so a run of read-only cells is
-        ' passed over one after another. Columns added with SkokajGo = True are therefore never
-        ' stopped on.
-        If Me.Item(e.ColumnIndex, e.RowIndex).ReadOnly = True Then
+        ' passed over one after another. Columns added with SkokajGo = True are therefore not
+        ' stopped on while the grid has an editable visible column.
+        If Me.Item(e.ColumnIndex, e.RowIndex).ReadOnly = True AndAlso ImaKolonaZaVnes() Then
             SendKeys.Send("{TAB}")
         End If
     End Sub
+
+    Private Function ImaKolonaZaVnes() As Boolean
+        If Me.ReadOnly Then Return False
+        For Each wKol As DataGridViewColumn In Me.Columns
+            If wKol.Visible AndAlso Not wKol.ReadOnly Then Return True
+        Next
+        Return False
+    End Function
 
     Public Enum KakovPodatok
         Broj
