@@ -94,8 +94,8 @@ Public Class DatumTextBox
     End Sub
 
     Private Sub DatumTextBox_Validating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles Me.Validating
-        ' Only typed edits are range-checked. A date picked from the drop-down never sets the
-        ' flag, so it is accepted unchecked.
+        ' Only typed edits are range-checked. A date picked from the drop-down sets the
+        ' flag too, so it is checked as well.
         If bCepnat Then
             bCepnat = False
             ' The flag is cleared first, so no check carries over.
@@ -122,6 +122,7 @@ Public Class DatumTextBox
     End Sub
 
     Private Sub DatumTextBox_CloseUp(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.CloseUp
+        bCepnat = True
 
     End Sub
 End Class
