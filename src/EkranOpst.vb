@@ -1173,7 +1173,7 @@ Public Class EkranOpst
     ''' </summary>
     Public Sub ZavrsiNovBezGroup()
         TekY = TekY + (KonfOffPosleY + TekYOff)
-        PocY = PocY + TekY
+        PocY = TekY
         TekYOff = 0
     End Sub
 #End Region
