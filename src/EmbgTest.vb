@@ -187,6 +187,7 @@ Public Class EmbgTest
         frmPras.ShowDialog()
 
         bOdl = frmPras.Odluka
+        frmPras.Dispose()
 
         Return bOdl
 
