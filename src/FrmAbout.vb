@@ -122,6 +122,10 @@ Public Class frmAbout
     End Sub
 
 
+    Private Sub frmAbout_Disposed(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Disposed
+        If Ok.Image IsNot Nothing Then Ok.Image.Dispose()
+    End Sub
+
     Private Sub Ok_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Ok.Click
 
         Zavrsi()
@@ -139,7 +143,10 @@ Public Class frmAbout
         ElseIf e.KeyCode = System.Windows.Forms.Keys.T Then
 
             lpszCmd = "g:\scanpal2\moj\primi2.bat"
-            Shell(lpszCmd, AppWinStyle.MaximizedFocus, True, -1)
+            Try
+                Shell(lpszCmd, AppWinStyle.MaximizedFocus, False)
+            Catch ex As System.IO.FileNotFoundException
+            End Try
 
 
         End If
