@@ -15,7 +15,7 @@ Public Class Izbor
   Public Shared Function Opcii(ByVal KodNasl As String, ByVal Kod1 As String, _
                           ByRef Kolku1 As Integer, _
                           ByVal Kod2 As String, ByRef NekojTekst As String) As Boolean
-        Dim izbo As New IzborOpst(DaNe.Da, 2)
+        Using izbo As New IzborOpst(DaNe.Da, 2)
         Dim slY As String
         Dim slN As String
         Dim Naslov As String
@@ -55,6 +55,7 @@ Public Class Izbor
         Dim Odg As DialogResult
 
         Odg = izbo.ShowDialog()
+        izbo.txtIzbor2.Font.Dispose()
         ' The resource object is needed only to fill the captions before the dialog is shown.
         Res = Nothing
         ' Only Yes counts as confirmation. Any other DialogResult from IzborOpst goes to the
@@ -72,13 +73,14 @@ Public Class Izbor
         NekojTekst = ""
         Return False
         End If
+        End Using
 
   End Function
 
   Public Shared Function Opcii(ByVal KodNasl As String, ByVal Kod1 As String, _
                       ByRef Kolku1 As Integer, _
                       ByVal Kod2 As String, ByRef Kolku2 As Integer) As Boolean
-        Dim izbo As New IzborOpst(DaNe.Da, 2)
+        Using izbo As New IzborOpst(DaNe.Da, 2)
         Dim slY As String
         Dim slN As String
         Dim Naslov As String
@@ -120,13 +122,14 @@ Public Class Izbor
         Kolku2 = 0
         Return False
         End If
+        End Using
 
   End Function
 
     Public Shared Function Opcii(ByVal KodNasl As String, ByVal Kod1 As String, _
                         ByRef Iznos1 As Decimal, ByVal MozeEdit1 As Boolean, _
                         ByVal Kod2 As String, ByRef Iznos2 As Decimal, ByVal MozeEdit2 As Boolean) As Boolean
-        Dim izbo As New IzborOpst(DaNe.Da, 2, 120, 100)
+        Using izbo As New IzborOpst(DaNe.Da, 2, 120, 100)
         Dim slY, slN, Naslov, Poraka1, Poraka2 As String
         Dim Res As ResN = ResNasi.ResPrasDaj
         Dim bVikajEsc As Boolean = True
@@ -177,12 +180,13 @@ Public Class Izbor
             If MozeEdit2 Then Iznos2 = 0
             Return False
         End If
+        End Using
 
     End Function
 
     Public Shared Function Opcii(ByVal KodNasl As String, ByVal Kod1 As String, ByRef Iznos1 As Decimal, _
                                  ByVal Kod2 As String, ByRef Opis2 As String) As Boolean
-        Dim izbo As New IzborOpst(DaNe.Da, 2, 40, 100)
+        Using izbo As New IzborOpst(DaNe.Da, 2, 40, 100)
         Dim slY As String
         Dim slN As String
         Dim Naslov As String
@@ -224,12 +228,13 @@ Public Class Izbor
             Opis2 = ""
             Return False
         End If
+        End Using
 
     End Function
 
   Public Shared Function Opcii(ByVal KodNasl As String, ByVal Kod1 As String, _
                             ByRef Iznos1 As Decimal) As Boolean
-        Dim izbo As New IzborOpst(DaNe.Da, 1, 120, 100)
+        Using izbo As New IzborOpst(DaNe.Da, 1, 120, 100)
         Dim slY As String
         Dim slN As String
         Dim Naslov As String
@@ -264,11 +269,12 @@ Public Class Izbor
         Iznos1 = 0
             Return False
         End If
+        End Using
 
   End Function
   Public Shared Function Opcii(ByVal KodNasl As String, ByVal Kod1 As String, _
                             ByRef Iznos1 As Decimal, ByVal DodatenTekst As String) As Boolean
-        Dim izbo As New IzborOpst(DaNe.Da, 1, 120, 100)
+        Using izbo As New IzborOpst(DaNe.Da, 1, 120, 100)
         Dim slY As String
         Dim slN As String
         Dim Naslov As String
@@ -306,12 +312,13 @@ Public Class Izbor
             Iznos1 = 0
             Return False
         End If
+        End Using
 
     End Function
 
     Public Shared Function Opcii(ByVal KodNasl As String, ByVal Kod1 As String, _
                         ByRef Kolku1 As Integer) As Boolean
-        Dim izbo As New IzborOpst(DaNe.Da, 1)
+        Using izbo As New IzborOpst(DaNe.Da, 1)
         Dim slY As String
         Dim slN As String
         Dim Naslov As String
@@ -346,11 +353,12 @@ Public Class Izbor
             Kolku1 = 0
             Return False
         End If
+        End Using
 
     End Function
     Public Shared Function Opcii(ByVal KodNasl As String, ByVal Kod1 As String, _
                         ByRef Kolku1 As Integer, ByVal DodatenTekst As String) As Boolean
-        Dim izbo As New IzborOpst(DaNe.Da, 1)
+        Using izbo As New IzborOpst(DaNe.Da, 1)
         Dim slY As String
         Dim slN As String
         Dim Naslov As String
@@ -387,12 +395,13 @@ Public Class Izbor
             Kolku1 = 0
             Return False
         End If
+        End Using
 
     End Function
     Public Shared Function Opcii(ByVal KodNasl As String, ByVal Kod1 As String, _
                         ByRef Kolku1 As Integer, ByVal DodatenTekst As String, _
                         ByVal Kod2 As String, ByRef Moznost2 As String) As Boolean
-        Dim izbo As New IzborOpst(DaNe.Da, 2, True)
+        Using izbo As New IzborOpst(DaNe.Da, 2, True)
         Dim slY As String
         Dim slN As String
         Dim Naslov As String
@@ -437,13 +446,14 @@ Public Class Izbor
 
             Return False
         End If
+        End Using
 
     End Function
 
     Public Shared Function Opcii(ByVal KodNasl As String, ByVal Kod1 As String, _
                             ByRef Kolku1 As Integer, _
                             ByVal Kod2 As String, ByRef Datum As Date) As Boolean
-        Dim izbo As New IzborOpst(DaNe.Da, 2)
+        Using izbo As New IzborOpst(DaNe.Da, 2)
         Dim slY As String
         Dim slN As String
         Dim Naslov As String
@@ -479,10 +489,14 @@ Public Class Izbor
         If Odg = DialogResult.Yes Then
             With izbo
                 Kolku1 = Konv.TxtVoInt(.Izbor1)
-                ' Convert.ToDateTime parses with the current culture, the same one Datum.ToString
-                ' used to fill the box. Text it cannot read as a date throws FormatException here
-                ' instead of returning False.
-                Datum = Convert.ToDateTime(.Izbor2)
+                ' Date.TryParse parses with the current culture, the same one Datum.ToString
+                ' used to fill the box. Text it cannot read as a date is treated as a cancel.
+                Dim noviDatum As Date
+                If Not Date.TryParse(.Izbor2, noviDatum) Then
+                    Kolku1 = 0
+                    Return False
+                End If
+                Datum = noviDatum
             End With
             Return True
         Else
@@ -490,12 +504,13 @@ Public Class Izbor
             Kolku1 = 0
             Return False
         End If
+        End Using
 
     End Function
 
   Public Shared Function Opcii(ByVal KodNasl As String, ByVal Kod1 As String, _
                             ByRef Vrednost As String, ByVal SirinaChar As Integer) As Boolean
-        Dim izbo As New IzborOpst(DaNe.Da, 1)
+        Using izbo As New IzborOpst(DaNe.Da, 1)
         Dim slY, slN, Naslov, Poraka, PorakaPrva As String
         Dim Res As ResN = ResNasi.ResPrasDaj
         Dim bVikajEsc As Boolean = True
@@ -536,6 +551,7 @@ Public Class Izbor
             Vrednost = ""
             Return False
         End If
+        End Using
 
   End Function
 
@@ -544,7 +560,7 @@ Public Class Izbor
                                ByVal SirinaChar As Integer) As Boolean
         ' The flags after the field count line up with the table names that follow: True goes with
         ' ImeTabelaBridanoSifra for the first field, and False with the empty name for the second.
-        Dim izbo As New IzborOpst(DaNe.Da, 1, True, False, ImeTabelaBridanoSifra, "")
+        Using izbo As New IzborOpst(DaNe.Da, 1, True, False, ImeTabelaBridanoSifra, "")
         Dim slY, slN, Naslov, Poraka, PorakaPrva As String
         Dim Res As ResN = ResNasi.ResPrasDaj
         Dim bVikajEsc As Boolean = True
@@ -581,6 +597,7 @@ Public Class Izbor
             Sifrata = ""
             Return False
         End If
+        End Using
 
     End Function
     Public Shared Function Opcii(ByVal KodNasl As String, ByVal Kod1 As String, _
@@ -589,7 +606,7 @@ Public Class Izbor
                         ByVal wDodSirLbl As Integer, ByVal wDodSirTxt As Integer) As Boolean
         ' This call is the same as the five-argument code overload except that wDodSirLbl and
         ' wDodSirTxt are passed on to IzborOpst as well.
-        Dim izbo As New IzborOpst(DaNe.Da, 1, True, False, ImeTabelaBridanoSifra, "", wDodSirLbl, wDodSirTxt)
+        Using izbo As New IzborOpst(DaNe.Da, 1, True, False, ImeTabelaBridanoSifra, "", wDodSirLbl, wDodSirTxt)
         Dim slY, slN, Naslov, Poraka, PorakaPrva As String
         Dim Res As ResN = ResNasi.ResPrasDaj
         Dim bVikajEsc As Boolean = True
@@ -624,6 +641,7 @@ Public Class Izbor
             Sifrata = ""
             Return False
         End If
+        End Using
 
     End Function
 
@@ -633,7 +651,7 @@ Public Class Izbor
                                   ByVal Kod2 As String, ByRef Vrednost2 As String, ByVal SirinaChar2 As Integer) As Boolean
         ' Only the first field is tied to a lookup table. The second is free text, with its own
         ' SirinaChar2.
-        Dim izbo As New IzborOpst(DaNe.Da, 2, True, False, ImeTabelaBridanoSifra, "")
+        Using izbo As New IzborOpst(DaNe.Da, 2, True, False, ImeTabelaBridanoSifra, "")
         Dim slY, slN, Naslov, Poraka1, Poraka2 As String
         Dim Res As ResN = ResNasi.ResPrasDaj
         Dim bVikajEsc As Boolean = True
@@ -673,6 +691,7 @@ Public Class Izbor
 
             Return False
         End If
+        End Using
 
     End Function
 
@@ -680,7 +699,7 @@ Public Class Izbor
                         ByRef Sifrata As String, ByVal ImeTabelaBridanoSifra As String, _
                                ByVal SirinaChar As Integer, _
                         ByVal Kod2 As String, ByRef Datum As Date, ByVal SirinaChar2 As Integer) As Boolean
-        Dim izbo As New IzborOpst(DaNe.Da, 2, True, False, ImeTabelaBridanoSifra, "")
+        Using izbo As New IzborOpst(DaNe.Da, 2, True, False, ImeTabelaBridanoSifra, "")
         Dim slY, slN, Naslov, Poraka1, Poraka2 As String
         Dim Res As ResN = ResNasi.ResPrasDaj
         Dim bVikajEsc As Boolean = True
@@ -724,6 +743,7 @@ Public Class Izbor
 
             Return False
         End If
+        End Using
 
     End Function
 
@@ -733,7 +753,7 @@ Public Class Izbor
                         ByVal Kod2 As String, ByRef Datum As Date, ByVal SirinaChar2 As Integer, ByVal soDatum As Boolean) As Boolean
         ' soDatum is passed on to IzborOpst. In this overload SirinaChar2 goes to SirinaPoleDat2
         ' instead of SirinaPoleChar2.
-        Dim izbo As New IzborOpst(DaNe.Da, 2, True, False, ImeTabelaBridanoSifra, "", soDatum)
+        Using izbo As New IzborOpst(DaNe.Da, 2, True, False, ImeTabelaBridanoSifra, "", soDatum)
         Dim slY, slN, Naslov, Poraka1, Poraka2 As String
         Dim Res As ResN = ResNasi.ResPrasDaj
         Dim bVikajEsc As Boolean = True
@@ -772,6 +792,7 @@ Public Class Izbor
             Datum = Konv.ObjVoDate("")
             Return False
         End If
+        End Using
 
     End Function
 
@@ -784,7 +805,7 @@ Public Class Izbor
                                    ByVal Kod3 As String, ByRef Vrednost3 As String, _
                            ByVal SirinaChar3 As Integer) As Boolean
         ' Both code fields name their own lookup table. The third field is free text.
-        Dim izbo As New IzborOpst(DaNe.Da, 3, True, True, ImeTabelaBridanoSifra1, ImeTabelaBridanoSifra2)
+        Using izbo As New IzborOpst(DaNe.Da, 3, True, True, ImeTabelaBridanoSifra1, ImeTabelaBridanoSifra2)
         Dim slY, slN, Naslov, Poraka1, Poraka2, Poraka3 As String
         Dim Res As ResN = ResNasi.ResPrasDaj
         Dim bVikajEsc As Boolean = True
@@ -830,6 +851,7 @@ Public Class Izbor
 
             Return False
         End If
+        End Using
 
     End Function
 
@@ -840,7 +862,7 @@ Public Class Izbor
                         ByRef Vrednost2 As Date, ByVal SirinaDat2 As Integer, _
                         ByVal Kod3 As String, ByRef Vrednost3 As String, _
                                ByVal SirinaChar3 As Integer) As Boolean
-        Dim izbo As New IzborOpst(DaNe.Da, 3, True, False, ImeTabelaBridanoSifra1, "", CBool(True))
+        Using izbo As New IzborOpst(DaNe.Da, 3, True, False, ImeTabelaBridanoSifra1, "", CBool(True))
         Dim slY, slN, Naslov, Poraka1, Poraka2, Poraka3 As String
         Dim Res As ResN = ResNasi.ResPrasDaj
         Dim bVikajEsc As Boolean = True
@@ -890,6 +912,7 @@ Public Class Izbor
 
             Return False
         End If
+        End Using
 
     End Function
 
@@ -898,7 +921,7 @@ Public Class Izbor
                          ByVal SirinaChar1 As Integer, _
                          ByVal Kod2 As String, _
                          ByRef Vrednost2 As Date, ByVal SirinaDat2 As Integer) As Boolean
-        Dim izbo As New IzborOpst(DaNe.Da, 2, True, False, ImeTabelaBridanoSifra1, "", CBool(True))
+        Using izbo As New IzborOpst(DaNe.Da, 2, True, False, ImeTabelaBridanoSifra1, "", CBool(True))
         Dim slY, slN, Naslov, Poraka1, Poraka2, Poraka3 As String
         Dim Res As ResN = ResNasi.ResPrasDaj
         Dim bVikajEsc As Boolean = True
@@ -941,6 +964,7 @@ Public Class Izbor
 
             Return False
         End If
+        End Using
 
     End Function
 
@@ -958,7 +982,7 @@ Public Class Izbor
         ' The three table names, the three SirinaChar values and the fourth field's DodPole4,
         ' Kod4, Vrednost4 and SirinaChar4 all go to the constructor. The same SirinaChar and value
         ' properties are assigned again below.
-        Dim izbo As New IzborOpst(DaNe.Da, 3, True, True, True, _
+        Using izbo As New IzborOpst(DaNe.Da, 3, True, True, True, _
                                     ImeTabelaBridanoSifra1, ImeTabelaBridanoSifra2, ImeTabelaBridanoSifra3, _
                                     SirinaChar1, SirinaChar2, SirinaChar3, DodPole4, Kod4, Vrednost4, SirinaChar4)
         Dim slY, slN, Naslov, Poraka1, Poraka2, Poraka3, Poraka4 As String
@@ -1013,6 +1037,7 @@ Public Class Izbor
             Vrednost4 = ""
             Return False
         End If
+        End Using
 
     End Function
 
