@@ -44,9 +44,8 @@ Public Class IzborOpst
         Me.bDefKopce = DefKopce
         Me.bKolkuPrasanja = KolkuPrasanja
 
-        ' Txt3 is passed as Nothing here, and NacrtajPrasanja uses it when KolkuPrasanja is more
-        ' than 2. So keep this constructor to two questions at most.
-        NacrtajEkran(txtIzbor1, txtIzbor2, False, False, Nothing, 0, 0, False)
+        ' NacrtajPrasanja and NacrtajEkran use Txt3 only when KolkuPrasanja is more than 2.
+        NacrtajEkran(txtIzbor1, txtIzbor2, False, False, txtIzbor3, 0, 0, False)
         ' Esc clicks KopceNE, so the dialog ends with No; MozeEsc can remove this.
         Me.CancelButton = KopceNE
         ' Lets the form's KeyPress and KeyUp handlers see keys before the focused field. The Enter
@@ -61,7 +60,7 @@ Public Class IzborOpst
 
         ' Adds 30 px of height even with fewer than three questions. In this overload it does not
         ' add to the 30 px from a third question.
-        NacrtajEkran(txtIzbor1, txtIzbor2, False, False, Nothing, 0, 0, DaliDodatnaVisina)
+        NacrtajEkran(txtIzbor1, txtIzbor2, False, False, txtIzbor3, 0, 0, DaliDodatnaVisina)
         Me.CancelButton = KopceNE
         KeyPreview = True
         Me.BringToFront()
@@ -75,7 +74,7 @@ Public Class IzborOpst
 
         ' DodSirLbl widens every question label and shifts the fields right by the same amount.
         ' DodSirTxt widens only the fields. Both add to the client width: 40 and 20 give 354.
-        NacrtajEkran(txtIzbor1, txtIzbor2, False, False, Nothing, DodSirLbl, DodSirTxt, False)
+        NacrtajEkran(txtIzbor1, txtIzbor2, False, False, txtIzbor3, DodSirLbl, DodSirTxt, False)
         Me.CancelButton = KopceNE
         KeyPreview = True
         Me.BringToFront()
@@ -696,7 +695,7 @@ Public Class IzborOpst
         If bKolkuPrasanja > 2 Then
             Txt3.Location = New System.Drawing.Point(240 + DodSirLbl, 78)
             Txt3.Size = New System.Drawing.Size(Me.bSirinaPole + DodSirTxt, Me.bVisinaPole)
-            Txt3.TabIndex = 2
+            Txt3.TabIndex = 3
             Txt3.Font = FontFormTxtNum
         End If
 
