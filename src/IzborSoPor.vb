@@ -95,7 +95,7 @@ Public Class IzborSoPor
                 ' Any other non-blank value is a resource key, and a blank value leaves the label
                 ' empty.
                 If wKodIliPor2.Trim.StartsWith("nekod-") Then
-                    .Text = wKodIliPor2.Substring(6)
+                    .Text = wKodIliPor2.TrimStart.Substring(6)
                 ElseIf wKodIliPor2.Trim <> "" Then
                     .Text = modPrv.resTek.GetStrRob(wKodIliPor2)
                 End If
