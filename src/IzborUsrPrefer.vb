@@ -5,6 +5,7 @@ Public Class IzborUsrPrefer
 
     Private bVoForma As PodgOpst
     Private bKojIzv As String
+    Private Shared bMeni As ContextMenu
 
     Public Sub New()
     End Sub
@@ -18,7 +19,9 @@ Public Class IzborUsrPrefer
         bVoForma = VoForma
         bKojIzv = KojIzv
 
+        If Not bMeni Is Nothing Then bMeni.Dispose()
         Dim wCont As New ContextMenu
+        bMeni = wCont
         With wCont.MenuItems
             .Add(New MenuItem(modPrv.resTek.GetString("usr-zacuvaj"), AddressOf PrefZapisi))
             .Add(New MenuItem(modPrv.resTek.GetString("usr-user-def"), AddressOf PrefUserDef))
