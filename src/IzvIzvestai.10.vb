@@ -143,8 +143,8 @@ Partial Public Class IzvIzvestai
 
             ' Firma 0 has already exited, so the DBNull branch is never taken here.
             .Parameters.Add(New SqlClient.SqlParameter("@Sifra_Firma", IIf(Firma = 0, DBNull.Value, Konv.ObjVoInt(Firma))))
-            .Parameters.Add(New SqlClient.SqlParameter("@DatumOd", IIf(DatumOd = "", DBNull.Value, Convert.ToDateTime(DatumOd))))
-            .Parameters.Add(New SqlClient.SqlParameter("@DatumDo", IIf(DatumDo = "", DBNull.Value, Convert.ToDateTime(DatumDo))))
+            .Parameters.Add(New SqlClient.SqlParameter("@DatumOd", If(DatumOd = "", DBNull.Value, CObj(Convert.ToDateTime(DatumOd)))))
+            .Parameters.Add(New SqlClient.SqlParameter("@DatumDo", If(DatumDo = "", DBNull.Value, CObj(Convert.ToDateTime(DatumDo)))))
             .Parameters.Add(New SqlClient.SqlParameter("@Sifra_Oe", IIf(Oe = "", DBNull.Value, Konv.ObjVoInt(Oe))))
 
         End With
@@ -587,10 +587,10 @@ Partial Public Class IzvIzvestai
             .Parameters.Clear()
             .CommandText = Izv
             .Parameters.Add(New SqlClient.SqlParameter("@Sifra_Oe", IIf(Sifra_Oe = "", DBNull.Value, Konv.ObjVoInt(Sifra_Oe))))
-            .Parameters.Add(New SqlClient.SqlParameter("@DatumOd", IIf(DatumOd = "", DBNull.Value, Convert.ToDateTime(DatumOd))))
+            .Parameters.Add(New SqlClient.SqlParameter("@DatumOd", If(DatumOd = "", DBNull.Value, CObj(Convert.ToDateTime(DatumOd)))))
             ' The upper bound sent is midnight of the day after DatumDo. For an end day D the
             ' procedure receives D+1 at 00:00, so times during day D lie below it.
-            .Parameters.Add(New SqlClient.SqlParameter("@DatumDo", IIf(DatumDo = "", DBNull.Value, Convert.ToDateTime(DatumDo).AddDays(1))))
+            .Parameters.Add(New SqlClient.SqlParameter("@DatumDo", If(DatumDo = "", DBNull.Value, CObj(Convert.ToDateTime(DatumDo).AddDays(1)))))
             .Parameters.Add(New SqlClient.SqlParameter("@Sifra_Rab_Od", IIf(Sifra_Rab_Od = "", DBNull.Value, Sifra_Rab_Od)))
             .Parameters.Add(New SqlClient.SqlParameter("@Sifra_Rab_Do", IIf(Sifra_Rab_Do = "", DBNull.Value, Sifra_Rab_Do)))
         End With
