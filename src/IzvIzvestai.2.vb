@@ -214,12 +214,12 @@ Partial Public Class IzvIzvestai
             .Parameters.Add(New SqlParameter("@Rab_Odnos", RabOdnos))
             .Parameters.Add(New SqlParameter("@Sifra_Oe", IIf(Sifra_Oe = "", DBNull.Value, Sifra_Oe)))
             .Parameters.Add(New SqlParameter("@Sif_Progr", IIf(Program = "", DBNull.Value, Program)))
-            .Parameters.Add(New SqlParameter("@DatVrabOd", IIf(DatVrabOd = "", DBNull.Value, Convert.ToDateTime(DatVrabOd))))
-            .Parameters.Add(New SqlParameter("@DatVrabDo", IIf(DatVrabDo = "", DBNull.Value, Convert.ToDateTime(DatVrabDo))))
-            .Parameters.Add(New SqlParameter("@DatPresOd", IIf(DatPresOd = "", DBNull.Value, Convert.ToDateTime(DatPresOd))))
-            .Parameters.Add(New SqlParameter("@DatPresDo", IIf(DatPresDo = "", DBNull.Value, Convert.ToDateTime(DatPresDo))))
+            .Parameters.Add(New SqlParameter("@DatVrabOd", If(DatVrabOd = "", DBNull.Value, CObj(Convert.ToDateTime(DatVrabOd)))))
+            .Parameters.Add(New SqlParameter("@DatVrabDo", If(DatVrabDo = "", DBNull.Value, CObj(Convert.ToDateTime(DatVrabDo)))))
+            .Parameters.Add(New SqlParameter("@DatPresOd", If(DatPresOd = "", DBNull.Value, CObj(Convert.ToDateTime(DatPresOd)))))
+            .Parameters.Add(New SqlParameter("@DatPresDo", If(DatPresDo = "", DBNull.Value, CObj(Convert.ToDateTime(DatPresDo)))))
         
-            If Dodadeni Then
+            If Dodadeni And Not DodIzm Then
                 ' DatumOd and DatumDo are converted with no empty check. An empty or non-date
                 ' string here raises FormatException before any report is built.
                 .Parameters.Add(New SqlParameter("@DatDodadeniOd", Convert.ToDateTime(DatumOd)))
