@@ -244,7 +244,7 @@ Partial Public Class IzvIzvestai
 
         ' DatumOd and DatumDo are already Date values here, so Convert.ToDateTime only passes them
         ' through to Format.
-        SopstPodnasl += "od " & Format(Convert.ToDateTime(DatumOd), "dd/MM/yyyy") & " do " & Format(Convert.ToDateTime(DatumDo), "dd/MM/yyyy") & vbCrLf
+        SopstPodnasl += "od " & Format(Convert.ToDateTime(IIf(IgnDat, Konv.DefDatum, DatumOd)), "dd/MM/yyyy") & " do " & Format(Convert.ToDateTime(DatumDo), "dd/MM/yyyy") & vbCrLf
 
         Dim ff As New IzvPreglIzvestai(RepName, RepStorPrAgr, Naslov, SopstPodnasl, PomString, EkranPrinter)
         ff.Text = Naslov
