@@ -374,7 +374,7 @@ Partial Public Class IzvIzvestai
         End If
 
         ' Filtriraj picks both the report and the procedure: plEvalRabotOsn with pl_EvalRabot, or
-        ' plEvalRabot with pl_EvalRabotAVG. This assignment runs after the KS block above.
+        ' plEvalRabot with pl_EvalRabotAVG. KS picks its layout of each below.
         If Filtriraj = True Then
             StrCmd = "plEvalRabotOsn"
             StorProc = "pl_EvalRabot"
@@ -387,6 +387,10 @@ Partial Public Class IzvIzvestai
         If TekParam.Drzava = "SR" Then
             StrCmd = "plEvalRabotSR"
             Naslov = "PODATCI ZA EVALUACIJU"
+        End If
+
+        If TekParam.Drzava = "KS" Then
+            StrCmd = IIf(Filtriraj, "plEvalRabotOsnKS", "plEvalRabotKS")
         End If
 
 
