@@ -502,7 +502,7 @@ Podred As String)
         SubRes = SubRes & "Ra~un isplatioca: " & Smetka & vbCrLf
         SubRes = SubRes & "Sifra detalnosti ispl: " & Dej
         If OrgEd <> "" Then
-            SubRes = SubRes & "za org. ed" & ImeOrgEd & vbCrLf
+            SubRes = SubRes & vbCrLf & "za org. ed " & ImeOrgEd & vbCrLf
         End If
         With cmdIspl
             .Connection = cn
