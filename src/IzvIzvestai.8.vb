@@ -31,7 +31,7 @@ Partial Public Class IzvIzvestai
         Celija = Celija & "PIB: " & PIB & vbCrLf
         Celija = Celija & "Mati~ni broj: " & MatBr & vbCrLf
         Celija = Celija & "Ra~un isplatioca: " & Smetka & vbCrLf
-        Celija = Celija & "Sifra detalnosti ispl: " & SifraDetal
+        Celija = Celija & "Sifra detalnosti ispl: " & SifraDetal & vbCrLf
 
         If OrgEd <> "" Then Celija = Celija & "za org. ed" & ImeOrgEd & vbCrLf
 
