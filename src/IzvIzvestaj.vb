@@ -267,7 +267,7 @@ Partial Public Class IzvIzvestai
         ' The cut-off time for late arrival comes from the stored parameter "CasDocni". It is sent
         ' to the query along with the other filters.
         vreme = TekParam.ZemiStr("CasDocni")
-        Pod = "Cas na docnenje:" & vreme
+        Pod = Pod & "Cas na docnenje:" & vreme
 
         With cmd
             .Connection = cn
@@ -323,7 +323,7 @@ Partial Public Class IzvIzvestai
             Dim EdDo As New BazaOrgEd
             Dim gr As Greski
             If EdDo.Podigni(OeDo, PodigniOpcii.Postoecki, gr) Then
-                ImeFirma = " do " + EdDo.ImeOE + vbNewLine
+                ImeFirma = ImeFirma + " do " + EdDo.ImeOE + vbNewLine
             End If
         End If
 
