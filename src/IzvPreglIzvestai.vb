@@ -80,18 +80,23 @@ Partial Public Class IzvPreglIzvestai
             Dim pInParam4 As New CrystalDecisions.Shared.ParameterDiscreteValue
             ' Nsl1 to Nsl5 map in order to the NslKol1 to NslKol5 column headings.
             pInParam.Value = Nsl1
+            pvCollection.Clear()
             pvCollection.Add(pInParam)
             oRpt.DataDefinition.ParameterFields.Item("NslKol1").ApplyCurrentValues(pvCollection)
             pInParam1.Value = Nsl2
+            pvCollection.Clear()
             pvCollection.Add(pInParam1)
             oRpt.DataDefinition.ParameterFields.Item("NslKol2").ApplyCurrentValues(pvCollection)
             pInParam2.Value = Nsl3
+            pvCollection.Clear()
             pvCollection.Add(pInParam2)
             oRpt.DataDefinition.ParameterFields.Item("NslKol3").ApplyCurrentValues(pvCollection)
             pInParam3.Value = Nsl4
+            pvCollection.Clear()
             pvCollection.Add(pInParam3)
             oRpt.DataDefinition.ParameterFields.Item("NslKol4").ApplyCurrentValues(pvCollection)
             pInParam4.Value = Nsl5
+            pvCollection.Clear()
             pvCollection.Add(pInParam4)
             oRpt.DataDefinition.ParameterFields.Item("NslKol5").ApplyCurrentValues(pvCollection)
         End If
@@ -136,39 +141,51 @@ Partial Public Class IzvPreglIzvestai
             ' is harmless because each value is bound to its field by name.
             pInParam10.Value = NaselMesto
             pInParam11.Value = transSmetka
+            pvCollection.Clear()
             pvCollection.Add(pInParam)
             oRpt.DataDefinition.ParameterFields.Item("NazivObvrznik").ApplyCurrentValues(pvCollection)
             ' ------------------------------------------------------------------------------------------
+            pvCollection.Clear()
             pvCollection.Add(pInParam1)
             oRpt.DataDefinition.ParameterFields.Item("Adresa").ApplyCurrentValues(pvCollection)
             ' ------------------------------------------------------------------------------------------
+            pvCollection.Clear()
             pvCollection.Add(pInParam2)
             oRpt.DataDefinition.ParameterFields.Item("RegBroj").ApplyCurrentValues(pvCollection)
             ' ------------------------------------------------------------------------------------------
+            pvCollection.Clear()
             pvCollection.Add(pInParam3)
             oRpt.DataDefinition.ParameterFields.Item("SifraDejnost").ApplyCurrentValues(pvCollection)
             ' ------------------------------------------------------------------------------------------
+            pvCollection.Clear()
             pvCollection.Add(pInParam4)
             oRpt.DataDefinition.ParameterFields.Item("PrezIme").ApplyCurrentValues(pvCollection)
             ' ------------------------------------------------------------------------------------------
+            pvCollection.Clear()
             pvCollection.Add(pInParam5)
             oRpt.DataDefinition.ParameterFields.Item("AdresaRab").ApplyCurrentValues(pvCollection)
             ' ------------------------------------------------------------------------------------------
+            pvCollection.Clear()
             pvCollection.Add(pInParam6)
             oRpt.DataDefinition.ParameterFields.Item("brZdrLeg").ApplyCurrentValues(pvCollection)
             ' ------------------------------------------------------------------------------------------
+            pvCollection.Clear()
             pvCollection.Add(pInParam7)
             oRpt.DataDefinition.ParameterFields.Item("EMBG").ApplyCurrentValues(pvCollection)
             ' ------------------------------------------------------------------------------------------
+            pvCollection.Clear()
             pvCollection.Add(pInParam8)
             oRpt.DataDefinition.ParameterFields.Item("BrBoda").ApplyCurrentValues(pvCollection)
             ' ------------------------------------------------------------------------------------------
+            pvCollection.Clear()
             pvCollection.Add(pInParam9)
             oRpt.DataDefinition.ParameterFields.Item("Telefon").ApplyCurrentValues(pvCollection)
             ' ------------------------------------------------------------------------------------------
+            pvCollection.Clear()
             pvCollection.Add(pInParam10)
             oRpt.DataDefinition.ParameterFields.Item("NaselMesto").ApplyCurrentValues(pvCollection)
             ' ------------------------------------------------------------------------------------------
+            pvCollection.Clear()
             pvCollection.Add(pInParam11)
             oRpt.DataDefinition.ParameterFields.Item("TransSmetka").ApplyCurrentValues(pvCollection)
         End If
@@ -197,10 +214,13 @@ Partial Public Class IzvPreglIzvestai
             pInParam1.Value = GodMesOd
             pInParam2.Value = GodMesDo
             pInParam3.Value = PodrediPo
+            pvCollection.Clear()
             pvCollection.Add(pInParam)
             oRpt.DataDefinition.ParameterFields.Item("GrupirajPo").ApplyCurrentValues(pvCollection)
+            pvCollection.Clear()
             pvCollection.Add(pInParam1)
             oRpt.DataDefinition.ParameterFields.Item("GodMesOd").ApplyCurrentValues(pvCollection)
+            pvCollection.Clear()
             pvCollection.Add(pInParam2)
             oRpt.DataDefinition.ParameterFields.Item("GodMesDo").ApplyCurrentValues(pvCollection)
         End If
