@@ -141,17 +141,17 @@ Partial Public Class IzvPreglMater
             oFF = oFFs.Item("TekstPred")
             oFF.Text = UnvFunkcii.KreirajRTF(TekstPred)
             'slednite x4 se problematicni kako ke se prikazuvaat
-            prm13.Value = Tekst2 'ImePret e tekst 1
+            prm13.Value = T22 'ImePret e tekst 1
             pvCollection.Add(prm13)
             oRpt.DataDefinition.ParameterFields("Tekst2").ApplyCurrentValues(pvCollection)
 
             ' Tekst2a and Tekst3a stay empty unless the matching text exceeds 250 trimmed
-            ' characters; the Tekst2 and Tekst3 parameters always get the full texts.
+            ' characters; the Tekst2 and Tekst3 parameters get the full texts, or the first halves when split.
             prm14.Value = T23 'ImePret e tekst 1
             pvCollection.Add(prm14)
             oRpt.DataDefinition.ParameterFields("Tekst2a").ApplyCurrentValues(pvCollection)
 
-            prm15.Value = Tekst3 'Adresa e tekst 2
+            prm15.Value = T32 'Adresa e tekst 2
             pvCollection.Add(prm15)
             oRpt.DataDefinition.ParameterFields("Tekst3").ApplyCurrentValues(pvCollection)
 
