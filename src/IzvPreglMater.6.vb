@@ -305,18 +305,22 @@ Partial Public Class IzvPreglMater
                 PrikPodg.Value = "N"
             End If
 
+            pvCollection.Clear()
             pvCollection.Add(PrikPodg)
             oRpt.DataDefinition.ParameterFields("PrikPodg").ApplyCurrentValues(pvCollection)
 
             PGrBy.Value = sGrpBy
+            pvCollection.Clear()
             pvCollection.Add(PGrBy)
             oRpt.DataDefinition.ParameterFields("GrpBy").ApplyCurrentValues(pvCollection)
 
             PPrikZaliha.Value = sPrikZaliha
+            pvCollection.Clear()
             pvCollection.Add(PPrikZaliha)
             oRpt.DataDefinition.ParameterFields("PrikZaliha").ApplyCurrentValues(pvCollection)
 
             PPodr.Value = Podr
+            pvCollection.Clear()
             pvCollection.Add(PPodr)
             oRpt.DataDefinition.ParameterFields("Podr").ApplyCurrentValues(pvCollection)
 
@@ -343,18 +347,22 @@ Partial Public Class IzvPreglMater
             Dim pSoRazlCeni As New ParameterDiscreteValue
 
             pSoProdCeni.Value = SoProdCeni
+            pvCollection.Clear()
             pvCollection.Add(pSoProdCeni)
             oRpt.DataDefinition.ParameterFields("SoProdCeni").ApplyCurrentValues(pvCollection)
 
             pSoFiksniCeni.Value = SoFiksniCeni
+            pvCollection.Clear()
             pvCollection.Add(pSoFiksniCeni)
             oRpt.DataDefinition.ParameterFields("SoFiksniCeni").ApplyCurrentValues(pvCollection)
 
             pSoPoslNabCeni.Value = SoPoslNabCeni
+            pvCollection.Clear()
             pvCollection.Add(pSoPoslNabCeni)
             oRpt.DataDefinition.ParameterFields("SoPoslNabCeni").ApplyCurrentValues(pvCollection)
 
             pSoRazlCeni.Value = SoRazlCeni
+            pvCollection.Clear()
             pvCollection.Add(pSoRazlCeni)
             oRpt.DataDefinition.ParameterFields("SoRazlCeni").ApplyCurrentValues(pvCollection)
         End If
@@ -416,26 +424,30 @@ Partial Public Class IzvPreglMater
             Dim pPDanokCena2 As New ParameterDiscreteValue
             Dim pPrikVkDDV As New ParameterDiscreteValue
 
-            ' The collection is cleared once, before the first parameter. The later parameters are
-            ' applied after their values are appended to the same collection.
+            ' The collection is cleared before each parameter, so every parameter is applied with
+            ' only its own value.
             pvCollection.Clear()
             pPImeCena1.Value = sImeCena1
             pvCollection.Add(pPImeCena1)
             oRpt.DataDefinition.ParameterFields("ImeCena1").ApplyCurrentValues(pvCollection)
 
             pPImeCena2.Value = sImeCena2
+            pvCollection.Clear()
             pvCollection.Add(pPImeCena2)
             oRpt.DataDefinition.ParameterFields("ImeCena2").ApplyCurrentValues(pvCollection)
 
             pPDanokCena1.Value = DalieSoDanok1
+            pvCollection.Clear()
             pvCollection.Add(pPDanokCena1)
             oRpt.DataDefinition.ParameterFields("DanokCena1").ApplyCurrentValues(pvCollection)
 
             pPDanokCena2.Value = DalieSoDanok2
+            pvCollection.Clear()
             pvCollection.Add(pPDanokCena2)
             oRpt.DataDefinition.ParameterFields("DanokCena2").ApplyCurrentValues(pvCollection)
 
             pPrikVkDDV.Value = PrikVkDDV
+            pvCollection.Clear()
             pvCollection.Add(pPrikVkDDV)
             oRpt.DataDefinition.ParameterFields("PrikVkDDV").ApplyCurrentValues(pvCollection)
         End If
