@@ -35,6 +35,7 @@ Partial Public Class IzvPreglMater
                 cField.Text = "{" & sImeProc & ".CarBroj}"
             Else : pvGroupBy.Value = "E"
             End If
+            pvCollection.Clear()
             pvCollection.Add(pvGroupBy)
             oRpt.DataDefinition.ParameterFields("GroupBy").ApplyCurrentValues(pvCollection)
             ' The report receives D for Da and N for any other value.
@@ -42,14 +43,17 @@ Partial Public Class IzvPreglMater
                 pvPrikazStav.Value = "D"
             Else : pvPrikazStav.Value = "N"
             End If
+            pvCollection.Clear()
             pvCollection.Add(pvPrikazStav)
             oRpt.DataDefinition.ParameterFields("PrikStavki").ApplyCurrentValues(pvCollection)
 
             pv1.Value = Opis1
+            pvCollection.Clear()
             pvCollection.Add(pv1)
             oRpt.DataDefinition.ParameterFields("Opis1").ApplyCurrentValues(pvCollection)
 
             pv2.Value = Opis2
+            pvCollection.Clear()
             pvCollection.Add(pv2)
             oRpt.DataDefinition.ParameterFields("Opis2").ApplyCurrentValues(pvCollection)
 
@@ -57,11 +61,13 @@ Partial Public Class IzvPreglMater
             ' neither parameter is touched.
             If KojIzv = "Pecati" Then
                 pvVlezIzlez.Value = VlezIzlez
+                pvCollection.Clear()
                 pvCollection.Add(pvVlezIzlez)
                 oRpt.DataDefinition.ParameterFields("VlIzl").ApplyCurrentValues(pvCollection)
 
             ElseIf KojIzv = "Kartica" Then
                 pvPrikBTez.Value = sBTezina
+                pvCollection.Clear()
                 pvCollection.Add(pvPrikBTez)
                 oRpt.DataDefinition.ParameterFields("PrikBTezina").ApplyCurrentValues(pvCollection)
 
@@ -127,6 +133,7 @@ Partial Public Class IzvPreglMater
             oRpt.DataDefinition.ParameterFields("KojIzv").ApplyCurrentValues(pvCollection)
 
             pv2.Value = PrazenKomint
+            pvCollection.Clear()
             pvCollection.Add(pv2)
             oRpt.DataDefinition.ParameterFields("PrazenKomint").ApplyCurrentValues(pvCollection)
         End If
