@@ -21,12 +21,12 @@ Partial Public Class IzvPreglMater
             ' for each.
             Dim PrikRazlC, RK As New ParameterDiscreteValue
             PrikRazlC.Value = PrikRazlCena
-            ' pvCollection is not cleared here. Each ApplyCurrentValues call receives every value
-            ' added so far, including any left over from earlier calls.
+            pvCollection.Clear()
             pvCollection.Add(PrikRazlC)
             oRpt.DataDefinition.ParameterFields("PrikRazlC").ApplyCurrentValues(pvCollection)
             ' =================================
             RK.Value = RokKontr
+            pvCollection.Clear()
             pvCollection.Add(RK)
             oRpt.DataDefinition.ParameterFields("RokKontr").ApplyCurrentValues(pvCollection)
         End If
@@ -39,9 +39,11 @@ Partial Public Class IzvPreglMater
             Dim PrikKolp As New ParameterDiscreteValue
             Dim PodrDisc As New ParameterDiscreteValue
             PrikKolp.Value = PrikKolic
+            pvCollection.Clear()
             pvCollection.Add(PrikKolp)
             oRpt.DataDefinition.ParameterFields("PrikKolic").ApplyCurrentValues(pvCollection)
             PodrDisc.Value = Podr
+            pvCollection.Clear()
             pvCollection.Add(PodrDisc)
             oRpt.DataDefinition.ParameterFields("Podr").ApplyCurrentValues(pvCollection)
         End If
@@ -62,16 +64,18 @@ Partial Public Class IzvPreglMater
             Dim prStPoOrgEd As New ParameterDiscreteValue
             Dim prZbPoArt As New ParameterDiscreteValue
             prStPoOrgEd.Value = sStPoOrgEd
+            pvCollection.Clear()
             pvCollection.Add(prStPoOrgEd)
             oRpt.DataDefinition.ParameterFields("StPoOrgEd").ApplyCurrentValues(pvCollection)
             prZbPoArt.Value = sZbPoArt
+            pvCollection.Clear()
             pvCollection.Add(prZbPoArt)
             oRpt.DataDefinition.ParameterFields("ZbPoArt").ApplyCurrentValues(pvCollection)
         End If
     End Sub
     ''' <summary>
-    ''' Values are added in sequence without clearing pvCollection, so each later parameter is
-    ''' applied with all the values added before it.
+    ''' pvCollection is cleared before each value, so each parameter is applied with its own
+    ''' value only.
     ''' </summary>
     Sub ZalKontrSer(ByVal SoStavki As String, ByVal sPrikPakuv As String, ByVal sPrikTezina As String, ByVal ImeCena As String, ByVal Podred As String, ByVal PrikUL As String, ByVal PrikVredn As String, ByVal sPrikLok As String, ByVal sPocSo As String)
         If sOutput = "E" Or sOutput = "P" Or sOutput = "G" Or sOutput = "XLS" Then
@@ -85,27 +89,35 @@ Partial Public Class IzvPreglMater
             Dim PrikLokP As New ParameterDiscreteValue
             Dim sPocSoGP As New ParameterDiscreteValue
             SoStavkiP.Value = SoStavki
+            pvCollection.Clear()
             pvCollection.Add(SoStavkiP)
             oRpt.DataDefinition.ParameterFields("SoStavki").ApplyCurrentValues(pvCollection)
             PrikPakuv.Value = sPrikPakuv
+            pvCollection.Clear()
             pvCollection.Add(PrikPakuv)
             oRpt.DataDefinition.ParameterFields("PrikPakuv").ApplyCurrentValues(pvCollection)
             PrikTeziP.Value = sPrikTezina
+            pvCollection.Clear()
             pvCollection.Add(PrikTeziP)
             oRpt.DataDefinition.ParameterFields("PrikTezina").ApplyCurrentValues(pvCollection)
             PodredP.Value = Podred
+            pvCollection.Clear()
             pvCollection.Add(PodredP)
             oRpt.DataDefinition.ParameterFields("Podred").ApplyCurrentValues(pvCollection)
             PrikULP.Value = PrikUL
+            pvCollection.Clear()
             pvCollection.Add(PrikULP)
             oRpt.DataDefinition.ParameterFields("PrikUL").ApplyCurrentValues(pvCollection)
             PrikVrednP.Value = PrikVredn
+            pvCollection.Clear()
             pvCollection.Add(PrikVrednP)
             oRpt.DataDefinition.ParameterFields("PrikVredn").ApplyCurrentValues(pvCollection)
             PrikLokP.Value = sPrikLok
+            pvCollection.Clear()
             pvCollection.Add(PrikLokP)
             oRpt.DataDefinition.ParameterFields("PrikLok").ApplyCurrentValues(pvCollection)
             sPocSoGP.Value = sPocSo
+            pvCollection.Clear()
             pvCollection.Add(sPocSoGP)
             ' The value from sPocSo goes to the report parameter named SoGrPodg, not to one named
             ' PocSo.
@@ -144,8 +156,8 @@ Partial Public Class IzvPreglMater
             oRpt.DataDefinition.ParameterFields("PrethZadolz").ApplyCurrentValues(pvCollection)
             ' =================================
             prprRaduz.Value = PrethRazdolz
-            ' There is no clear before this add, so PrethRazdolz is applied with both values in
-            ' the collection.
+            ' Clearing again leaves PrethRazdolz as the only value applied.
+            pvCollection.Clear()
             pvCollection.Add(prprRaduz)
             oRpt.DataDefinition.ParameterFields("PrethRazdolz").ApplyCurrentValues(pvCollection)
 
@@ -171,8 +183,8 @@ Partial Public Class IzvPreglMater
             Dim prKojaAmb, prPoDatum, prPoKomint As New ParameterDiscreteValue
             Dim prStavki As New ParameterDiscreteValue
 
-            ' Only this clear happens. Stavki, PoDatum and PoKomint each receive the values of all
-            ' the parameters added before them.
+            ' Clearing drops values left by earlier calls. The collection is cleared again before
+            ' each later value, so every parameter receives its own value only.
             pvCollection.Clear()
 
             prKojaAmb.Value = KojaAmb
@@ -180,14 +192,17 @@ Partial Public Class IzvPreglMater
             oRpt.DataDefinition.ParameterFields("KojaAmb").ApplyCurrentValues(pvCollection)
             ' =================================
             prStavki.Value = Stavki
+            pvCollection.Clear()
             pvCollection.Add(prStavki)
             oRpt.DataDefinition.ParameterFields("Stavki").ApplyCurrentValues(pvCollection)
             ' =================================
             prPoDatum.Value = PoDatum
+            pvCollection.Clear()
             pvCollection.Add(prPoDatum)
             oRpt.DataDefinition.ParameterFields("PoDatum").ApplyCurrentValues(pvCollection)
             ' =================================
             prPoKomint.Value = PoKomint
+            pvCollection.Clear()
             pvCollection.Add(prPoKomint)
             oRpt.DataDefinition.ParameterFields("PoKomint").ApplyCurrentValues(pvCollection)
 
