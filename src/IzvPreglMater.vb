@@ -134,6 +134,7 @@ Partial Public Class IzvPreglMater : Inherits IzvPreglOpst
             Tar2.Value = RazlDan
             pvCollection.Add(Tar2)
             oRpt.DataDefinition.ParameterFields("TAR2").ApplyCurrentValues(pvCollection)
+            pvCollection.Clear()
             VidinPrim.Value = sSoDDV
             pvCollection.Add(VidinPrim)
             oRpt.DataDefinition.ParameterFields("VI").ApplyCurrentValues(pvCollection)
