@@ -352,6 +352,7 @@ Partial Public Class IzvPreglOpst
             Else
                 pdvAdresa.Value = Zemi.AdresaPret
             End If
+            pvCollection.Clear()
             pvCollection.Add(pdvAdresa)
             oRpt.DataDefinition.ParameterFields("ADRESA").ApplyCurrentValues(pvCollection)
             Dim StranskiJazik As String = Zemi.JazikIzv
@@ -369,6 +370,7 @@ Partial Public Class IzvPreglOpst
             Else
                 pdvSMesto.Value = Zemi.MestoPret & StranskiJazik
             End If
+            pvCollection.Clear()
             pvCollection.Add(pdvSMesto)
             oRpt.DataDefinition.ParameterFields("SMESTO").ApplyCurrentValues(pvCollection)
 
@@ -379,6 +381,7 @@ Partial Public Class IzvPreglOpst
             End If
 
             pdvAltBoja.Value = AltBoja
+            pvCollection.Clear()
             pvCollection.Add(pdvAltBoja)
             oRpt.DataDefinition.ParameterFields("Altboja").ApplyCurrentValues(pvCollection)
 
