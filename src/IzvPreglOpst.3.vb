@@ -310,6 +310,7 @@ Partial Public Class IzvPreglOpst
         ' Article names print at 9 points, or at 8 when the FaktFont8 parameter is "D" or "K".
         Dim FormFont As New Font(LorriBex.fontTekNum, 9, FontStyle.Regular)
         If PromFont = "D" OrElse PromFont = "K" Then
+            FormFont.Dispose()
             FormFont = New Font(LorriBex.fontTekNum, 8, FontStyle.Regular)
         End If
 
@@ -342,6 +343,7 @@ Partial Public Class IzvPreglOpst
                 End Select
             Next
         Next
+        FormFont.Dispose()
 
     End Sub
 
@@ -407,6 +409,7 @@ Partial Public Class IzvPreglOpst
             If ImeRepLow Like "*crpriem*" Then
                 Exit Sub
             End If
+        End If
             Dim rptSections As Sections = oRpt.ReportDefinition.Sections
             Dim rptSection As Section
             For Each rptSection In rptSections
@@ -458,7 +461,6 @@ Partial Public Class IzvPreglOpst
                 End If
 
             Next
-        End If
 
     End Sub
 #End Region
