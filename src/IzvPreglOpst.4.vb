@@ -109,6 +109,7 @@ Partial Public Class IzvPreglOpst
             End If
             ' Convert.ToSingle uses the current culture, so a size like "9.5" depends on the
             ' machine's decimal separator.
+            If crTekFont IsNot Nothing Then crTekFont.Dispose()
             crTekFont = New System.Drawing.Font(iks(0), Convert.ToSingle(iks(1)), Bold)
         End If
     End Sub
@@ -146,7 +147,23 @@ Partial Public Class IzvPreglOpst
 
                         crSubreportObject = CType(crReportObject, CrystalDecisions.CrystalReports.Engine.SubreportObject)
                         crReportDocument = crSubreportObject.OpenSubreport(crSubreportObject.SubreportName)
+                        SkrijVrednSub(crReportDocument.ReportDefinition.Sections)
                 End Select
+            Next
+        Next
+    End Sub
+
+    Private Sub SkrijVrednSub(ByVal crSubSections As CrystalDecisions.CrystalReports.Engine.Sections)
+        For Each crSubSection As CrystalDecisions.CrystalReports.Engine.Section In crSubSections
+            For Each crSubObject As CrystalDecisions.CrystalReports.Engine.ReportObject In crSubSection.ReportObjects
+                If crSubObject.Kind = CrystalDecisions.Shared.ReportObjectKind.FieldObject Then
+                    Dim crSubField As CrystalDecisions.CrystalReports.Engine.FieldObject = CType(crSubObject, CrystalDecisions.CrystalReports.Engine.FieldObject)
+                    Dim ime As String = crSubField.DataSource.FormulaName.ToLower
+                    If (ime Like "*vred*") OrElse (ime Like "*cen*") OrElse (ime Like "*razl*") OrElse (ime Like "*vr_*") _
+                           OrElse (ime Like "*vrnab*") OrElse (ime Like "*vrprod*") OrElse (ime Like "*vk_*") Then
+                        crSubField.ObjectFormat.EnableSuppress = True
+                    End If
+                End If
             Next
         Next
     End Sub
