@@ -60,7 +60,7 @@ Partial Public Class IzvPreglOpst
                     ElseIf bDataGridIfc.KoloniZaLW(j).TipNaKolona = "D" Then
                         TypeKolona = GetType(Date)
                     ElseIf bDataGridIfc.KoloniZaLW(j).TipNaKolona = "DT" Then
-                        TypeKolona = GetType(DateAndTime)
+                        TypeKolona = GetType(Date)
                     Else
                         TypeKolona = GetType(String)
                     End If
@@ -229,7 +229,7 @@ nxtcol:
                     ElseIf bDataGridIfc.KoloniZaLW(j).TipNaKolona = "D" Then
                         TypeKolona = GetType(Date)
                     ElseIf bDataGridIfc.KoloniZaLW(j).TipNaKolona = "DT" Then
-                        TypeKolona = GetType(DateAndTime)
+                        TypeKolona = GetType(Date)
                     Else
                         TypeKolona = GetType(String)
                     End If
@@ -547,6 +547,7 @@ nxtcol:
         MyText = "ABCDEFGHIJKLMNOPQRSTUVWXYZ"
         MySizeF = MyGraphics.MeasureString(MyText, TekForma.Font)
         xProsSirChar = Convert.ToInt32(MySizeF.Width / Convert.ToSingle(26))
+        MyGraphics.Dispose()
         Return xProsSirChar
     End Function
 
