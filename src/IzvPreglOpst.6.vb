@@ -114,6 +114,7 @@ Partial Public Class IzvPreglOpst
             Return False
         End If
         Dim wUBOstPodatoci As Int32 = acOstPodatoci.GetUpperBound(0)
+        If CrTabOstPod.Trim = "" Then wUBOstPodatoci = -1
         For j As Int32 = 0 To wUBOstPodatoci
             CrTabela.Columns.Add(acOstPodatoci(j), DataGridIfc.GridVratiTip(acOstPodatTipovi(j)))
         Next
