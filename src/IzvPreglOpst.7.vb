@@ -223,13 +223,13 @@ Partial Public Class IzvPreglOpst
                 ' of the new group when PamtiNovaGrupa reads it.
                 If Not IstaEGrupata(MaxIndexGrupa, acBeseGroup, acGrupi, Tabela.Rows(i)) Then
                     ' addsubtotal, vo tek grupa
-                    If KolkuVoGrupaTa > 1 OrElse (Skrati1Grp = "N" OrElse DetalniRediciGrupa = "N") Then
+                    If KolkuVoGrupaTa > 1 OrElse (KolkuVoGrupaTa > 0 AndAlso (Skrati1Grp = "N" OrElse DetalniRediciGrupa = "N")) Then
                         DaliPrazNastan = True
                         If ForsPrazenRedPoSubGr = "N" Then DaliPrazNastan = False
 
                         DodajSubTotal(MaxIndexGrupa, Tabela, acBeseGroup, acGrupi, NasRasporedKoloni, acPlainSumi, acSumaGroup, i, KolkuRedici, DaliPrazNastan, KolkuVoGrupaTa, DetalniRediciGrupa)
                     Else
-                        If ForsPrazenRedPoSubGr = "D" Then
+                        If ForsPrazenRedPoSubGr = "D" AndAlso KolkuVoGrupaTa > 0 Then
                             DodajSubPrazenRed(Tabela, i, KolkuRedici)
                         End If
                     End If
