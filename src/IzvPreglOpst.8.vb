@@ -143,7 +143,7 @@ Partial Public Class IzvPreglOpst
         ' InStrRev gives a 1-based start and "+Chr(13)+" is 9 characters long, so start + 8 =
         ' length only when the text ends with it. For example, "A+Chr(13)+" has length 10 and a
         ' match at 2, which gives "A". Only one trailing occurrence is removed.
-        If Opis <> "" AndAlso xInd4 + 8 = xInd5 Then
+        If Opis <> "" AndAlso xInd4 > 0 AndAlso xInd4 + 8 = xInd5 Then
             Opis = Mid(Opis, 1, (Len(Opis) - 9))
         End If
 
