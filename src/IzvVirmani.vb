@@ -81,6 +81,7 @@ Public Class IzvVirmani
         ' If either party code is empty, nothing is looked up, saved or printed.
         If Nalogodavac <> "" And Primac <> "" Then
             Dim Komint As New BazaKomint, KB As BazaKBanki, Banka As BazaBanki, GreskiPodigni As Greski
+            sNalogodavac = "" : sMestoNal = "" : sSmetkaNal = "" : sBankaNal = "" : sDBRNal = ""
             k = Komint.Podigni(Nalogodavac, PodigniOpcii.Postoecki, GreskiPodigni)
             If k Then
                 sNalogodavac = Komint.Ime_Komint
@@ -280,8 +281,10 @@ Public Class IzvVirmani
         sSifra = Sifra
         sNacin = Nacin
         sDatUpl = DatUpl
-        sDatVal = DatVal
+        sDatVal = ""
         sMstUpl = Mesto
+        sMestoNal = ""
+        sMestoPrim = ""
         Stampac = Pecatar
 
         DecSep = ZemiVirman.ZemiPret("DecSep")
@@ -990,6 +993,10 @@ Public Class IzvVirmani
             e.Graphics.DrawString(PosZabel, fontPopNum, Drawing.Brushes.Black, MargX + ZabeleskaX, MargY + ZabeleskaY)
         End If
 
+        fontVr.Dispose()
+        fontPopNum.Dispose()
+        fontVrBold.Dispose()
+        fontVrButo.Dispose()
         e.HasMorePages = False
     End Sub
 
@@ -1024,7 +1031,7 @@ Public Class IzvVirmani
         sNacin = Nacin
         sDatUpl = DatUpl
         sDatVal = DatVal
-        sMstUpl = Mesto
+        sMstUpl = ""
         Stampac = Pecatar
 
         sUplSma = Upla
