@@ -390,13 +390,13 @@ Partial Public Class Izvestai
             MyBase.Columns.Add(Me.columnVreme_Izrab)
             Me.columnPovtor = New Global.System.Data.DataColumn("Povtor", GetType(String), Nothing, Global.System.Data.MappingType.Element)
             MyBase.Columns.Add(Me.columnPovtor)
-            Me.columnSifra_Art.Caption = "Sifra_Firma"
-            Me.columnImeArt.Caption = "Sif_rabot"
-            Me.columnSif_Oper.Caption = "GodMes"
-            Me.columnImeOper.Caption = "Sif_Isplata"
-            Me.columnBr_Norma.Caption = "Iznos_Bruto"
-            Me.columnVreme_Izrab.Caption = "Izn_PD"
-            Me.columnPovtor.Caption = "ImeRab"
+            Me.columnSifra_Art.Caption = "Sifra_Art"
+            Me.columnImeArt.Caption = "ImeArt"
+            Me.columnSif_Oper.Caption = "Sif_Oper"
+            Me.columnImeOper.Caption = "ImeOper"
+            Me.columnBr_Norma.Caption = "Br_Norma"
+            Me.columnVreme_Izrab.Caption = "Vreme_Izrab"
+            Me.columnPovtor.Caption = "Povtor"
         End Sub
         
         <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
