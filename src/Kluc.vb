@@ -360,6 +360,7 @@ Public Class Kluc
         Catch ex As Exception
             MessageBox.Show(ex.Message)
         End Try
+        MyBase.OnKeyDown(e)
     End Sub
 #End Region
     Private Sub Kluc_Enter(ByVal sender As Object, _
@@ -394,12 +395,14 @@ Public Class Kluc
         If Not AlfaSifra AndAlso DaliPoIme(Text) Then
             MaxLength = 0
         End If
+        MyBase.OnTextChanged(e)
     End Sub
 
     Protected Overrides Sub OnValidating(ByVal e As System.ComponentModel.CancelEventArgs)
         e.Cancel = Not JasSumVoRed()
         ' Any barcode capture still open ends when the box is validated.
         bPocnaBarKod = False
+        MyBase.OnValidating(e)
     End Sub
     ''' <summary>
     ''' Other code can run the same check as validation, including loading the record.
