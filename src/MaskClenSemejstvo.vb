@@ -146,7 +146,7 @@ Public Class MaskClenSemejstvo
 
     Private Function VnesiStavki() As Boolean
         ' Rows.Count includes the new-entry row, so RedNum is the number of real rows. The
-        ' object's list is replaced only when there is at least one.
+        ' object's list is replaced by them, or emptied when there are none.
         Dim RedNum As Int32 = dgClenovi.Rows.Count - 1
         If RedNum > 0 Then
             Dim i As Int32
@@ -173,6 +173,8 @@ Public Class MaskClenSemejstvo
                 End With
             Next i
             MojClenSemejstvo.Clenovi = stra
+        Else
+            MojClenSemejstvo.Clenovi = New StaClenovi() {}
         End If
         Return True
     End Function
@@ -219,7 +221,7 @@ Public Class MaskClenSemejstvo
         If (Boja.G + inc > 255) Then G = 255 - inc Else G = Boja.G + inc
         If (Boja.B + inc > 255) Then B = 255 - inc Else B = Boja.B + inc
 
-        CellStil.BackColor = System.Drawing.Color.FromArgb(R, B, G)
+        CellStil.BackColor = System.Drawing.Color.FromArgb(R, G, B)
         CellStil.Font = New System.Drawing.Font("Mac C Swiss", 11.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
 
         ' Any failure while applying the style is ignored, so marking an error never interrupts
