@@ -172,7 +172,9 @@ Public Class MaskEvalRabot
         Dim grSifra As Greski
 
         With MojEvalRabot
-            grRab = rRab.Podigni(txtSif_Rabot.Text, PodigniOpcii.Postoecki, grSifra)
+            ' Podigni takes the code ByRef; passing a copy keeps it from setting Sif_Rabot again,
+            ' which would reload the object and raise this event over and over.
+            grRab = rRab.Podigni(CStr(.Sif_Rabot), PodigniOpcii.Postoecki, grSifra)
             ' A found employee whose unit or firm the user may not handle in the current object
             ' state cancels the action. For an undefined state the check is skipped.
             If grRab AndAlso .SostObj <> SostDataObj.Nedefiniran AndAlso Not TekKorisnik.ProvDozvOrgTip(rRab.Sifra_Oe, rRab.Sifra_Firma, .SostObj, False) Then
@@ -182,7 +184,7 @@ Public Class MaskEvalRabot
         End With
 
         ' The grid is only switched on here, never off.
-        If txtSif_Rabot.Text <> "" Then
+        If MojEvalRabot.Sif_Rabot <> "" Then
             dgEval.Enabled = True
         End If
 
@@ -240,9 +242,9 @@ Public Class MaskEvalRabot
         Dim i As Integer
 
         ' Count minus one leaves out the last row, the new row the grid keeps while
-        ' AllowUserToAddRows is True. With only that row present, Stavki is not replaced.
+        ' AllowUserToAddRows is True. With only that row present, Stavki becomes empty.
         iNumRows = dgEval.Rows.Count - 1
-        If iNumRows > 0 Then
+        If iNumRows >= 0 Then
             ' (-1) gives an empty array, which ReDim Preserve grows by one element per row.
             Dim wStavki(-1) As BazaEvalRabot.StaOcena
             Dim wRedDGV As DataGridViewRow
@@ -345,7 +347,7 @@ Public Class MaskEvalRabot
                 natB = Boja.B + nat1
             End If
 
-            dggcsGreska.BackColor = Color.FromArgb(natR, natB, natG)
+            dggcsGreska.BackColor = Color.FromArgb(natR, natG, natB)
 
             dggcsGreska.Font = New System.Drawing.Font("Mac C Swiss", 11.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
 
@@ -450,6 +452,7 @@ Public Class MaskEvalRabot
 
         ' The unit name is shown only when both the employee and the unit are found. Sif_Rabot is
         ' copied below whatever the result.
+        lblImeOe.Text = ""
         With rRab
             grRab = .Podigni(txtSif_Rabot.Text, PodigniOpcii.Postoecki, wgr)
             If grRab AndAlso rRab.Sifra_Oe <> "" Then
@@ -678,6 +681,9 @@ Public Class MaskEvalRabot
                     If bazaKritEval.DozvVredC.Trim <> "" Then
 
                         arrStr = bazaKritEval.DozvVredC.Split(","c)
+                        For iInd As Integer = 0 To UBound(arrStr)
+                            arrStr(iInd) = arrStr(iInd).Trim
+                        Next iInd
                         wMat = New frmMatic("LISTAVRED", arrStr)
                         wMat.ShowDialog()
                         Odbrano = wMat.Odbrano
