@@ -199,7 +199,7 @@ Public Class MaskGodOdmor
         Dim MasInd As Integer = dgGodOdmor.Rows.Count - 1
         Dim i As Integer
 
-        If MasInd > 0 Then
+        If MasInd >= 0 Then
             Dim MasLok(-1) As BazaGodOdmor.GodOdmorStavki
             For i = 0 To MasInd - 1
                 ReDim Preserve MasLok(i)
@@ -321,7 +321,7 @@ Public Class MaskGodOdmor
         ' From row 13 on the addition would pass 255 and drops back to 0. A channel that would
         ' overflow becomes 255 minus the addition instead. Example: BojaGR1 (255, 100, 0) on row 2
         ' adds 40, giving red 215, green 140 and blue 40, which are passed to FromArgb as (215,
-        ' 40, 140).
+        ' 140, 40).
         Dodaj = Ofset * 20
         If Dodaj > 255 Then Dodaj = 0
 
@@ -342,7 +342,7 @@ Public Class MaskGodOdmor
         Else
             Bdodaj = Boja.B + Dodaj
         End If
-        stil.BackColor = Color.FromArgb(Rdodaj, Bdodaj, Gdodaj)
+        stil.BackColor = Color.FromArgb(Rdodaj, Gdodaj, Bdodaj)
         Try
             dgGodOdmor.Rows(Redica).Cells(Kolona).Style = stil
         Catch ex As Exception
