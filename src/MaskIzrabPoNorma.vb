@@ -187,6 +187,7 @@ Public Class MaskIzrabPoNorma
         With MojIzrabPoNorma
             txtSif_Rabot.Text = .Sif_Rabot
             txtSifra_Smena.Text = .Sifra_Smena
+            txtDatum.Value = .Datum
         End With
 
         NapolniDG()
@@ -224,10 +225,9 @@ Public Class MaskIzrabPoNorma
     Private Function VnesiStavki() As Boolean
         Dim RedCount, i As Integer
         ' Rows.Count includes the trailing new row, since AllowUserToAddRows is True, so it is
-        ' left out here. When only the new row exists, Stavki is not reassigned and keeps its
-        ' earlier items.
+        ' left out here. When only the new row exists, Stavki is replaced by an empty array.
         RedCount = dgVnIzrabPoNorma.Rows.Count - 1
-        If RedCount > 0 Then
+        If RedCount >= 0 Then
 
             ' Starts as an empty array so ReDim Preserve can grow it one item per grid row.
             Dim minnStavki(-1) As BazaIzrabPoNorma.StaIzrabPoNorma
@@ -246,6 +246,8 @@ Public Class MaskIzrabPoNorma
                     minnStavki(i).Sif_Oper = ObjVoStr(.Cells("Sif_Oper").Value)
 
                     minnStavki(i).ImeOper = ObjVoStr(.Cells("ImeOper").Value)
+                    minnStavki(i).Norma = ObjVoDec(.Cells("Br_Norma").Value)
+                    minnStavki(i).Vreme_Izrab = ObjVoDec(.Cells("Vreme_Izrab").Value)
                     minnStavki(i).IzrabKolic = ObjVoDec(.Cells("IzrabKolic").Value)
 
                     minnStavki(i).VremeZastoj = ObjVoDec(.Cells("VremeZastoj").Value)
@@ -417,6 +419,7 @@ Public Class MaskIzrabPoNorma
             ' Deleting a row needs confirmation, with No as the default answer.
             If Pras("m-prasbrisired1", resTek.GetStrRob("m-prasbrisired2"), DaNe.Ne) Then
                 dgVnIzrabPoNorma.Rows.RemoveAt(irow)
+                PresmSumaIznos()
             End If
         ElseIf e.KeyCode = Keys.F12 Then
             'sl[uzbena promena podatok od drug katalog
