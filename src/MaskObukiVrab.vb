@@ -175,10 +175,10 @@ Public Class MaskObukiVrab
         Dim i, BrStavki As Integer
 
         ' Minus one leaves out the new-row placeholder that AllowUserToAddRows keeps at the end.
-        ' When that placeholder is the only row, Stavki is not reassigned.
+        ' When that placeholder is the only row, Stavki becomes an empty array.
         BrStavki = dgObukaVrab.Rows.Count - 1
 
-        If BrStavki > 0 Then
+        If BrStavki >= 0 Then
             Dim tmpStavki(-1) As BazaObukiVrab.StaObuki
             For i = 0 To BrStavki - 1
                 ' The array grows by one element per copied row, so its length follows the rows
@@ -261,7 +261,7 @@ Public Class MaskObukiVrab
         Else
             nc = Boja.B + nof
         End If
-        StilZaVraboten.BackColor = Color.FromArgb(nb, nc, ng)
+        StilZaVraboten.BackColor = Color.FromArgb(nb, ng, nc)
         StilZaVraboten.Font = New Font("Mac C Swiss", 11, FontStyle.Regular, GraphicsUnit.Point, CType(0, Byte))
         ' obelezuvanje na greskata
         Try
@@ -517,6 +517,7 @@ Public Class MaskObukiVrab
 
         wStr = New IzborPrazen(wPole, False, False, False)
         wStr.ShowDialog()
+        wStr.Dispose()
         Return False
     End Function
 
