@@ -171,7 +171,7 @@ Partial Public Class MaskOperacListaArt
         With Me.MojOperacListaArt
             ' AllowUserToAddRows is True, so Rows.Count includes the trailing empty new row. Count
             ' - 1 is the number of entered rows. With only the new row present, StByR is 0 and
-            ' Stavki is not reassigned.
+            ' Stavki is set to an empty array.
             StByR = dgVnOperac.Rows.Count - 1
 
             If StByR > 0 Then
@@ -190,6 +190,8 @@ Partial Public Class MaskOperacListaArt
                     End With
                 Next
                 .Stavki = s
+            Else
+                .Stavki = New BazaOperacListaArt.StaOperacListaArt() {}
             End If
         End With
         Return True
@@ -247,7 +249,7 @@ Partial Public Class MaskOperacListaArt
         Else
             bb = Boja.B + RGB
         End If
-        gs.BackColor = Color.FromArgb(rr, bb, gg)
+        gs.BackColor = Color.FromArgb(rr, gg, bb)
 
         gs.Font = New Font("Tahoma", 11, FontStyle.Regular, GraphicsUnit.Point, CType(0, Byte))
         ' rr, gg and bb are each channel plus Ofset*20, folded back to 255 minus the step when the
@@ -518,8 +520,10 @@ Partial Public Class MaskOperacListaArt
                 ' exits without a message.
                 MsgBox("Ne postoi sostavnica za artikal " & PK.txtArt.Text)
             End If
+            PK.Dispose()
             Exit Sub
         End If
+        PK.Dispose()
         ' The object is put back into the DefiniranNov state after the load.
         Me.MojOperacListaArt.PostaviSostojbaKogaVekeMoras(SostDataObj.DefiniranNov)
 
@@ -565,6 +569,7 @@ Partial Public Class MaskOperacListaArt
                 dgVnOperac.Rows(wRed).Cells("Vreme_Izrab").Value = ""
                 Dim ff As New IzborPrazen(wPole, False, False, False)
                 ff.ShowDialog()
+                ff.Dispose()
                 Popolni = False
             End If
         End With
