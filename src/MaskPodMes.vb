@@ -228,6 +228,7 @@ Partial Public Class MaskPodMes : Inherits MaskOpst
             txtPros_Koef.Text = .Pros_Koef.ToString()
             txtPros_Koef2.Text = .Pros_Koef2.ToString()
             txtSifra_Firma.Text = .Sifra_Firma.ToString()
+            txtMaxPlataPrid.Text = .MaxPlataPrid.ToString()
             ' Percentages and the monthly average wage are copied only for a record read from the
             ' database. Otherwise the boxes keep their current text, which after load holds the
             ' config defaults from ZemiProcentiOdKonfig, and the record takes what they show.
@@ -268,8 +269,9 @@ Partial Public Class MaskPodMes : Inherits MaskOpst
     Private Sub txtSati_Mes_Enter(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtSati_Mes.Enter
         Dim RD, SatiRD As Integer
 
-        ' DateTime.Parse throws if the year-month box does not hold a parseable date.
-        Dim GodMes As DateTime = DateTime.Parse(txtGodMes.Text)
+        ' Nothing is filled in if the year-month box does not hold a parseable date.
+        Dim GodMes As DateTime
+        If Not DateTime.TryParse(txtGodMes.Text, GodMes) Then Return
         ' Counts working days from the start month to the same day one month later.
         RD = RabotniDenovi(GodMes, DateAdd(DateInterval.Month, 1, GodMes))
 
@@ -319,11 +321,11 @@ Partial Public Class MaskPodMes : Inherits MaskOpst
     End Function
 
     Private Sub txtMesProsPlata_Validated(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtMesProsPlata.Validated
-        ' Only the text box gets the derived value: half the monthly average wage, rounded to a
-        ' whole number (e.g. 45,301 gives 22,650.5, which rounds to 22,650 because Math.Round
-        ' rounds halves to even). MoiPodMes.Min_Plata_PIO changes only when txtMin_Plata_PIO is
-        ' itself validated.
+        ' The text box and MoiPodMes.Min_Plata_PIO get the derived value: half the monthly average
+        ' wage, rounded to a whole number (e.g. 45,301 gives 22,650.5, which rounds to 22,650
+        ' because Math.Round rounds halves to even).
         txtMin_Plata_PIO.Text = Konv.ObjVoStr(Math.Round(Konv.ObjVoDec(txtMesProsPlata.Text) * 0.5))
+        MoiPodMes.Min_Plata_PIO = Konv.ObjVoDec(txtMin_Plata_PIO.Text)
         MoiPodMes.MesProsPlata = Konv.ObjVoDec(txtMesProsPlata.Text)
     End Sub
 
