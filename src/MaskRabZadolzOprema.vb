@@ -205,7 +205,7 @@ Public Class MaskRabZadolzOprema
         Dim Stav(-1) As BazaRabZadolzOprema.StaOprema
         Dim Rd As DataGridViewRow
 
-        ' With only the new row in the grid, Stavki is not reassigned and keeps its earlier value.
+        ' With only the new row in the grid, Stavki is set to an empty list.
         If BrojRedici > 0 Then
             For i = 0 To BrojRedici - 1
                 ReDim Preserve Stav(i)
@@ -223,9 +223,8 @@ Public Class MaskRabZadolzOprema
                     End With
                 End If
             Next
-            MojOprema.Stavki = Stav
-
         End If
+        MojOprema.Stavki = Stav
 
         Return True
     End Function
@@ -303,7 +302,7 @@ Public Class MaskRabZadolzOprema
             ObrB = Boja.B + ProsR
         End If
 
-        Ta.BackColor = Color.FromArgb(ObrR, ObrB, ObrG)
+        Ta.BackColor = Color.FromArgb(ObrR, ObrG, ObrB)
 
         Ta.Font = New Font("Mac C Swiss", 11, FontStyle.Regular, GraphicsUnit.Point, 0)
         Try
