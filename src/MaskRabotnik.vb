@@ -588,8 +588,8 @@ Public Class MaskRabotnik
                 MsgBox("Datotekata ne postoi", MsgBoxStyle.Critical)
                 Exit Sub
             End If
+            Dim br As System.IO.FileStream = Nothing
             Try
-                Dim br As System.IO.FileStream = Nothing
                 br = New FileStream(dtName, FileMode.Open)
                 Dim fi As New FileInfo(dtName)
                 ' Convert.ToInt32 throws OverflowException for files over Int32.MaxValue bytes. A
@@ -608,6 +608,8 @@ Public Class MaskRabotnik
                 MsgBox("IOException" + Chr(13) + Chr(10) + erIO.Message, MsgBoxStyle.Exclamation)
             Catch er As Exception
                 MsgBox(er.Message, MsgBoxStyle.Exclamation)
+            Finally
+                If br IsNot Nothing Then br.Close()
             End Try
         End If
     End Sub
@@ -712,7 +714,7 @@ Public Class MaskRabotnik
         Dim novMatBr As String = txtMat_Br.Text.Trim
         Dim sifNova As String = txtSifra.Text.Trim
         Dim sifWgolema As Integer = Konv.ObjVoInt(SifPostoiMaticen)
-        BazaRabotnik.ProveriDuplMaticen(novMatBr, sifNova, sifWgolema)
+        If Not BazaRabotnik.ProveriDuplMaticen(novMatBr, sifNova, sifWgolema) Then SifPostoiMaticen = CStr(sifWgolema)
         If SifPostoiMaticen <> "" And SifPostoiMaticen <> txtSifra.Text.Trim Then
             Msg.Por("postoi-maticen", SifPostoiMaticen)
             txtMat_Br.Focus()
