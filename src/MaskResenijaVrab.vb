@@ -44,8 +44,9 @@ Public Class MaskResenijaVrab
     Private strFilePathResenie As String
 
     ''' <summary>
-    ''' End date seen just before chDatPraz was ticked, restored when it is unticked. Before any
-    ''' tick it holds the Date default. When loading a record ticks the box, it holds 1900-01-01
+    ''' End date seen just before chDatPraz was ticked, or the loaded end date when a record is
+    ''' loaded with the box unticked; restored when it is unticked. Before any tick or load it
+    ''' holds the Date default. When loading a record ticks the box, it holds 1900-01-01
     ''' itself.
     ''' </summary>
     Private PrethVrednostDatum As Date
@@ -432,6 +433,7 @@ Public Class MaskResenijaVrab
             If txtDatum_Do.Value = Convert.ToDateTime("1900-01-01") And chDatPraz.Visible Then
                 chDatPraz.Checked = True
             Else
+                PrethVrednostDatum = txtDatum_Do.Value
                 chDatPraz.Checked = False
             End If
         End With
@@ -745,6 +747,9 @@ Public Class MaskResenijaVrab
         If TekTipRes.Podigni(lstTip.SelektiranaSifra(), PodigniOpcii.Postoecki, rezg) Then
             strFilePathTemplate = TekTipRes.Tem_Resenie & "\R_GodOdmor.doc"
             strFilePathResenie = TekTipRes.File_Resenie
+        Else
+            wApp.Quit()
+            Exit Sub
         End If
 
         ' The output folder is created on first use.
@@ -760,7 +765,7 @@ Public Class MaskResenijaVrab
             If System.IO.File.Exists(strFilePathResenie & "\" & strFileNameResenie & ".doc") = False Then
                 If GenerirajResGodOdmor(wApp) = True Then
                     If Msg.Pras("zacuvano", strFilePathResenie & "\" & strFileNameResenie, DaNe.Da, False, "otvori", "izlez") Then
-                        doc = New Word.Document
+                        doc = Nothing
 
                         ' Word is made visible before opening so the document appears in front of
                         ' the user. Once it is open, it stays with the user and is not closed
@@ -782,7 +787,7 @@ Public Class MaskResenijaVrab
                 If Msg.Pras("postoi", strFilePathResenie & "\" & strFileNameResenie, DaNe.Da, False, "prezapisi", "izlez") Then
                     If GenerirajResGodOdmor(wApp) = True Then
                         If Msg.Pras("zacuvano", strFilePathResenie & "\" & strFileNameResenie, DaNe.Da, False, "otvori", "izlez") Then
-                            doc = New Word.Document
+                            doc = Nothing
 
                             wApp.Visible = True
 
@@ -804,7 +809,7 @@ Public Class MaskResenijaVrab
         ElseIf MojResenijaVrab.SostObj = SostDataObj.DefiniranOdBaza Then
             If System.IO.File.Exists(strFilePathResenie & "\" & strFileNameResenie & ".doc") = True Then
                 If Msg.Pras("postoi", strFilePathResenie & "\" & strFileNameResenie, DaNe.Da, False, "otvori", "izlez") Then
-                    doc = New Word.Document
+                    doc = Nothing
 
                     wApp.Visible = True
 
@@ -821,7 +826,7 @@ Public Class MaskResenijaVrab
             Else
                 If GenerirajResGodOdmor(wApp) = True Then
                     If Msg.Pras("zacuvano", strFilePathResenie & "\" & strFileNameResenie, DaNe.Da, False, "otvori", "izlez") Then
-                        doc = New Word.Document
+                        doc = Nothing
 
                         wApp.Visible = True
 
@@ -859,6 +864,9 @@ Public Class MaskResenijaVrab
         If TekTipRes.Podigni(lstTip.SelektiranaSifra(), PodigniOpcii.Postoecki, rezg) Then
             strFilePathTemplate = TekTipRes.Tem_Resenie & "\R_RabMes.doc"
             strFilePathResenie = TekTipRes.File_Resenie
+        Else
+            wApp.Quit()
+            Exit Sub
         End If
 
         If System.IO.Directory.Exists(strFilePathResenie) = False Then
@@ -869,7 +877,7 @@ Public Class MaskResenijaVrab
             If System.IO.File.Exists(strFilePathResenie & "\" & strFileNameResenie & ".doc") = False Then
                 If GenerirajResRabMes(wApp) = True Then
                     If Msg.Pras("zacuvano", strFilePathResenie & "\" & strFileNameResenie, DaNe.Da, False, "otvori", "izlez") Then
-                        doc = New Word.Document
+                        doc = Nothing
 
                         wApp.Visible = True
 
@@ -888,7 +896,7 @@ Public Class MaskResenijaVrab
                 If Msg.Pras("postoi", strFilePathResenie & "\" & strFileNameResenie, DaNe.Da, False, "prezapisi", "izlez") Then
                     If GenerirajResRabMes(wApp) = True Then
                         If Msg.Pras("zacuvano", strFilePathResenie & "\" & strFileNameResenie, DaNe.Da, False, "otvori", "izlez") Then
-                            doc = New Word.Document
+                            doc = Nothing
 
                             wApp.Visible = True
 
@@ -910,7 +918,7 @@ Public Class MaskResenijaVrab
         ElseIf MojResenijaVrab.SostObj = SostDataObj.DefiniranOdBaza Then
             If System.IO.File.Exists(strFilePathResenie & "\" & strFileNameResenie & ".doc") = True Then
                 If Msg.Pras("postoi", strFilePathResenie & "\" & strFileNameResenie, DaNe.Da, False, "otvori", "izlez") Then
-                    doc = New Word.Document
+                    doc = Nothing
 
                     wApp.Visible = True
 
@@ -927,7 +935,7 @@ Public Class MaskResenijaVrab
             Else
                 If GenerirajResRabMes(wApp) = True Then
                     If Msg.Pras("zacuvano", strFilePathResenie & "\" & strFileNameResenie, DaNe.Da, False, "otvori", "izlez") Then
-                        doc = New Word.Document
+                        doc = Nothing
 
                         wApp.Visible = True
 
@@ -964,6 +972,9 @@ Public Class MaskResenijaVrab
         If TekTipRes.Podigni(lstTip.SelektiranaSifra(), PodigniOpcii.Postoecki, rezg) Then
             strFilePathTemplate = TekTipRes.Tem_Resenie & "\R_OE.doc"
             strFilePathResenie = TekTipRes.File_Resenie
+        Else
+            wApp.Quit()
+            Exit Sub
         End If
 
         If System.IO.Directory.Exists(strFilePathResenie) = False Then
@@ -974,7 +985,7 @@ Public Class MaskResenijaVrab
             If System.IO.File.Exists(strFilePathResenie & "\" & strFileNameResenie & ".doc") = False Then
                 If GenerirajResOE(wApp) = True Then
                     If Msg.Pras("zacuvano", strFilePathResenie & "\" & strFileNameResenie, DaNe.Da, False, "otvori", "izlez") Then
-                        doc = New Word.Document
+                        doc = Nothing
 
                         wApp.Visible = True
 
@@ -993,7 +1004,7 @@ Public Class MaskResenijaVrab
                 If Msg.Pras("postoi", strFilePathResenie & "\" & strFileNameResenie, DaNe.Da, False, "prezapisi", "izlez") Then
                     If GenerirajResOE(wApp) = True Then
                         If Msg.Pras("zacuvano", strFilePathResenie & "\" & strFileNameResenie, DaNe.Da, False, "otvori", "izlez") Then
-                            doc = New Word.Document
+                            doc = Nothing
 
                             wApp.Visible = True
 
@@ -1015,7 +1026,7 @@ Public Class MaskResenijaVrab
         ElseIf MojResenijaVrab.SostObj = SostDataObj.DefiniranOdBaza Then
             If System.IO.File.Exists(strFilePathResenie & "\" & strFileNameResenie & ".doc") = True Then
                 If Msg.Pras("postoi", strFilePathResenie & "\" & strFileNameResenie, DaNe.Da, False, "otvori", "izlez") Then
-                    doc = New Word.Document
+                    doc = Nothing
 
                     wApp.Visible = True
 
@@ -1032,7 +1043,7 @@ Public Class MaskResenijaVrab
             Else
                 If GenerirajResOE(wApp) = True Then
                     If Msg.Pras("zacuvano", strFilePathResenie & "\" & strFileNameResenie, DaNe.Da, False, "otvori", "izlez") Then
-                        doc = New Word.Document
+                        doc = Nothing
 
                         wApp.Visible = True
 
@@ -1071,6 +1082,9 @@ Public Class MaskResenijaVrab
         If TekTipRes.Podigni(lstTip.SelektiranaSifra(), PodigniOpcii.Postoecki, rezg) Then
             strFilePathTemplate = TekTipRes.Tem_Resenie & "\R_Program.doc"
             strFilePathResenie = TekTipRes.File_Resenie
+        Else
+            wApp.Quit()
+            Exit Sub
         End If
 
         If System.IO.Directory.Exists(strFilePathResenie) = False Then
@@ -1081,7 +1095,7 @@ Public Class MaskResenijaVrab
             If System.IO.File.Exists(strFilePathResenie & "\" & strFileNameResenie & ".doc") = False Then
                 If GenerirajResProgram(wApp) = True Then
                     If Msg.Pras("zacuvano", strFilePathResenie & "\" & strFileNameResenie, DaNe.Da, False, "otvori", "izlez") Then
-                        doc = New Word.Document
+                        doc = Nothing
 
                         wApp.Visible = True
 
@@ -1100,7 +1114,7 @@ Public Class MaskResenijaVrab
                 If Msg.Pras("postoi", strFilePathResenie & "\" & strFileNameResenie, DaNe.Da, False, "prezapisi", "izlez") Then
                     If GenerirajResProgram(wApp) = True Then
                         If Msg.Pras("zacuvano", strFilePathResenie & "\" & strFileNameResenie, DaNe.Da, False, "otvori", "izlez") Then
-                            doc = New Word.Document
+                            doc = Nothing
 
                             wApp.Visible = True
 
@@ -1122,7 +1136,7 @@ Public Class MaskResenijaVrab
         ElseIf MojResenijaVrab.SostObj = SostDataObj.DefiniranOdBaza Then
             If System.IO.File.Exists(strFilePathResenie & "\" & strFileNameResenie & ".doc") = True Then
                 If Msg.Pras("postoi", strFilePathResenie & "\" & strFileNameResenie, DaNe.Da, False, "otvori", "izlez") Then
-                    doc = New Word.Document
+                    doc = Nothing
 
                     wApp.Visible = True
 
@@ -1139,7 +1153,7 @@ Public Class MaskResenijaVrab
             Else
                 If GenerirajResProgram(wApp) = True Then
                     If Msg.Pras("zacuvano", strFilePathResenie & "\" & strFileNameResenie, DaNe.Da, False, "otvori", "izlez") Then
-                        doc = New Word.Document
+                        doc = Nothing
 
                         wApp.Visible = True
 
@@ -1178,6 +1192,9 @@ Public Class MaskResenijaVrab
         If TekTipRes.Podigni(lstTip.SelektiranaSifra(), PodigniOpcii.Postoecki, rezg) Then
             strFilePathTemplate = TekTipRes.Tem_Resenie & "\R_DogBrPlata.doc"
             strFilePathResenie = TekTipRes.File_Resenie
+        Else
+            wApp.Quit()
+            Exit Sub
         End If
 
         If System.IO.Directory.Exists(strFilePathResenie) = False Then
@@ -1188,7 +1205,7 @@ Public Class MaskResenijaVrab
             If System.IO.File.Exists(strFilePathResenie & "\" & strFileNameResenie & ".doc") = False Then
                 If GenerirajResDogBrPlata(wApp) = True Then
                     If Msg.Pras("zacuvano", strFilePathResenie & "\" & strFileNameResenie, DaNe.Da, False, "otvori", "izlez") Then
-                        doc = New Word.Document
+                        doc = Nothing
 
                         wApp.Visible = True
 
@@ -1208,7 +1225,7 @@ Public Class MaskResenijaVrab
                 If Msg.Pras("postoi", strFilePathResenie & "\" & strFileNameResenie, DaNe.Da, False, "prezapisi", "izlez") Then
                     If GenerirajResDogBrPlata(wApp) = True Then
                         If Msg.Pras("zacuvano", strFilePathResenie & "\" & strFileNameResenie, DaNe.Da, False, "otvori", "izlez") Then
-                            doc = New Word.Document
+                            doc = Nothing
 
                             wApp.Visible = True
 
@@ -1230,7 +1247,7 @@ Public Class MaskResenijaVrab
         ElseIf MojResenijaVrab.SostObj = SostDataObj.DefiniranOdBaza Then
             If System.IO.File.Exists(strFilePathResenie & "\" & strFileNameResenie & ".doc") = True Then
                 If Msg.Pras("postoi", strFilePathResenie & "\" & strFileNameResenie, DaNe.Da, False, "otvori", "izlez") Then
-                    doc = New Word.Document
+                    doc = Nothing
 
                     wApp.Visible = True
 
@@ -1247,7 +1264,7 @@ Public Class MaskResenijaVrab
             Else
                 If GenerirajResDogBrPlata(wApp) = True Then
                     If Msg.Pras("zacuvano", strFilePathResenie & "\" & strFileNameResenie, DaNe.Da, False, "otvori", "izlez") Then
-                        doc = New Word.Document
+                        doc = Nothing
 
                         wApp.Visible = True
 
@@ -1285,6 +1302,9 @@ Public Class MaskResenijaVrab
         If TekTipRes.Podigni(lstTip.SelektiranaSifra(), PodigniOpcii.Postoecki, rezg) Then
             strFilePathTemplate = TekTipRes.Tem_Resenie & "\R_DogVrab.doc"
             strFilePathResenie = TekTipRes.File_Resenie
+        Else
+            wApp.Quit()
+            Exit Sub
         End If
 
         If System.IO.Directory.Exists(strFilePathResenie) = False Then
@@ -1295,7 +1315,7 @@ Public Class MaskResenijaVrab
             If System.IO.File.Exists(strFilePathResenie & "\" & strFileNameResenie & ".doc") = False Then
                 If GenerirajResDоgVrab(wApp) = True Then
                     If Msg.Pras("zacuvano", strFilePathResenie & "\" & strFileNameResenie, DaNe.Da, False, "otvori", "izlez") Then
-                        doc = New Word.Document
+                        doc = Nothing
 
                         wApp.Visible = True
 
@@ -1317,7 +1337,7 @@ Public Class MaskResenijaVrab
                 If Msg.Pras("postoi", strFilePathResenie & "\" & strFileNameResenie, DaNe.Da, False, "prezapisi", "izlez") Then
                     If GenerirajResDоgVrab(wApp) = True Then
                         If Msg.Pras("zacuvano", strFilePathResenie & "\" & strFileNameResenie, DaNe.Da, False, "otvori", "izlez") Then
-                            doc = New Word.Document
+                            doc = Nothing
 
                             wApp.Visible = True
 
@@ -1340,7 +1360,7 @@ Public Class MaskResenijaVrab
         ElseIf MojResenijaVrab.SostObj = SostDataObj.DefiniranOdBaza Then
             If System.IO.File.Exists(strFilePathResenie & "\" & strFileNameResenie & ".doc") = True Then
                 If Msg.Pras("postoi", strFilePathResenie & "\" & strFileNameResenie, DaNe.Da, False, "otvori", "izlez") Then
-                    doc = New Word.Document
+                    doc = Nothing
 
                     wApp.Visible = True
 
@@ -1357,7 +1377,7 @@ Public Class MaskResenijaVrab
             Else
                 If GenerirajResDоgVrab(wApp) = True Then
                     If Msg.Pras("zacuvano", strFilePathResenie & "\" & strFileNameResenie, DaNe.Da, False, "otvori", "izlez") Then
-                        doc = New Word.Document
+                        doc = Nothing
 
                         wApp.Visible = True
 
@@ -1394,6 +1414,9 @@ Public Class MaskResenijaVrab
         If TekTipRes.Podigni(lstTip.SelektiranaSifra(), PodigniOpcii.Postoecki, rezg) Then
             strFilePathTemplate = TekTipRes.Tem_Resenie & "\R_Status.doc"
             strFilePathResenie = TekTipRes.File_Resenie
+        Else
+            wApp.Quit()
+            Exit Sub
         End If
 
         If System.IO.Directory.Exists(strFilePathResenie) = False Then
@@ -1404,7 +1427,7 @@ Public Class MaskResenijaVrab
             If System.IO.File.Exists(strFilePathResenie & "\" & strFileNameResenie & ".doc") = False Then
                 If GenerirajResStatus(wApp) = True Then
                     If Msg.Pras("zacuvano", strFilePathResenie & "\" & strFileNameResenie, DaNe.Da, False, "otvori", "izlez") Then
-                        doc = New Word.Document
+                        doc = Nothing
 
                         wApp.Visible = True
 
@@ -1423,7 +1446,7 @@ Public Class MaskResenijaVrab
                 If Msg.Pras("postoi", strFilePathResenie & "\" & strFileNameResenie, DaNe.Da, False, "prezapisi", "izlez") Then
                     If GenerirajResStatus(wApp) = True Then
                         If Msg.Pras("zacuvano", strFilePathResenie & "\" & strFileNameResenie, DaNe.Da, False, "otvori", "izlez") Then
-                            doc = New Word.Document
+                            doc = Nothing
 
                             wApp.Visible = True
 
@@ -1445,7 +1468,7 @@ Public Class MaskResenijaVrab
         ElseIf MojResenijaVrab.SostObj = SostDataObj.DefiniranOdBaza Then
             If System.IO.File.Exists(strFilePathResenie & "\" & strFileNameResenie & ".doc") = True Then
                 If Msg.Pras("postoi", strFilePathResenie & "\" & strFileNameResenie, DaNe.Da, False, "otvori", "izlez") Then
-                    doc = New Word.Document
+                    doc = Nothing
 
                     wApp.Visible = True
 
@@ -1462,7 +1485,7 @@ Public Class MaskResenijaVrab
             Else
                 If GenerirajResStatus(wApp) = True Then
                     If Msg.Pras("zacuvano", strFilePathResenie & "\" & strFileNameResenie, DaNe.Da, False, "otvori", "izlez") Then
-                        doc = New Word.Document
+                        doc = Nothing
 
                         wApp.Visible = True
 
@@ -1499,6 +1522,9 @@ Public Class MaskResenijaVrab
         If TekTipRes.Podigni(lstTip.SelektiranaSifra(), PodigniOpcii.Postoecki, rezg) Then
             strFilePathTemplate = TekTipRes.Tem_Resenie & "\R_Prestanok.doc"
             strFilePathResenie = TekTipRes.File_Resenie
+        Else
+            wApp.Quit()
+            Exit Sub
         End If
 
         If System.IO.Directory.Exists(strFilePathResenie) = False Then
@@ -1509,7 +1535,7 @@ Public Class MaskResenijaVrab
             If System.IO.File.Exists(strFilePathResenie & "\" & strFileNameResenie & ".doc") = False Then
                 If GenerirajResPrestanok(wApp) = True Then
                     If Msg.Pras("zacuvano", strFilePathResenie & "\" & strFileNameResenie, DaNe.Da, False, "otvori", "izlez") Then
-                        doc = New Word.Document
+                        doc = Nothing
 
                         wApp.Visible = True
 
@@ -1528,7 +1554,7 @@ Public Class MaskResenijaVrab
                 If Msg.Pras("postoi", strFilePathResenie & "\" & strFileNameResenie, DaNe.Da, False, "prezapisi", "izlez") Then
                     If GenerirajResPrestanok(wApp) = True Then
                         If Msg.Pras("zacuvano", strFilePathResenie & "\" & strFileNameResenie, DaNe.Da, False, "otvori", "izlez") Then
-                            doc = New Word.Document
+                            doc = Nothing
 
                             wApp.Visible = True
 
@@ -1550,7 +1576,7 @@ Public Class MaskResenijaVrab
         ElseIf MojResenijaVrab.SostObj = SostDataObj.DefiniranOdBaza Then
             If System.IO.File.Exists(strFilePathResenie & "\" & strFileNameResenie & ".doc") = True Then
                 If Msg.Pras("postoi", strFilePathResenie & "\" & strFileNameResenie, DaNe.Da, False, "otvori", "izlez") Then
-                    doc = New Word.Document
+                    doc = Nothing
 
                     wApp.Visible = True
 
@@ -1567,7 +1593,7 @@ Public Class MaskResenijaVrab
             Else
                 If GenerirajResPrestanok(wApp) = True Then
                     If Msg.Pras("zacuvano", strFilePathResenie & "\" & strFileNameResenie, DaNe.Da, False, "otvori", "izlez") Then
-                        doc = New Word.Document
+                        doc = Nothing
 
                         wApp.Visible = True
 
@@ -1605,6 +1631,9 @@ Public Class MaskResenijaVrab
         If TekTipRes.Podigni(lstTip.SelektiranaSifra(), PodigniOpcii.Postoecki, rezg) Then
             strFilePathTemplate = TekTipRes.Tem_Resenie & "\R_Opomena.doc"
             strFilePathResenie = TekTipRes.File_Resenie
+        Else
+            wApp.Quit()
+            Exit Sub
         End If
 
         If System.IO.Directory.Exists(strFilePathResenie) = False Then
@@ -1615,7 +1644,7 @@ Public Class MaskResenijaVrab
             If System.IO.File.Exists(strFilePathResenie & "\" & strFileNameResenie & ".doc") = False Then
                 If GenerirajOpomena(wApp) = True Then
                     If Msg.Pras("zacuvano", strFilePathResenie & "\" & strFileNameResenie, DaNe.Da, False, "otvori", "izlez") Then
-                        doc = New Word.Document
+                        doc = Nothing
 
                         wApp.Visible = True
 
@@ -1634,7 +1663,7 @@ Public Class MaskResenijaVrab
                 If Msg.Pras("postoi", strFilePathResenie & "\" & strFileNameResenie, DaNe.Da, False, "prezapisi", "izlez") Then
                     If GenerirajOpomena(wApp) = True Then
                         If Msg.Pras("zacuvano", strFilePathResenie & "\" & strFileNameResenie, DaNe.Da, False, "otvori", "izlez") Then
-                            doc = New Word.Document
+                            doc = Nothing
 
                             wApp.Visible = True
 
@@ -1656,7 +1685,7 @@ Public Class MaskResenijaVrab
         ElseIf MojResenijaVrab.SostObj = SostDataObj.DefiniranOdBaza Then
             If System.IO.File.Exists(strFilePathResenie & "\" & strFileNameResenie & ".doc") = True Then
                 If Msg.Pras("postoi", strFilePathResenie & "\" & strFileNameResenie, DaNe.Da, False, "otvori", "izlez") Then
-                    doc = New Word.Document
+                    doc = Nothing
 
                     wApp.Visible = True
 
@@ -1673,7 +1702,7 @@ Public Class MaskResenijaVrab
             Else
                 If GenerirajOpomena(wApp) = True Then
                     If Msg.Pras("zacuvano", strFilePathResenie & "\" & strFileNameResenie, DaNe.Da, False, "otvori", "izlez") Then
-                        doc = New Word.Document
+                        doc = Nothing
 
                         wApp.Visible = True
 
