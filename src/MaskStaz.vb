@@ -214,7 +214,7 @@ Partial Public Class MaskStaz
         ' The last row is taken to be the new-entry row, as in NumerirajRedici, so pA is the count
         ' of data rows.
         pA = dgStaz.Rows.Count - 1
-        If pA > 0 Then
+        If pA >= 0 Then
             Dim StavkiPom(-1) As Staz
             For pcoun As Integer = 0 To pA - 1
                 ReDim Preserve StavkiPom(pcoun)
@@ -347,7 +347,7 @@ Partial Public Class MaskStaz
         Else
             Baz = CInt(Boja.B + i)
         End If
-        stil.BackColor = Color.FromArgb(Cer, Baz, Ze)
+        stil.BackColor = Color.FromArgb(Cer, Ze, Baz)
 
         Try
             dgStaz.Rows(Redica).Cells(Kolona).Style = stil
