@@ -95,10 +95,10 @@ Public Class MaskVlIzlRab
         ' must stay.
         If MojVlIzlRab.SostObj = SostDataObj.DefiniranOdBaza Then
             lblPoraka.Text = resTek.GetString("vneseno")
-            picOK.Visible = True
+            picOK.Visible = True : picNOK.Visible = False
         ElseIf MojVlIzlRab.SostObj = SostDataObj.DefiniranNov Then
             lblPoraka.Text = resTek.GetString("nevneseno")
-            picNOK.Visible = True
+            picOK.Visible = False : picNOK.Visible = True
         End If
         MojVlIzlRab.Odnovo()
         txtSifra_Rab.Text = ""
@@ -141,14 +141,17 @@ Public Class MaskVlIzlRab
                     bImaZap = True
                     gDatum = Convert.ToDateTime(.Item("Datum"))
                     gKod = Konv.ObjVoStr(.Item("Kod")).ToUpper
-                    ' bSega is refreshed only when a row is read; for a worker with no record, the
-                    ' value from load or from the previous check is stored.
+                    ' bSega takes the server time when a row is read; for a worker with no record it
+                    ' is read again after the reader is closed.
                     bSega = Konv.ObjVoDate(.Item("Sega"))
                 End If
                 ' The reader must be closed before the next command on the same connection,
                 ' because the connection cannot run another command while a reader is open on it.
                 .Close()
             End With
+            If Not bImaZap Then
+                If Not UnvFunkcii.DajSistemskoVreme(bSega) Then bSega = Date.Now
+            End If
             lblDat.Text = Konv.ObjVoStr(bSega).Substring(0, 10)
             MojVlIzlRab.Datum = bSega
             If bImaZap Then
@@ -194,7 +197,7 @@ Public Class MaskVlIzlRab
                             End If
                         End If
                     ElseIf gKod = "V" Then
-                        Dim ComPom As New SqlCommand("SELECT TOP 1 Datum FROM VlezIzlezRab WHERE Sifra_Rab=@Sifra_Rab AND Kod='D' AND Datum < GetDate()", cn)
+                        Dim ComPom As New SqlCommand("SELECT TOP 1 Datum FROM VlezIzlezRab WHERE Sifra_Rab=@Sifra_Rab AND Kod='D' AND Datum < GetDate() ORDER BY Datum DESC", cn)
                         ComPom.Parameters.AddWithValue("@Sifra_Rab", txtSifra_Rab.Text)
                         ' With no D record, ExecuteScalar returns Nothing, and Convert.ToDateTime
                         ' turns that into Date.MinValue, so the 5-to-10-hour window cannot match.
@@ -237,6 +240,7 @@ Public Class MaskVlIzlRab
                 ElseIf frmLok.txtkod.Text = "P" Or frmLok.txtkod.Text = "П" Then
                     sSoOdg = "P"
                 End If
+                frmLok.Dispose()
             End If
             ' The object is reset before it is filled, so nothing from the previous entry carries
             ' over.
