@@ -104,9 +104,12 @@ Public Class MaskVnDrIsplati
         Dim Greshki As Greski
 
         Dim LocBazaRab As New BazaRabotnik
+        ' The object's code is copied first: Podigni takes it ByRef and would set it back on the
+        ' object, which reloads it and raises this event again.
+        Dim SifRab As String = MojVnDrIsplati.Sif_Rabot
         With MojVnDrIsplati
 
-            If LocBazaRab.Podigni(txtSif_Rabot.Text, PodigniOpcii.Postoecki, Greshki) Then
+            If LocBazaRab.Podigni(SifRab, PodigniOpcii.Postoecki, Greshki) Then
                 ' The rights check runs only once the object has a defined state; if the user has
                 ' no rights for the employee's unit and company, the action is cancelled.
                 If .SostObj <> SostDataObj.Nedefiniran Then
