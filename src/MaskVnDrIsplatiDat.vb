@@ -214,11 +214,13 @@ Partial Public Class MaskVnDrIsplatiDat
                     procDan = 0
                     If .Iznos_Bruto <> 0 Then
                         ' Rows are reloaded as gross entries with the stored gross in "Iznos". The
-                        ' share is rounded to a whole percent, so leaving the row again can shift
-                        ' the relief amount. Example: relief 3129 on gross 10430 shows 30, and 30%
+                        ' share is shown only when a whole percent reproduces the stored relief,
+                        ' otherwise it is 0 and leaving the row keeps the relief amount. Example:
+                        ' relief 3129 on gross 10430 shows 30, and 30%
                         ' of 10430 recomputes to 3129. Zero gross gives a share of 0 instead of
                         ' dividing by zero.
                         procDan = Math.Round((.Dan_Osl / .Iznos_Bruto) * 100, 0)
+                        If Math.Round((.Iznos_Bruto * procDan) / 100, 0) <> .Dan_Osl Then procDan = 0
                     End If
                     ' The values must follow the column order built in FormatirajDataGrid, one
                     ' value per column, 14 in all.
@@ -249,9 +251,9 @@ Partial Public Class MaskVnDrIsplatiDat
         ' Subtracting one leaves it out.
         Dim cntStavki As Integer = Me.dgVnDrIsplatiDat.Rows.Count - 1
 
-        ' With only the placeholder row present, Stavki on the object is left as it was and the
-        ' function still returns True.
-        If cntStavki > 0 Then
+        ' With only the placeholder row present, Stavki on the object is set to an empty list and
+        ' the function still returns True.
+        If cntStavki >= 0 Then
             Dim Stavki() As BazaVnDrIsplatiDat.StaVnDrIsplatiDat = {}
             Dim MojRed As DataGridViewRow
             For i = 0 To cntStavki - 1
@@ -391,6 +393,7 @@ Partial Public Class MaskVnDrIsplatiDat
             ' The delete question defaults to No, so an accidental Enter keeps the row.
             If Msg.Pras("m-prasbrisired1", resTek.GetStrRob("m-prasbrisired2"), DaNe.Ne) Then
                 dgVnDrIsplatiDat.Rows.RemoveAt(wRed)
+                PresmSumaIznos()
             End If
         End If
         ' Setting Handled also swallows F12, which has no action of its own here.
@@ -813,8 +816,8 @@ Partial Public Class MaskVnDrIsplatiDat
 
         jj = Me.dgVnDrIsplatiDat.Rows.Count
         i = -1
-        ' Totals cover every row, including the placeholder. They are refreshed only when a row is
-        ' left, not when one is deleted.
+        ' Totals cover every row, including the placeholder. They are refreshed when a row is
+        ' left or deleted with the Delete key.
         For i = 0 To jj - 1
             dbr1 = dbr1 + Konv.ObjVoDec(Me.dgVnDrIsplatiDat.Rows(i).Cells("Izn_Bruto").Value)
             dbr2 = dbr2 + Konv.ObjVoDec(Me.dgVnDrIsplatiDat.Rows(i).Cells("Izn_Pd").Value)
