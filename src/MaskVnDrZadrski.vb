@@ -259,10 +259,10 @@ Partial Public Class MaskVnDrZadrski
         For i = 0 To iBroj - 1
             ' Rows.Count includes the new-row placeholder while AllowUserToAddRows is True, so
             ' that row is skipped here and again in the inner loop.
-            If Not dgVnDrZadrski.Rows(i).IsNewRow Then
+            If Not dgVnDrZadrski.Rows(i).IsNewRow AndAlso ObjVoStr(dgVnDrZadrski.Rows(i).Cells("Sif_Zadr").Value) <> "" Then
                 iSif_Zadr = ObjVoInt(dgVnDrZadrski.Rows(i).Cells("Sif_Zadr").Value)
                 For j = i + 1 To iBroj - 1
-                    If Not dgVnDrZadrski.Rows(j).IsNewRow Then
+                    If Not dgVnDrZadrski.Rows(j).IsNewRow AndAlso ObjVoStr(dgVnDrZadrski.Rows(j).Cells("Sif_Zadr").Value) <> "" Then
                         iSif_ZadrN = ObjVoInt(dgVnDrZadrski.Rows(j).Cells("Sif_Zadr").Value)
                         ' Both rows of a duplicate pair are shaded with an offset taken from the
                         ' earlier row, so all repeats of one code share one shade. Every pair is
@@ -311,7 +311,7 @@ Partial Public Class MaskVnDrZadrski
         End If
 
 
-        stylex.BackColor = Color.FromArgb(Red, Blu, Grn)
+        stylex.BackColor = Color.FromArgb(Red, Grn, Blu)
         stylex.Font = New System.Drawing.Font("Tahoma", 11, FontStyle.Regular, GraphicsUnit.Point, 0)
         Try
             dgVnDrZadrski.Rows(Redica).Cells(Kolona).Style = stylex
