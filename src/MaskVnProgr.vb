@@ -192,9 +192,11 @@ Public Class MaskVnProgr
         Dim Gr As Greski
 
         Dim ors As New BazaRabotnik
-        ' Reads the code as it stands in the text box, before the lines below overwrite it from
-        ' MojVnProgr.
-        If ors.Podigni(txtSif_Rabot.Text, PodigniOpcii.Postoecki, Gr) Then
+        ' Reads the code of the loaded object, which the lines below also copy into the text box.
+        ' It is copied first: Podigni takes the code ByRef and would set it back on the object,
+        ' which reloads it and raises this event again.
+        Dim SifRab As String = MojVnProgr.Sif_Rabot
+        If ors.Podigni(SifRab, PodigniOpcii.Postoecki, Gr) Then
             ' Org-unit rights are checked only when the object has a defined state. On refusal the
             ' current action is cancelled.
             If MojVnProgr.SostObj <> SostDataObj.Nedefiniran Then
@@ -250,8 +252,9 @@ Public Class MaskVnProgr
         ' With AllowUserToAddRows on, the last row is the new-row placeholder, so k counts only
         ' the rows above it.
         Dim k As Int32 = dgVnProgr.Rows.Count - 1
-        If k > 0 Then
+        If k >= 0 Then
             Dim i As Int32
+            Dim SumaStavki As Decimal = 0
             Dim NovaStavka() As BazaVnProgr.StaVnProgr
             ' An array bounded at -1 is empty, so UBound is -1 until the first row is copied.
             ReDim NovaStavka(-1)
@@ -268,13 +271,13 @@ Public Class MaskVnProgr
                     NovaStavka(i).Sifra_Prj = ObjVoStr(.Cells("Sifra_Prj").Value)
                     NovaStavka(i).ImePrj = ObjVoStr(.Cells("ImePrj").Value)
                     NovaStavka(i).Procent = ObjVoDec(.Cells("procent").Value)
+                    SumaStavki += ObjVoDec(.Cells("procent").Value)
                     NovaStavka(i).Gt_Broj = ObjVoStr(.Cells("gt_broj").Value)
                 End With
             Next
-            ' The limit uses SumaProcent as last computed by PrikSumaProcent on row validation,
-            ' not a sum of NovaStavka. Example: rows of 60 and 50 give 110, so the save is refused
-            ' and Stavki keeps its previous items.
-            If SumaProcent > 100 Then
+            ' The limit uses the decimal sum of the copied rows. Example: rows of 60 and 50 give
+            ' 110, so the save is refused and Stavki keeps its previous items.
+            If SumaStavki > 100 Then
                 MsgBox("Vkupniot % e pogolem od 100")
                 Return False
             Else
@@ -371,7 +374,7 @@ Public Class MaskVnProgr
 
         ' Color.FromArgb takes its arguments as red, green, blue, so the order written here
         ' decides which channel each shifted value lands in.
-        CurrCellStil.BackColor = Color.FromArgb(r, b, g)
+        CurrCellStil.BackColor = Color.FromArgb(r, g, b)
 
         CurrCellStil.Font = New Font("Tahoma", 11, FontStyle.Regular, GraphicsUnit.Point, CType(0, Byte))
 
