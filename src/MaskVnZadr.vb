@@ -174,7 +174,7 @@ Partial Public Class MaskVnZadr
                 ' DateDiff counts the months between the start and end month, which is one fewer
                 ' than PresmKlkMeseci. The first instalment covers the start month. With the
                 ' values filled in above: 2 * 333 + 334 = 1000.
-                If Rezultat * Convert.ToDecimal(Me.txtMes_Rata.Text) + Convert.ToDecimal(Me.txtPrva_Rata.Text) _
+                If Rezultat * Konv.TxtVoDec(Me.txtMes_Rata.Text) + Konv.TxtVoDec(Me.txtPrva_Rata.Text) _
                         <> VkupenIznos Then
                     Msg.Por("vnzadr-rati-vkiznos")
                     Call Me.txtVk_Iznos.Focus()
@@ -391,7 +391,7 @@ Partial Public Class MaskVnZadr
         'locked greska
 
         Dim ComLoc As New SqlClient.SqlCommand
-        Dim IznLoc As String
+        Dim IznLoc As String = ""
         Try
 
 
@@ -405,7 +405,7 @@ Partial Public Class MaskVnZadr
                 .Parameters.Add(New SqlClient.SqlParameter("@Sif_zadr", Konv.ObjVoInt(Zadr)))
                 .Parameters.Add(New SqlClient.SqlParameter("@Poc_mesec", PocMesec))
                 ' An output parameter needs a size, and 100 characters caps the returned text. Any
-                ' exception leaves IznLoc unassigned.
+                ' exception leaves IznLoc empty.
                 .Parameters.Add(New SqlClient.SqlParameter("@Status", SqlDbType.Char, 100))
                 .Parameters("@Status").Direction = ParameterDirection.Output
                 .Parameters("@Status").Value = ""
