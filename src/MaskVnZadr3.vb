@@ -121,10 +121,10 @@ Public Class MaskVnZadr3
         ' Months are "yyyy/MM" text with a zero-padded month, so plain string comparison orders
         ' them by time.
         If txtPoc_Mesec.Text > txtKr_Mesec.Text Then Msg.Por("PocMesKrMes") : Return False
-        ' For method "0009", each amount is a percentage capped at MaksProc (60) and no instalment
-        ' sum is checked.
+        ' For method "0009", each shown amount is a percentage capped at MaksProc (60) and no
+        ' instalment sum is checked.
         If wNacPresm = "0009" Then
-            If Konv.TxtVoInt(txtVk_Iznos.Text) > MaksProc OrElse Konv.TxtVoInt(txtPrva_Rata.Text) > MaksProc OrElse Konv.TxtVoInt(txtMes_Rata.Text) > MaksProc Then
+            If (txtVk_Iznos.Visible AndAlso Konv.TxtVoInt(txtVk_Iznos.Text) > MaksProc) OrElse Konv.TxtVoInt(txtPrva_Rata.Text) > MaksProc OrElse Konv.TxtVoInt(txtMes_Rata.Text) > MaksProc Then
                 Msg.Por("GolemProcent")
                 Return False
             End If
@@ -137,7 +137,7 @@ Public Class MaskVnZadr3
                 ' Rows are counted from the start month, so the first instalment covers the start
                 ' month and the monthly one each month after it. For months 1 to 6, 5 × 100 + 150
                 ' must equal 650. This check only runs when the total is above zero.
-                If BrMes * Convert.ToDecimal(txtMes_Rata.Text) + Convert.ToDecimal(txtPrva_Rata.Text) <> lVkIznos Then
+                If BrMes * Konv.TxtVoDec(txtMes_Rata.Text) + Konv.TxtVoDec(txtPrva_Rata.Text) <> lVkIznos Then
                     Msg.Por("vnzadr-rati-vkiznos")
                     txtVk_Iznos.Focus()
                     Return False
@@ -184,6 +184,7 @@ Public Class MaskVnZadr3
             If wNacPresm = "0009" Then
                 lblMes_Rata.Text = resTek.GetStrRob("m-procent")
                 txtPrva_Rata.Text = "0"
+                MojVnZadr.Prva_Rata = 0
                 txtPrva_Rata.Visible = False
                 lblPrva_Rata.Visible = False
                 txtVk_Iznos.Visible = False
@@ -255,10 +256,11 @@ Public Class MaskVnZadr3
         Dim BrMes As Integer = 0
         Dim TekMes As Integer
         Dim pom As Integer = 0
+        Dim MaksPom As Integer = Math.Max(100, 12 * (Konv.TxtVoInt(Microsoft.VisualBasic.Left(KrMesec, 4)) - Konv.TxtVoInt(Microsoft.VisualBasic.Left(PocMesec, 4)) + 1))
         While PocMesec <= KrMesec
-            ' This stops after 101 passes, so an end value that is never reached cannot loop
-            ' forever.
-            If pom > 100 Then Exit While
+            ' This stops after at least 101 passes, or after the months of the years spanned, so an
+            ' end value that is never reached cannot loop forever.
+            If pom > MaksPom Then Exit While
             TekMes = Konv.TxtVoInt(PocMesec.Substring(5, 2))
             If TekMes = 12 Then
                 PocMesec = (Konv.TxtVoInt(PocMesec.Substring(0, 4)) + 1).ToString & "/01"
