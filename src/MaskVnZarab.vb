@@ -382,6 +382,9 @@ Public Class MaskVnZarab
             Me.ActiveControl = txtSifra_Rab
         End If
         DaliZamena = False
+        ImaBoled = False
+        BrRed110 = 0
+        brRed290 = 0
 
     End Sub
 
@@ -557,6 +560,10 @@ Public Class MaskVnZarab
                 For zz_i = 1 To .BrojNaRedici
                     If lstVnZarab.Pole("sifzarab", zz_i).Trim = "110" Then
                         lstVnZarab.Stavi("sati", BrRed110, Konv.ObjVoStr(sati110 - SumaSatiBoled))
+                        If BrRed110 > 0 AndAlso BrRed110 <= UBound(Stavki) Then
+                            Stavki(BrRed110 - 1).Sati = sati110 - SumaSatiBoled
+                            MojVnZarab.StavkiVnZarab = Stavki
+                        End If
                     End If
 
                 Next
@@ -1393,6 +1400,7 @@ Public Class MaskVnZarab
         Dim zz_Greska As Greski
         Dim SifZarab As String = ""
         zz_br = lstVnZarab.BrojNaRedici
+        SumaSatiBoled = 0
         For zz_i = 1 To zz_br
             SifZarab = lstVnZarab.Pole("sifzarab", zz_i).Trim
 
