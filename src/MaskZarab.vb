@@ -291,7 +291,7 @@ Public Class MaskZarab
 	End Sub
 
 	Private Sub txtProcent_Validated(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtProcent.Validated
-		' Converted with Konv.TxtVoDec rather than CDec, unlike Kol_Izn_Oz below.
+		' Converted with Konv.TxtVoDec rather than CDec, like Kol_Izn_Oz below.
 		MojZarab.Procent = Konv.TxtVoDec(txtProcent.Text)
 	End Sub
 
@@ -328,7 +328,7 @@ Public Class MaskZarab
 	End Sub
 
 	Private Sub txtKolonaVoKartica_Validated(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtKolonaVoKartica.Validated
-		MojZarab.KolonaVoKartica = CInt(txtKolonaVoKartica.Text)
+		MojZarab.KolonaVoKartica = CInt(Konv.TxtVoDec(txtKolonaVoKartica.Text))
 	End Sub
 
 	Private Sub txtKol_Sati_Oz_Validated(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtKol_Sati_Oz.Validated
@@ -336,7 +336,7 @@ Public Class MaskZarab
 	End Sub
 
 	Private Sub txtKol_Izn_Oz_Validated(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtKol_Izn_Oz.Validated
-		MojZarab.Kol_Izn_Oz = CDec(txtKol_Izn_Oz.Text)
+		MojZarab.Kol_Izn_Oz = Konv.TxtVoDec(txtKol_Izn_Oz.Text)
 	End Sub
 
 	Private Sub txtSif_GrupaZarab_Validated(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtSif_GrupaZarab.Validated
