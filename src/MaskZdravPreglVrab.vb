@@ -179,6 +179,7 @@ Public Class MaskZdravPreglVrab
         Dim objRab As New BazaRabotnik
 
         Dim Greski As New Greski
+        lblImeOe.Text = ""
         If Not objRab.Podigni(txtSifra_Rab.Text, PodigniOpcii.Postoecki, Greski) Then
         Else
             If objRab.Sifra_Oe <> "" Then
