@@ -360,6 +360,8 @@ Public Class MeniDef
                               "a-ispllisti", "a-rekapplata", "a-preglvnzadr", _
                                 "a-spisbanka", "a-rekapzadrs", "a-kartvrab", "a-podgrekapobrasci"}
 
+        KMeni3 = New String() {"Meni2Nasl"}
+
         ' drzava KS
       ElseIf TekParam.Drzava = "KS" Then
         KMeni1 = New String() {"Meni1Nasl", "a-primateli", "a-banki", "a-komint", _
