@@ -63,6 +63,7 @@ Public Class Msg
         Dim Rez As System.Windows.Forms.DialogResult
 
         Rez = Potvrda.ShowDialog
+        Potvrda.Dispose()
         EkranRes = Nothing
         ' Any result other than Yes returns False, including Esc and closing the window.
         If Rez = Windows.Forms.DialogResult.Yes Then
@@ -168,7 +169,9 @@ Public Class Msg
 
         DvaOpc = New MsgDveOpc(TekstNaslov, GorePoraka1, GorePoraka2, TekstPoraka1, VrVrednost1, TekstPoraka2, VrVrednost2, TekstIzbor, DefIzbor, TekstInstr)
         DvaOpc.ShowDialog()
-        Return DvaOpc.Izbrano
+        Dim Izbor As Integer = DvaOpc.Izbrano
+        DvaOpc.Dispose()
+        Return Izbor
     End Function
 
     Public Shared Function Kazi(ByVal KodPoraka As String) As Boolean
@@ -276,6 +279,7 @@ Public Class Msg
         End With
 
         Rez = Karpa.ShowDialog
+        Karpa.Dispose()
         EkranRes = Nothing
         If Rez = Windows.Forms.DialogResult.Yes Then
             Return True
