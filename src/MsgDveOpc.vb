@@ -135,6 +135,7 @@ Public Class MsgDveOpc
         If ProvValidiran() Then
             bIzbor = Convert.ToInt32(Me.txtIzbor.Text.Trim)
             Me.Close()
+            Exit Sub
         End If
         Beep()
         Me.ActiveControl = txtIzbor
