@@ -300,7 +300,7 @@ Public Class NasPanelPopUpKomint
 
             ' The lookup form opens only if at least one criterion was given.
             If OstanatoBare Then
-                Dim xPregledMatic As New frmMatic("KOMINT", oCmd)
+                Using xPregledMatic As New frmMatic("KOMINT", oCmd)
                 xPregledMatic.ShowDialog()
                 Dim tSelektiran As String
                 tSelektiran = xPregledMatic.Odbrano
@@ -312,13 +312,14 @@ Public Class NasPanelPopUpKomint
                     If KK < 1 Then
                         KK = TekParam.ArtSir
                     End If
-                    bTekRezultat = Mid(tSelektiran, 1, KK)
+                    bTekRezultat = Mid(tSelektiran, 1, KK).TrimEnd()
                     bTekRezultatIme = Mid(tSelektiran, KK + 1).Trim()
                 End If
                 If Not xPregledMatic.NarednaForma Is Nothing Then
                     oForm.ActiveControl = xPregledMatic.NarednaForma
                 End If
                 xPregledMatic.Close()
+                End Using
             End If
 
             ' This runs even when no criterion was filled or nothing was chosen. With an empty
