@@ -214,7 +214,7 @@ Public Class NasPanelPopUpRabotnik
                 End If
             End With
 
-            Dim fmMat As New frmMatic("Rabotnik", cm)
+            Using fmMat As New frmMatic("Rabotnik", cm)
             fmMat.ShowDialog()
 
             Dim izbr As String = fmMat.Odbrano
@@ -226,7 +226,7 @@ Public Class NasPanelPopUpRabotnik
                 If i < 1 Then
                     i = TekParam.ArtSir
                 End If
-                bTekRezultat = Mid(izbr, 1, i)
+                bTekRezultat = Mid(izbr, 1, i).TrimEnd
                 bTekRezultatIme = Mid(izbr, i + 1).Trim
             End If
             ' The result dialog can name a control on oForm that should receive focus next.
@@ -234,6 +234,7 @@ Public Class NasPanelPopUpRabotnik
                 oForm.ActiveControl = fmMat.NarednaForma
             End If
             fmMat.Close()
+            End Using
             ' This also hides the panel, so every completed search closes it, even when nothing
             ' was picked.
             NapustiSoRezultat()
