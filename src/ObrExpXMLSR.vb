@@ -65,8 +65,7 @@ Public Class ObrExpXMLSR
         DodPole("m-pathXML", 22, Me.lblPateka, Me.txtPatekaExport)
         lblPateka.AutoSize = True
 
-        ' The default folder is the desktop with a trailing backslash, because the file name is
-        ' appended without a separator.
+        ' The default folder is the desktop with a trailing backslash.
         PatekaZaFajlovi = Environment.GetFolderPath(Environment.SpecialFolder.Desktop) + "\"
 
         txtPatekaExport.Font = New System.Drawing.Font(LorriBex.fontTekNum, 9)
@@ -167,14 +166,16 @@ Public Class ObrExpXMLSR
             StorAdapt.Fill(dsTmp)
 
         Catch e As Exception
+            TekstPoraki.Text = e.Message + vbNewLine + "NEUSPESNO"
+            Exit Sub
         End Try
 
-        ' If the fill step failed, dsTmp has no table, Tables(0) throws inside ZacuvajXML, and the
+        ' If dsTmp has no table, Tables(0) throws inside ZacuvajXML, and the
         ' message ends in NEUSPESNO.
         Try
-            ' PatekaEksport must end in a backslash; for example, C:\Exp\ gives
+            ' PatekaEksport may end in a backslash or not; for example, C:\Exp gives
             ' C:\Exp\PlataXML_SR.xml.
-            ZacuvajXML(dsTmp, PatekaEksport + bImeFajl)
+            ZacuvajXML(dsTmp, System.IO.Path.Combine(PatekaEksport, bImeFajl))
         Catch e As Exception
             TekstPoraki.Text += "NEUSPESNO"
         End Try
