@@ -122,6 +122,7 @@ Partial Public Class ObrExpZadr
             Pateka &= "\Zadrski"
         Catch ex As Exception
             MessageBox.Show(ex.GetBaseException.ToString & " " & ex.Message)
+            Pateka = ""
         End Try
 
         Return Pateka
@@ -151,6 +152,12 @@ Partial Public Class ObrExpZadr
             OznExp = ""
         End If
 
+        If pateka = "" Then
+            TekstPoraki.Text = "Neuspe{no"
+            TekstPoraki.BackColor = Color.Red
+            Exit Sub
+        End If
+
         ' The folder is created before the query runs, so it exists even when the export fails.
         If Not Directory.Exists(pateka) Then
             Directory.CreateDirectory(pateka)
@@ -173,7 +180,7 @@ Partial Public Class ObrExpZadr
 
             DataAdapter.SelectCommand = Komanda
             ' dsCsv is a form field, so Fill adds to whatever is already in it; the Reset after
-            ' the file is written is what keeps one run's rows out of the next.
+            ' the write attempt is what keeps one run's rows out of the next.
             DataAdapter.Fill(dsCsv)
 
             Try
@@ -184,13 +191,14 @@ Partial Public Class ObrExpZadr
                 '-----------------------------
                 SaveAsCSVIndex(ImeFile)
                 '-----------------------------
-                mCSV.CSVDataSet.Reset()
             Catch ex As Exception
                 TekstPoraki.AppendText("" & vbCrLf)
                 TekstPoraki.AppendText("GRESKA PRI EKSPORT: Pripremi podatoci za zadrski" & vbCrLf)
                 TekstPoraki.AppendText("GRESKA: " & ex.Message & vbCrLf)
                 TekstPoraki.ScrollToCaret()
                 Application.DoEvents()
+            Finally
+                dsCsv.Reset()
             End Try
 
             ' The inner catch does not rethrow, so this is reached after a failed write too; only
