@@ -463,8 +463,9 @@ L100:
             Exit Try
         Catch ex As Exception
             System.Windows.Forms.MessageBox.Show(ex.Message)
+            ReDim acImp(-1)
         Finally
-
+            System.Threading.Thread.CurrentThread.CurrentCulture = cultureB4
         End Try
 
 
