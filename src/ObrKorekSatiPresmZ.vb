@@ -62,9 +62,9 @@ Public Class ObrKorekSatiPresmZ
             Return
         End If
 
-        Dim Trans As SqlTransaction
+        Dim Trans As SqlTransaction = Nothing
         Try
-            ' The hours are saved in a single transaction. Any exception rolls it back and shows
+            ' The hours are saved in a single transaction. Any exception before the commit rolls it back and shows
             ' the message in red.
             Trans = cn.BeginTransaction()
             With cmd
@@ -95,10 +95,12 @@ Public Class ObrKorekSatiPresmZ
                 .Parameters("@Greska").Direction = ParameterDirection.ReturnValue
 
                 .ExecuteNonQuery()
-                ' A nonzero return code leaves DaliPostoi as it was, and the transaction is still
+                ' A nonzero return code clears DaliPostoi, and the transaction is still
                 ' committed. Only the return code 0 reads the flag.
                 If Convert.ToInt32(.Parameters("@Greska").Value) = 0 Then
                     DaliPostoi = ObjVoStr(.Parameters("@DaliPostoi").Value)
+                Else
+                    DaliPostoi = ""
                 End If
                 Trans.Commit()
 
@@ -113,7 +115,7 @@ Public Class ObrKorekSatiPresmZ
                 End If
             End With
         Catch ex As Exception
-            Trans.Rollback()
+            If Trans IsNot Nothing AndAlso Trans.Connection IsNot Nothing Then Trans.Rollback()
             TekstPoraki.Text = "Neuspe{no"
             TekstPoraki.BackColor = Color.Red
             TekstPoraki.ForeColor = Color.Black
