@@ -31,7 +31,7 @@ Public Class BazaVnZadr : Inherits BazaOpstObj
     Protected Overrides Sub ParamPodigni(ByVal MojCmd As SqlClient.SqlCommand, ByVal SebePodigni As Boolean)
         With MojCmd
             .CommandText = "pl_PodigniVnZadr" : .Parameters.Clear()
-            If SebePodigni Then ParamOpst(MojCmd) Else ParamOpst(MojCmd)
+            If SebePodigni Then ParamOpst(MojCmd) Else ParamKluc_OdParam(MojCmd)
         End With
     End Sub
     Protected Overrides Sub DodatnoRaise()
@@ -279,7 +279,7 @@ Public Class BazaVnZadr3 : Inherits BazaOpstObj
     Protected Overrides Sub ParamPodigni(ByVal MojCmd As SqlClient.SqlCommand, ByVal SebePodigni As Boolean)
         With MojCmd
             .CommandText = "pl_PodigniVnZadr3" : .Parameters.Clear()
-            If SebePodigni Then ParamOpst(MojCmd) Else ParamOpst(MojCmd)
+            If SebePodigni Then ParamOpst(MojCmd) Else ParamKluc_OdParam(MojCmd)
         End With
     End Sub
     Protected Overrides Sub DodatnoRaise()
