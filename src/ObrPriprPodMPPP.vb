@@ -213,16 +213,14 @@ Public Class ObrPriprPodMPPP
 
                 SaveAsCSVIndex(s & "\" & strImeFileStavr & DopolnitelnoIme() & ".CSV")
 
-                ' Reached only after a successful write. After a failed write, the dataset keeps
-                ' its tables.
-                mCSV.CSVDataSet.Reset()
-
             Catch ex As Exception
                 TekstPoraki.AppendText(vbCrLf & _
                     "GRESKA PRI EKSPORT: Pripremi podatoci za MPIN" & vbCrLf)
                 TekstPoraki.AppendText("GRESKA: " & ex.Message & vbCrLf)
                 TekstPoraki.ScrollToCaret()
                 Application.DoEvents()
+            Finally
+                dsCsv.Reset()
             End Try
 
             ' Appended even when the export step above failed, so an error message can appear just
