@@ -185,12 +185,13 @@ Public Class ObrPriprPodMpinAvans
                 ' The file name is the export folder, then "MPIN_Avans_", then company, month and
                 ' deduction code joined by underscores, then ".CSV".
                 Call SaveAsCSVIndex(ExportPath & "\" & Me.strImeFileStavr & DopolnitelnoIme() & ".CSV")
-                mCSV.CSVDataSet.Reset()
             Catch ex As Exception
                 Me.TekstPoraki.AppendText(vbCrLf & "GRESKA PRI EKSPORT: " & "Pripremi Avans za MPIN" & vbCrLf)
                 Me.TekstPoraki.AppendText("GRESKA: " + ex.Message + vbCrLf)
                 Me.TekstPoraki.ScrollToCaret()
                 Application.DoEvents()
+            Finally
+                Me.dsCsv.Reset()
             End Try
             ' "Gotovo " is added even when the export itself reported an error, because that error
             ' is caught in the inner block.
