@@ -191,11 +191,12 @@ Public Class PodgFileTrezor
                 ' them, so the fixed layout depends entirely on the column values as returned.
                 mCSV.Separator = Me.mseparator
                 SaveAsCSVIndex(strImeLog, dsCsvExp)
-                ' Empties the shared DataSet so the next export does not add its rows to these.
-                mCSV.CSVDataSet.Reset()
                 Msg.Por("uspexp")
             Catch ex As Exception
                 Msg.Por("grexp")
+            Finally
+                ' Empties the shared DataSet so the next export does not add its rows to these.
+                dsCsvExp.Reset()
             End Try
 
         Else
