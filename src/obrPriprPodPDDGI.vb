@@ -131,7 +131,7 @@ Public Class obrPriprPodPDDGI
             End With
 
             daSumar.SelectCommand = cmdSumar
-            ' Fill adds a table to dsCsvSumar. Reset after the write empties it for the next run.
+            ' Fill adds a table to dsCsvSumar. Reset after the write attempt empties it for the next run.
             daSumar.Fill(dsCsvSumar)
 
         Catch ex As Exception
@@ -160,25 +160,27 @@ Public Class obrPriprPodPDDGI
             mCSV.CSVDataSet = dsCsvSumar
             mCSV.Separator = mseparator
             SaveAsCSVIndex(s & "\" & strImeFileSumar & ".txt", dsCsvSumar)
-            mCSV.CSVDataSet.Reset()
         Catch ex As Exception
             TekstPoraki.AppendText(vbCrLf & _
             "GRESKA PRI EKSPORT: Pripremi GI_Sumar podatoci za PDDGI" & vbCrLf)
             TekstPoraki.AppendText("GRESKA: " & ex.Message & vbCrLf)
             TekstPoraki.ScrollToCaret()
             Application.DoEvents()
+        Finally
+            dsCsvSumar.Reset()
         End Try
 
         Try
             mCSV.CSVDataSet = dsCsvPoed
             SaveAsCSVIndex(s & "\" & strImeFilePoed & ".txt", dsCsvPoed)
-            mCSV.CSVDataSet.Reset()
         Catch ex As Exception
             TekstPoraki.AppendText(vbCrLf & _
             "GRESKA PRI EKSPORT: Pripremi GI_Poed podatoci za PDDGI" & vbCrLf)
             TekstPoraki.AppendText("GRESKA: " & ex.Message & vbCrLf)
             TekstPoraki.ScrollToCaret()
             Application.DoEvents()
+        Finally
+            dsCsvPoed.Reset()
         End Try
 
         ' Shown even when one of the steps above reported an error.
