@@ -837,7 +837,7 @@ Partial Public Class ObrPrevzPodatRabVreme
         End Try
 
         Try
-            ' dsCsvPoed is a form field, so it is Reset after writing. Otherwise the next click's
+            ' dsCsvPoed is a form field, so it is Reset after the write attempt. Otherwise the next click's
             ' Fill would add rows to the old ones.
             mCSV.CSVDataSet = dsCsvPoed
             mCSV.Separator = mseparator
@@ -845,7 +845,6 @@ Partial Public Class ObrPrevzPodatRabVreme
             ' The file is written before the batch below runs, so the device gets the complete
             ' list.
             SaveAsCSVIndex(StrPateka & "\" & strImeFileSumar & ".txt", dsCsvPoed)
-            mCSV.CSVDataSet.Reset()
 
         Catch ex As Exception
             TekstPoraki.AppendText(vbCrLf & "GRESKA PRI EKSPORT: " & "Pripremi" & " " & _
@@ -853,6 +852,8 @@ Partial Public Class ObrPrevzPodatRabVreme
             TekstPoraki.AppendText("GRESKA: " & ex.Message & vbCrLf)
             TekstPoraki.ScrollToCaret()
             System.Windows.Forms.Application.DoEvents()
+        Finally
+            dsCsvPoed.Reset()
         End Try
         TekstPoraki.Text += "Gotovo. Kreiran e " & strImeFileSumar & ".txt"
 
