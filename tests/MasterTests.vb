@@ -55,6 +55,16 @@ Public Module MasterTests
     End Sub
     Public Sub TestStrSprema()
         Zapis(GetType(BazaStrSprema), "31", "Ime_StrSprema", "Visoka", "Sredna")
+        ' A coefficient with a fraction is loaded as it is, and a change of the name saves it back unchanged.
+        Pokreni.Sql("DELETE FROM StrSprema WHERE Sif_StrSprema = 32; INSERT INTO StrSprema VALUES (32, 'Visoka', 1.5);")
+        Pokreni.VoProgramot(Sub(m)
+                                Dim g As New Greski, b As New BazaStrSprema
+                                Assert.IsTrue(b.Podigni("32", PodigniOpcii.Postoecki, g), "loaded")
+                                Assert.AreEqual(1.5D, b.Koef_Sloz, "coefficient")
+                                b.Ime_StrSprema = "Sredna"
+                                Assert.IsTrue(b.Zacuvaj(g), "saved " & g.Poraka)
+                                Assert.AreEqual("1.5000", Convert.ToString(New SqlClient.SqlCommand("SELECT Koef_Sloz FROM StrSprema WHERE Sif_StrSprema = 32", modPrv.cn).ExecuteScalar(), Globalization.CultureInfo.InvariantCulture), "stored")
+                            End Sub)
     End Sub
     Public Sub TestRabMesta()
         Zapis(GetType(BazaRabMesto), "31", "Ime_RabMesto", "Referent", "Sef")

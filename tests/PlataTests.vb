@@ -308,6 +308,10 @@ Public Module PlataTests
                         Assert.AreEqual(2, x.GetElementsByTagName("DeklarisaniPrihodi").Count, t)
                         Dim b As String = x.GetElementsByTagName("Bruto")(0).InnerText
                         Assert.AreEqual(153000D, Decimal.Parse(b.Replace(",", "."), Globalization.CultureInfo.InvariantCulture), "gross of the first employee")
+                        ' The folder typed without the backslash at its end: the file still goes into it.
+                        File.Delete(Path.Combine(Izv, "PlataXML_SR.xml"))
+                        t = Obrabotka(Otvori("a-expxml", "lstSifra_Firma", "901", "txtGodMes", Mes, "txtPatekaExport", Izv))
+                        Assert.IsTrue(File.Exists(Path.Combine(Izv, "PlataXML_SR.xml")), "into the folder without a backslash: " & t)
                     End Sub)
     End Sub
 
