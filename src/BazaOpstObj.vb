@@ -946,6 +946,7 @@ Public MustInherit Class BazaOpstObj
         ByRef NasaGreska As Greski, _
         ByVal cnTek As SqlClient.SqlConnection) As Boolean
         Dim SqlKomanda As New SqlClient.SqlCommand
+        Dim SqlCit As SqlClient.SqlDataReader = Nothing
 
         If Not ImaKon() Then Return False
 
@@ -1001,20 +1002,20 @@ Public MustInherit Class BazaOpstObj
                 '''''''''''''''''''''''
             End With
 
-            Dim SqlCit As SqlClient.SqlDataReader = SqlKomanda.ExecuteReader(CommandBehavior.SingleRow)
-            If Convert.ToInt32(SqlKomanda.Parameters("@Greska").Value) <> 0 Then
-                RezTran = False
-                Return RezTran
-            End If
+            SqlCit = SqlKomanda.ExecuteReader(CommandBehavior.SingleRow)
 
             If Not SqlCit.Read Then
                 SqlCit.Close()
+                If Convert.ToInt32(SqlKomanda.Parameters("@Greska").Value) <> 0 Then
+                    RezTran = False
+                    Return RezTran
+                End If
                 If OpcPostoi = PodigniOpcii.PostoiNepostoi OrElse OpcPostoi = PodigniOpcii.Nepostoecki Then
-                    If bResetirajDrugoPriNov Then DrugoReset()
                     If eSostojba = SostDataObj.DefiniranOdBaza And eCepnat Then
                         RezTran = False
                         NasaGreska.Poraka = "Ne postoi-A"
                     Else
+                        If bResetirajDrugoPriNov Then DrugoReset()
                         If Me.bFiksiranaSostojba = FiksiraniSostojbi.OdBaza Then
                             RezTran = False
                             NasaGreska.Poraka = "Ne e dozvolen NOV podatok"
@@ -1074,6 +1075,7 @@ Public MustInherit Class BazaOpstObj
         Catch ex As Exception
             RezTran = False
             NasaGreska.ImaException = True
+            If Not SqlCit Is Nothing AndAlso Not SqlCit.IsClosed Then SqlCit.Close()
             MessageBox.Show(ex.GetBaseException().ToString & " " & ex.Message)
         End Try
         Return RezTran
