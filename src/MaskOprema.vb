@@ -88,7 +88,7 @@ Public Class MaskOprema
 	End Sub
 
 	Private Sub txtTekCena_Validated(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtTekCena.Validated
-		MojOprema.TekCena = Konv.TxtVoInt(txtTekCena.Text)
+		MojOprema.TekCena = Konv.TxtVoDec(txtTekCena.Text)
 	End Sub
 
 	Private Sub txtRokTraenjeMes_Validated(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtRokTraenjeMes.Validated
