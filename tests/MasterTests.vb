@@ -37,6 +37,17 @@ Public Module MasterTests
     End Sub
     Public Sub TestOpstini()
         Zapis(GetType(BazaOpstini), "31", "Ime_Opstina", "Centar", "Karpos")
+        ' A municipality typed in after another one was loaded and the form reset takes none of its recipients.
+        Pokreni.Sql("INSERT IGNORE INTO Primateli (Sif_Primatel, Ime_Primatel) VALUES (32, 'Fond 32'); DELETE FROM Opstini WHERE Ime_Opstina IN ('Aerodrom', 'Butel');")
+        Pokreni.VoProgramot(Sub(m)
+                                Dim g As New Greski, b As New BazaOpstini
+                                b.Podigni("32", PodigniOpcii.PostoiNepostoi, g) : b.Ime_Opstina = "Aerodrom" : b.Sif_Prim_PD = "32"
+                                Assert.IsTrue(b.Zacuvaj(g), "first saved " & g.Poraka)
+                                b = New BazaOpstini : b.Podigni("32", PodigniOpcii.Postoecki, g) : b.Odnovo()
+                                b.Podigni("33", PodigniOpcii.PostoiNepostoi, g) : b.Ime_Opstina = "Butel"
+                                Assert.IsTrue(b.Zacuvaj(g), "second saved " & g.Poraka)
+                                Assert.AreEqual("32,-", Convert.ToString(New SqlClient.SqlCommand("SELECT GROUP_CONCAT(IFNULL(Sif_Prim_PD, '-') ORDER BY Ime_Opstina) FROM Opstini WHERE Ime_Opstina IN ('Aerodrom', 'Butel')", modPrv.cn).ExecuteScalar()), "recipients")
+                            End Sub)
     End Sub
     Public Sub TestOrgEd()
         Zapis(GetType(BazaOrgEd), "31", "ImeOE", "Uprava", "Proizvodstvo")
@@ -83,6 +94,13 @@ Public Module MasterTests
     End Sub
     Public Sub TestOprema()
         Zapis(GetType(BazaOprema), "A31", "Ime", "Laptop", "Monitor")
+        ' A price with cents is loaded whole.
+        Pokreni.Sql("DELETE FROM Oprema WHERE Sif_Oprema = 'A32'; INSERT INTO Oprema (Sif_Oprema, Ime, TekCena) VALUES ('A32', 'Kaciga', 1250.75);")
+        Pokreni.VoProgramot(Sub(m)
+                                Dim g As New Greski, b As New BazaOprema
+                                Assert.IsTrue(b.Podigni("A32", PodigniOpcii.Postoecki, g), "loaded")
+                                Assert.AreEqual(1250.75D, b.TekCena, "price")
+                            End Sub)
     End Sub
     Public Sub TestKritEvalRab()
         Zapis(GetType(BazaKritEvalRab), "31", "ImeKritEval", "Tocnost", "Brzina")
