@@ -159,7 +159,7 @@ Public Class BazaRabMesto
             bIme_RabMesto = Convert.ToString(sqlRead.Item("Ime_RabMesto")).Trim
             bKoef_Sloz = Konv.ObjVoDec(sqlRead.Item("Koef_Sloz"))
             bSif_StrSprema = Convert.ToString(sqlRead.Item("Sif_StrSprema")).Trim
-            bBr_Boda = Konv.ObjVoInt(sqlRead.Item("Br_Boda"))
+            bBr_Boda = Konv.ObjVoDec(sqlRead.Item("Br_Boda"))
             bProc_BenStaz = Konv.ObjVoDec(sqlRead.Item("Proc_BenStaz"))
             bMes_BenStaz = Convert.ToString(sqlRead.Item("Mes_BenStaz")).Trim
             bDen_GodOdm = Convert.ToString(sqlRead.Item("Den_GodOdm")).Trim
