@@ -118,7 +118,7 @@ Public Class MaskRabMesta
             ' back.
             lstSif_StrSprema.NajdiPrikazi(.Sif_StrSprema, .Ime_StrSprema)
 
-            ' These three are shown as text here and go back through Konv.TxtVoInt on validation.
+            ' These three are shown as text here and go back through Konv.TxtVoDec on validation.
             txtKoef_Sloz.Text = .Koef_Sloz.ToString
             txtBr_Boda.Text = .Br_Boda.ToString
             txtProc_BenStaz.Text = .Proc_BenStaz.ToString
@@ -154,13 +154,13 @@ Public Class MaskRabMesta
     Private Sub txtBr_Boda_Validated(ByVal sender As Object, _
                     ByVal e As System.EventArgs) _
                     Handles txtBr_Boda.Validated
-        MojRabMesta.Br_Boda = Konv.TxtVoInt(txtBr_Boda.Text)
+        MojRabMesta.Br_Boda = Konv.TxtVoDec(txtBr_Boda.Text)
     End Sub
 
     Private Sub txtProc_BenStaz_Validated(ByVal sender As Object, _
                     ByVal e As System.EventArgs) _
                     Handles txtProc_BenStaz.Validated
-        MojRabMesta.Proc_BenStaz = Konv.TxtVoInt(txtProc_BenStaz.Text)
+        MojRabMesta.Proc_BenStaz = Konv.TxtVoDec(txtProc_BenStaz.Text)
     End Sub
 
     Private Sub txtMes_BenStaz_Validated(ByVal sender As Object, _
@@ -172,7 +172,7 @@ Public Class MaskRabMesta
     Private Sub txtKoef_Sloz_Validated(ByVal sender As Object, _
                     ByVal e As System.EventArgs) _
         Handles txtKoef_Sloz.Validated
-        MojRabMesta.Koef_Sloz = Konv.TxtVoInt(txtKoef_Sloz.Text)
+        MojRabMesta.Koef_Sloz = Konv.TxtVoDec(txtKoef_Sloz.Text)
     End Sub
 
     Private Sub txtDen_GodOdm_Validated(ByVal sender As Object, _
