@@ -33,8 +33,8 @@ Public Class BazaPriv
 
 
     Public Overrides Sub DrugoReset()
-        RaiseEvent DodeliOdObj()
         Call DefaultPrivilegii()
+        RaiseEvent DodeliOdObj()
     End Sub
 
 
