@@ -123,7 +123,7 @@ Public Class BazaVnDrIsplatiDat
                 .Parameters.Add(New System.Data.SqlClient.SqlParameter("@Sifra_Oe", bStaVnDrIsplatiDat(i).Sifra_Oe))
                 ' Blank or space-only program and project codes are sent as SQL NULL.
                 .Parameters.Add(New System.Data.SqlClient.SqlParameter("@Sif_Progr", IIf(bStaVnDrIsplatiDat(i).Sif_Progr.Trim = "", DBNull.Value, bStaVnDrIsplatiDat(i).Sif_Progr.Trim)))
-                .Parameters.Add(New System.Data.SqlClient.SqlParameter("@Sifra_Prj", IIf(bStaVnDrIsplatiDat(i).Sifra_Prj.Trim = "", DBNull.Value, bStaVnDrIsplatiDat(i).Sifra_Prj.Trim)))
+                .Parameters.Add(New System.Data.SqlClient.SqlParameter("@Sifra_Prj", IIf(Trim(bStaVnDrIsplatiDat(i).Sifra_Prj) = "", DBNull.Value, Trim(bStaVnDrIsplatiDat(i).Sifra_Prj))))
                 .Parameters.Add(New System.Data.SqlClient.SqlParameter("@Dan_Osl", bStaVnDrIsplatiDat(i).Dan_Osl))
                 .Parameters.Add(New System.Data.SqlClient.SqlParameter("@Iznos_Bruto", bStaVnDrIsplatiDat(i).Iznos_Bruto))
                 .Parameters.Add(New System.Data.SqlClient.SqlParameter("@Iznos_Neto", bStaVnDrIsplatiDat(i).Iznos_Neto))
