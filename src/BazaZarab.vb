@@ -568,6 +568,7 @@ Public Class BazaZarab
             ' A length change reallocates the array and drops every old code. Each incoming
             ' non-empty entry is then compared against an empty slot.
             If pvB.Length <> bSifZarabOsn.Length Then
+                If DajNizaZarabOsn <> "" Then ObrabCepnat(True)
                 ReDim bSifZarabOsn(ggg)
             End If
 
