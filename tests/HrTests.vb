@@ -194,6 +194,10 @@ Public Module HrTests
                         Vnesi(f, "txtBroj_Resenie", "5103")
                         Povikaj(f, "cmdBrisi_Click")
                         Assert.AreEqual(51, CInt(Vred("SELECT Sif_RabMesto FROM Rabotnik WHERE Sifra_Rab = 5101")), "moved back")
+                        ' From one decision to another by its number (as the code box's next and previous do).
+                        Dim res As New BazaResenijaVrab, g As New Greski
+                        res.Broj_Resenie = 5101
+                        Assert.IsTrue(res.Podigni("5150", PodigniOpcii.Postoecki, g) AndAlso res.Sif_Rabot = "5102", "decision 5150 loaded, employee " & res.Sif_Rabot)
                     End Sub, "a-resenijavrab")
     End Sub
 

@@ -79,6 +79,13 @@ Public Module MasterTests
     End Sub
     Public Sub TestRabMesta()
         Zapis(GetType(BazaRabMesto), "31", "Ime_RabMesto", "Referent", "Sef")
+        ' A coefficient, points and percentage with a fraction load as they are stored.
+        Pokreni.Sql("DELETE FROM RabMesta WHERE Sif_RabMesto = 32; INSERT INTO RabMesta (Sif_RabMesto, Ime_RabMesto, Koef_Sloz, Br_Boda, Proc_BenStaz) VALUES (32, 'Analiticar', 1.5, 2.25, 12.5);")
+        Pokreni.VoProgramot(Sub(m)
+                                Dim b As New BazaRabMesto, g As New Greski
+                                Assert.IsTrue(b.Podigni("32", PodigniOpcii.Postoecki, g), "loaded")
+                                Assert.AreEqual("1.5 2.25 12.5", b.Koef_Sloz & " " & b.Br_Boda & " " & b.Proc_BenStaz, "coefficient, points, percentage")
+                            End Sub)
     End Sub
     Public Sub TestObrazovanie()
         Zapis(GetType(BazaObrazovanie), "31", "Ime_Obraz", "Ekonomija", "Pravo")
