@@ -370,7 +370,7 @@ Public Class PecEtikNov
             .Parameters.Add(New SqlParameter("@DatPresDo", If(DatPresDo = "", CObj(DBNull.Value), CObj(Convert.ToDateTime(DatPresDo)))))
             ' When neither Dodadeni nor DodIzm is set, the four added/changed date parameters are
             ' not sent. DatumOd and DatumDo are passed as strings.
-            If Dodadeni Then
+            If Dodadeni And Not DodIzm Then
                 .Parameters.Add(New SqlParameter("@DatDodadeniOd", DatumOd))
                 .Parameters.Add(New SqlParameter("@DatDodadeniDo", DatumDo))
                 .Parameters.Add(New SqlParameter("@DatDodIzmOd", DBNull.Value))
