@@ -33,7 +33,7 @@ Partial Public Class IzvIzvestai
         Celija = Celija & "Ra~un isplatioca: " & Smetka & vbCrLf
         Celija = Celija & "Sifra detalnosti ispl: " & SifraDetal & vbCrLf
 
-        If OrgEd <> "" Then Celija = Celija & "za org. ed" & ImeOrgEd & vbCrLf
+        If OrgEd <> "" Then Celija = Celija & "za org. ed " & ImeOrgEd & vbCrLf
 
         If TekParam.Drzava = "SR" Then
             spr = "plRekapDanPridSR"
@@ -77,7 +77,7 @@ Partial Public Class IzvIzvestai
 
         If Firma = 0 Then Msg.Por("VnFirma") : Exit Sub
 
-        If OrgEd <> "" Then Celija = Celija & "za org. ed" & ImeOrgEd & vbCrLf
+        If OrgEd <> "" Then Celija = Celija & "za org. ed " & ImeOrgEd & vbCrLf
 
         With cmdPrv
             .Connection = cn : .CommandTimeout = TekOpc.TimeOutGolem : .CommandType = CommandType.StoredProcedure : .Parameters.Clear()
@@ -109,7 +109,7 @@ Partial Public Class IzvIzvestai
 
         If Firma = 0 Then Msg.Por("VnFirma") : Exit Sub
 
-        If OrgEd <> "" Then Celija = Celija & "za org. ed" & ImeOrgEd & vbCrLf
+        If OrgEd <> "" Then Celija = Celija & "za org. ed " & ImeOrgEd & vbCrLf
 
         With cmdPrv
             .Connection = cn : .CommandTimeout = TekOpc.TimeOutGolem : .CommandType = CommandType.StoredProcedure : .Parameters.Clear()
