@@ -233,6 +233,7 @@ Partial Public Class IzvPreglIzvestai
         If sOutput = "E" Or sOutput = "P" Or sOutput = "G" Or sOutput = "XLS" Then
             Dim pInParam As New CrystalDecisions.Shared.ParameterDiscreteValue
             pInParam.Value = PrikaziEvidStaz
+            pvCollection.Clear()
             pvCollection.Add(pInParam)
             oRpt.DataDefinition.ParameterFields.Item("PrikEvidStaz").ApplyCurrentValues(pvCollection)
         End If
