@@ -297,6 +297,15 @@ Public Module AttendanceTests
                         Dim t As DataTable = Izvestaj("a-izvzadocneti", Filter)
                         Assert.AreEqual(30L, CLng(Red(t, "Datum = #1/1/2029#")("Minuti")), "late on Monday")
                         Assert.AreEqual(2, t.Select("Sifra_Rab = 6101").Length, "late days")
+                        ' The preview's header keeps the period above the late-arrival time.
+                        Dim f As Form = Otvori("a-izvzadocneti", Filter)
+                        DirectCast(Pokreni.Clen(f, "btnPreview"), RadioButton).Checked = True
+                        DirectCast(Pokreni.Clen(f, "cmdPrikazi"), Button).PerformClick()
+                        Dim v As IzvPreglOpst = Pokreni.Forma(Of IzvPreglOpst)()
+                        f.Close()
+                        Dim z As String = DirectCast(Pokreni.Clen(Pokreni.Clen(v, "crViewer"), "txtZaglavie"), TextBox).Text
+                        v.Close()
+                        Assert.IsTrue(z.Contains("Avtor: od 01/01/2029 do 31/01/2029"), "period in the header: " & z)
                     End Sub)
     End Sub
 

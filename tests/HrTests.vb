@@ -365,6 +365,22 @@ Public Module HrTests
     Public Sub TestPodgEvalRabot()
         Dim t As DataTable = Izvestaj("a-podgevalrabot", "lstSifra_Firma", "51", "txtDatum_Eval", Godina2031(0), "txtDatum_Do", Godina2031(1))
         Assert.AreEqual("51:3,52:B", String.Join(",", t.Rows.Cast(Of DataRow).Select(Function(r) r("Sif_KritEval").ToString() & ":" & If(IsDBNull(r("OcenaC")), CDec(r("OcenaN")).ToString("0"), r("OcenaC").ToString()))), "averages")
+        ' In KS the evaluations (filtered) preview in their KS layout.
+        Dim z As String = ""
+        VoProgramot(Sub(f)
+                        TekParam.Drzava = "KS"
+                        Try
+                            Vnesi(f, "lstSifra_Firma", "51", "txtDatum_Eval", Godina2031(0), "txtDatum_Do", Godina2031(1), "chFiltriraj", True)
+                            DirectCast(Pokreni.Clen(f, "btnPreview"), RadioButton).Checked = True
+                            DirectCast(Pokreni.Clen(f, "cmdPrikazi"), Button).PerformClick()
+                        Finally
+                            TekParam.Drzava = "MK"
+                        End Try
+                        Dim v As IzvPreglOpst = Pokreni.Forma(Of IzvPreglOpst)()
+                        z = DirectCast(Pokreni.Clen(Pokreni.Clen(v, "crViewer"), "txtZaglavie"), TextBox).Lines(0)
+                        v.Close()
+                    End Sub, "a-podgevalrabot")
+        Assert.IsTrue(z.EndsWith("plEvalRabotOsnKS"), "KS layout: " & z)
     End Sub
 
     Public Sub TestPregDogVrab()
