@@ -542,12 +542,12 @@ Partial Public Class ObrPrevzPodatRabVreme
 
             ElseIf PosledenKod = "V" Then
 
-                ' The TOP 1 row has no ORDER BY, so the server decides which "D" entry is read. A
+                ' The TOP 1 row is the latest "D" entry. A
                 ' missing row makes Convert.ToDateTime return DateTime.MinValue from Nothing, and
                 ' RSMDen becomes very large.
                 CmdLokInce = New SqlCommand( _
                     "Select  TOP 1 Datum FROM VlezIzlezRab WHERE Sifra_Rab=@Sifra" + _
-                    " AND Kod='D' AND Datum < GetDate()", _
+                    " AND Kod='D' AND Datum < GetDate() ORDER BY Datum DESC", _
                     cn, Trans)
                 CmdLokInce.Parameters.AddWithValue("@Sifra", Sifra)
                 DatumPoslDen = Convert.ToDateTime(CmdLokInce.ExecuteScalar())
