@@ -344,7 +344,7 @@ Partial Public Class MaskVnDrIsplatiDat
         If Boja.G + iBroj > 255 Then dG = 255 - iBroj Else dG = Boja.G + iBroj
         If Boja.B + iBroj > 255 Then dB = 255 - iBroj Else dB = Boja.B + iBroj
 
-        s.BackColor = Color.FromArgb(dR, dB, dG)
+        s.BackColor = Color.FromArgb(dR, dG, dB)
         s.Font = New Font("Tahoma", 11, FontStyle.Regular, GraphicsUnit.Point, 0)
         Try
             dgVnDrIsplatiDat.Rows(Redica).Cells(Kolona).Style = s
