@@ -154,9 +154,9 @@ Partial Public Class MaskVnZadr
         End If
 
         ' In this mode the monthly field holds a percentage (see txtSif_Zadr_Validated), so each
-        ' field is limited to MaxProcent instead of being summed.
+        ' shown field is limited to MaxProcent instead of being summed.
         If wNacPresm = "0009" Then
-            If Konv.TxtVoInt(Me.txtVk_Iznos.Text) > MaxProcent _
+            If (Me.txtVk_Iznos.Visible AndAlso Konv.TxtVoInt(Me.txtVk_Iznos.Text) > MaxProcent) _
                     OrElse Konv.TxtVoInt(Me.txtPrva_Rata.Text) > MaxProcent _
                     OrElse Konv.TxtVoInt(Me.txtMes_Rata.Text) > MaxProcent Then
                 Msg.Por("GolemProcent")
