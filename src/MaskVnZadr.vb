@@ -255,6 +255,7 @@ Partial Public Class MaskVnZadr
                 If wNacPresm = "0009" Then
                     lblMes_Rata.Text = resTek.GetStrRob("m-procent")
                     txtPrva_Rata.Text = "0"
+                    MojVnZadr.Prva_Rata = 0
                     txtPrva_Rata.Visible = False
                     lblPrva_Rata.Visible = False
                     txtVk_Iznos.Visible = False
