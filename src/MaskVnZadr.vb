@@ -347,14 +347,15 @@ Partial Public Class MaskVnZadr
 
         Dim PomMesInt As Integer
         Dim IndKon As Integer = 0
+        Dim MaksKon As Integer = Math.Max(100, 12 * (Konv.TxtVoInt(Microsoft.VisualBasic.Left(KrMesec, 4)) - Konv.TxtVoInt(Microsoft.VisualBasic.Left(PocMesec, 4)) + 1))
 
         ' The year/month text is "YYYY/MM", so a plain string comparison follows calendar order.
         ' Both ends are counted: year Y month 11 to year Y+1 month 02 gives 4.
         While PocMesec <= KrMesec
 
-            ' The loop stops after 101 months, so a reversed or malformed range cannot keep it
-            ' running.
-            If IndKon > 100 Then
+            ' The loop stops after at least 101 months, or after the months of the years spanned, so
+            ' a reversed or malformed range cannot keep it running.
+            If IndKon > MaksKon Then
                 Exit While
             End If
             ' Characters 5-6 are the month after the slash. Month 12 rolls over to month 01 of the
