@@ -131,6 +131,22 @@ Public Module AttendanceTests
         Assert.IsTrue(String.Join(" | ", Pokreni.Poraki).Contains("prijaven"), "repeat refused: " & String.Join(" | ", Pokreni.Poraki))
     End Sub
 
+    ' a-vlizl: after a return (V), the leave of the day (Z) is judged from the latest arrival (D), seven hours ago,
+    ' not from an older one (issue 37).
+    Public Sub TestVlIzlPoslednoD()
+        Podatoci()
+        Pokreni.Sql("INSERT IGNORE INTO Rabotnik (Sifra_Rab, ImeRab, Sifra_Firma, Sifra_Oe, Br_Boda) VALUES (6104, 'Rab D', 61, 61, 0);" &
+                    "DELETE FROM VlezIzlezRab WHERE Sifra_Rab = 6104; INSERT INTO VlezIzlezRab VALUES (6104, NOW() - INTERVAL 3 DAY, 'D', 'D')," &
+                    " (6104, NOW() - INTERVAL 7 HOUR, 'D', 'D'), (6104, NOW() - INTERVAL 4 HOUR, 'P', 'D'), (6104, NOW() - INTERVAL 3 HOUR, 'V', 'D')")
+        VoProgramot(Sub()
+                        Dim f As Form = MeniAktSite.MeniAkt("a-vlizl")
+                        Pokreni.Clen(f, "txtSifra_Rab").Text = "6104"
+                        Povikaj(f, "txtSifra_Rab_Validated")
+                        f.Close()
+                        Assert.AreEqual("Z", CStr(Vred("SELECT Kod FROM VlezIzlezRab WHERE Sifra_Rab = 6104 ORDER BY Datum DESC LIMIT 1")), "leave")
+                    End Sub, False)
+    End Sub
+
     ' a-prisutnost: a leave period is saved; an overlapping one is reported; leave over days with clock
     ' events is refused; a working day that ended after the working hours offers the rest as a period.
     Public Sub TestPrisutnost()

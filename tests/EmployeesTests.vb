@@ -451,6 +451,23 @@ Public Module EmployeesTests
                         Pokreni.Kluci("20032026{TAB}{TAB}5000"), Pokreni.Klik(Function() g, 2, 0), Pokreni.Pritisni(Function() f, "cmdPotv"))
     End Sub
 
+    ' a-vndrisplati: the only payment of a month deleted in the grid and saved is gone (issue 37).
+    Public Sub TestDrIsplatiBrisiSite()
+        Podatoci() : Rabotnici(782)
+        Pokreni.Sql("DELETE FROM DrIsplati WHERE Sif_Rabot = 783; INSERT INTO DrIsplati (Sifra_Firma, Sif_Rabot, GodMes, Sif_Isplata, Datum, Dan_Osl, Iznos_Bruto, Izn_PD, Iznos_Neto)" &
+                    " VALUES (71, 783, '2026/03', 71, '2026-03-05', 0, 1000, 100, 900);")
+        Pokreni.VoProgramot(Sub(m)
+                                Dim f As MaskOpst = MeniAktSite.MeniAkt("a-vndrisplati")
+                                Vnesi(f, "txtSif_Rabot", "783", "txtGodMes", "2026/03", "txtSif_Isplata", "71")
+                                Dim g As DataGridView = K(f, "dgVnDrIsplatiDat")
+                                Assert.AreEqual(1000D, CDec(g.Rows(0).Cells("Izn_Bruto").Value), "loaded")
+                                g.Rows.RemoveAt(0)
+                                f.PotvrdiBezClick()
+                                f.Dispose()
+                                Assert.AreEqual(0L, Skalar("SELECT COUNT(*) FROM DrIsplati WHERE Sif_Rabot = 783"), "deleted")
+                            End Sub)
+    End Sub
+
     ' a-vndrzadrski: an employee's one-off deductions of a month, to payees (partners), shown again with the payee's name.
     Public Sub TestDrZadrski()
         Podatoci() : Rabotnici(784)
@@ -486,6 +503,22 @@ Public Module EmployeesTests
                         Pokreni.Kluci("786{TAB}10{TAB}"), Pokreni.Klik(Function() g, 0, 0), Pokreni.Kluci("P71{ENTER}{ENTER}60{ENTER}{ENTER}P72{ENTER}{ENTER}50"),
                         Pokreni.Klik(Function() g, 5, 0), Pokreni.Pritisni(Function() f, "cmdPotv"), Pokreni.Odgovori("pogolem od 100"),
                         Pokreni.Klik(Function() g, 4, 1), Pokreni.Kluci("40{TAB}"), Pokreni.Pritisni(Function() f, "cmdPotv"))
+    End Sub
+
+    ' a-vnprogr: the only programme of an earning deleted in the grid and saved is gone (issue 37).
+    Public Sub TestVnProgrBrisiSite()
+        Podatoci() : Rabotnici(786)
+        Pokreni.Sql("DELETE FROM ProgramiRasp WHERE Sif_Rabot = 787; INSERT INTO ProgramiRasp (Sif_Rabot, Sif_Zarab, Sif_Progr, Procent) VALUES (787, 10, 'P71', 100);")
+        Pokreni.VoProgramot(Sub(m)
+                                Dim f As MaskOpst = MeniAktSite.MeniAkt("a-vnprogr")
+                                Vnesi(f, "txtSif_Rabot", "787", "txtSif_Zarab", "10")
+                                Dim g As DataGridView = K(f, "dgVnProgr")
+                                Assert.AreEqual("P71", CStr(g.Rows(0).Cells("Sif_Progr").Value), "loaded")
+                                g.Rows.RemoveAt(0)
+                                f.PotvrdiBezClick()
+                                f.Dispose()
+                                Assert.AreEqual(0L, Skalar("SELECT COUNT(*) FROM ProgramiRasp WHERE Sif_Rabot = 787"), "deleted")
+                            End Sub)
     End Sub
 
     ' The quick search of the code boxes (End): an employee by part of the name (a-avansieden), a partner by
