@@ -372,7 +372,7 @@ Partial Public Class IzvIzvestai
 
         ' This header line is appended after the deduction line, so it prints below it.
         If OrgEd <> "" Then
-            Param = Param & "za org. ed" & ImeOrgEd & vbCrLf
+            Param = Param & "za org. ed " & ImeOrgEd & vbCrLf
         End If
         repIzv = New IzvPreglIzvestai(ImeSP, rs, Tekst, Param, TekstIzgled, EkranPrinter)
         repIzv.Text = Tekst

@@ -164,7 +164,7 @@ Partial Public Class IzvIzvestai
         End If
 
         If OrgEd <> "" Then
-            SopstPodnasl += "za org. ed" + ImeOrgEd + vbCrLf
+            SopstPodnasl += "za org. ed " + ImeOrgEd + vbCrLf
         End If
 
 

@@ -350,7 +350,7 @@ Partial Public Class IzvIzvestai
 
         ' Building the header after the command is fine, because Celija is only used by the
         ' constructor below.
-        If orged <> "" Then Celija = Celija & "za org. ed" & imeorged & vbCrLf
+        If orged <> "" Then Celija = Celija & "za org. ed " & imeorged & vbCrLf
         rep = New IzvPreglIzvestai(spr, sprSR, Naslov, Celija, dopis1, EkranPrinter)
         rep.Text = Naslov
         rep.OutPutNa = EkranPrinter
