@@ -1435,6 +1435,7 @@ Public Class BazaRabotnik
             ' differs are replaced and mark the record as changed. The comparison is made before
             ' Trim, so "5 " against "5" still counts as a change.
             If ArTmp.Length <> bSif_Jazik.Length Then
+                If Join(bSif_Jazik, "") <> "" Then ObrabCepnat(True)
                 ReDim bSif_Jazik(J)
             End If
             For i = 0 To J
