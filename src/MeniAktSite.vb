@@ -426,6 +426,7 @@ Public Class MeniAktSite
         Dim FAbout As frmAbout
         FAbout = New frmAbout
         FAbout.ShowDialog()
+        FAbout.Dispose()
     End Sub
     Private Shared Sub FrmVLIzl(ByVal AktMoznost As String)
     End Sub
