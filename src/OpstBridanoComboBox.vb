@@ -187,6 +187,7 @@ Public Class OpstBridanoComboBox
         End If
 
         VlezVoGrid.Close()
+        VlezVoGrid.Dispose()
 
         If VratenaVred <> "" Then
             ' Code and name are split at the first space. For example, "0012 Ime" gives code
