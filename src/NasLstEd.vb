@@ -343,7 +343,6 @@ Public Class NasLstEd
             If Not k.Pole.VoRed() Then Exit Sub
             If k.Izlez IsNot Nothing AndAlso Not k.Izlez() Then Exit Sub
             If MojPoteg <> bPoteg Then Exit Sub
-            ' A box that raises no TextChanged (the code box BridanoSifra) reaches its cell here.
             Items(bTekRed).SubItems(bTekKol).Text = k.Pole.Text
             If Red <> bTekRed AndAlso bCallBack IsNot Nothing Then
                 If Not bCallBack(bTekRed + 1) Then Exit Sub
