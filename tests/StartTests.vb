@@ -170,6 +170,16 @@ Public Module StartTests
         Assert.AreEqual(90, TekParam.DefTimeOutIzv, "report time-out")
     End Sub
 
+    ' a-about: T, which starts a batch file that is not there, leaves the program running; OK closes the box.
+    Public Sub TestZaNasT()
+        Pokreni.Izvrsi(Pokreni.Najavi(), Pokreni.Posle(Sub() Stavka(modPrv.oForm, "a-about").PerformClick()),
+                       Pokreni.So(Of frmAbout)(Sub(f)
+                                                   Pokreni.Kucaj(f, Keys.T)
+                                                   DirectCast(Clen(f, "Ok"), Button).PerformClick()
+                                               End Sub),
+                       Pokreni.Kraj())
+    End Sub
+
     ' The tile menu's end button asks (No keeps the program), the menu key a-kraj ends it at once.
     Public Sub TestKraj()
         Dim kraj As Func(Of Boolean) = Pokreni.Posle(Sub() Plocka(modPrv.oForm, MeniAktSite.MeniMapIme("a-kraj")).PerformClick())
