@@ -199,10 +199,12 @@ Public Class ObrPodMes
 
     ''' <summary>
     ''' Entering the hours field always replaces its text with working days times 8. For example, 22
-    ''' working days give 176. An empty or unparseable year-month makes DateTime.Parse throw.
+    ''' working days give 176. An empty or unparseable year-month leaves the field as it is.
     ''' </summary>
     Private Sub txtSati_Mes_Enter(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtSati_Mes.Enter
-        Dim iBrdenovi As Integer = RabotniDenovi(DateTime.Parse(txtGodMes.Text))
+        Dim GodMes As DateTime
+        If Not DateTime.TryParse(txtGodMes.Text, GodMes) Then Return
+        Dim iBrdenovi As Integer = RabotniDenovi(GodMes)
         Dim iSati As Integer = iBrdenovi * 8
         txtSati_Mes.Text = Konv.ObjVoStr(iSati)
 
