@@ -547,7 +547,7 @@ Public Class MaskGodOdmor
             If Not File.Exists(Path.Combine(strFilePathResenie, strFileNameResenie & ".doc")) Then
                 If GenerirajResGodOdmor(objApp) Then
                     If Msg.Pras("zacuvano", strFilePathResenie & "\" & strFileNameResenie, DaNe.Da, False, "otvori", "izlez") Then
-                        objDoc3 = New Word.Document
+                        objDoc3 = Nothing
                         objApp.Visible = True
                         Try
                             objDoc3 = objApp.Documents.Open(strFilePathResenie & "\" & strFileNameResenie & ".doc")
@@ -564,7 +564,7 @@ Public Class MaskGodOdmor
                 If Msg.Pras("postoi", strFilePathResenie & "\" & strFileNameResenie, DaNe.Da, False, "prezapisi", "izlez") Then
                     If GenerirajResGodOdmor(objApp) Then
                         If Msg.Pras("zacuvano", strFilePathResenie & "\" & strFileNameResenie, DaNe.Da, False, "otvori", "izlez") Then
-                            objDoc2 = New Word.Document
+                            objDoc2 = Nothing
                             objApp.Visible = True
                             Try
                                 objDoc2 = objApp.Documents.Open(strFilePathResenie & "\" & strFileNameResenie & ".doc")
@@ -584,7 +584,7 @@ Public Class MaskGodOdmor
         ElseIf MojGodOdmor.SostObj = SostDataObj.DefiniranOdBaza Then
             If File.Exists(Path.Combine(strFilePathResenie, strFileNameResenie & ".doc")) Then
                 If Msg.Pras("postoi", strFilePathResenie & "\" & strFileNameResenie, DaNe.Da, False, "otvori", "izlez") Then
-                    objDoc1 = New Word.Document
+                    objDoc1 = Nothing
                     objApp.Visible = True
                     Try
                         objDoc1 = objApp.Documents.Open(strFilePathResenie & "\" & strFileNameResenie & ".doc")
@@ -599,7 +599,7 @@ Public Class MaskGodOdmor
             Else
                 If GenerirajResGodOdmor(objApp) Then
                     If Msg.Pras("zacuvano", strFilePathResenie & "\" & strFileNameResenie, DaNe.Da, False, "otvori", "izlez") Then
-                        objDoc4 = New Word.Document
+                        objDoc4 = Nothing
                         objApp.Visible = True
                         Try
                             objDoc4 = objApp.Documents.Open(strFilePathResenie & "\" & strFileNameResenie & ".doc")
