@@ -793,6 +793,7 @@ Public Class MaskEvalRabot
             
             Dim IP As New IzborPrazen(wPole, False, False, False)
             IP.ShowDialog()
+            IP.Dispose()
             Return False
         End With
 
