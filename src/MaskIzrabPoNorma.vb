@@ -869,6 +869,7 @@ Public Class MaskIzrabPoNorma
                 ' False is returned.
                 Dim IzborForm As New IzborPrazen(wPole, False, False, False)
                 IzborForm.ShowDialog()
+                IzborForm.Dispose()
                 Return False
             End If
         End With
@@ -943,6 +944,7 @@ Public Class MaskIzrabPoNorma
                 If DaliPor Then
                     Dim IzborForm As New IzborPrazen(wPole, False, False, False)
                     IzborForm.ShowDialog()
+                    IzborForm.Dispose()
                 End If
                 Return False
             End If
@@ -1033,6 +1035,7 @@ Public Class MaskIzrabPoNorma
                 If DaliPor Then
                     Dim IzborForm As New IzborPrazen(wPole, False, False, False)
                     IzborForm.ShowDialog()
+                    IzborForm.Dispose()
                 End If
                 Return False
             End If
