@@ -573,6 +573,7 @@ Public Class MaskRabZadolzOprema
         LokRedica.Cells("imeoprema").Value = ""
         Dim IzborPrazna As New IzborPrazen(wPole, False, False, False)
         IzborPrazna.ShowDialog()
+        IzborPrazna.Dispose()
 
         Return False
     End Function
