@@ -297,6 +297,7 @@ Partial Public Class MaskOperacListaArt
         ' The confirmation defaults to No, so pressing Enter on the prompt keeps the row.
         If e.KeyCode = Keys.Delete AndAlso Msg.Pras("m-prasbrisired1", resTek.GetStrRob("m-prasbrisired2"), DaNe.Ne) Then
             dgVnOperac.Rows.RemoveAt(curR)
+            PresmSumaIznos()
         End If
         ' Handled is set even when the user answers No. This stops the grid's own Delete handling,
         ' which AllowUserToDeleteRows would otherwise allow without the confirmation.
