@@ -188,6 +188,8 @@ Public Module EmployeesTests
                                 f.Dispose()
                                 Assert.IsTrue(zdr > 0, "health rate shown")
                                 Assert.AreEqual("2026/05 168 " & zdr & " 0.00,2026/06 176 " & zdr & " 50000.00", Skalar("SELECT GROUP_CONCAT(GodMes, ' ', Sati_Mes, ' ', Proc_ZDR, ' ', MesProsPlata ORDER BY GodMes) FROM PodMes WHERE Sifra_Firma = 71 AND GodMes IN ('2026/05', '2026/06')"), "months saved")
+                                ' The PIO minimum wage the mask derives from the average wage (half of it) is saved as shown.
+                                Assert.AreEqual("25000.00", Convert.ToString(Skalar("SELECT Min_Plata_PIO FROM PodMes WHERE Sifra_Firma = 71 AND GodMes = '2026/06'")), "PIO minimum saved")
                             End Sub)
     End Sub
 

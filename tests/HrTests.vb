@@ -198,6 +198,14 @@ Public Module HrTests
                         Dim res As New BazaResenijaVrab, g As New Greski
                         res.Broj_Resenie = 5101
                         Assert.IsTrue(res.Podigni("5150", PodigniOpcii.Postoecki, g) AndAlso res.Sif_Rabot = "5102", "decision 5150 loaded, employee " & res.Sif_Rabot)
+                        ' A contract typed with an end date, then left with none by the box, is saved; the next decision starts
+                        ' with today's end date, not that one.
+                        Vnesi(f, "txtBroj_Resenie", "5151")
+                        Vnesi(f, "txtSif_Rabot", "5102", "lstTip", "53")
+                        Vnesi(f, "txtDatum_Od", #1/5/2032#, "txtDatum_Do", #6/30/2032#, "chDatPraz", True)
+                        DirectCast(f, MaskOpst).PotvrdiBezClick()
+                        Assert.AreEqual("-", CStr(Vred("SELECT IFNULL(CAST(DATE(Datum_Do) AS CHAR), '-') FROM ResenijaVrab WHERE Broj_Resenie = 5151")), "saved with no end date")
+                        Assert.AreEqual(Date.Today, DirectCast(Pokreni.Clen(f, "txtDatum_Do"), DateTimePicker).Value.Date, "end date of the next decision")
                     End Sub, "a-resenijavrab")
     End Sub
 
@@ -237,6 +245,12 @@ Public Module HrTests
                             dg.Rows.Clear()
                         Next
                         Assert.AreEqual("A51 Laptop 2034-02-01,A52 Telefon 2033-02-01", CStr(Vred("SELECT GROUP_CONCAT(z.Sif_Oprema, ' ', o.Ime, ' ', DATE(z.DatumProcenka) ORDER BY z.Sif_Oprema) FROM RabZadolzOprema z JOIN Oprema o ON o.Sif_Oprema = z.Sif_Oprema WHERE Sif_Rabot = 5101")), "items")
+                        ' Loaded again, every item deleted and saved: none is left.
+                        Vnesi(f, "txtSif_Rabot", "5101", "txtDatum_Od", #2/1/2031#)
+                        Assert.AreEqual(2, dg.Rows.Cast(Of DataGridViewRow).Count(Function(r) Not r.IsNewRow), "items loaded")
+                        dg.Rows.Clear()
+                        DirectCast(f, MaskOpst).PotvrdiBezClick()
+                        Assert.AreEqual(0, CInt(Vred("SELECT COUNT(*) FROM RabZadolzOprema WHERE Sif_Rabot = 5101")), "items deleted")
                     End Sub, "a-rabzadolzoprema")
     End Sub
 
