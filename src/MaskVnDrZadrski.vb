@@ -205,12 +205,12 @@ Partial Public Class MaskVnDrZadrski
         Dim pi As Integer
 
         ' Minus one leaves out the new-row placeholder at the end of the grid. If only that row is
-        ' present, Stavki is not replaced at all.
+        ' present, Stavki becomes an empty array.
         Dim BrojRedovi As Integer = dgVnDrZadrski.Rows.Count - 1
 
         pi = -1 : iBrojDB = -1
 
-        If BrojRedovi > 0 Then  'Ima nesto za prebivanje - ako ne, toj smesten kod brisej stavki od File - nema nista za pamtenje
+        If BrojRedovi >= 0 Then  'Ima nesto za prebivanje - ako ne, toj smesten kod brisej stavki od File - nema nista za pamtenje
             ReDim NovaStavka(-1)
             For i = 0 To BrojRedovi - 1
                 r = dgVnDrZadrski.Rows(i)
@@ -599,6 +599,7 @@ Partial Public Class MaskVnDrZadrski
                 ' blanked for the caller. The name column is left as it was.
                 Dim PrazenIzbor As New IzborPrazen(wPole, False, False, False)
                 PrazenIzbor.ShowDialog()
+                PrazenIzbor.Dispose()
                 ' Kolona 1 - bez ima nije validna sifra
                 wPole = ""
                 Return False
