@@ -437,6 +437,7 @@ Public Class MaskVnProgr
         ' The prompt defaults to No, so a row is removed only on an explicit yes.
         If e.KeyCode = Keys.Delete AndAlso Msg.Pras("m-prasbrisired1", resTek.GetStrRob("m-prasbrisired2"), DaNe.Ne) Then
             dgVnProgr.Rows.RemoveAt(RedicaBrisenje)
+            PrikSumaProcent()
         End If
         ' Reached only for Delete. Marking it handled stops the grid's own delete, whatever the
         ' answer was.
@@ -664,6 +665,7 @@ Public Class MaskVnProgr
             Else
                 Dim Izb As New IzborPrazen(wPole, False, False, False)
                 Izb.ShowDialog()
+                Izb.Dispose()
                 IP = False
             End If
 
