@@ -731,6 +731,7 @@ Partial Public Class MaskVnDrIsplatiDat
                 ' caller blanks the cell.
                 fIzborPrazen = New IzborPrazen(wPole, False, False, False)
                 fIzborPrazen.ShowDialog()
+                fIzborPrazen.Dispose()
                 bOK = False
                 wPole = ""
             End If
