@@ -429,6 +429,7 @@ Public Class MaskIzrabPoNorma
 
                 Dim OdbranoPole, ImeVrabotena, Sif_Rabot As String
                 OdbranoPole = Forma.Odbrano
+                Forma.Dispose()
 
                 ImeVrabotena = ""
                 Sif_Rabot = ""
