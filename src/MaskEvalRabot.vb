@@ -687,6 +687,7 @@ Public Class MaskEvalRabot
                         wMat = New frmMatic("LISTAVRED", arrStr)
                         wMat.ShowDialog()
                         Odbrano = wMat.Odbrano
+                        wMat.Dispose()
 
                         If Odbrano <> "" Then
 
