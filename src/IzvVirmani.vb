@@ -130,6 +130,7 @@ Public Class IzvVirmani
             ' PP40 does not look the recipient up. The recipient code is kept as given, and the
             ' printed name comes from ImePrim instead.
             If sKojVirman <> KojVirman.PP40 Then
+                sPrimac = "" : sMestoPrim = "" : sSmetkaPrim = "" : sBankaPrim = "" : sDBRPrim = ""
                 Dim KomintPrimac As New BazaKomint
                 k = KomintPrimac.Podigni(Primac, PodigniOpcii.Postoecki, GreskiPodigni)
                 If k Then sPrimac = KomintPrimac.Ime_Komint
