@@ -133,6 +133,7 @@ Public Class Msg
         Dim Rez As System.Windows.Forms.DialogResult
 
         Rez = Potvrda.ShowDialog
+        Potvrda.Dispose()
         EkranRes = Nothing
         If Rez = Windows.Forms.DialogResult.Yes Then
             Return True
@@ -331,6 +332,7 @@ Public Class Msg
         End With
 
         Rez = Karpa.ShowDialog
+        Karpa.Dispose()
         EkranRes = Nothing
         If Rez = Windows.Forms.DialogResult.Yes Then
             Return True
