@@ -11,7 +11,8 @@ Public Module ControlTests
         Pokreni.Sql("INSERT IGNORE INTO PodGod (Godina, Dan_Osl) VALUES (2061, 1000.50), (2062, 2000.25);")
     End Sub
 
-    ' a-pregpodgod, grid: the total row holds the sum of the column marked DaliSuma; its style keeps the format.
+    ' a-pregpodgod, grid: the total row holds the sum of the column marked DaliSuma; its style keeps the format. Grouped
+    ' by year it has a subtotal for each year; as a crosstab with no other data columns, a row for each year.
     Public Sub TestGridSuma()
         RasporedPodGod()
         Dim suma, vkupno As Decimal, stil As DataGridMojColumnStyle = Nothing
@@ -25,6 +26,24 @@ Public Module ControlTests
                        ReportTests.KrajKoga(Function() True))
         Assert.AreEqual(vkupno, suma, "total of Dan_Osl")
         Assert.IsTrue(stil.DaliSuma = "D" AndAlso stil.FormatStr = "#,##0.00" AndAlso stil.Alignment = HorizontalAlignment.Right, "summed amount column")
+        ' Grouped by year, one-row groups summed too (SubGr, Skrati1Grp N): a subtotal row for each year, none before the first.
+        IO.File.WriteAllText(modPrv.PatekaKonfig.Replace("\", "/") & "PodGod.xml", "<Koloni><G SubGr=""Godina"" Skrati1Grp=""N"" ForsPrazenRed=""N"" />" &
+            "<K ImeId=""Godina"" Naslov=""Godina"" Sirina=""6"" /><K ImeId=""Dan_Osl"" Naslov=""Dnevno osl."" Sirina=""12"" KojTip=""N"" DaliSuma=""D"" /></Koloni>")
+        Dim podzbirovi As String = ""
+        Pokreni.Izvrsi(Pokreni.Najavi(), ReportTests.Prikazi("a-pregpodgod", "btnEkran"), ReportTests.Gotov(),
+                       Pokreni.So(Of IzvPreglOpst)(Sub(v) podzbirovi = String.Join(",", DirectCast(Pokreni.Clen(v, "TabelaZaLW"), DataTable).Select("xxxsum12 = 'P'").Select(Function(r) Convert.ToString(r("Godina"))))),
+                       ReportTests.KrajKoga(Function() True))
+        ' A crosstab (KojTipIzv C) with no other data columns (CrTabOstPod blank): a row per year.
+        IO.File.WriteAllText(modPrv.PatekaKonfig.Replace("\", "/") & "PodGod.xml", "<Koloni><T KojTipIzv=""C"" /><C CrTabKlucRed=""Godina"" CrTabKlucRedTip=""N"" " &
+            "CrTabKlucKol=""Mes_Bruto_Limit1"" CrTabKlucTip=""N"" CrTabPodatoci=""Dan_Osl"" CrTabPodatTip=""N"" />" &
+            "<K ImeId=""Godina"" Naslov=""Godina"" Sirina=""6"" /><K ImeId=""Dan_Osl"" Naslov=""Dnevno osl."" Sirina=""12"" KojTip=""N"" /></Koloni>")
+        Dim redovi As Integer = -1
+        Pokreni.Izvrsi(Pokreni.Najavi(), ReportTests.Prikazi("a-pregpodgod", "btnEkran"), ReportTests.Gotov(),
+                       Pokreni.So(Of IzvPreglOpst)(Sub(v) redovi = DirectCast(Pokreni.Clen(v, "TabelaZaLW"), DataTable).Select("xxxsum12 IS NULL AND Godina IN (2061, 2062)").Length),
+                       ReportTests.KrajKoga(Function() True))
+        RasporedPodGod()
+        Assert.IsTrue(podzbirovi.Split(","c).Length >= 2 AndAlso Not podzbirovi.Split(","c).Contains(""), "a subtotal per year, none blank: " & podzbirovi)
+        Assert.AreEqual(2, redovi, "crosstab rows of 2061 and 2062")
     End Sub
 
     ' a-zarabeden: two earnings typed into the list of employee 8101, the second in a line added with Down (entered at

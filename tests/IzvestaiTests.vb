@@ -475,7 +475,8 @@ Public Module IzvestaiTests
 
     ' A payment order: kept in Virmani with the parties' accounts and the dates as typed (day-first), then
     ' printed on the Pret.xml printer "Virmani", the CUPS PDF printer of tests/run.sh, amount and purpose too;
-    ' a PP50 order too, with the parts of its payment and budget accounts apart.
+    ' a PP50 order too, with the parts of its payment and budget accounts apart; with banks per client and none chosen, an
+    ' order without the accounts of the one before.
     Public Sub TestVirman()
         Dim cel As String = "Faktura " & Diagnostics.Process.GetCurrentProcess().Id, pocetok As Date = Now
         VoProgramot(Sub()
@@ -488,6 +489,18 @@ Public Module IzvestaiTests
                         Next
                         Dim n As Object = Vred("SELECT CONCAT(Ska_Nal, ' ', Ska_Prim, ' ', Iznos, ' ', Sifra_Virman, ' ', Dat_Upl, ' ', Dat_Val) FROM Virmani WHERE Cel = '" & cel & "PP30'")
                         Assert.AreEqual("210000000094100 300000000094202 1500.00 PP30 2031-11-13 00:00:00 2031-11-14 00:00:00", n, "the order")
+                        ' Banks per client (kom_banki_sifr D) and none chosen: the next order takes no account of the one before.
+                        Dim staro As Object = Vred("SELECT kom_banki_sifr FROM KonfPL")
+                        Pokreni.Sql("UPDATE KonfPL SET kom_banki_sifr = 'D'")
+                        Try
+                            Dim f As Form = Otvori("a-virman", "txtVirman", "PP30", "txtNal", "941", "txtPrim", "942", "txtCel", cel & "D", "txtIznos", "100",
+                                                   "txtBankaNal", "", "txtBankaPrim", "", "txtDatUpl", #11/13/2031#, "txtDatVal", #11/14/2031#)
+                            DirectCast(Pokreni.Clen(f, "cmdPrikazi"), Button).PerformClick()
+                            f.Close()
+                        Finally
+                            Pokreni.Sql("UPDATE KonfPL SET kom_banki_sifr = " & If(IsDBNull(staro), "NULL", "'" & CStr(staro) & "'"))
+                        End Try
+                        Assert.AreEqual("|", Vred("SELECT CONCAT(Ska_Nal, '|', Ska_Prim) FROM Virmani WHERE Cel = '" & cel & "D'"), "no bank chosen: no account")
                     End Sub)
         Dim t As String = Pdf(pocetok, cel & "PP30", "-layout") & Pdf(pocetok, cel & "PP50", "-layout")
         Assert.IsTrue(t.Contains(cel) AndAlso t.Contains("1,500") AndAlso t.Contains(".00") AndAlso t.Contains("13112031") AndAlso t.Contains("14112031"), "printed: " & t)
