@@ -144,9 +144,9 @@ Public Class ObrOpst
 
         Call StesniRasiriForma()
 
-        Call NacrtajTekstPoraki()
-
         Call NacrtajZaednicki()
+
+        Call NacrtajTekstPoraki()
 
         Call NacrtajPaneli()
 
@@ -270,8 +270,10 @@ Public Class ObrOpst
                 Case "TextBox", "NumTextBox", "BridanoSifra", "StrTextBox", "Kluc", "OpstTextBox", "BarTextBox", "OpstTextMultBox"
                     Dim mot As OpstTextBox
 
-                    mot = MojaKontr
-                    mot.MojReadOnly(Not DrugoEnabled)
+                    mot = TryCast(MojaKontr, OpstTextBox)
+                    If mot IsNot Nothing Then
+                        mot.MojReadOnly(Not DrugoEnabled)
+                    End If
 
             End Select
         Next MojaKontr
