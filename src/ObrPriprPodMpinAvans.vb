@@ -134,6 +134,7 @@ Public Class ObrPriprPodMpinAvans
         Dim ExportPath As String
 
         ExportPath = DefExportPath()
+        If ExportPath = "" Then Exit Sub
 
 
         TekstPoraki.Text = ""
@@ -142,6 +143,7 @@ Public Class ObrPriprPodMpinAvans
         If IO.Directory.Exists(ExportPath) = False Then
             IO.Directory.CreateDirectory(ExportPath)
         End If
+        Me.dsCsv.Reset()
         Try
             With cmd
                 .Connection = modPrv.cn
@@ -246,7 +248,7 @@ Public Class ObrPriprPodMpinAvans
                     ' A null column still keeps its place as an empty field between separators.
                     If Not (r(j) Is DBNull.Value) Then
                         If InStr(r(j).ToString, mseparator) > 0 Then
-                            s &= mTextQualifier & r(j).ToString & mTextQualifier
+                            s &= ControlChars.Quote & r(j).ToString.Replace(ControlChars.Quote, ControlChars.Quote & ControlChars.Quote) & ControlChars.Quote
                         Else
                             s &= r(j).ToString
                         End If
