@@ -353,7 +353,7 @@ Public Class ObrPresmPlata
                 TekstPoraki.Text &= "Gotovo "
             End With
         Catch ex As Exception
-            SqlTrans.Rollback()
+            If SqlTrans IsNot Nothing AndAlso SqlTrans.Connection IsNot Nothing Then SqlTrans.Rollback()
 
             TekstPoraki.Text = "Neuspe{no"
             TekstPoraki.BackColor = Color.Red
