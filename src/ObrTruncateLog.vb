@@ -44,8 +44,6 @@ Public Class ObrTruncateLog : Inherits ObrOpst
     End Sub
 
     Protected Overrides Sub DrugoLoad()
-        Dim fnt As New Font(LorriBex.fontTekNum, 11)
-
         TekstPoraki.Height = 50
         Me.ActiveControl = txtZapocni
     End Sub
