@@ -121,7 +121,7 @@ Public Class ObrVnAvanPesmZadr : Inherits ObrOpst
             End With
 
         Catch ex As Exception
-            kmTran.Rollback()
+            If kmTran IsNot Nothing AndAlso kmTran.Connection IsNot Nothing Then kmTran.Rollback()
             TekstPoraki.Text = "NeuspesenVnesSiteRabVoPresmZadr"
             ' The red background set on failure is not reset by the next successful run, which
             ' only clears and appends the text.
