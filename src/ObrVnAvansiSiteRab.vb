@@ -138,7 +138,7 @@ Public Class ObrVnAvansiSiteRab
 
         Catch ex As Exception
 
-            trans.Rollback()
+            If trans IsNot Nothing AndAlso trans.Connection IsNot Nothing Then trans.Rollback()
 
             TekstPoraki.Text = "NeuspesenVnesSiteRab"
 
