@@ -96,8 +96,8 @@ Public Class ObrVnDatumIsp
 
         Catch ex As Exception
 
-            ' Any failure rolls back, so no partial payout date is kept.
-            trans.Rollback()
+            ' Any failure after the transaction starts rolls back, so no partial payout date is kept.
+            If trans IsNot Nothing AndAlso trans.Connection IsNot Nothing Then trans.Rollback()
 
             TekstPoraki.Text = "Neuspe{no"
             TekstPoraki.BackColor = Color.Red
