@@ -231,7 +231,7 @@ Public Class ObrVnDrIsplatiSiteRab
 
             End If
         Catch Ex As Exception
-            RTrans.Rollback()
+            If RTrans IsNot Nothing AndAlso RTrans.Connection IsNot Nothing Then RTrans.Rollback()
             TekstPoraki.Text = "NeuspesenVnesSiteRab"
             TekstPoraki.BackColor = Color.Red
             TekstPoraki.ForeColor = Color.Black
