@@ -141,7 +141,7 @@ Public Class ObrVnProcOstv
                 TekstPoraki.Text &= "Gotovo "
             End With
         Catch Ex As Exception
-            RTrans.Rollback()
+            If RTrans IsNot Nothing AndAlso RTrans.Connection IsNot Nothing Then RTrans.Rollback()
             TekstPoraki.Text = "Neuspe{no"
             TekstPoraki.BackColor = Color.Red
             TekstPoraki.ForeColor = Color.Black
