@@ -251,12 +251,13 @@ Public Class ObrVnZarSiteRab
                 Dim Denovi As Integer
                 Dim GodMes As DateTime
                 Dim Sati As Integer
-                ' The month field must already hold text that DateTime.Parse accepts, or this
-                ' throws.
-                GodMes = DateTime.Parse(txtGodMes.Text)
-                Denovi = RabotniDenovi(GodMes)
-                Sati = Denovi * 8
-                txtSati.Text = Konv.ObjVoStr(Sati)
+                ' Hours are filled in only when the month field holds text that DateTime.TryParse
+                ' accepts.
+                If DateTime.TryParse(txtGodMes.Text, GodMes) Then
+                    Denovi = RabotniDenovi(GodMes)
+                    Sati = Denovi * 8
+                    txtSati.Text = Konv.ObjVoStr(Sati)
+                End If
             End If
         End If
         OdiNaSlednoPole()
