@@ -137,7 +137,7 @@ Public Class ObrVnZarSiteRabNova
                 TekstPoraki.Text &= "Postapkata e uspe{no zavr{ena"
             End With
         Catch ex As Exception
-            tranx.Rollback()
+            If tranx IsNot Nothing AndAlso tranx.Connection IsNot Nothing Then tranx.Rollback()
             TekstPoraki.Text = "Postapkata e NEuspe{no zavr{ena"
             TekstPoraki.BackColor = Color.Red
             TekstPoraki.ForeColor = Color.Black
