@@ -66,7 +66,7 @@ Public Class ObrVnZarSiteRabOdRab
 
         TekstPoraki.Text = ""
 
-        ' Fails when the firm or year-month is empty, or the percentage text is exactly "0". Empty
+        ' Fails when the firm or year-month is empty, or the percentage is empty or zero. Empty
         ' hours are not rejected here.
         If Proveri() = False Then
             MsgBox("Nedefiniran")
@@ -107,7 +107,7 @@ Public Class ObrVnZarSiteRabOdRab
             End With
 
         Catch ex As Exception
-            tran.Rollback()
+            If tran IsNot Nothing AndAlso tran.Connection IsNot Nothing Then tran.Rollback()
             TekstPoraki.Text = "Postapkata e Neuspe{no zavr{ena"
             TekstPoraki.BackColor = Color.Red
             TekstPoraki.ForeColor = Color.Black
@@ -125,7 +125,7 @@ Public Class ObrVnZarSiteRabOdRab
     End Sub
 
     Private Function Proveri() As Boolean
-        If lstSifra_Firma.Text = "" Or txtGodMes.Text = "" Or txtProcent.Text = "0" Then
+        If lstSifra_Firma.Text = "" Or txtGodMes.Text = "" Or wPlata5.Konv.TxtVoDec(txtProcent.Text.Trim) = 0 Then
             Proveri = False
             Exit Function
         End If
