@@ -89,6 +89,7 @@ Public Class OpstBridanoComboBox
         Dim ProcST As String = "pl_podigni_sifrovnik"
         Dim Read As SqlDataReader
 
+        BeginUpdate()
         Try
             With Cmd
                 .CommandType = CommandType.StoredProcedure
@@ -110,7 +111,20 @@ Public Class OpstBridanoComboBox
 
                 Read = .ExecuteReader(CommandBehavior.Default)
 
-                ' Rows are loaded only when the return value is 0.
+                ' A blank first entry with code " " gives an empty choice. NajdiPrikazi maps
+                ' an empty code to the same " ".
+                Dodaj(" ", "")
+
+                While Read.Read
+                    ' Column 0 is the code and column 1 the name, both trimmed.
+                    SifraPod = Konv.ObjVoStr(Read(0)).Trim()
+                    ImePod = Konv.ObjVoStr(Read(1)).Trim()
+
+                    Dodaj(SifraPod, ImePod)
+                End While
+                Read.Close()
+
+                ' Rows are kept only when the return value is 0. It is set once the reader is closed.
                 If Convert.ToInt32(.Parameters("@Greska").Value) = 0 Then
                     Dospet = True
                 Else
@@ -118,26 +132,12 @@ Public Class OpstBridanoComboBox
                 End If
 
                 If Dospet Then
-                    BeginUpdate()
-
-                    ' A blank first entry with code " " gives an empty choice. NajdiPrikazi maps
-                    ' an empty code to the same " ".
-                    Dodaj(" ", "")
-
-                    While Read.Read
-                        ' Column 0 is the code and column 1 the name, both trimmed.
-                        SifraPod = Konv.ObjVoStr(Read(0)).Trim()
-                        ImePod = Konv.ObjVoStr(Read(1)).Trim()
-
-                        Dodaj(SifraPod, ImePod)
-                    End While
-                    Read.Close()
-
                     ' Reselects the code that was selected before the list was cleared.
                     OdberiZapis(MomentalnaSifra, Nothing)
 
                     bNapolnet = True
-                    EndUpdate()
+                Else
+                    BrisiCelaLista()
                 End If
 
             End With
@@ -150,6 +150,8 @@ Public Class OpstBridanoComboBox
             If Read IsNot Nothing AndAlso Not Read.IsClosed Then
                 Read.Close()
             End If
+        Finally
+            EndUpdate()
         End Try
 
     End Sub
@@ -191,11 +193,11 @@ Public Class OpstBridanoComboBox
 
         If VratenaVred <> "" Then
             ' Code and name are split at the first space. For example, "0012 Ime" gives code
-            ' "0012" and name "Ime". Without a space, Pozic falls back to the code length from
+            ' "0012" and name "Ime". Without a space, the code takes the code length from
             ' Sifrovnici.
             Dim Pozic As Integer = InStr(VratenaVred, " ")
             If Pozic < 1 Then
-                Pozic = Sifrovnici.OdrDolzSifra(bKojSifrovnik)
+                Pozic = Sifrovnici.OdrDolzSifra(bKojSifrovnik) + 1
             End If
 
             Dim SifraPod As String = Mid(VratenaVred, 1, Pozic - 1)
