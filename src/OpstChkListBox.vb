@@ -443,6 +443,7 @@ Public Class OpstChkListBox : Inherits CheckedListBox
   Public Sub PopolniListaZavrsi()
     If bImaZapis Then
       With Me
+        .DataSource = Nothing
         .DataSource = arrMatic
         .DisplayMember = "getIme"
         .ValueMember = "getKod"
@@ -539,6 +540,7 @@ Public Class OpstChkListBox : Inherits CheckedListBox
     Dim KojElemCek As Integer
 
     ' Key "1" checks the selected item. Keys "0" and "2" uncheck it.
+    If Me.SelectedIndex < 0 Then Exit Sub
     If e.KeyChar = "1" Then
       KojElemCek = Me.SelectedIndex
       SetItemCheckState(KojElemCek, CheckState.Checked)
