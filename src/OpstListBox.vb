@@ -35,7 +35,7 @@ Public Class OpstListBox
     End Sub
 
     ''' <summary>
-    ''' Enter, click-away validation and double click all end here. The list shrinks to one row,
+    ''' Enter and double click end here. The list shrinks to one row,
     ''' shows the selection and moves focus on by sending Tab.
     ''' </summary>
     Protected Overrides Sub OnDoubleClick(ByVal e As System.EventArgs)
@@ -45,7 +45,8 @@ Public Class OpstListBox
     End Sub
 
     Protected Overrides Sub OnValidating(ByVal e As CancelEventArgs)
-        Me.OnDoubleClick(e)
+        Me.Height = 20
+        Me.TopIndex = Me.SelectedIndex
     End Sub
 
     Public Sub New()
