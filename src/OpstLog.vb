@@ -47,7 +47,11 @@ Public Class OpstLog
             ' The server write is attempted first. VB "And" evaluates both sides, so the file
             ' write still happens after a server failure. The result is True only if every
             ' attempted write succeeded.
-            DodajRed = DodajRed And DodajRedNaServer(Kod, Tip, Izvor, Tekst)
+            Try
+                DodajRed = DodajRed And DodajRedNaServer(Kod, Tip, Izvor, Tekst)
+            Catch SE As Exception
+                DodajRed = False
+            End Try
         End If
 
         If (Me.bLogirajKade = LogirajKade.VoFile) OrElse (Me.bLogirajKade = LogirajKade.VoFileINaServer) Then
