@@ -207,7 +207,7 @@ Public Class OpstMaskTabPage
           End If
 
           ' Key fields switch Enabled. A non-key DatumTextBox switches Enabled, while the listed
-          ' text box types switch MojReadOnly instead. Any other control, such as a combo box or
+          ' text box types switch MojReadOnly (ReadOnly for a plain TextBox) instead. Any other control, such as a combo box or
           ' button, is left as it is.
           If DaliKluc Then
             TekKontrol.Enabled = KlucEnabled
@@ -218,9 +218,13 @@ Public Class OpstMaskTabPage
                 TekKontrol.Enabled = DrugoEnabled
 
               Case "TextBox", "NumTextBox", "BridanoSifra", "StrTextBox", "Kluc", "OpstTextBox"
-                TekTextBox = TekKontrol
+                TekTextBox = TryCast(TekKontrol, OpstTextBox)
 
-                TekTextBox.MojReadOnly(Not DrugoEnabled)
+                If TekTextBox IsNot Nothing Then
+                  TekTextBox.MojReadOnly(Not DrugoEnabled)
+                ElseIf TypeOf TekKontrol Is TextBox Then
+                  CType(TekKontrol, TextBox).ReadOnly = Not DrugoEnabled
+                End If
 
             End Select
 
