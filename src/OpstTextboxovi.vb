@@ -34,6 +34,7 @@ Public Class OpstSifComboBox
       ' Letters, digits and separators are swallowed after the search so the box does not insert
       ' them a second time.
       Case Char.IsLetter(KojUKLucB), Char.IsDigit(KojUKLucB), Char.IsSeparator(KojUKLucB)
+        If FWork = "1.0" Then SelectedText = KojUKLucB
         SegaNajdi(0, KojUKLucB, e)
         e.Handled = True
       Case KojUKLucB = Chr(8)
@@ -151,10 +152,11 @@ Public Class OpstSifComboBox
         Me.SelectionLength = Me.Text.Length
       End If
     Else
+      ' With no match the selection is cleared and the typed text is kept.
+      PrvobiternText = Text
+      Me.SelectedIndex = -1
+      Text = PrvobiternText
       Me.SelectionStart = Text.Length
-      ' With no match the first item is selected, so the list needs at least one item or this
-      ' throws.
-      Me.SelectedIndex = 0
 
     End If
 
