@@ -469,12 +469,13 @@ Public Class PecEtikNov
                 If ImePecRamka.ToLower = "d" Then e.Graphics.DrawRectangle(Pens.Black, LeftMarg + ImeX + (iBrEtikHor * EtikHorOff), TopMarg + ImeY + (iBrEtikVert * EtikVertOff), ImeRectW, ImeRectH)
                 sf = DajAlligne(ImeAlligneH, ImeAlligneV)
                 ef = DajFont(ImeFont, ImeGFont, ImeSFont)
-                e.Graphics.DrawString(KojTekstEtiketa(ir).bImeart.Trim, ef, Brushes.Black, rect, sf)
+                e.Graphics.DrawString(KojTekstEtiketa(ir).bImeart.Trim, ef, Brushes.Black, rect, sf) : ef.Dispose()
             End If
             If LogoPec.ToLower = "d" AndAlso File.Exists(LogoFile) Then
                 Dim PictBox As New PictureBox
                 ' The logo file is loaded again for every label and scaled to LogoSir x LogoVis.
                 PictBox.Size = New Size(20, 20) : PictBox.Image = Image.FromFile(LogoFile) : e.Graphics.DrawImage(PictBox.Image, LeftMarg + LogoX + (iBrEtikHor * EtikHorOff), TopMarg + LogoY + (iBrEtikVert * EtikVertOff), LogoSir, LogoVis)
+                PictBox.Image.Dispose() : PictBox.Image = Nothing : PictBox.Dispose()
             End If
             ' A label with an empty code gets no barcode.
             If BarKodPec.ToLower = "d" AndAlso KojTekstEtiketa(ir).bSif_bar.Trim <> "" Then
@@ -483,7 +484,7 @@ Public Class PecEtikNov
                 If BarKodTip.ToLower = "e13" Then
                     KreirajEAN13(gr, KojTekstEtiketa(ir).bSif_bar.Trim, LeftMarg + BarKodX + (iBrEtikHor * EtikHorOff), TopMarg + BarKodY + (iBrEtikVert * EtikVertOff))
                 ElseIf BarKodTip.ToLower = "e128" Then
-                    KreirajEAN128(gr, KojTekstEtiketa(ir).bSif_bar.Trim, LeftMarg + BarKodX + (iBrEtikHor * EtikHorOff), TopMarg + BarKodY + (iBrEtikVert * EtikVertOff), KojTekstEtiketa(ir).bImePodg.Trim)
+                    KreirajEAN128(gr, KojTekstEtiketa(ir).bSif_bar.Trim, LeftMarg + BarKodX + (iBrEtikHor * EtikHorOff), TopMarg + BarKodY + (iBrEtikVert * EtikVertOff), If(KojTekstEtiketa(ir).bImePodg, "").Trim)
                 ElseIf BarKodTip.ToLower = "b128" Then
                     Kreiraj128B(gr, KojTekstEtiketa(ir).bSif_bar.Trim, LeftMarg + BarKodX + (iBrEtikHor * EtikHorOff), TopMarg + BarKodY + (iBrEtikVert * EtikVertOff), SirinaBar, VisinaBar)
                 Else
@@ -492,11 +493,11 @@ Public Class PecEtikNov
             End If
             If SifArtPec.ToLower = "d" Then
                 ef = DajFont(SifArtFont, SifArtGFont, SifArtSFont)
-                e.Graphics.DrawString(KojTekstEtiketa(ir).bSif_art.Trim, ef, Brushes.Black, LeftMarg + SifArtX + (iBrEtikHor * EtikHorOff), TopMarg + SifArtY + (iBrEtikVert * EtikVertOff))
+                e.Graphics.DrawString(KojTekstEtiketa(ir).bSif_art.Trim, ef, Brushes.Black, LeftMarg + SifArtX + (iBrEtikHor * EtikHorOff), TopMarg + SifArtY + (iBrEtikVert * EtikVertOff)) : ef.Dispose()
             End If
             If FirmaPec.ToLower = "d" Then
                 ef = DajFont(FirmaFont, FirmaGFont, FirmaSFont)
-                e.Graphics.DrawString(KojTekstEtiketa(ir).bImeObj.Trim, ef, Brushes.Black, LeftMarg + FirmaX + (iBrEtikHor * EtikHorOff), TopMarg + FirmaY + (iBrEtikVert * EtikVertOff))
+                e.Graphics.DrawString(KojTekstEtiketa(ir).bImeObj.Trim, ef, Brushes.Black, LeftMarg + FirmaX + (iBrEtikHor * EtikHorOff), TopMarg + FirmaY + (iBrEtikVert * EtikVertOff)) : ef.Dispose()
             End If
             iBrojac += 1
             ' Fills the page row by row. Example: with BrEtikHor = 3, cells go through columns 0,
