@@ -3,8 +3,8 @@ Partial Class PodgClenSemejstvo
 
     Private lblSif_Rabot As New Label
     Private lblImeRab As New Label
-    Private WithEvents txtSif_Rabot As New BridanoSifra("Rabotnik", 6, lblImeRab, GreskaProv)
     Private GreskaProv As New ErrorProvider
+    Private WithEvents txtSif_Rabot As New BridanoSifra("Rabotnik", 6, lblImeRab, GreskaProv)
     Private lblOrgEd As New Label
     Private lblImeOrgEd As New Label
     Private WithEvents txtOrgEd As New BridanoSifra("OrgEd", 6, lblImeOrgEd, Nothing, False)
