@@ -10,11 +10,10 @@ Partial Class PodgEvalRabot
     Private lblImeRab As New System.Windows.Forms.Label
 
     Private WithEvents txtDatum_Eval As New DatumTextBox(DatumTextBox.OgranicuvanjaDatum.Nema)
+    Private GreskaProv As New System.Windows.Forms.ErrorProvider
     Private WithEvents txtSifra As New BridanoSifra("Rabotnik", 6, lblImeRab, GreskaProv)
     Private WithEvents txtOcenaN As New NumTextBox(NumTextBox.FormatirackiOpcii.OstaviNula)
     Private WithEvents txtOcenaC As New StrTextBox(50, "", True, Nothing)
-
-    Private GreskaProv As New System.Windows.Forms.ErrorProvider
 
     Private WithEvents txtDatum_Do As New DatumTextBox(DatumTextBox.OgranicuvanjaDatum.Nema)
 
