@@ -24,7 +24,6 @@ Public Class PodgIsplataObvrznik
 		Call NadoluTekMe(1)
 		Call DodPoleOpisMe("m-siffirma", 20, lblSifra_Firma, lstSifra_Firma, lblIme_Firma, 20)
 		
-        Call DodPoleOpisMe("m-sifoe", 6, lblSifra_Oe, txtSifra_Oe, lblImeOe, 10)
         Call DodPoleMe("m-godmesod", 8, lblDatOd, txtDatOd)
         Call DodPoleMe("m-godmesdo", 8, lblDatDo, txtDatDo)
 
