@@ -147,6 +147,7 @@ Public Class PodgOpst
         cmdKraj.Enabled = False
         cmdDirPecati.Enabled = False
         cmdUserPref.Enabled = False
+        btnTxt.Enabled = False
 
         bPocnaPodg = True
 
@@ -181,6 +182,7 @@ Public Class PodgOpst
                 cmdPrikazi.Enabled = True
                 cmdDirPecati.Enabled = True
                 cmdUserPref.Enabled = True
+                btnTxt.Enabled = True
             End If
             cmdKraj.Enabled = True
             NaknPoPotv()
@@ -612,8 +614,10 @@ Public Class PodgOpst
             ElseIf e.KeyCode = Keys.F8 Then
                 ' Focus moves to the run button first, so the field being edited leaves and
                 ' commits its value before the report reads it.
-                IzleziOdPole()
-                CistoIzvrsiPrikaz(True, SpecFormatPrikaz.Neutralen)
+                If cmdPrikazi.Enabled Then
+                    IzleziOdPole()
+                    CistoIzvrsiPrikaz(True, SpecFormatPrikaz.Neutralen)
+                End If
                 e.Handled = True
             ElseIf e.KeyCode = Keys.Up Then
                 If MozePreviewNavig() Then
