@@ -117,8 +117,8 @@ Public Class PodgPecatiResVrab
         ' printed.
         If Not ProveriPrivil(txtOeOd.Text, lstSifra_Firma.SelektiranaSifra) Then Return
         If Not ProveriPrivil(txtOeDo.Text, lstSifra_Firma.SelektiranaSifra) Then Return
-        ' The firm code must be numeric here, since CInt throws on an empty or non-numeric code.
-        PreglPecResvrab(KadeIzv, CInt(lstSifra_Firma.SelektiranaSifra), txtDatOd.Text, txtDatDo.Text, _
+        ' An empty firm code goes as 0, for which PreglPecResvrab asks for a firm.
+        PreglPecResvrab(KadeIzv, Konv.ObjVoInt(lstSifra_Firma.SelektiranaSifra), txtDatOd.Text, txtDatDo.Text, _
                         txtOeOd.Text, txtOeDo.Text, txtRabOd.Text, txtRabDo.Text)
 
 
