@@ -411,7 +411,7 @@ Partial Public Class PodgPreglKadrovo
         ' The column layout is written to the XML file before the report is opened.
         GenerirajXML()
         IzvIzvestai.PreglKadrovo(KadeIzv, sSif_Firma, sSif_StrSprema, sSif_RabMesto, sPol, sSif_Obraz, sSif_StsRabMesto, sSifra_Banka, sSif_Opstina, sSifra_Oe, sIme_firma, sIme_StrSprema, _
-                                sIme_RabMesto, sIme_Obraz, sIme_RabMesto, sIme_Banka, sIme_Opstina, sIme_Oe, txtRabOdnos.Text, sDanok, sVer, sVozD, _
+                                sIme_RabMesto, sIme_Obraz, sIme_StsRabMesto, sIme_Banka, sIme_Opstina, sIme_Oe, txtRabOdnos.Text, sDanok, sVer, sVozD, _
                                 sJazik, txtSifra_Rab.Text)
 
 
