@@ -331,7 +331,7 @@ Partial Public Class PodgPreglKod
 
 
         ' BrojRabVnesuvani counts employees that Podigni found, whether or not VnesiMesPodRab
-        ' succeeded. SifMesRab and Koeficient are only updated when the employee is found.
+        ' succeeded. A row whose employee Podigni does not find is skipped.
         For Each r As DataRow In dsWorkTime.Tables(0).Rows
 
             If rab.Podigni(ObjVoStr(r("Sif_rabot"))) Then
@@ -339,6 +339,8 @@ Partial Public Class PodgPreglKod
                 Koeficient = rab.Br_Boda
                 bResult = VnesiMesPodRab((ObjVoStr(r("Sif_rabot"))), Koeficient)
                 BrojRabVnesuvani = BrojRabVnesuvani + 1
+            Else
+                Continue For
             End If
 
             ' A column is posted only when its hours are above zero. If the earnings code is not
