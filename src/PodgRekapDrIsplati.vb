@@ -204,7 +204,7 @@ Public Class PodgRekapDrIsplati
 
         Me.PodigniPDZaVirmani(Me.lstSifra_Firma.SelektiranaSifra(), Me.txtGodMes.Text, Me.lstSif_Isplata.SelektiranaSifra(), Me.txtOe.Text.Trim(), Me.txtBanka.Text.Trim())
         ' Printing continues with however many rows Fill returned. An empty result prints nothing.
-        If Me.dsPD Is Nothing Then
+        If Me.dsPD Is Nothing OrElse Me.dsPD.Tables.Count = 0 Then
             Exit Sub
         End If
 
@@ -226,13 +226,15 @@ Public Class PodgRekapDrIsplati
         ' One tax payment order is printed per row, in the order the procedure returns them.
         For BrPojavuvanja = 0 To BrojR - 1
             Uplatna = Konv.ObjVoStr(mTable.Rows(BrPojavuvanja).Item("Upl_Sm")).Trim
+            Model = ""
+            PoZnak = ""
+            BrojSmetka = ""
             Try
 
                 If Uplatna <> "" Then
                     arrayUpl = Uplatna.Split("-")
                     ' The account is used only when it splits into exactly three parts. Otherwise
-                    ' Model, PoZnak and BrojSmetka are not reset, so the order carries the values
-                    ' from the previous row, or "" for the first row.
+                    ' Model, PoZnak and BrojSmetka stay "" for this row.
                     If arrayUpl.Length = 3 Then
                         Model = arrayUpl(0)
                         PoZnak = arrayUpl(1)
@@ -410,6 +412,9 @@ Public Class PodgRekapDrIsplati
             Dim exppth As String = Me.DefExportPath
             Dim ds As New DataSet
 
+            If exppth = "" Then
+                Exit Sub
+            End If
             ' The folder is created before the query so that the writer below can open the file.
             If Not System.IO.Directory.Exists(exppth) Then
                 System.IO.Directory.CreateDirectory(exppth)
@@ -440,6 +445,7 @@ Public Class PodgRekapDrIsplati
                 da.Fill(ds)
             Catch Exp As Exception
                 Msg.Kazi("grexp--" & Exp.Message)
+                Exit Sub
             End Try
             Try
                 ' The file name is built from the firm, payout, period and bank codes. The same
