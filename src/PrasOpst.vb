@@ -231,8 +231,10 @@ Partial Public Class PrasOpst
                     cKontrola.Enabled = DrugoEnabled
                 ' Text fields are made read-only rather than disabled.
                 Case "TextBox", "NumTextBox", "BridanoSifra", "StrTextBox", "Kluc", "OpstTextBox", "BarTextBox", "OpstTextMultBox"
-                    Dim optxt As OpstTextBox = cKontrola
-                    optxt.MojReadOnly(Not DrugoEnabled)
+                    Dim optxt As OpstTextBox = TryCast(cKontrola, OpstTextBox)
+                    If optxt IsNot Nothing Then
+                        optxt.MojReadOnly(Not DrugoEnabled)
+                    End If
                 Case Else
             End Select
         Next
@@ -293,12 +295,24 @@ Partial Public Class PrasOpst
         cmd.BackColor = System.Drawing.Color.FromArgb(CType(189, Byte), CType(189, Byte), CType(214, Byte))
         cmd.FlatStyle = FlatStyle.Popup
         ' Throws if the icon file is missing, which aborts the form load.
-        cmd.Image = Image.FromFile(KojaSlika)
+        Using slika As Image = Image.FromFile(KojaSlika)
+            cmd.Image = New Bitmap(slika)
+        End Using
         cmd.ImageAlign = System.Drawing.ContentAlignment.BottomRight
         cmd.TextAlign = System.Drawing.ContentAlignment.BottomLeft
         ' Bottom anchoring keeps the buttons in place when the height changes.
         cmd.Anchor = AnchorStyles.Left Or AnchorStyles.Bottom
 
+    End Sub
+
+    Private Sub PrasOpst_Disposed(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Disposed
+        For Each cmd As Button In New Button() {cmdPrikazi, cmdDodatni, cmdKraj}
+            If cmd.Image IsNot Nothing Then
+                Dim slika As Image = cmd.Image
+                cmd.Image = Nothing
+                slika.Dispose()
+            End If
+        Next
     End Sub
 
     Private Sub cmdPrikazi_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmdPrikazi.Click
