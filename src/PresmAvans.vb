@@ -38,7 +38,7 @@ Public Class PresmAvans
             trans.Commit()
             Return True
         Catch ex As Exception
-            trans.Rollback()
+            If trans IsNot Nothing AndAlso trans.Connection IsNot Nothing Then trans.Rollback()
             MessageBox.Show(ex.Message, "GRESKA", MessageBoxButtons.OK, MessageBoxIcon.Error)
             Return False
         End Try
@@ -133,7 +133,7 @@ Public Class PresmAvans
             trans.Commit()
             Return True
         Catch ex As Exception
-            trans.Rollback()
+            If trans IsNot Nothing AndAlso trans.Connection IsNot Nothing Then trans.Rollback()
             MessageBox.Show(ex.Message, "GRESKA", MessageBoxButtons.OK, MessageBoxIcon.Error)
             Return False
         End Try
