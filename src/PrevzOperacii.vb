@@ -149,8 +149,10 @@ Public Class PrevzOperacii
 
             KolkuTabeli += 1
             stsTabeli.Value = KolkuTabeli
-            DodajVoStatus(DajOperacii())
+            Dim Rez As UvozRezult = DajOperacii()
+            DodajVoStatus(Rez)
             stsTabeli.Value = KolkuTabeli + 1
+            Zavrseno = Rez.Uspeh
 
 
         Catch ex As Exception
@@ -226,7 +228,7 @@ Public Class PrevzOperacii
 
     Private Sub DodajVoStatus(ByVal Rez As UvozRezult)
         Static rbrOper As Integer
-        rbrOper = 1
+        rbrOper += 1
         Dim ovaa As New ListViewItem(rbrOper.ToString)
         lvwStatus.Items.Add(ovaa)
         With ovaa
