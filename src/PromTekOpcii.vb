@@ -88,6 +88,8 @@ Public Class PromTekOpcii
             If ProvValidiran() Then
                 TekParam.DefTimeOut = Konv.TxtVoInt(txtTimeOut.Text.Trim)
                 TekParam.DefTimeOutIzv = Konv.TxtVoInt(txtTimeOutIzv.Text.Trim)
+            Else
+                Return
             End If
         Catch ex As Exception
             MsgBox(ex.Message)
