@@ -65,9 +65,10 @@ Public Class SrvTxt
     End Sub
 
     ''' <summary>
-    ''' Inserts a subtotal row before each row whose account code starts a new group of its first
-    ''' wDolz characters, and one more at the end. Rows already marked with "P" in xxxsum12 come
-    ''' from an earlier pass and are skipped, so they are neither summed nor start a group.
+    ''' Inserts a subtotal row after each group of rows sharing the first wDolz characters of their
+    ''' account code: before the first row of the next group, and one more at the end. Rows already
+    ''' marked with "P" in xxxsum12 come from an earlier pass and are skipped, so they are neither
+    ''' summed nor start a group.
     ''' </summary>
     Private Shared Sub GrupBBil(ByVal Tabela As DataTable, ByVal wDolz As Integer, ByVal acIdSumi() As String, ByVal IdPodgrupa As String)
         Dim i As Integer
@@ -76,6 +77,7 @@ Public Class SrvTxt
 
         Dim wImeGrupa As String = "kto_anal"
         Dim wBeseGrupa As String = ""
+        Dim ImaGrupa As Boolean = False
         Dim ii, itemZaU As Integer
         Dim TekSuma() As Decimal
         itemZaU = UBound(acIdSumi)
@@ -90,10 +92,13 @@ Public Class SrvTxt
             If Not Tabela.Rows(i)("xxxsum12").ToString.StartsWith("P") Then
                 If Not IstaEGrupata(wBeseGrupa, wImeGrupa, wDolz, Tabela.Rows(i)) Then
                     'dodadi subTot
-                    DodajSubTotal(wImeGrupa, wDolz, Tabela, wBeseGrupa, acIdSumi, TekSuma, i, _
-                    wKolku, True, IdPodgrupa)
+                    If ImaGrupa Then
+                        DodajSubTotal(wImeGrupa, wDolz, Tabela, wBeseGrupa, acIdSumi, TekSuma, i, _
+                        wKolku, True, IdPodgrupa)
+                    End If
                     Call IzvPreglOpst.NulSum(TekSuma)
                     PamtiNovaGrupa(wBeseGrupa, wImeGrupa, wDolz, Tabela.Rows(i))
+                    ImaGrupa = True
                 End If
 
                 With Tabela.Rows(i)
