@@ -284,12 +284,11 @@ Public Class TekParam
 
     ' zemi gi parametrite od bazata:
     Dim licnobi As String = ZemiStr("programopciimenija")
-    Dim sDrzava As String = ZemiStr("drzava")
+    Dim sDrzava As String = ZemiStr("drzava").Trim
     Dim DaliRabPL As String = Zemi.DaliRabPL
 
-    ' Assigned as read: it is not trimmed and has no fallback to DefDrzava, so a failed read
-    ' leaves Drzava empty.
-    TekParam.Drzava = sDrzava
+    ' Assigned trimmed; an empty value (blank column or failed read) keeps the current Drzava.
+    If sDrzava <> "" Then TekParam.Drzava = sDrzava
     If DaliRabPL = "P" Then
       TekParam.ProgramOpciiMenija = OpcProgram.Plata
     ElseIf DaliRabPL = "K" Then
