@@ -137,14 +137,14 @@ Public Class UnvFunkcii
 				Select Case q
 
 					Case 10
-						If dLastThreePlace = 1 Then
+						If dLastThreePlace = 1 And dLastThreeTwo <> 1 Then
 							sTemp = sTemp & "iljada"
 						Else
 							sTemp = sTemp & "iljadi"
 						End If
 					Case 7
 						sTemp = sTemp & "milion"
-						If dLastThreePlace <> 1 Then
+						If dLastThreePlace <> 1 Or dLastThreeTwo = 1 Then
 							sTemp = sTemp & "i"
 						End If
 					Case 4
@@ -167,7 +167,7 @@ Public Class UnvFunkcii
 		Next
 
 		If dCents > 0 Then
-			sTemp = sTemp & " i " & dCents.ToString & "/100"
+			sTemp = sTemp & " i " & Decimal.Truncate(dCents).ToString & "/100"
 		End If
 		IznosSoBukvi = sTemp & " denari"
 
@@ -217,7 +217,7 @@ Public Class UnvFunkcii
 				KreirajRTF = KreirajRTF & "chr(13)" & "+"
 			End If
 		Next
-		KreirajRTF = KreirajRTF & "'" & pom(n).Trim & "'"
+		KreirajRTF = KreirajRTF & "'" & Replace(pom(n).Trim, "'", "`") & "'"
 	End Function
 
 	''' <summary>
@@ -316,6 +316,7 @@ Public Class UnvFunkcii
 			LorriBex.TekImeFirma = bzFirma.ImeFirma
 			LorriBex.TekAdresaFirma = bzFirma.Adresa
 			LorriBex.TekMestoFirma = bzFirma.Mesto
+			PostTekFirma = True
 		End If
 	End Function
 
