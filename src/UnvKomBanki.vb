@@ -38,11 +38,6 @@ Public Class UnvKomBanki
 				.Parameters.Add(New SqlParameter("@Greska", SqlDbType.Int))
 				.Parameters("@Greska").Direction = ParameterDirection.ReturnValue
 				rdrBanki = .ExecuteReader(CommandBehavior.Default)
-				If Convert.ToInt32(.Parameters("@Greska").Value) = 0 Then
-					fOK = True
-				Else : fOK = False
-				End If
-				If fOK Then
 					Do While rdrBanki.Read
 						strShifra = rdrBanki("RbrBan").ToString
 						strImeBanka = rdrBanki("ImeBanka").ToString
@@ -55,6 +50,12 @@ Public Class UnvKomBanki
 						End If
 					Loop
 					rdrBanki.Close()
+				If Convert.ToInt32(.Parameters("@Greska").Value) = 0 Then
+					fOK = True
+				Else : fOK = False
+				End If
+				If Not fOK Then
+					lstObj.BrisiCelaLista()
 				End If
 			End With
 		Catch ex As Exception
