@@ -67,19 +67,19 @@ Public Class UsrPrefer
                     End With
                 ElseIf TypeOf (Kontrola) Is OpstTextBox Then
                     With CType(Kontrola, OpstTextBox)
-                        sw.Write(.Text)
+                        sw.Write(System.Security.SecurityElement.Escape(.Text))
                     End With
                 ElseIf TypeOf (Kontrola) Is StrTextBox Then
                     With CType(Kontrola, StrTextBox)
-                        sw.Write(.Text)
+                        sw.Write(System.Security.SecurityElement.Escape(.Text))
                     End With
                 ElseIf TypeOf (Kontrola) Is NumTextBox Then
                     With CType(Kontrola, NumTextBox)
-                        sw.Write(.Text)
+                        sw.Write(System.Security.SecurityElement.Escape(.Text))
                     End With
                 ElseIf TypeOf (Kontrola) Is BridanoSifra Then
                     With CType(Kontrola, BridanoSifra)
-                        sw.Write(.Text)
+                        sw.Write(System.Security.SecurityElement.Escape(.Text))
                     End With
                 ElseIf TypeOf (Kontrola) Is System.Windows.Forms.GroupBox Then
                     If Kontrola.Visible Then
@@ -347,6 +347,8 @@ Public Class UsrPrefer
 
         Catch ex As Exception
             MsgBox(ex.Message)
+        Finally
+            If Not IsNothing(fileReader) Then fileReader.Close()
         End Try
 
         Return Uspesno
