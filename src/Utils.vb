@@ -5,8 +5,8 @@ Public NotInheritable Class Utils
 
     Public Shared Function TimespanToString(ByVal ts As TimeSpan) As String
         Dim s As String = ""
-        If ts.Hours >= 1 Then
-            s = s & ts.Hours & " hr, "
+        If ts.TotalHours >= 1 Then
+            s = s & Math.Floor(ts.TotalHours) & " hr, "
         End If
         If ts.Minutes >= 1 Then
             s = s & ts.Minutes & " min, "
