@@ -52,6 +52,7 @@ Public Class Zemi
         Dim iXML As New XmlTextReader(PatekaKonfig & "Konfig.xml")
         ' No DTD or external entity is fetched while the file is read.
         iXML.XmlResolver = Nothing
+        Try
         Do While (iXML.Read())
             iXML.MoveToContent()
             If (iXML.NodeType = _
@@ -65,7 +66,9 @@ Public Class Zemi
             End If
         Loop
         ' When no element matches, the function returns Nothing, not an empty string.
-        iXML.Close()
+        Finally
+            iXML.Close()
+        End Try
     End Function
 
     ''' <summary>
