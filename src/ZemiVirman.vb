@@ -42,7 +42,7 @@ Public Class ZemiVirman
             book = New DataSet
         End If
         Try
-            book.ReadXml(PatekaVirmani + "Pret.xml", XmlReadMode.Auto)
+            book.ReadXml(PatekaVirmani + "\Pret.xml", XmlReadMode.Auto)
             txtVirman.Text = book.Tables(0).Rows(0).Item(sPole).ToString()
             Return txtVirman.Text
         Catch
