@@ -376,7 +376,7 @@ Public Class frmMatic
             End With
         Catch ex As Exception
             MessageBox.Show(ex.GetBaseException.ToString & " " & ex.Message)
-            If Not DobienRdr.IsClosed Then
+            If DobienRdr IsNot Nothing AndAlso Not DobienRdr.IsClosed Then
                 DobienRdr.Close()
             End If
         End Try
@@ -392,7 +392,7 @@ Public Class frmMatic
             If (Uslov <> "") And UCase(sKojSifr).StartsWith("SYS") = False Then
                 Uslov = Replace(Uslov, "[", "[[]")
                 Uslov = Replace(Uslov, "LIKE '*", "LIKE '%")
-                If UCase(sKojSifr) = "Resenijavrab" Then
+                If UCase(sKojSifr) = "RESENIJAVRAB" Then
                     sUslovMin = " WHERE " & sImeIme & Uslov & " ORDER by datum desc"
                 ElseIf UCase(sKojSifr) = "KATART" Then
                     If sOpenSite1 = "" And sOpen <> "" Then
@@ -492,6 +492,7 @@ Public Class frmMatic
             .CommandType = CommandType.Text
             .CommandText = sOpen & sUslovMin
             LoRdr = .ExecuteReader
+            Try
             Do While (LoRdr.Read())
                 ReDim sVred(UBound(sImeNsl))
                 For i = 0 To UBound(sImeNsl)
@@ -502,7 +503,9 @@ Public Class frmMatic
                 Next
                 lsvMatic.DodajRedica(sVred)
             Loop
-            LoRdr.Close()
+            Finally
+                LoRdr.Close()
+            End Try
             lsvMatic.ZavrsiCrtanje()
             lsvMatic.Pocni()
         End With
