@@ -96,7 +96,7 @@ Me.Controls.AddRange(New System.Windows.Forms.Control() {PictureBox1, KopceDA, K
 If bNajavaPoVtorPat Then
     txtIzbor1.Text = ImeNaUserot
     txtIzbor1.ReadOnly = True
-    txtIzbor2.Focus()
+    Me.ActiveControl = txtIzbor2
 End If
 Me.ResumeLayout(False)
 
@@ -297,7 +297,7 @@ End Sub
 Private Sub KopceDA_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles KopceDA.Click
 Try
     If ProvValidiran() Then
-        Dim pwdCMD As SqlCommand = New SqlCommand
+        Using pwdCMD As SqlCommand = New SqlCommand
         With pwdCMD
             ' cn must be open; otherwise ExecuteNonQuery throws and the Catch reports failure.
             .Connection = cn
@@ -305,7 +305,7 @@ Try
             .CommandText = "master.dbo.sp_password"
             .Parameters.Clear()
             .Parameters.Add(New SqlParameter("@old", txtIzbor1.Text))
-            .Parameters.Add(New SqlParameter("@new", txtIzbor2.Text))
+            .Parameters.Add(New SqlParameter("@new", txtIzbor2.Text.Trim()))
             ' A null @loginame makes sp_password change the password of the login cn is connected
             ' as.
             .Parameters.Add(New SqlParameter("@loginame", System.DBNull.Value))
@@ -319,6 +319,7 @@ Try
             ' against the new password.
             If GrVrednost = 0 Then Passwordot = txtIzbor2.Text.Trim() : Msg.Kazi("uspesno") Else Msg.Kazi("neuspesno")
         End With
+        End Using
     End If
 Catch ex As Exception
     MsgBox(ex.Message)
