@@ -48,9 +48,9 @@ Public Class MaskKritEvalRab
         txtDozvVredC.TabStop = True
         txtDozvVredC.Height = 50
         txtDozvVredNOd.Top = txtDozvVredC.Bottom
-        lblDozvVredNOd.Top = lblDozvVredNOd.Bottom
+        lblDozvVredNOd.Top = txtDozvVredNOd.Top
         txtDozvVredNDo.Top = txtDozvVredNOd.Bottom
-        lblDozvVredNDo.Top = lblDozvVredNDo.Bottom
+        lblDozvVredNDo.Top = txtDozvVredNDo.Top
         grboxOsn.Height += 100
         VidliviDetali(False, "")
         lbltemp.Width += 250
