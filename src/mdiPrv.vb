@@ -304,15 +304,19 @@ Public Class mdiPrv
 
     Private Sub mdiPrv_Paint(ByVal sender As System.Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles MyBase.Paint
         Dim g As Graphics = e.Graphics
-        g.FillRectangle(New SolidBrush(Color.WhiteSmoke), _
+        Dim br As New SolidBrush(Color.WhiteSmoke)
+        g.FillRectangle(br, _
             0, 0, modPrv.oForm.Width, modPrv.oForm.Height)
+        br.Dispose()
     End Sub
 
     Private Sub _am_Idle(ByVal sender As Object, ByVal e As System.EventArgs) Handles _am.Idle
         ' Shows a modal login. If the user answers No, the main window closes.
         Dim k As New KorNajavi(True)
         k.ShowDialog()
-        If k.bKliknatNe Then Me.Close()
+        Dim bNe As Boolean = k.bKliknatNe
+        k.Dispose()
+        If bNe Then Me.Close()
     End Sub
 
     Private Sub mdiPrv_Closed(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Closed
