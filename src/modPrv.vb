@@ -37,6 +37,7 @@ Module modPrv
     Public KojOperator As Integer = 1
     Public FWork As String = "2.0"
     Public DolzinaPassword As Integer = 0
+    Private PovtornaNajava As Boolean = False
 
     ''' <summary>
     ''' A second instance on this machine ends silently. Arguments are parsed before ZapocniSe reads
@@ -48,7 +49,16 @@ Module modPrv
         AnalizaArgumenti()
         ZapocniSe()
     End Sub
+    ''' <summary>
+    ''' Runs a session, and again after each log-off (LogOffOn) once the old main window has closed.
+    ''' </summary>
     Private Sub ZapocniSe()
+        Do
+            PovtornaNajava = False
+            ZapocniSesija()
+        Loop While PovtornaNajava
+    End Sub
+    Private Sub ZapocniSesija()
         Dim Potruden, IspraznetProces As Boolean
 
         TekKorisnik = New Korisnik
@@ -163,6 +173,7 @@ Module modPrv
                 Return False
             End If
         Catch sqlex As SqlException
+            cn.Close()
             ' These two error numbers open PromLozinkaIstecena instead of the error box. Both
             ' paths return False.
             If sqlex.Number = 18488 Or sqlex.Number = 18487 Then
@@ -308,12 +319,14 @@ Module modPrv
         oForm.Close()
         ' Lets the main window finish closing before the connection is closed.
         Application.DoEvents()
+        ' A window kept open (a mask kept its input) keeps the session.
+        If oForm.Visible AndAlso oForm.DialogResult = DialogResult.None Then Return
         cn.Close()
 
         If ParaleBaza <> "" Then
             ImeNaBazata = ParaleBaza
         End If
-        ZapocniSe()
+        PovtornaNajava = True
     End Sub
     Private Sub ProslediOpciiOdKomLinija()
         If KojBrand <> "" Then
