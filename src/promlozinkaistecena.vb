@@ -41,7 +41,7 @@ Public Class PromLozinkaIstecena
         If DolzinaPassword > 0 Then
             ' Each entry must reach the minimum on its own; with DolzinaPassword 6, "abc12"
             ' fails. A value of 0 or less skips the check.
-            If txtIzbor2.Text.Length < DolzinaPassword OrElse txtIzbor3.Text.Length < DolzinaPassword Then
+            If txtIzbor2.Text.Trim.Length < DolzinaPassword OrElse txtIzbor3.Text.Trim.Length < DolzinaPassword Then
                 Msg.Kazi("dolzinapassword", DolzinaPassword.ToString)
                 Return False
             End If
@@ -139,6 +139,7 @@ Public Class PromLozinkaIstecena
                 ' ChangePassword opens its own connection from cn.ConnectionString, whose
                 ' current password must still be accepted, so cn need not be open.
                 System.Data.SqlClient.SqlConnection.ChangePassword(cn.ConnectionString, txtIzbor2.Text.Trim)
+                bValidiran = True
             Else
                 Exit Sub
             End If
