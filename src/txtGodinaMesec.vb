@@ -20,6 +20,7 @@ Public Class txtGodinaMesec
 		If Enabled = True AndAlso Me.ReadOnly = False Then
 			If imaGreska Then e.Cancel = True
 		End If
+		MyBase.OnValidating(e)
 	End Sub
 
 	Public Overrides Function VoRed() As Boolean
@@ -29,12 +30,12 @@ Public Class txtGodinaMesec
 	Private Function JasSumVoRed() As Boolean
 		' Shorter text is rejected before any Substring call, because those calls read positions 4
 		' to 6.
-		If Me.Text.Length < 7 Then Return False
 		Me.Text = Me.Text.Trim
+		If Me.Text.Length < 7 Then Return False
 		If tekGreska IsNot Nothing Then tekGreska.SetError(Me, "")
 
-		' Any separator other than "." is replaced with "/".
-		If Me.Text.Substring(4, 1) <> "." Then
+		' Any separator other than "/" is replaced with "/".
+		If Me.Text.Substring(4, 1) <> "/" Then
 			Text = Text.Substring(0, 4) & "/" & Text.Substring(5, 2)
 		End If
 
