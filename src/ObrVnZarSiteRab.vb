@@ -158,7 +158,7 @@ Public Class ObrVnZarSiteRab
 
         Catch ex As Exception
 
-            tran.Rollback()
+            If tran IsNot Nothing AndAlso tran.Connection IsNot Nothing Then tran.Rollback()
 
             TekstPoraki.Text = "Postapkata e NEuspe{no zavr{ena"
             TekstPoraki.BackColor = System.Drawing.Color.Red
