@@ -671,7 +671,7 @@ L100:
                 Me.TekstPoraki.Text += "Postapkata e uspe{no zavr{ena"
             End With
         Catch ex As Exception
-            trans.Rollback()
+            If trans IsNot Nothing AndAlso trans.Connection IsNot Nothing Then trans.Rollback()
             Me.TekstPoraki.Text = "Postapkata e Neuspe{no zavr{ena"
             Me.TekstPoraki.BackColor = Color.Red
             Me.TekstPoraki.ForeColor = Color.Black
@@ -713,7 +713,7 @@ L100:
                 Me.TekstPoraki.Text += "Postapkata e uspe{no zavr{ena"
             End With
         Catch ex As Exception
-            trans.Rollback()
+            If trans IsNot Nothing AndAlso trans.Connection IsNot Nothing Then trans.Rollback()
             Me.TekstPoraki.Text = "Postapkata e Neuspe{no zavr{ena"
             Me.TekstPoraki.BackColor = Color.Red
             Me.TekstPoraki.ForeColor = Color.Black
@@ -746,7 +746,7 @@ L100:
             Me.TekstPoraki.BackColor = Color.White
             Me.TekstPoraki.Text += "Postapkata e uspe{no zavr{ena"
         Catch ex As Exception
-            trans.Rollback()
+            If trans IsNot Nothing AndAlso trans.Connection IsNot Nothing Then trans.Rollback()
             Me.TekstPoraki.Text = "Postapkata e Neuspe{no zavr{ena"
             Me.TekstPoraki.BackColor = Color.Red
             Me.TekstPoraki.ForeColor = Color.Black
@@ -779,7 +779,7 @@ L100:
             Me.TekstPoraki.BackColor = Color.White
             Me.TekstPoraki.Text += "Postapkata e uspe{no zavr{ena"
         Catch ex As Exception
-            trans.Rollback()
+            If trans IsNot Nothing AndAlso trans.Connection IsNot Nothing Then trans.Rollback()
             Me.TekstPoraki.Text = "Postapkata e Neuspe{no zavr{ena"
             Me.TekstPoraki.BackColor = Color.Red
             Me.TekstPoraki.ForeColor = Color.Black
