@@ -151,7 +151,7 @@ Public Class ObrPodMes
             End With
         Catch exc As Exception
             ' Any failure rolls back the whole call, so no partial month is stored.
-            tranPodMes.Rollback()
+            If tranPodMes IsNot Nothing AndAlso tranPodMes.Connection IsNot Nothing Then tranPodMes.Rollback()
             TekstPoraki.Text = "Neuspesno"
             TekstPoraki.BackColor = Drawing.Color.Red
             TekstPoraki.ForeColor = Drawing.Color.Black
