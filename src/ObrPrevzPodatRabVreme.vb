@@ -391,7 +391,7 @@ Partial Public Class ObrPrevzPodatRabVreme
             Threading.Thread.Sleep(2000)
             Okej = True
         Catch ex
-            Trans.Rollback()
+            If Trans IsNot Nothing AndAlso Trans.Connection IsNot Nothing Then Trans.Rollback()
             TekstPoraki.Text = resTek.GetString("greskazapisi")
 
         End Try
@@ -796,7 +796,7 @@ Partial Public Class ObrPrevzPodatRabVreme
             Threading.Thread.Sleep(2000)
             Okej = True
         Catch ex
-            Trans.Rollback()
+            If Trans IsNot Nothing AndAlso Trans.Connection IsNot Nothing Then Trans.Rollback()
             TekstPoraki.Text = resTek.GetString("greskazapisi")
         End Try
 
