@@ -136,7 +136,7 @@ Partial Public Class ObrVnZadrSiteRab
             End With
 
         Catch ex As Exception
-            TekTrans.Rollback()
+            If TekTrans IsNot Nothing AndAlso TekTrans.Connection IsNot Nothing Then TekTrans.Rollback()
             Me.TekstPoraki.Text = "Neuspesno"
             Me.TekstPoraki.BackColor = Color.Red
             Me.TekstPoraki.ForeColor = Color.Black
