@@ -96,7 +96,7 @@ Public Class ObrVnZarSiteRabNova
         ' Privileges are checked against the lower organisational unit bound only.
         If ProveriPrivil(txtOrgEdOd.Text, lstSifra_Firma.SelektiranaSifra) = False Then Exit Sub
         TekstPoraki.Text = ""
-        ' Percentage or overtime hours fail only when they are exactly "0", so empty text passes
+        ' An empty or zero percentage, or overtime hours of exactly "0", fail; empty hours pass
         ' this check.
         If Proveri() = False Then
             MsgBox("Nedefiniran")
@@ -158,7 +158,7 @@ Public Class ObrVnZarSiteRabNova
             txtSif_Zarab.Text.Trim = "" Or _
             txtSif_Zarab2.Text.Trim = "" Or _
             txtGodMes.Text.Trim = "" Or _
-            txtProcent.Text.Trim = "0" Or _
+            Konv.TxtVoDec(txtProcent.Text.Trim) = 0 Or _
             txtNadSati.Text.Trim = "0" Then
 
             Return False
