@@ -188,12 +188,21 @@ Public Module PlataTests
                     End Sub)
     End Sub
 
+    ' The payment date; with the connection lost (closed, as after a server restart) the run fails with its message.
     Public Sub TestVnDatumIsp()
         VoProgramot(Sub()
                         Presmetaj("901")
                         Dim t As String = Obrabotka(Otvori("a-vndatisp", "lstSifra_Firma", "901", "txtMesec", Mes, "txtDatIsp", New Date(2037, 4, 10)))
                         Assert.IsTrue(t.Contains("Gotovo"), t)
                         Assert.AreEqual(2, CInt(Vred("SELECT COUNT(*) FROM Pres_mak WHERE Sifra_Firma = 901 AND Sif_Zadr = 0 AND DatumIspl = '2037-04-10'")), "both employees")
+                        Dim f As Form = Otvori("a-vndatisp", "lstSifra_Firma", "901", "txtMesec", Mes, "txtDatIsp", New Date(2037, 4, 11))
+                        modPrv.cn.Close()
+                        Try
+                            t = Obrabotka(f)
+                        Finally
+                            modPrv.cn.Open()
+                        End Try
+                        Assert.AreEqual("Neuspe{no", t, "connection lost: " & String.Join(" | ", Pokreni.Poraki))
                     End Sub)
     End Sub
 
