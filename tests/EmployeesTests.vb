@@ -277,11 +277,18 @@ Public Module EmployeesTests
                             End Sub)
     End Sub
 
-    ' a-zarabsiteodrab: the month's hours under each employee's own earning, for one unit.
+    ' a-zarabsiteodrab: the month's hours under each employee's own earning, for one unit; a zero percentage is
+    ' refused also when written as 0.00.
     Public Sub TestZarabSiteOdRab()
         Podatoci() : Rabotnici(744, 72)
         Pokreni.Sql("DELETE FROM VnZarab WHERE Sifra_Firma = 72;")
         Pokreni.VoProgramot(Sub(m)
+                                Using t As New Timer With {.Interval = 200}
+                                    AddHandler t.Tick, Sub() Pokreni.ZatvoriPoraka()()
+                                    t.Start()
+                                    Obrabotka("a-zarabsiteodrab", "72", "txtGodMes", "2026/03", "txtProcent", "0.00")
+                                End Using
+                                Assert.AreEqual(0L, Skalar("SELECT COUNT(*) FROM VnZarab WHERE Sifra_Firma = 72"), "zero percentage refused")
                                 Obrabotka("a-zarabsiteodrab", "72", "txtOrgEdOd", "72", "txtOrgEdDo", "72", "txtGodMes", "2026/03", "txtProcent", "100")
                                 Assert.AreEqual(176, CInt(Skalar("SELECT Sati FROM VnZarab WHERE Sif_Rabot = 745 AND Sif_Zarab = 10")), "month's hours")
                                 Assert.AreEqual(0L, Skalar("SELECT COUNT(*) FROM VnZarab WHERE Sif_Rabot = 744"), "other unit")
