@@ -159,6 +159,7 @@ Public Class ObrPriprPodMPPP
         End If
 
 
+        If s = "" Then Return
         If Not Directory.Exists(s) Then Directory.CreateDirectory(s)
 
         Try
