@@ -117,6 +117,7 @@ Public Class obrPriprPodPDDGI
         TekstPoraki.BackColor = Color.White
 
 
+        If s = "" Then Return
         If Not Directory.Exists(s) Then Directory.CreateDirectory(s)
 
         Try
