@@ -176,11 +176,13 @@ Public Class PodgFileTrezor
                     .Parameters.Add(New SqlClient.SqlParameter("@SamoVolonteri", IIf(SamoVolonteri, "D", "N")))
                 End With
                 Da.SelectCommand = Cmd
-                ' Fill adds rows to the form-level DataSet. If this step fails, only a message is
-                ' shown and the write below still runs.
+                ' Fill adds rows to the form-level DataSet. If this step fails, a message is
+                ' shown and no file is written.
                 Da.Fill(dsCsvExp)
             Catch ex As Exception
                 Msg.Kazi("grexp")
+                dsCsvExp.Reset()
+                Return
             End Try
 
             Try
@@ -215,17 +217,20 @@ Public Class PodgFileTrezor
 
         Dim sbRow As String
 
-        For tableCnt = 0 To dsCsv.Tables.Count - 1
-            For Each rw In dsCsv.Tables(tableCnt).Rows
-                sbRow = ""
-                For colCnt = 0 To dsCsv.Tables(tableCnt).Columns.Count - 1
-                    sbRow += rw(colCnt).ToString
+        Try
+            For tableCnt = 0 To dsCsv.Tables.Count - 1
+                For Each rw In dsCsv.Tables(tableCnt).Rows
+                    sbRow = ""
+                    For colCnt = 0 To dsCsv.Tables(tableCnt).Columns.Count - 1
+                        sbRow += rw(colCnt).ToString
+                    Next
+                    sw.WriteLine(sbRow)
                 Next
-                sw.WriteLine(sbRow)
             Next
-        Next
-        sw.Flush()
-        sw.Close()
+            sw.Flush()
+        Finally
+            sw.Close()
+        End Try
         sw = Nothing
     End Sub
 
