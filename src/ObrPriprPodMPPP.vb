@@ -12,8 +12,8 @@ Public Class ObrPriprPodMPPP
     Private strImeFileStavr As String = "MPIN_"
 
     ''' <summary>
-    ''' The qualifier is the same ";" character, so a value containing ";" is written between two
-    ''' extra ";" characters: "a;b" becomes ";a;b;".
+    ''' The qualifier ";" ends every line. A value containing ";" is written between double quotes,
+    ''' with any quote in it doubled: a;b becomes "a;b".
     ''' </summary>
     Private mseparator As Char = ";"
     Private mTextQualifier As Char = ";"
@@ -283,7 +283,7 @@ Public Class ObrPriprPodMPPP
 
                     If Not dr(ii) Is DBNull.Value Then
                         If InStr(dr(ii).ToString, mseparator) > 0 Then
-                            s &= mTextQualifier & dr(ii).ToString & mTextQualifier
+                            s &= ControlChars.Quote & dr(ii).ToString.Replace(ControlChars.Quote, ControlChars.Quote & ControlChars.Quote) & ControlChars.Quote
                         Else
                             s &= dr(ii).ToString
                         End If
