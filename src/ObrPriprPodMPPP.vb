@@ -273,30 +273,33 @@ Public Class ObrPriprPodMPPP
         TabDo = dsCsv.Tables.Count - 1
 
 
-        For i As Integer = TabOd To TabDo
-            For Each dr In dsCsv.Tables(i).Rows
-                s = ""
+        Try
+            For i As Integer = TabOd To TabDo
+                For Each dr In dsCsv.Tables(i).Rows
+                    s = ""
 
-                For ii = 0 To dsCsv.Tables(i).Columns.Count - 1
+                    For ii = 0 To dsCsv.Tables(i).Columns.Count - 1
 
-                    If s.Length > 0 Then s &= mseparator
+                        If s.Length > 0 Then s &= mseparator
 
-                    If Not dr(ii) Is DBNull.Value Then
-                        If InStr(dr(ii).ToString, mseparator) > 0 Then
-                            s &= ControlChars.Quote & dr(ii).ToString.Replace(ControlChars.Quote, ControlChars.Quote & ControlChars.Quote) & ControlChars.Quote
-                        Else
-                            s &= dr(ii).ToString
+                        If Not dr(ii) Is DBNull.Value Then
+                            If InStr(dr(ii).ToString, mseparator) > 0 Then
+                                s &= ControlChars.Quote & dr(ii).ToString.Replace(ControlChars.Quote, ControlChars.Quote & ControlChars.Quote) & ControlChars.Quote
+                            Else
+                                s &= dr(ii).ToString
+                            End If
                         End If
-                    End If
+                    Next
+                    s &= mTextQualifier
+                    m_dsCsv.WriteLine(s)
                 Next
-                s &= mTextQualifier
-                m_dsCsv.WriteLine(s)
             Next
-        Next
 
-        ' Closing the writer also closes the FileStream it wraps.
-        m_dsCsv.Flush()
-        m_dsCsv.Close()
+            m_dsCsv.Flush()
+        Finally
+            ' Closing the writer also closes the FileStream it wraps.
+            m_dsCsv.Close()
+        End Try
         m_dsCsv = Nothing
     End Sub
 
