@@ -237,33 +237,36 @@ Public Class ObrPriprPodMpinAvans
         LenString = 0
 
         ' Tables are written in the order they sit in dsCsv, and rows in table order.
-        For i = 0 To dsCsv.Tables.Count - 1
+        Try
+            For i = 0 To dsCsv.Tables.Count - 1
 
-            myEnumerator = dsCsv.Tables(i).Rows.GetEnumerator
-            Do While myEnumerator.MoveNext()
-                r = DirectCast(myEnumerator.Current, DataRow)
-                s = ""
-                For j = 0 To dsCsv.Tables(i).Columns.Count - 1
-                    If s.Length > 0 Then s &= mseparator
-                    ' A null column still keeps its place as an empty field between separators.
-                    If Not (r(j) Is DBNull.Value) Then
-                        If InStr(r(j).ToString, mseparator) > 0 Then
-                            s &= ControlChars.Quote & r(j).ToString.Replace(ControlChars.Quote, ControlChars.Quote & ControlChars.Quote) & ControlChars.Quote
-                        Else
-                            s &= r(j).ToString
+                myEnumerator = dsCsv.Tables(i).Rows.GetEnumerator
+                Do While myEnumerator.MoveNext()
+                    r = DirectCast(myEnumerator.Current, DataRow)
+                    s = ""
+                    For j = 0 To dsCsv.Tables(i).Columns.Count - 1
+                        If s.Length > 0 Then s &= mseparator
+                        ' A null column still keeps its place as an empty field between separators.
+                        If Not (r(j) Is DBNull.Value) Then
+                            If InStr(r(j).ToString, mseparator) > 0 Then
+                                s &= ControlChars.Quote & r(j).ToString.Replace(ControlChars.Quote, ControlChars.Quote & ControlChars.Quote) & ControlChars.Quote
+                            Else
+                                s &= r(j).ToString
+                            End If
                         End If
-                    End If
-                Next j
-                ' Every line ends with one more semicolon. For example, the values "A", null and
-                ' "B" give "A;;B;".
-                s &= mTextQualifier
+                    Next j
+                    ' Every line ends with one more semicolon. For example, the values "A", null and
+                    ' "B" give "A;;B;".
+                    s &= mTextQualifier
 
 
-                sW.WriteLine(s)
-            Loop
-        Next i
-        sW.Flush()
-        sW.Close()
+                    sW.WriteLine(s)
+                Loop
+            Next i
+            sW.Flush()
+        Finally
+            sW.Close()
+        End Try
         sW = Nothing
     End Sub
 
