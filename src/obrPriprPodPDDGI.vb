@@ -219,20 +219,23 @@ Public Class obrPriprPodPDDGI
         TabDo = dsCsv.Tables.Count - 1
 
 
-        For i As Integer = TabOd To TabDo
-            For Each dr In dsCsv.Tables(i).Rows
-                s = ""
+        Try
+            For i As Integer = TabOd To TabDo
+                For Each dr In dsCsv.Tables(i).Rows
+                    s = ""
 
-                For ii = 0 To dsCsv.Tables(i).Columns.Count - 1
-                    s &= dr(ii).ToString
+                    For ii = 0 To dsCsv.Tables(i).Columns.Count - 1
+                        s &= dr(ii).ToString
+                    Next
+                    m_dsCsv.WriteLine(s)
                 Next
-                m_dsCsv.WriteLine(s)
             Next
-        Next
 
-        m_dsCsv.Flush()
-        ' Close also closes the underlying file.
-        m_dsCsv.Close()
+            m_dsCsv.Flush()
+        Finally
+            ' Close also closes the underlying file.
+            m_dsCsv.Close()
+        End Try
         m_dsCsv = Nothing
     End Sub
 
