@@ -224,20 +224,23 @@ Partial Public Class ObrExpZadr
         Dim file As New StreamWriter(sCSVFile)
         Dim sROw As String
         ' Every table the procedure returns is written, in order, into the same file.
-        For prt = 0 To dsCsv.Tables.Count - 1
-            For Each oOneRecord In dsCsv.Tables(prt).Rows
-                sROw = ""
-                For i1 = 0 To dsCsv.Tables(prt).Columns.Count - 1
-                    ' Column values are joined with nothing between them, so each line's layout
-                    ' comes entirely from the values pl_ExportZadr returns; no separator or
-                    ' qualifier is inserted here.
-                    sROw = sROw & oOneRecord.Item(i1).ToString
+        Try
+            For prt = 0 To dsCsv.Tables.Count - 1
+                For Each oOneRecord In dsCsv.Tables(prt).Rows
+                    sROw = ""
+                    For i1 = 0 To dsCsv.Tables(prt).Columns.Count - 1
+                        ' Column values are joined with nothing between them, so each line's layout
+                        ' comes entirely from the values pl_ExportZadr returns; no separator or
+                        ' qualifier is inserted here.
+                        sROw = sROw & oOneRecord.Item(i1).ToString
+                    Next
+                    file.WriteLine(sROw)
                 Next
-                file.WriteLine(sROw)
             Next
-        Next
-        file.Flush()
-        file.Close()
+            file.Flush()
+        Finally
+            file.Close()
+        End Try
         file = Nothing
     End Sub
 
