@@ -881,24 +881,27 @@ Partial Public Class ObrPrevzPodatRabVreme
         Dim i As Integer
         Dim strRow As String
 
-        For i = 0 To dsCsv.Tables.Count - 1
-            For Each roItem In dsCsv.Tables(i).Rows
-                ' build the rows
-                strRow = ""
-                For a = 0 To dsCsv.Tables(i).Columns.Count - 1
-                    ' Column values are joined with nothing between them. mCSV's Separator is not
-                    ' used by this writer.
-                    strRow += roItem(a).ToString()
+        Try
+            For i = 0 To dsCsv.Tables.Count - 1
+                For Each roItem In dsCsv.Tables(i).Rows
+                    ' build the rows
+                    strRow = ""
+                    For a = 0 To dsCsv.Tables(i).Columns.Count - 1
+                        ' Column values are joined with nothing between them. mCSV's Separator is not
+                        ' used by this writer.
+                        strRow += roItem(a).ToString()
 
+                    Next
+                    'Write them   
+                    sw.WriteLine(strRow)
                 Next
-                'Write them   
-                sw.WriteLine(strRow)
             Next
-        Next
 
-        ' Close the file
-        sw.Flush()
-        sw.Close()
+            sw.Flush()
+        Finally
+            ' Close the file
+            sw.Close()
+        End Try
         sw = Nothing
     End Sub
 
