@@ -282,6 +282,15 @@ Public Module PlataTests
                         Dim l() As String = Fajl(Izv, "MPIN_Avans_*.CSV").Trim().Split(ControlChars.Lf)
                         Assert.AreEqual(2, l.Length, "header and the advance")
                         Assert.IsTrue(l(1).Contains(";0101980490121;") AndAlso l(1).Contains(";5000.00;"), l(1))
+                        ' A name holding the separator stays one field.
+                        Pokreni.Sql("UPDATE Firmi SET ImeFirma = 'Firma 901; DOO' WHERE Sifra_Firma = 901")
+                        Try
+                            Obrabotka(Otvori("a-mpinavans", "lstSifra_Firma", "901", "txtMesec", Mes, "txtSif_Zadr", "9102"))
+                        Finally
+                            Pokreni.Sql("UPDATE Firmi SET ImeFirma = 'Firma 901' WHERE Sifra_Firma = 901")
+                        End Try
+                        l = Fajl(Izv, "MPIN_Avans_*.CSV").Trim().Split(ControlChars.Lf)
+                        Assert.IsTrue(l(0).StartsWith("40309990901;""Firma 901; DOO"";"), l(0))
                     End Sub)
     End Sub
 
