@@ -99,8 +99,8 @@ Public Class PodgRekapAvansi
         PostTekFirma(lstSifra_Firma.SelektiranaSifra)
         ' When ProveriPrivil returns False, no report is built.
         If Not ProveriPrivil(txtOe.Text, lstSifra_Firma.SelektiranaSifra) Then Exit Sub
-        ' The company code must be numeric here, since CInt converts it.
-        IzvIzvestai.PreglRekapAvansi(KadeIzv, CInt(lstSifra_Firma.SelektiranaSifra), txtDatDo.Text, txtZadr.Text, txtOe.Text)
+        ' An empty company code goes as 0, for which PreglRekapAvansi asks for a company.
+        IzvIzvestai.PreglRekapAvansi(KadeIzv, Konv.ObjVoInt(lstSifra_Firma.SelektiranaSifra), txtDatDo.Text, txtZadr.Text, txtOe.Text)
     End Sub
 
     Protected Overrides Function DefMeniLevo() As String()
