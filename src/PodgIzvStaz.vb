@@ -85,9 +85,9 @@ Partial Public Class PodgIzvStaz
             DatumOd = Convert.ToString(Me.txtDatumOd.Value)
             DatumDo = Convert.ToString(Me.txtDatumDo.Value)
         End If
-        ' CInt needs a numeric firm code; an empty or non-numeric selection throws here. The unit
-        ' code is passed untrimmed.
-        IzvIzvestai.PreglIzvStaz(KadeIzv, CInt(lstSifra_Firma.SelektiranaSifra), DatumOd, DatumDo, txtOe.Text)
+        ' An empty firm code goes as 0, for which PreglIzvStaz asks for a firm. The unit code is
+        ' passed untrimmed.
+        IzvIzvestai.PreglIzvStaz(KadeIzv, Konv.ObjVoInt(lstSifra_Firma.SelektiranaSifra), DatumOd, DatumDo, txtOe.Text)
     End Sub
     Protected Overrides Function DefMeniLevo() As String()
         ' A bound of 10 gives 11 slots, 0 to 10; adding an entry needs the bound raised.
