@@ -92,7 +92,7 @@ Public Class PodgSpisokOdrZarabotki
         If Not ProveriPrivil(txtOe.Text, lstSifra_Firma.SelektiranaSifra) Then Exit Sub
 
         ' Here the start month comes first and the end month last, unlike the contributions list.
-        IzvIzvestai.PreglSpisokZarab(KadeIzv, CInt(lstSifra_Firma.SelektiranaSifra), txtDatOd.Text, txtOe.Text, SifriZar, txtDatDo.Text)
+        IzvIzvestai.PreglSpisokZarab(KadeIzv, Konv.ObjVoInt(lstSifra_Firma.SelektiranaSifra), txtDatOd.Text, txtOe.Text, SifriZar, txtDatDo.Text)
     End Sub
 
     Protected Overrides Function DefMeniLevo() As String()
