@@ -106,7 +106,7 @@ Public Class PodgSpisokFZO
         UnvFunkcii.PostTekFirma(lstSifra_Firma.SelektiranaSifra)
 
         ' The end month goes before the start month in this call.
-        IzvIzvestai.PreglSpisokFZO(KadeIzv, CInt(lstSifra_Firma.SelektiranaSifra), txtDatDo.Text, _
+        IzvIzvestai.PreglSpisokFZO(KadeIzv, Konv.ObjVoInt(lstSifra_Firma.SelektiranaSifra), txtDatDo.Text, _
         txtDali_Danok.Text, txtDatOd.Text, txtSif_Rabot.Text, btnPoIme.Checked, _
         btnPoSif.Checked, chPoGodMes.Checked, txtInvalidi.Text, ObjVoStr(txtMinPlata.Text), _
         ObjVoStr(txtGPlata.Text))
