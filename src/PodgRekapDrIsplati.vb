@@ -287,7 +287,7 @@ Public Class PodgRekapDrIsplati
     End Sub
     Private Sub PecatiVirmaniISP()
         Me.PodigniNetoIsplatiZaVirmani(Me.lstSifra_Firma.SelektiranaSifra(), Me.txtGodMes.Text, Me.lstSif_Isplata.SelektiranaSifra(), Me.txtOe.Text.Trim(), Me.txtBanka.Text.Trim())
-        If Me.dsNetoIznos Is Nothing Then
+        If Me.dsNetoIznos Is Nothing OrElse Me.dsNetoIznos.Tables.Count = 0 Then
             Exit Sub
         End If
         Dim brr As Integer
