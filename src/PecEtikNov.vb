@@ -620,7 +620,7 @@ Public Class PecEtikNov
         PecElement(gr, wX, wY, Me.aTerm, 0, 0)
         If BarKodBroj.ToLower = "d" Then
             Dim ef As New Font("Tahoma", GFontBarKod, FontStyle.Regular, GraphicsUnit.Pixel)
-            gr.DrawString(Kodot, ef, Brushes.Black, x, y + VisinaBar + 2)
+            gr.DrawString(Kodot, ef, Brushes.Black, x, y + VisinaBar + 2) : ef.Dispose()
         End If
     End Sub
     ''' <summary>
@@ -685,7 +685,8 @@ Public Class PecEtikNov
         ' The first digit is never drawn as bars. It picks the odd/even pattern for digits 2-7 and
         ' is printed as text to the left.
         LfHand = Parity(CInt(Mid(xstr, 1, 1)))
-        gr.DrawString(Mid(bStr, 1, 1), New Font("Tahoma", 7, FontStyle.Bold, GraphicsUnit.Pixel), Brushes.Black, x, y + VisinaBar)
+        Dim ef As New Font("Tahoma", 7, FontStyle.Bold, GraphicsUnit.Pixel)
+        gr.DrawString(Mid(bStr, 1, 1), ef, Brushes.Black, x, y + VisinaBar)
         ' Moves 10 units right to leave room for the first digit's text.
         x += 10
         PecatiEAN("101", gr, x, y, True) : tempx = x
@@ -723,9 +724,10 @@ Public Class PecEtikNov
         PecatiEAN("101", gr, x, y, True)
         If BarKodBroj.ToLower = "d" Then
             ' Mid(bStr, 8, 6) includes the appended check digit.
-            gr.DrawString(Mid(bStr, 2, 6), New Font("Tahoma", 7, FontStyle.Bold, GraphicsUnit.Pixel), Brushes.Black, tempx, y + VisinaBar)
-            gr.DrawString(Mid(bStr, 8, 6), New Font("Tahoma", 7, FontStyle.Bold, GraphicsUnit.Pixel), Brushes.Black, tempy, y + VisinaBar)
+            gr.DrawString(Mid(bStr, 2, 6), ef, Brushes.Black, tempx, y + VisinaBar)
+            gr.DrawString(Mid(bStr, 8, 6), ef, Brushes.Black, tempy, y + VisinaBar)
         End If
+        ef.Dispose()
     End Sub
     Private Sub KreirajEAN8(ByVal gr As Graphics, ByVal xstr As String, ByVal x As Integer, ByVal y As Integer, ByVal Sirina As Integer, ByVal Visina As Integer)
     End Sub
@@ -775,7 +777,9 @@ Public Class PecEtikNov
             End If
             x += Sirina
         Next i
-        gr.DrawString(BarKodot, New Font(SifArtFont, GFontBarKod, FontStyle.Bold, GraphicsUnit.Pixel), Brushes.Black, temp, y + Visina)
+        Using ef As New Font(SifArtFont, GFontBarKod, FontStyle.Bold, GraphicsUnit.Pixel)
+            gr.DrawString(BarKodot, ef, Brushes.Black, temp, y + Visina)
+        End Using
     End Sub
     Private Sub PecLentaSing(ByVal gr As Graphics, ByVal x As Single, ByVal y As Single, ByVal Sirina As Single, ByVal Visina As Single)
         If Sirina > 0 Then
@@ -812,8 +816,11 @@ Public Class PecEtikNov
             gr.DrawString(cad, ef1, Brushes.Black, x, y)
             ' The caption is placed just below the measured height of the barcode text.
             xBarKodot = gr.MeasureString(cad, ef1).Height
-            gr.DrawString(xstrZagr, New Font("Tahoma", 7, FontStyle.Bold, GraphicsUnit.Pixel), Brushes.Black, x + 10, y + xBarKodot + 1)
+            Using ef As New Font("Tahoma", 7, FontStyle.Bold, GraphicsUnit.Pixel)
+                gr.DrawString(xstrZagr, ef, Brushes.Black, x + 10, y + xBarKodot + 1)
+            End Using
         End If
+        ef1.Dispose()
     End Sub
     ''' <summary>
     ''' Used when the settings file does not exist. Some values differ from Koordinati's fallbacks:
