@@ -359,8 +359,10 @@ Public Module IzvestaiTests
                     End Sub)
     End Sub
 
-    ' Other payments: the recap, the tax by municipality, the bank's file; the card.
+    ' Other payments: the recap, the tax by municipality, the bank's file; the card; the tax payment orders (PP50) of
+    ' company 944, one per municipality, where a payee without a payment account of three parts gets none, not the one before.
     Public Sub TestDrIsplati()
+        Dim pocetok As Date = Now
         VoProgramot(Sub()
                         Dim t As Izvestaj = Edinstven(Otvori("a-rekapdrisplati", "lstSifra_Firma", "941", "txtGodMes", M1))
                         Assert.AreEqual(18000D, t.Suma("Iznos"), "gross")
@@ -373,7 +375,22 @@ Public Module IzvestaiTests
                         Assert.IsTrue(l(0).StartsWith("B9  210000000941") AndAlso l(0).Contains("0000000900000"), l(0))
                         t = Edinstven(Otvori("a-kartdrisplati", "lstSifra_Firma", "941", "txtGodMesOd", M1, "txtGodMesDo", M2, "txtSif_Rabot", "9412"))
                         Assert.IsTrue(t.Redovi.Rows.Count = 1 AndAlso CDec(t.Kol(0, "Iznos_Neto")) = 7200D, "the card")
+                        Proc("pl_ZacuvajPrimateli", "Sif_Primatel", 944, "Ime_Primatel", "Trezor 944", "Smetka", "100000000094400", "Banka", "000941",
+                             "Prih_Sifra", "7111", "Sif_Vir", "930", "NacProcIspl", "1", "Cel_Upl1", "Personalen danok")
+                        Proc("pl_ZacuvajOpstini", "Sif_Opstina", "00944", "Ime_Opstina", "Opstina 944", "Sif_Prim_PD", "944", "Ozn_PD", "PD4")
+                        Proc("pl_ZacuvajFirmi", "Sifra_Firma", 944, "ImeFirma", "Firma 944", "Mesto", "Skopje", "Danocen", "4030999094400",
+                             "Smetka", "210000000094400", "Sifra_Ban", "000941", "Proc_Staz", 0, "PatekaExport", Papka, "Konto_Zadolz", "4000")
+                        For Each r As Integer In {9441, 9444}
+                            Proc("pl_ZacuvajRabotnik", "Sifra_Rab", r, "ImeRab", "Prezime" & r, "Sifra_Firma", 944, "Sifra_Oe", 941, "Dali_Danok", "D",
+                                 "Mat_Br", "01019804" & r & "1", "Sif_Banka", "000941", "Sif_Opst_Rab", "00941", "Sif_Opst_Zivee", "0094" & r Mod 10)
+                            Proc("pl_ZacuvajDrIsplatiDat", "Datum", #2/10/2033#, "Iznos_Bruto", 1000, "Iznos_Neto", 900, "Izn_Pd", 100,
+                                 "Sifra_Firma", 944, "Sif_Rabot", r, "GodMes", M1, "Sif_Isplata", 941)
+                        Next
+                        Prikazi(Otvori("a-rekapdrisplati", "lstSifra_Firma", "944", "txtGodMes", M1, "lstSif_Isplata", "941", "chPecatiPD", True))
                     End Sub)
+        Dim prv As String = Pdf(pocetok, "Trezor 941", "-layout"), vtor As String = Pdf(pocetok, "Trezor 944", "-layout")
+        Assert.IsTrue(Text.RegularExpressions.Regex.IsMatch(prv, "84 +PD9 +456"), "municipality 941's payment account: " & prv)
+        Assert.IsTrue(vtor <> "" AndAlso Not vtor.Contains("PD9") AndAlso Not vtor.Contains("456"), "municipality 944, none: " & vtor)
     End Sub
 
     ' Forms NP1, NP1-1, NP2 and NP3 for February: the months before it.
