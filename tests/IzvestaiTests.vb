@@ -656,6 +656,21 @@ Public Module IzvestaiTests
         Assert.IsTrue(s.Contains(">TRAJKOVSKI-STOJANOVSKI<") AndAlso s.Contains(">HRISTIJAN<"), "printed: " & s)
         Dim r1() As Double = Ramka(s, "TRAJKOVSKI-STOJANOVSKI"), y2 As Double = Ramka(s, "HRISTIJAN")(1)
         Assert.IsTrue(y2 >= r1(3) AndAlso Math.Abs(r1(3) - r1(1) - 9.3) < 0.5, "two lines of 10 points: " & s)
+        ' With the template's barcode type e128 (its caption from a field no employee fills) the label prints too.
+        Dim sablon As String = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "C:/ib/plata/Etiketi/Rab.xml"), staro As String = File.ReadAllText(sablon)
+        pocetok = Now
+        File.WriteAllText(sablon, staro.Replace(">b128<", ">e128<"))
+        Try
+            VoProgramot(Sub()
+                            Dim f As Form = Otvori("a-pregrabotnik", "lstSifra_Firma", "943", "txtRabOdnos", "S", "chPecEtik", True)
+                            DirectCast(Pokreni.Clen(f, "cmdPrikazi"), Button).PerformClick()
+                            f.Close()
+                        End Sub)
+        Finally
+            File.WriteAllText(sablon, staro)
+        End Try
+        s = Pdf(pocetok, ">HRISTIJAN<", "-bbox")
+        Assert.IsTrue(s.Contains(">wPlata5<"), "e128, the label whole: " & s & String.Join(" | ", Pokreni.Poraki))
     End Sub
 
     ' What a program prints.
