@@ -410,5 +410,11 @@ Public Module HrTests
     Public Sub TestPecResVrab()
         Dim t As DataTable = Izvestaj("a-pecresvrab", "lstSifra_Firma", "51", "txtDatOd", Godina2031(0), "txtDatDo", Godina2031(1))
         Assert.AreEqual("5102 10 77", Zapisi(t, "Sifra_Rab") & " " & Zapisi(t, "Denovi") & " " & Zapisi(t, "Meseci"), "leave to print")
+        ' With no company chosen the report asks for one.
+        VoProgramot(Sub(f)
+                        Vnesi(f, "lstSifra_Firma", "", "txtDatOd", Godina2031(0), "txtDatDo", Godina2031(1))
+                        DirectCast(Pokreni.Clen(f, "cmdPrikazi"), Button).PerformClick()
+                    End Sub, "a-pecresvrab")
+        Assert.IsTrue(String.Join(" | ", Pokreni.Poraki).Contains("Vnesete firma."), "no company: " & String.Join(" | ", Pokreni.Poraki))
     End Sub
 End Module
