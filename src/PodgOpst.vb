@@ -551,11 +551,23 @@ Public Class PodgOpst
         cmd.TabIndex = MojTabIndex
         cmd.BackColor = Color.FromArgb(189, 189, 214)
         cmd.FlatStyle = FlatStyle.Popup
-        cmd.Image = Image.FromFile(KojaSlika)
+        Using slika As Image = Image.FromFile(KojaSlika)
+            cmd.Image = New Bitmap(slika)
+        End Using
         cmd.ImageAlign = ContentAlignment.BottomRight
         cmd.TextAlign = ContentAlignment.BottomLeft
         cmd.Anchor = AnchorStyles.Bottom Or AnchorStyles.Left
 
+    End Sub
+
+    Private Sub PodgOpst_Disposed(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Disposed
+        For Each cmd As Button In New Button() {cmdPrikazi, cmdDodatni, cmdKraj, cmdDirPecati}
+            If cmd.Image IsNot Nothing Then
+                Dim slika As Image = cmd.Image
+                cmd.Image = Nothing
+                slika.Dispose()
+            End If
+        Next
     End Sub
 
 
