@@ -160,6 +160,10 @@ Public Module StartTests
                                                End Sub),
                        Pokreni.Posle(Sub() Stavka(modPrv.oForm, "a-tekopc").PerformClick()),
                        Pokreni.So(Of PromTekOpcii)(Sub(f)
+                                                       ' Under 10 is refused: the form stays open for the user to correct it.
+                                                       Clen(f, "txtTimeOut").Text = "5"
+                                                       DirectCast(Clen(f, "KopceDA"), Button).PerformClick()
+                                                       Assert.IsTrue(f.Visible AndAlso TekParam.DefTimeOut <> 5, "time-out under 10 refused")
                                                        Clen(f, "txtTimeOut").Text = "45"
                                                        Clen(f, "txtTimeOutIzv").Text = "90"
                                                        DirectCast(Clen(f, "KopceDA"), Button).PerformClick()
