@@ -221,11 +221,11 @@ End Property
 #End Region
 #Region " Funkcii "
 Private Function ProvValidiran() As Boolean
-' The minimum applies only when DolzinaPassword is positive. Untrimmed lengths are used, so with 6
-' a new password of 5 characters is rejected. This check runs before the blank check, so an empty
-' new password reports the length message.
+' The minimum applies only when DolzinaPassword is positive, to the trimmed text that is set, so with
+' 6 a new password of 5 characters is rejected, spaces around it or not. This check runs before the
+' blank check, so an empty new password reports the length message.
 If DolzinaPassword > 0 Then
-    If txtIzbor2.Text.Length < DolzinaPassword OrElse txtIzbor3.Text.Length < DolzinaPassword Then
+    If txtIzbor2.Text.Trim().Length < DolzinaPassword OrElse txtIzbor3.Text.Trim().Length < DolzinaPassword Then
         Msg.Kazi("dolzinapassword", DolzinaPassword.ToString)
         Return False
     End If
