@@ -518,6 +518,7 @@ Public Class frmMatic
 
         rdr = DobienCmd.ExecuteReader
         LoRdr = rdr
+        Try
         Do While (LoRdr.Read())
             ReDim sVred(UBound(sImeNsl))
             For i = 0 To UBound(sImeNsl)
@@ -528,7 +529,9 @@ Public Class frmMatic
             Next
             lsvMatic.DodajRedica(sVred)
         Loop
-        LoRdr.Close()
+        Finally
+            LoRdr.Close()
+        End Try
         lsvMatic.ZavrsiCrtanje()
         lsvMatic.Pocni()
     End Sub
