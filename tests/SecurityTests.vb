@@ -7,7 +7,8 @@ Public Module SecurityTests
                     "SET DEFAULT ROLE " & grupa & " FOR '" & ime & "'@'127.0.0.1';")
     End Sub
 
-    ' a-password: a new password shorter than Konfig DolzinaPassword is refused, a valid one is set.
+    ' a-password: a new password shorter than Konfig DolzinaPassword is refused, a valid one is set;
+    ' one typed with a space after it is set as the sign-in sends it, trimmed.
     Public Sub TestPromenaLozinka()
         NovKorisnik("test_loz", "ADMINI")
         Pokreni.Izvrsi(Pokreni.Najavi("test_loz", "stara1"),
@@ -17,7 +18,10 @@ Public Module SecurityTests
                        Pokreni.ZatvoriPoraka(), Pokreni.Kraj())
         Assert.AreEqual(2, Pokreni.Poraki.Count, "two notices")
         Assert.IsTrue(Pokreni.Poraki(0).Contains(DolzinaPassword.ToString), "short password refused: " & Pokreni.Poraki(0))
-        Pokreni.Izvrsi(Pokreni.Najavi("test_loz", "nova12"), Pokreni.Kraj())
+        Pokreni.Izvrsi(Pokreni.Najavi("test_loz", "nova12"),
+                       Pokreni.Posle(Sub() MeniAktSite.MeniAkt("a-password")), Pokreni.Lozinki(Of PromLozinka)("nova12", "nova34 "),
+                       Pokreni.ZatvoriPoraka(), Pokreni.Kraj())
+        Pokreni.Izvrsi(Pokreni.Najavi("test_loz", "nova34 "), Pokreni.Kraj())
     End Sub
 
     ' 1 to 4 days left: the program offers the change before the main window opens; the lifetime
@@ -32,11 +36,13 @@ Public Module SecurityTests
         Assert.AreEqual(3, Pokreni.Poraki.Count, "asked, changed, asked again")
     End Sub
 
-    ' An expired password must be changed at sign-in (18488), then the new one signs in.
+    ' An expired password must be changed at sign-in (18488), then the new one signs in; a short one
+    ' padded with spaces to Konfig DolzinaPassword is refused.
     Public Sub TestIstecenaLozinka()
         NovKorisnik("test_exp", "ADMINI")
         Pokreni.Sql("ALTER USER 'test_exp'@'127.0.0.1' PASSWORD EXPIRE;")
-        Pokreni.Izvrsi(Pokreni.Najavi("test_exp", "stara1"), Pokreni.Lozinki(Of PromLozinkaIstecena)(Nothing, "nova12"),
+        Pokreni.Izvrsi(Pokreni.Najavi("test_exp", "stara1"), Pokreni.Lozinki(Of PromLozinkaIstecena)(Nothing, "ab  "), Pokreni.ZatvoriPoraka(),
+                       Pokreni.Lozinki(Of PromLozinkaIstecena)(Nothing, "nova12"),
                        Pokreni.Najavi("test_exp", "nova12"), Pokreni.Kraj())
     End Sub
 
