@@ -252,7 +252,8 @@ Public Module AdminTests
     End Sub
 
     ' a-podmesfile: two monthly postings of company 70 typed in one after the other (the second into a blank
-    ' year/month box), the first then changed; a posting of an unknown company is refused.
+    ' year/month box), the first then changed; a posting of an unknown company is refused, and so is a month of one
+    ' digit in the blank year/month box.
     Public Sub TestPodMesFile()
         NovaGrupa()
         Pokreni.Sql("DELETE FROM PodMesFile WHERE Rbr IN (71, 72, 73)")
@@ -261,7 +262,10 @@ Public Module AdminTests
                         ' Number, year/month, company, combined number, description, amount; F8 saves.
                         Pokreni.Kucaj(f, "71", t, "203101", t, "70", t, t, "Kirija", t, "1500", Keys.F8,
                                       "72", t, "203101", t, "70", t, t, "Struja", t, "300", Keys.F8, "71", t, t, t, t, t, "1600", Keys.F8)
+                        Pokreni.Kucaj(f, "74", t, "20311", t)
+                        Dim odbien As Boolean = f.ActiveControl Is Pokreni.Clen(f, "txtGodMes")
                         f.Close()
+                        Assert.IsTrue(odbien, "one-digit month refused")
                         Assert.IsTrue(Zapis(GetType(BazaPodMesFile), "73", "GodMes", "2031/01", "Sifra_Firma", "79", "Iznos", 1) <> "", "unknown company refused")
                         Assert.AreEqual("2031/01 Kirija 1600.00,2031/01 Struja 300.00", Vred("SELECT GROUP_CONCAT(GodMes, ' ', Opis, ' ', Iznos ORDER BY Rbr) FROM PodMesFile WHERE Rbr IN (71, 72, 73)"), "postings")
                     End Sub)
