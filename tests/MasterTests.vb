@@ -165,6 +165,19 @@ Public Module MasterTests
         Assert.AreEqual("41", b.Zarab_Osn(0), "base earning")
         Assert.IsTrue(Not odbien AndAlso Pokreni.Poraki(0).Contains("547"), "base in use refused: " & Pokreni.Poraki(0))
         Pokreni.VoProgramot(Sub(m) Assert.IsTrue(b.Brisi(g), "derived deleted with its bases"))
+        ' In the mask, F2 refills the list of base earnings with one saved meanwhile (40); a derived earning
+        ' loaded then shows its base checked on the base's own line.
+        Pokreni.Sql("DELETE FROM Zarab WHERE Sif_Zarab = 40; INSERT IGNORE INTO Zarab (Sif_Zarab, Ime_Zarab, Osn_Izved) VALUES (43, 'Nadomest', 'I');" &
+                    "INSERT IGNORE INTO ZarIzvedOsnovici (Sif_ZarabIzv, Sif_ZarabOsn) VALUES (43, 41);")
+        Dim cekirani As String = ""
+        Pokreni.VoProgramot(Sub(m)
+                                Dim f As Form = MeniAktSite.MeniAkt("a-zarab"), l As OpstChkListBox = Pokreni.Clen(f, "lstZarabOsn")
+                                Pokreni.Sql("INSERT INTO Zarab (Sif_Zarab, Ime_Zarab) VALUES (40, 'Prva')")
+                                Pokreni.Kucaj(f, Keys.F2, "43", Keys.Tab)
+                                cekirani = String.Join(",", l.CheckedItems.Cast(Of Object)().Select(Function(x) l.GetItemText(x)))
+                                f.Dispose()
+                            End Sub)
+        Assert.AreEqual("(41) Redovna", cekirani, "base of 43")
     End Sub
 
     ' a-firmi: names of the codes a company refers to; KonfPL kolkufirmimoze caps the number of companies.
