@@ -561,13 +561,7 @@ Public Class PodgOpst
     End Sub
 
     Private Sub PodgOpst_Disposed(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Disposed
-        For Each cmd As Button In New Button() {cmdPrikazi, cmdDodatni, cmdKraj, cmdDirPecati}
-            If cmd.Image IsNot Nothing Then
-                Dim slika As Image = cmd.Image
-                cmd.Image = Nothing
-                slika.Dispose()
-            End If
-        Next
+        PrasOpst.OslobodiSliki(cmdPrikazi, cmdDodatni, cmdKraj, cmdDirPecati)
     End Sub
 
 

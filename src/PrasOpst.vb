@@ -306,7 +306,14 @@ Partial Public Class PrasOpst
     End Sub
 
     Private Sub PrasOpst_Disposed(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Disposed
-        For Each cmd As Button In New Button() {cmdPrikazi, cmdDodatni, cmdKraj}
+        OslobodiSliki(cmdPrikazi, cmdDodatni, cmdKraj)
+    End Sub
+
+    ''' <summary>
+    ''' Releases the icons that SledenButton copied into the buttons (PrasOpst and PodgOpst).
+    ''' </summary>
+    Friend Shared Sub OslobodiSliki(ByVal ParamArray Kopcinja() As Button)
+        For Each cmd As Button In Kopcinja
             If cmd.Image IsNot Nothing Then
                 Dim slika As Image = cmd.Image
                 cmd.Image = Nothing
