@@ -1,4 +1,4 @@
-' Administration and utilities (issue 15) through the program's own forms and Baza* classes: configuration
+' Administration and utilities through the program's own forms and Baza* classes: configuration
 ' fields, backup, the lookup definitions, the log, the rights of a group (operations, org units and
 ' companies, salary entry) taking effect at the group's next sign-in, the users-by-group and changed-employees
 ' reports, and the posting set-up (db/70-admin.sql).

@@ -1,4 +1,4 @@
-' Working time and attendance (issue 14) through the program's own masks, processing forms and reports:
+' Working time and attendance through the program's own masks, processing forms and reports:
 ' clock events, absence periods, corrections, the work calendar, the code-to-earning map, bulk attendance,
 ' the reports with the posting into payroll, and piece-rate production (db/60-attendance.sql).
 Imports System.Reflection
@@ -132,7 +132,7 @@ Public Module AttendanceTests
     End Sub
 
     ' a-vlizl: after a return (V), the leave of the day (Z) is judged from the latest arrival (D), seven hours ago,
-    ' not from an older one (issue 37).
+    ' not from an older one.
     Public Sub TestVlIzlPoslednoD()
         Podatoci()
         Pokreni.Sql("INSERT IGNORE INTO Rabotnik (Sifra_Rab, ImeRab, Sifra_Firma, Sifra_Oe, Br_Boda) VALUES (6104, 'Rab D', 61, 61, 0);" &

@@ -1,4 +1,4 @@
-' The program's own controls (issue 6) in the forms that use them: the report grid's column style
+' The program's own controls in the forms that use them: the report grid's column style
 ' DataGridMojColumnStyle (a-pregpodgod in grid output sums its amount column) and the editable list NasLstEd
 ' (a-zarabeden: an employee's monthly earnings typed row by row reach VnZarab).
 
@@ -67,7 +67,7 @@ Public Module ControlTests
     End Sub
 
     ' a-pregrabotnik: S typed into the code box 'Raboten odnos', Tab, a click back in right at the end of its text (Mono put
-    ' the caret one past the text there), End and BackSpace empty the box, and the program goes on (issue 31).
+    ' the caret one past the text there), End and BackSpace empty the box, and the program goes on.
     Public Sub TestKlikNaKrajot()
         Dim tekst As String = Nothing
         Pokreni.VoMaska(Of PodgRabotnik)("a-pregrabotnik", "txtRabOdnos", Sub(f)
@@ -83,7 +83,7 @@ Public Module ControlTests
     End Sub
 
     ' a-rabotnici's coefficient and a-zarabeden's achievement %, held with four decimals, read whole in their boxes of four
-    ' characters (issue 34): the stored 1.25 and 80 come back as typed, and F8 saves them again unchanged.
+    ' characters: the stored 1.25 and 80 come back as typed, and F8 saves them again unchanged.
     Public Sub TestBroeviVoKutii()
         Pokreni.Sql("INSERT IGNORE INTO Firmi (Sifra_Firma, ImeFirma) VALUES (82, 'Firma 82'); INSERT IGNORE INTO OrgEd (Sifra_Oe, ImeOrg) VALUES (82, 'Pogon 82');" &
                     "INSERT IGNORE INTO Zarab (Sif_Zarab, Ime_Zarab, Procent, Vo_MesFondSati) VALUES (821, 'Redovna', 100, 'D');" &
@@ -111,7 +111,7 @@ Public Module ControlTests
         Assert.AreEqual("1.2500 80.0000", zacuvano, "saved again")
     End Sub
 
-    ' Captions read whole (issue 34): no caption of a-rabotnici or a-zarabeden is wider than its label (as drawn, without
+    ' Captions read whole: no caption of a-rabotnici or a-zarabeden is wider than its label (as drawn, without
     ' padding), and a report dialog's output choice "preview" leaves its radio's circle room (20 px) beside its text.
     Public Sub TestNatpisi()
         Dim tesni As String = ""

@@ -460,7 +460,7 @@ Public Module EmployeesTests
                         Pokreni.Kluci("20032026{TAB}{TAB}5000"), Pokreni.Klik(Function() g, 2, 0), Pokreni.Pritisni(Function() f, "cmdPotv"))
     End Sub
 
-    ' a-vndrisplati: the only payment of a month deleted in the grid and saved is gone (issue 37).
+    ' a-vndrisplati: the only payment of a month deleted in the grid and saved is gone.
     Public Sub TestDrIsplatiBrisiSite()
         Podatoci() : Rabotnici(782)
         Pokreni.Sql("DELETE FROM DrIsplati WHERE Sif_Rabot = 783; INSERT INTO DrIsplati (Sifra_Firma, Sif_Rabot, GodMes, Sif_Isplata, Datum, Dan_Osl, Iznos_Bruto, Izn_PD, Iznos_Neto)" &
@@ -514,7 +514,7 @@ Public Module EmployeesTests
                         Pokreni.Klik(Function() g, 4, 1), Pokreni.Kluci("40{TAB}"), Pokreni.Pritisni(Function() f, "cmdPotv"))
     End Sub
 
-    ' a-vnprogr: the only programme of an earning deleted in the grid and saved is gone (issue 37).
+    ' a-vnprogr: the only programme of an earning deleted in the grid and saved is gone.
     Public Sub TestVnProgrBrisiSite()
         Podatoci() : Rabotnici(786)
         Pokreni.Sql("DELETE FROM ProgramiRasp WHERE Sif_Rabot = 787; INSERT INTO ProgramiRasp (Sif_Rabot, Sif_Zarab, Sif_Progr, Procent) VALUES (787, 10, 'P71', 100);")
@@ -532,7 +532,7 @@ Public Module EmployeesTests
 
     ' The quick search of the code boxes (End): an employee by part of the name (a-avansieden), a partner by
     ' part of the address (in a partner code box as the partner mask has one: a-komint does not open under
-    ' Mono, issue 19); the row chosen in the list fills the box.
+    ' Mono); the row chosen in the list fills the box.
     Public Sub TestBrzPrebar()
         Podatoci() : Rabotnici(790)
         Pokreni.Sql("INSERT IGNORE INTO Komint (Sifra_Kup, ImeKup, Adresa) VALUES (791, 'Partner 791', 'Ulica Skupi 5'), (792, 'Partner 792', 'Bul. Partizanski');")

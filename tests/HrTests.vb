@@ -1,4 +1,4 @@
-' HR records, HR reports and the Word documents (issue 13) through the program's own masks and report
+' HR records, HR reports and the Word documents through the program's own masks and report
 ' forms: examinations, trainings, decisions (with their Word documents), family members with ZO-1,
 ' equipment, evaluations, staffing needs, annual leave (working days by the work calendar, Word leave
 ' decision), the salary certificate in Word and the HR reports (db/50-hr.sql).

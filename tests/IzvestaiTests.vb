@@ -1,4 +1,4 @@
-' Payroll reports (issue 12) through the program's own report forms: each job's form is opened from its
+' Payroll reports through the program's own report forms: each job's form is opened from its
 ' menu key, filled and shown (its show button, as the user does); the rows its viewer holds, or its
 ' print, Excel or bank file, are checked against company 941 calculated for two months with two
 ' employees. The data go in through the procedures the masks and the calculation call.

@@ -1,4 +1,4 @@
-' Master data (issue 9): the M2 records through their Baza* classes, the code box, the F3 browser, the
+' Master data: the M2 records through their Baza* classes, the code box, the F3 browser, the
 ' grid and combo lookups and the M3 list printouts, inside the signed-in program (db/10-master.sql).
 Imports System.Reflection
 

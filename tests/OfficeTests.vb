@@ -1,4 +1,4 @@
-' Office jobs (issue 4) through the program's own forms with the Excel stand-in: a report grid sent to
+' Office jobs through the program's own forms with the Excel stand-in: a report grid sent to
 ' Excel by ExcelGenerator (the sheet lands in WPLATA_OFFICE_DIR). The hours import a-impxls is
 ' EmployeesTests.TestImpXls.
 Imports System.IO

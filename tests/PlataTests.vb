@@ -1,4 +1,4 @@
-' Processing and exports (issue 11) through the program's own forms: the payroll calculation (MK, from
+' Processing and exports through the program's own forms: the payroll calculation (MK, from
 ' net, SR, KS, the older-month warning), payment date, achievement %, hour and previous-service
 ' corrections, the MPIN / PDD-GI / deductions / XML / treasury files, ledger posting and the time-clock
 ' import. The test data go in through the procedures the masks call; the expected figures of the worked

@@ -1,4 +1,4 @@
-' Report jobs (issue 3) through the program's own report form (a-pregbanki: PodgBezParam, IzvMatic), the
+' Report jobs through the program's own report form (a-pregbanki: PodgBezParam, IzvMatic), the
 ' viewer IzvPreglOpst and the Crystal stand-in: the bank list (pl_Matic_Pregled) in the preview, on the
 ' printer (the job file in WPLATA_PRINT_DIR), in Excel (the file named in the save dialog) and in the grid.
 Imports System.IO
