@@ -6,7 +6,7 @@ Imports System.Data.SqlClient
 Imports System.IO
 
 Public Module IzvestaiTests
-    Const M1 As String = "2033/01", M2 As String = "2033/02"
+    Const Januari As String = "2033/01", Fevruari As String = "2033/02"
     Private ReadOnly Papka As String = Path.Combine(Path.GetTempPath(), "wplata-izvestai")
 
     Private Sub Proc(ByVal ime As String, ByVal ParamArray p() As Object)
@@ -50,7 +50,7 @@ Public Module IzvestaiTests
         Proc("pl_ZacuvajPodGod", "Godina", 2033, "Dan_Osl", 10000, "Mes_Bruto_Limit1", 90000, "Mes_Bruto_Limit2", 0)
         Proc("pl_ZacuvajFirmi", "Sifra_Firma", 941, "ImeFirma", "Firma 941", "Mesto", "Skopje", "Danocen", "4030999094100",
              "Smetka", "210000000094100", "Sifra_Ban", "000941", "Proc_Staz", 0, "PatekaExport", Papka, "Konto_Zadolz", "4000")
-        For Each m In New String() {M1, M2}
+        For Each m In New String() {Januari, Fevruari}
             Proc("pl_ZacuvajPodMes", "Sifra_Firma", 941, "GodMes", m, "Sati_Mes", 160, "Vred_Bod", 1, "Min_Plata_PIO", 20000,
                  "MaxPlataPrid", 200000, "Proc_PIO", 18, "Proc_ZDR", 7.5, "Proc_Vrab", 1.2, "Proc_DopolZdr", 0.5, "Proc_PD1", 10,
                  "Proc_PD2", 10, "Proc_PD3", 10, "MesProsPlata", 30000, "Proc_Vodostop", 0, "Proc_Komora_RM", 0, "Proc_Komora_Dr", 0)
@@ -65,25 +65,25 @@ Public Module IzvestaiTests
         Next
         Proc("pl_ZacuvajStaz", "Sifra_Rab", 9411, "DatumOd", New Date(2020, 1, 1), "Staz_DrFirma", "N")
         Proc("pl_ZacuvajStaz", "Sifra_Rab", 9412, "DatumOd", New Date(2033, 1, 10), "Staz_DrFirma", "N")
-        For Each v In New Object()() {New Object() {9411, M1, 9401, 160, 0}, New Object() {9411, M1, 9402, 0, 5000},
-                                      New Object() {9412, M1, 9401, 120, 0}, New Object() {9412, M1, 9403, 40, 0},
-                                      New Object() {9411, M2, 9401, 160, 0}, New Object() {9412, M2, 9401, 160, 0}}
+        For Each v In New Object()() {New Object() {9411, Januari, 9401, 160, 0}, New Object() {9411, Januari, 9402, 0, 5000},
+                                      New Object() {9412, Januari, 9401, 120, 0}, New Object() {9412, Januari, 9403, 40, 0},
+                                      New Object() {9411, Fevruari, 9401, 160, 0}, New Object() {9412, Fevruari, 9401, 160, 0}}
             Proc("pl_ZacuvajVnZarab", "Sifra_Firma", 941, "Sif_Rabot", v(0), "GODMES", v(1), "Br_Prijava", 1, "Sif_Zarab", v(2),
                  "Sati", v(3), "Iznos", v(4))
         Next
-        Proc("pl_ZacuvajVnZadr", "Sifra_Firma", 941, "Sif_Rabot", 9411, "Sif_Zadr", 9401, "Poc_Mesec", M1, "Sif_Primatel", "943",
+        Proc("pl_ZacuvajVnZadr", "Sifra_Firma", 941, "Sif_Rabot", 9411, "Sif_Zadr", 9401, "Poc_Mesec", Januari, "Sif_Primatel", "943",
              "Dogovor_Br", "K-941", "Vk_Iznos", 6000, "Prva_Rata", 2000, "Mes_Rata", 1000)
-        Proc("pl_ZacuvajDrIsplati", "Sifra_Firma", 941, "Sif_Rabot", 9411, "GodMes", M1, "Sif_Isplata", 941, "Iznos_Bruto", 10000, "Dan_Osl", 0)
-        Proc("pl_ZacuvajDrIsplati", "Sifra_Firma", 941, "Sif_Rabot", 9412, "GodMes", M1, "Sif_Isplata", 941, "Iznos_Bruto", 8000, "Dan_Osl", 0)
-        Proc("pl_PresmDrIsplati", "Sifra_Firma", 941, "GodMes", M1, "Sif_Isplata", 941)
-        Proc("pl_ZacuvajAvansi", "Sifra_Firma", 941, "Sif_Rabot", 9412, "GodMes", M2, "Sif_Zadr", 9402, "Iznos_Bruto", 5000, "Procent", 0)
-        Proc("pl_PresmAvans", "Sifra_Firma", 941, "GodMes", M2, "Sif_Zadr", 9402, "Sifra_Rab", 9412)
-        For Each m In New String() {M1, M2}
+        Proc("pl_ZacuvajDrIsplati", "Sifra_Firma", 941, "Sif_Rabot", 9411, "GodMes", Januari, "Sif_Isplata", 941, "Iznos_Bruto", 10000, "Dan_Osl", 0)
+        Proc("pl_ZacuvajDrIsplati", "Sifra_Firma", 941, "Sif_Rabot", 9412, "GodMes", Januari, "Sif_Isplata", 941, "Iznos_Bruto", 8000, "Dan_Osl", 0)
+        Proc("pl_PresmDrIsplati", "Sifra_Firma", 941, "GodMes", Januari, "Sif_Isplata", 941)
+        Proc("pl_ZacuvajAvansi", "Sifra_Firma", 941, "Sif_Rabot", 9412, "GodMes", Fevruari, "Sif_Zadr", 9402, "Iznos_Bruto", 5000, "Procent", 0)
+        Proc("pl_PresmAvans", "Sifra_Firma", 941, "GodMes", Fevruari, "Sif_Zadr", 9402, "Sifra_Rab", 9412)
+        For Each m In New String() {Januari, Fevruari}
             Proc("pl_PresmPlata", "Sifra_Firma", 941, "GodMes", m)
         Next
-        Proc("pl_VnDatumIsp", "Sifra_Firma", 941, "GodMes", M1, "DatumIsp", New Date(2033, 2, 10))
+        Proc("pl_VnDatumIsp", "Sifra_Firma", 941, "GodMes", Januari, "DatumIsp", New Date(2033, 2, 10))
         ' A second loan entered after February was calculated: due, not taken.
-        Proc("pl_ZacuvajVnZadr", "Sifra_Firma", 941, "Sif_Rabot", 9412, "Sif_Zadr", 9401, "Poc_Mesec", M2, "Sif_Primatel", "943",
+        Proc("pl_ZacuvajVnZadr", "Sifra_Firma", 941, "Sif_Rabot", 9412, "Sif_Zadr", 9401, "Poc_Mesec", Fevruari, "Sif_Primatel", "943",
              "Dogovor_Br", "K-9412", "Vk_Iznos", 3000, "Prva_Rata", 500, "Mes_Rata", 500)
         Proc("pl_ZacuvajKomint", "Sifra_Kup", 941, "ImeKup", "Firma 941", "SMesto", "Skopje", "Ziro", "210000000094100", "Banka", "000941",
              "Danocen", "4030999094100")
@@ -204,21 +204,21 @@ Public Module IzvestaiTests
     ' form; the data-mailer layout for an employee range; the SR and KS payslips.
     Public Sub TestIsplatniListi()
         VoProgramot(Sub()
-                        Dim t As Izvestaj = Edinstven(Otvori("a-ispllisti", "lstSifra_Firma", "941", "txtDatDo", M1))
+                        Dim t As Izvestaj = Edinstven(Otvori("a-ispllisti", "lstSifra_Firma", "941", "txtDatDo", Januari))
                         Assert.AreEqual(45000D, t.Suma("Denari", "Sif_Rabot = 9411 AND Sto = '1'"), "earnings of 9411")
                         Assert.AreEqual(14516D, t.Suma("Denari", "Sif_Rabot = 9411 AND Sto = '2'"), "contributions and tax")
                         Assert.AreEqual(2000D, t.Suma("Denari", "Sif_Rabot = 9411 AND Sto = '3'"), "loan instalment")
                         Assert.AreEqual(20393.92D, CDec(t.Redovi.Select("Sif_Rabot = 9412")(0)("Iznos")), "net of 9412")
-                        t = Edinstven(Otvori("a-ispllisti", "lstSifra_Firma", "941", "txtDatDo", M1, "chNeto", True))
+                        t = Edinstven(Otvori("a-ispllisti", "lstSifra_Firma", "941", "txtDatDo", Januari, "chNeto", True))
                         Assert.AreEqual(3, t.Redovi.Select("Sif_Rabot = '9411'").Length, "net payslip: 2 earnings, loan")
-                        t = Edinstven(Otvori("a-ispllisti", "lstSifra_Firma", "941", "txtDatDo", M1, "chNeto", True, "chDataMailer", True, "txtRabOd", "9412"))
+                        t = Edinstven(Otvori("a-ispllisti", "lstSifra_Firma", "941", "txtDatDo", Januari, "chNeto", True, "chDataMailer", True, "txtRabOd", "9412"))
                         Assert.IsTrue(t.Naslov.Contains("plIsplatnaSmetkaNetoDMailer") AndAlso t.Redovi.Select("Sif_Rabot = '9411'").Length = 0, t.Naslov)
-                        t = Edinstven(Otvori("a-ispllisti", "lstSifra_Firma", "941", "txtDatDo", M1, "btnObrazecOZ", True))
+                        t = Edinstven(Otvori("a-ispllisti", "lstSifra_Firma", "941", "txtDatDo", Januari, "btnObrazecOZ", True))
                         Assert.AreEqual(2, t.Redovi.Rows.Count, "official form: one row each")
                         Assert.AreEqual(28484D, CDec(t.Kol(0, "P21")), "payout of 9411")
                         For Each d In New String() {"SR", "KS"}
                             VoDrzava(d, Sub()
-                                            t = Edinstven(Otvori("a-ispllisti", "lstSifra_Firma", "941", "txtDatDo", M1))
+                                            t = Edinstven(Otvori("a-ispllisti", "lstSifra_Firma", "941", "txtDatDo", Januari))
                                             Assert.IsTrue(t.Naslov.Contains("plIsplatnaSmetka" & d), t.Naslov)
                                             Assert.AreEqual(74600D, t.Suma("Denari", "Sto = '1'"), d & " earnings")
                                         End Sub)
@@ -230,15 +230,15 @@ Public Module IzvestaiTests
     ' with the printer, the title, the parameters and the rows.
     Public Sub TestRekapPlata()
         VoProgramot(Sub()
-                        Dim t As Izvestaj = Edinstven(Otvori("a-rekapplata", "lstSifra_Firma", "941", "txtDatDo", M1))
+                        Dim t As Izvestaj = Edinstven(Otvori("a-rekapplata", "lstSifra_Firma", "941", "txtDatDo", Januari))
                         Assert.AreEqual(74600D, t.Suma("Iznos", "Sto = '2'"), "gross")
                         Assert.AreEqual(48877.92D, t.Suma("Iznos", "Naziv = 'Za isplata'"), "payout")
                         Assert.AreEqual(2000D, t.Suma("Iznos", "Sto = '5'"), "deductions by kind")
-                        t = Edinstven(Otvori("a-rekapplata", "lstSifra_Firma", "941", "txtDatDo", M1, "chPoOrgEd", True))
+                        t = Edinstven(Otvori("a-rekapplata", "lstSifra_Firma", "941", "txtDatDo", Januari, "chPoOrgEd", True))
                         Assert.AreEqual(29600D, t.Suma("Iznos", "Sto = '2' AND Sifra_OE = 942"), "gross of unit 942")
                         Dim pecati As String = Environment.GetEnvironmentVariable("WPLATA_PRINT_DIR")
                         Dim pred As Integer = If(Directory.Exists(pecati), Directory.GetFiles(pecati).Length, 0)
-                        Prikazi(Otvori("a-rekapplata", "lstSifra_Firma", "941", "txtDatDo", M1), "P")
+                        Prikazi(Otvori("a-rekapplata", "lstSifra_Firma", "941", "txtDatDo", Januari), "P")
                         Dim f As FileInfo = New DirectoryInfo(pecati).GetFiles("*plRekapPlata*").OrderByDescending(Function(x) x.LastWriteTime).First()
                         Dim s As String = File.ReadAllText(f.FullName)
                         Assert.AreEqual(pred + 1, Directory.GetFiles(pecati).Length, "one print job")
@@ -250,12 +250,12 @@ Public Module IzvestaiTests
     ' Entered earnings in the program's own grid, its headings on one line; the average employees' grid headings.
     Public Sub TestPreglVnZarab()
         VoProgramot(Sub()
-                        Dim t As Izvestaj = Edinstven(Otvori("a-preglvnzarab", "lstSifra_Firma", "941", "txtGodMes", M1), "G")
+                        Dim t As Izvestaj = Edinstven(Otvori("a-preglvnzarab", "lstSifra_Firma", "941", "txtGodMes", Januari), "G")
                         Assert.AreEqual(4, t.Redovi.Select("xxxsum12 IS NULL").Length, "entered lines (the grid adds its total rows)")
                         Assert.AreEqual(5000D, t.Suma("Iznos", "Sif_Zarab = '9402'"), "bonus")
                         Assert.AreEqual(5320D, t.Suma("Iznos", "xxxsum12 = 'S'") + t.Suma("Sati", "xxxsum12 = 'S'"), "total row: amount 5000, hours 320")
                         Assert.IsTrue(t.Naslov.Contains("|Org. ed.|Prijava|Zarabotka|"), t.Naslov)
-                        t = Edinstven(Otvori("a-prosbrvrab", "lstSifra_Firma", "941", "txtDatOd", M1, "txtDatDo", M2), "G")
+                        t = Edinstven(Otvori("a-prosbrvrab", "lstSifra_Firma", "941", "txtDatOd", Januari, "txtDatDo", Fevruari), "G")
                         Assert.IsTrue(t.Naslov.EndsWith("|Prosecni plateni sati|Prosecni sati vo mesec"), t.Naslov)
                     End Sub)
     End Sub
@@ -263,9 +263,9 @@ Public Module IzvestaiTests
     ' Running deductions of February, and the instalment of the loan entered after the calculation.
     Public Sub TestPreglVnZadr()
         VoProgramot(Sub()
-                        Dim t As Izvestaj = Edinstven(Otvori("a-preglvnzadr", "lstSifra_Firma", "941", "txtGodMes", M2))
+                        Dim t As Izvestaj = Edinstven(Otvori("a-preglvnzadr", "lstSifra_Firma", "941", "txtGodMes", Fevruari))
                         Assert.AreEqual(2, t.Redovi.Rows.Count, "two loans")
-                        t = Edinstven(Otvori("a-preglvnzadr", "lstSifra_Firma", "941", "txtGodMes", M2, "chNenapZadr", True))
+                        t = Edinstven(Otvori("a-preglvnzadr", "lstSifra_Firma", "941", "txtGodMes", Fevruari, "chNenapZadr", True))
                         Assert.AreEqual(1, t.Redovi.Rows.Count, "one not taken")
                         Assert.AreEqual(500D, CDec(t.Kol(0, "iznos")), "its instalment")
                     End Sub)
@@ -275,20 +275,20 @@ Public Module IzvestaiTests
     ' municipality, for bookkeeping per employee of a unit, the SR forms PP-OD and PP-OPJ.
     Public Sub TestDanociPridonesi()
         VoProgramot(Sub()
-                        Dim t As Izvestaj = Edinstven(Otvori("a-rekappddmp", "lstSifra_Firma", "941", "txtGodMes", M1, "rbInvalid", True))
+                        Dim t As Izvestaj = Edinstven(Otvori("a-rekappddmp", "lstSifra_Firma", "941", "txtGodMes", Januari, "rbInvalid", True))
                         Assert.AreEqual(29600D, t.Suma("Iznos", "Sifra = '1'"), "gross of the disabled employee")
                         Assert.AreEqual(5328D, t.Suma("Iznos", "Sifra = '2'"), "his PIO")
-                        t = Edinstven(Otvori("a-preglpersdanok", "lstSifra_Firma", "941", "txtDatDo", M1))
+                        t = Edinstven(Otvori("a-preglpersdanok", "lstSifra_Firma", "941", "txtDatDo", Januari))
                         Assert.AreEqual(3430.88D, CDec(t.Kol(0, "VkPersDan")), "tax")
                         Assert.AreEqual("100000000063095", CStr(t.Kol(0, "SkaPD")), "tax payee account")
-                        t = Edinstven(Otvori("a-danociknizi", "lstSifra_Firma", "941", "txtGodMes", M1, "lstSifra_Oe", {"941"}, "chDaliRabot", True))
+                        t = Edinstven(Otvori("a-danociknizi", "lstSifra_Firma", "941", "txtGodMes", Januari, "lstSifra_Oe", {"941"}, "chDaliRabot", True))
                         Assert.AreEqual(1, t.Redovi.Rows.Count, "one employee in unit 941")
                         Assert.AreEqual(2276D, CDec(t.Kol(0, "PD")), "his tax")
-                        Dim l As List(Of Izvestaj) = Prikazi(Otvori("a-podgrekapobrasci", "lstSifra_Firma", "941", "txtDatum", M1, "btnObrPPOD", True))
+                        Dim l As List(Of Izvestaj) = Prikazi(Otvori("a-podgrekapobrasci", "lstSifra_Firma", "941", "txtDatum", Januari, "btnObrPPOD", True))
                         Assert.AreEqual(2, l.Count, "recap and specification")
                         Assert.AreEqual(74600D, l(0).Suma("Vkupno", "Rbr = '2'"), "PP-OD gross")
                         Assert.AreEqual(3430.88D, l(1).Suma("Porez"), "PP-OD tax by municipality")
-                        l = Prikazi(Otvori("a-podgrekapobrasci", "lstSifra_Firma", "941", "txtDatum", M1, "btnObrPPOPJ", True))
+                        l = Prikazi(Otvori("a-podgrekapobrasci", "lstSifra_Firma", "941", "txtDatum", Januari, "btnObrPPOPJ", True))
                         Assert.AreEqual(74600D, l(0).Suma("Iznos", "Sifra = '1'"), "PP-OPJ gross")
                         Assert.AreEqual(3430.88D, l(1).Suma("Porez"), "PP-OPJ tax by home municipality")
                     End Sub)
@@ -298,16 +298,16 @@ Public Module IzvestaiTests
     ' vouchers, transport and basic net pay.
     Public Sub TestSpisokBanka()
         VoProgramot(Sub()
-                        Dim t As Izvestaj = Edinstven(Otvori("a-spisbanka", "lstSifra_Firma", "941", "txtDatDo", M1, "txtBanka", "000941"))
+                        Dim t As Izvestaj = Edinstven(Otvori("a-spisbanka", "lstSifra_Firma", "941", "txtDatDo", Januari, "txtBanka", "000941"))
                         Assert.AreEqual(48877.92D, t.Suma("Iznos"), "payouts")
-                        t = Edinstven(Otvori("a-spisbanka", "lstSifra_Firma", "941", "txtDatDo", M1, "chPotpis", True, "lstSifra_Oe", {"942"}))
+                        t = Edinstven(Otvori("a-spisbanka", "lstSifra_Firma", "941", "txtDatDo", Januari, "chPotpis", True, "lstSifra_Oe", {"942"}))
                         Assert.IsTrue(t.Naslov.Contains("plSpisokBanka1") AndAlso t.Redovi.Rows.Count = 1, t.Naslov)
                         t = Edinstven(Otvori("a-spisbanka", "lstSifra_Firma", "941", "txtDatDo", "2033/03", "chSpisok", True))
                         Assert.AreEqual(26208D, CDec(t.Redovi.Select("Sifra_Rab = 9411")(0)("Iznos")), "February payout")
                         Assert.AreEqual(28484D, CDec(t.Redovi.Select("Sifra_Rab = 9411")(0)("Iznos2")), "January payout")
-                        t = Edinstven(Otvori("a-spisbanka", "lstSifra_Firma", "941", "txtDatDo", M1, "lstSif_Isplata", "941"))
+                        t = Edinstven(Otvori("a-spisbanka", "lstSifra_Firma", "941", "txtDatDo", Januari, "lstSif_Isplata", "941"))
                         Assert.AreEqual(16200D, t.Suma("Iznos"), "holiday bonus net")
-                        Dim l As List(Of Izvestaj) = Prikazi(Otvori("a-spisbanka", "lstSifra_Firma", "941", "txtDatDo", M1, "chSpisokBonovi", True,
+                        Dim l As List(Of Izvestaj) = Prikazi(Otvori("a-spisbanka", "lstSifra_Firma", "941", "txtDatDo", Januari, "chSpisokBonovi", True,
                                                                     "chSpisokPrevoz", True, "chVrabOsnNetoPlata", True))
                         Assert.AreEqual(3, l.Count, "vouchers, transport, basic net")
                         Assert.AreEqual("10", CStr(l(0).Redovi.Select("Sifra_Rab = '9411'")(0)("Bonovi")), "vouchers")
@@ -318,19 +318,19 @@ Public Module IzvestaiTests
     ' Deductions for payment orders (also exported to Excel), by org unit, and an employee's loan card.
     Public Sub TestZadrski()
         VoProgramot(Sub()
-                        Dim t As Izvestaj = Edinstven(Otvori("a-rekapzadrs", "lstSifra_Firma", "941", "txtDatDo", M1, "chStavki", True))
+                        Dim t As Izvestaj = Edinstven(Otvori("a-rekapzadrs", "lstSifra_Firma", "941", "txtDatDo", Januari, "chStavki", True))
                         Assert.AreEqual("300000000094102", CStr(t.Kol(0, "Smetka")), "payee account")
                         Assert.AreEqual(2000D, t.Suma("Iznos"), "loan instalment")
                         Dim xls As String = Path.Combine(Papka, "xls")
                         If Directory.Exists(xls) Then Directory.Delete(xls, True)
                         Directory.CreateDirectory(xls)
                         Zemi.KadeSaveExcel = xls
-                        Prikazi(Otvori("a-rekapzadrs", "lstSifra_Firma", "941", "txtDatDo", M1), "XLS")
+                        Prikazi(Otvori("a-rekapzadrs", "lstSifra_Firma", "941", "txtDatDo", Januari), "XLS")
                         Dim s As String = File.ReadAllText(Directory.GetFiles(xls)(0))
                         Assert.IsTrue(s.StartsWith("Sif_Zadr,Ime_Zadr,GodMes") AndAlso s.Contains("K-941,9411"), s)
-                        t = Edinstven(Otvori("a-pregzadrOe", "lstSifra_Firma", "941", "txtDatDo", M1, "lstSifra_Oe", {"941"}))
+                        t = Edinstven(Otvori("a-pregzadrOe", "lstSifra_Firma", "941", "txtDatDo", Januari, "lstSifra_Oe", {"941"}))
                         Assert.IsTrue(t.Redovi.Rows.Count = 1 AndAlso CStr(t.Kol(0, "ImeOrgEd")) = "Uprava 941", "by unit")
-                        t = Edinstven(Otvori("a-kartzadrs", "txtSifra_Rab", "9411", "txtDatum_Od", M1, "txtDatum_Do", M2))
+                        t = Edinstven(Otvori("a-kartzadrs", "txtSifra_Rab", "9411", "txtDatum_Od", Januari, "txtDatum_Do", Fevruari))
                         Assert.AreEqual(6000D, CDec(t.Kol(0, "Vk_Iznos")), "the loan")
                     End Sub)
     End Sub
@@ -338,10 +338,10 @@ Public Module IzvestaiTests
     ' Salary certificate: the total and per month.
     Public Sub TestPotvrda()
         VoProgramot(Sub()
-                        Dim t As Izvestaj = Edinstven(Otvori("a-potvrdav", "lstSifra_Firma", "941", "txtRabot", "9411", "txtDatOd", M1, "txtDatDo", M2))
+                        Dim t As Izvestaj = Edinstven(Otvori("a-potvrdav", "lstSifra_Firma", "941", "txtRabot", "9411", "txtDatOd", Januari, "txtDatDo", Fevruari))
                         Assert.AreEqual(57692D, CDec(t.Kol(0, "Iznos")), "net of the two months")
                         Assert.AreEqual("28846.00", CStr(t.Kol(0, "ProsPlata")), "average")
-                        t = Edinstven(Otvori("a-potvrdav", "lstSifra_Firma", "941", "txtRabot", "9411", "txtDatOd", M1, "txtDatDo", M2, "btnPoMeseci", True))
+                        t = Edinstven(Otvori("a-potvrdav", "lstSifra_Firma", "941", "txtRabot", "9411", "txtDatOd", Januari, "txtDatDo", Fevruari, "btnPoMeseci", True))
                         Assert.IsTrue(t.Naslov.Contains("plPotvrdaPoMeseci") AndAlso t.Redovi.Rows.Count = 2, t.Naslov)
                     End Sub)
     End Sub
@@ -349,12 +349,12 @@ Public Module IzvestaiTests
     ' Paid salaries, taxes and contributions over two months, per employee and per month; the advances.
     Public Sub TestSpisokFZOAvansi()
         VoProgramot(Sub()
-                        Dim t As Izvestaj = Edinstven(Otvori("a-spisokfzo", "lstSifra_Firma", "941", "txtDatOd", M1, "txtDatDo", M2))
+                        Dim t As Izvestaj = Edinstven(Otvori("a-spisokfzo", "lstSifra_Firma", "941", "txtDatOd", Januari, "txtDatDo", Fevruari))
                         Assert.AreEqual(2, t.Redovi.Rows.Count, "per employee")
                         Assert.AreEqual(85000D, t.Suma("Bruto", "Sif_Rabot = 9411"), "gross of 9411")
-                        t = Edinstven(Otvori("a-spisokfzo", "lstSifra_Firma", "941", "txtDatOd", M1, "txtDatDo", M2, "chPoGodMes", True))
+                        t = Edinstven(Otvori("a-spisokfzo", "lstSifra_Firma", "941", "txtDatOd", Januari, "txtDatDo", Fevruari, "chPoGodMes", True))
                         Assert.AreEqual(4, t.Redovi.Rows.Count, "per employee and month")
-                        t = Edinstven(Otvori("a-rekapavansi", "lstSifra_Firma", "941", "txtDatDo", M2))
+                        t = Edinstven(Otvori("a-rekapavansi", "lstSifra_Firma", "941", "txtDatDo", Fevruari))
                         Assert.IsTrue(t.Redovi.Rows.Count = 1 AndAlso CDec(t.Kol(0, "Iznos")) = 5000D, "the advance")
                     End Sub)
     End Sub
@@ -364,16 +364,16 @@ Public Module IzvestaiTests
     Public Sub TestDrIsplati()
         Dim pocetok As Date = Now
         VoProgramot(Sub()
-                        Dim t As Izvestaj = Edinstven(Otvori("a-rekapdrisplati", "lstSifra_Firma", "941", "txtGodMes", M1))
+                        Dim t As Izvestaj = Edinstven(Otvori("a-rekapdrisplati", "lstSifra_Firma", "941", "txtGodMes", Januari))
                         Assert.AreEqual(18000D, t.Suma("Iznos"), "gross")
-                        t = Edinstven(Otvori("a-rekapdrisplati", "lstSifra_Firma", "941", "txtGodMes", M1, "chPD", True))
+                        t = Edinstven(Otvori("a-rekapdrisplati", "lstSifra_Firma", "941", "txtGodMes", Januari, "chPD", True))
                         Assert.AreEqual(1800D, CDec(t.Kol(0, "Iznos")), "tax of the municipality")
-                        Prikazi(Otvori("a-rekapdrisplati", "lstSifra_Firma", "941", "txtGodMes", M1, "lstSif_Isplata", "941", "txtBanka", "000941",
+                        Prikazi(Otvori("a-rekapdrisplati", "lstSifra_Firma", "941", "txtGodMes", Januari, "lstSif_Isplata", "941", "txtBanka", "000941",
                                        "chEksport", True))
                         Dim l() As String = File.ReadAllLines(Directory.GetFiles(Path.Combine(Papka, "Isplati"), "Isplata*.txt")(0))
                         Assert.AreEqual(2, l.Length, "one line per employee")
                         Assert.IsTrue(l(0).StartsWith("B9  210000000941") AndAlso l(0).Contains("0000000900000"), l(0))
-                        t = Edinstven(Otvori("a-kartdrisplati", "lstSifra_Firma", "941", "txtGodMesOd", M1, "txtGodMesDo", M2, "txtSif_Rabot", "9412"))
+                        t = Edinstven(Otvori("a-kartdrisplati", "lstSifra_Firma", "941", "txtGodMesOd", Januari, "txtGodMesDo", Fevruari, "txtSif_Rabot", "9412"))
                         Assert.IsTrue(t.Redovi.Rows.Count = 1 AndAlso CDec(t.Kol(0, "Iznos_Neto")) = 7200D, "the card")
                         Proc("pl_ZacuvajPrimateli", "Sif_Primatel", 944, "Ime_Primatel", "Trezor 944", "Smetka", "100000000094400", "Banka", "000941",
                              "Prih_Sifra", "7111", "Sif_Vir", "930", "NacProcIspl", "1", "Cel_Upl1", "Personalen danok")
@@ -384,9 +384,9 @@ Public Module IzvestaiTests
                             Proc("pl_ZacuvajRabotnik", "Sifra_Rab", r, "ImeRab", "Prezime" & r, "Sifra_Firma", 944, "Sifra_Oe", 941, "Dali_Danok", "D",
                                  "Mat_Br", "01019804" & r & "1", "Sif_Banka", "000941", "Sif_Opst_Rab", "00941", "Sif_Opst_Zivee", "0094" & r Mod 10)
                             Proc("pl_ZacuvajDrIsplatiDat", "Datum", #2/10/2033#, "Iznos_Bruto", 1000, "Iznos_Neto", 900, "Izn_Pd", 100,
-                                 "Sifra_Firma", 944, "Sif_Rabot", r, "GodMes", M1, "Sif_Isplata", 941)
+                                 "Sifra_Firma", 944, "Sif_Rabot", r, "GodMes", Januari, "Sif_Isplata", 941)
                         Next
-                        Prikazi(Otvori("a-rekapdrisplati", "lstSifra_Firma", "944", "txtGodMes", M1, "lstSif_Isplata", "941", "chPecatiPD", True))
+                        Prikazi(Otvori("a-rekapdrisplati", "lstSifra_Firma", "944", "txtGodMes", Januari, "lstSif_Isplata", "941", "chPecatiPD", True))
                     End Sub)
         Dim prv As String = Pdf(pocetok, "Trezor 941", "-layout"), vtor As String = Pdf(pocetok, "Trezor 944", "-layout")
         Assert.IsTrue(Text.RegularExpressions.Regex.IsMatch(prv, "84 +PD9 +456"), "municipality 941's payment account: " & prv)
@@ -396,14 +396,14 @@ Public Module IzvestaiTests
     ' Forms NP1, NP1-1, NP2 and NP3 for February: the months before it.
     Public Sub TestObrazecNP()
         VoProgramot(Sub()
-                        Dim t As Izvestaj = Edinstven(Otvori("a-obrazecnp", "lstSifra_Firma", "941", "txtRabot", "9412", "txtGodMes", M2, "btnNp1", True))
+                        Dim t As Izvestaj = Edinstven(Otvori("a-obrazecnp", "lstSifra_Firma", "941", "txtRabot", "9412", "txtGodMes", Fevruari, "btnNp1", True))
                         Assert.IsTrue(t.Redovi.Rows.Count = 1 AndAlso CInt(t.Kol(0, "RabCasovi")) = 120, "NP1: January")
                         Assert.AreEqual(20393.92D, CDec(t.Kol(0, "NetoPlata")), "NP1 net")
-                        t = Edinstven(Otvori("a-obrazecnp", "lstSifra_Firma", "941", "txtRabot", "9412", "txtGodMes", M2, "btnNp1_1", True))
+                        t = Edinstven(Otvori("a-obrazecnp", "lstSifra_Firma", "941", "txtRabot", "9412", "txtGodMes", Fevruari, "btnNp1_1", True))
                         Assert.AreEqual("40", CStr(t.Kol(0, "BolCasovi")), "NP1-1 sick-leave hours")
-                        t = Edinstven(Otvori("a-obrazecnp", "lstSifra_Firma", "941", "txtGodMes", M2, "btnNp2", True))
+                        t = Edinstven(Otvori("a-obrazecnp", "lstSifra_Firma", "941", "txtGodMes", Fevruari, "btnNp2", True))
                         Assert.AreEqual(2, CInt(t.Kol(0, "BrRabot")), "NP2 employees")
-                        t = Edinstven(Otvori("a-obrazecnp", "lstSifra_Firma", "941", "txtGodMes", M2, "btnNp3", True))
+                        t = Edinstven(Otvori("a-obrazecnp", "lstSifra_Firma", "941", "txtGodMes", Fevruari, "btnNp3", True))
                         Assert.AreEqual(25438.96D, CDec(t.Kol(0, "Prosek")), "NP3 average net")
                     End Sub)
     End Sub
@@ -415,12 +415,12 @@ Public Module IzvestaiTests
                                                               "txtGod", New Date(2033, 1, 1), "chEvidStaz", True))
                         Assert.AreEqual(57692D, t.Suma("Iznos", "Sif_Zarab = 'N'"), "net of the year")
                         Assert.AreEqual(85000D, t.Suma("Izn_Bruto", "KolonaVoKartica > 0"), "earnings of the year")
-                        t = Edinstven(Otvori("a-prijavapddgi", "lstSifra_Firma", "941", "txtDatOd", M1, "txtDatDo", M2))
+                        t = Edinstven(Otvori("a-prijavapddgi", "lstSifra_Firma", "941", "txtDatOd", Januari, "txtDatDo", Fevruari))
                         Assert.AreEqual(4, t.Redovi.Rows.Count, "pay and holiday bonus of each")
                         Assert.AreEqual(164600D, t.Suma("Bruto"), "gross paid")
-                        t = Edinstven(Otvori("a-isplataobvrznik", "lstSifra_Firma", "941", "txtDatOd", M1, "txtDatDo", M2))
+                        t = Edinstven(Otvori("a-isplataobvrznik", "lstSifra_Firma", "941", "txtDatOd", Januari, "txtDatDo", Fevruari))
                         Assert.IsTrue(t.Redovi.Rows.Count = 2 AndAlso CStr(t.Kol(0, "Bruto")) = "95000.00", "per taxpayer")
-                        t = Edinstven(Otvori("a-isplataobvrznik", "lstSifra_Firma", "941", "txtDatOd", M1, "txtDatDo", M2, "lstSif_Isplata", "941",
+                        t = Edinstven(Otvori("a-isplataobvrznik", "lstSifra_Firma", "941", "txtDatOd", Januari, "txtDatDo", Fevruari, "lstSif_Isplata", "941",
                                              "chZbirno", True))
                         Assert.IsTrue(t.Redovi.Rows.Count = 2 AndAlso CStr(t.Kol(0, "Adresa")) = "Ulica 9411", "holiday bonus per taxpayer")
                     End Sub)
@@ -429,22 +429,22 @@ Public Module IzvestaiTests
     ' Chosen earnings, the sick-leave ranking, and the earnings per employee in all five forms.
     Public Sub TestZarabotki()
         VoProgramot(Sub()
-                        Dim t As Izvestaj = Edinstven(Otvori("a-spiszarab", "lstSifra_Firma", "941", "txtDatOd", M1, "txtDatDo", M2, "lstSif_Zarab", {"9403"}))
+                        Dim t As Izvestaj = Edinstven(Otvori("a-spiszarab", "lstSifra_Firma", "941", "txtDatOd", Januari, "txtDatDo", Fevruari, "lstSif_Zarab", {"9403"}))
                         Assert.IsTrue(t.Redovi.Rows.Count = 1 AndAlso CInt(t.Kol(0, "Sati")) = 40, "sick leave")
-                        t = Edinstven(Otvori("a-toplistaboled", "lstSifra_Firma", "941", "txtDatOd", M1, "txtDatDo", M2))
+                        t = Edinstven(Otvori("a-toplistaboled", "lstSifra_Firma", "941", "txtDatOd", Januari, "txtDatDo", Fevruari))
                         Assert.IsTrue(t.Redovi.Rows.Count = 1 AndAlso CInt(t.Kol(0, "Sifra_Rab")) = 9412, "the only one sick")
-                        t = Edinstven(Otvori("a-primrab", "lstSifra_Firma", "941", "txtDatOd", M1, "txtDatDo", M2, "btnPrimVrab", True, "chZadrski", True))
+                        t = Edinstven(Otvori("a-primrab", "lstSifra_Firma", "941", "txtDatOd", Januari, "txtDatDo", Fevruari, "btnPrimVrab", True, "chZadrski", True))
                         Assert.AreEqual(-3000D, t.Suma("Iznos", "Sif_Zarab = 'Z9401'"), "loan instalments")
                         Assert.AreEqual(146600D, t.Suma("Izn_Bruto", "Sif_Zarab NOT LIKE 'Z*'"), "earnings")
-                        t = Edinstven(Otvori("a-primrab", "lstSifra_Firma", "941", "txtDatOd", M1, "txtDatDo", M2, "btnPrimVrabVk", True))
+                        t = Edinstven(Otvori("a-primrab", "lstSifra_Firma", "941", "txtDatOd", Januari, "txtDatDo", Fevruari, "btnPrimVrabVk", True))
                         Assert.AreEqual(320D, t.Suma("Sati", "Sif_Rabot = '9411'"), "totals")
-                        t = Edinstven(Otvori("a-primrab", "lstSifra_Firma", "941", "txtDatOd", M1, "btnSpisokVrab", True))
+                        t = Edinstven(Otvori("a-primrab", "lstSifra_Firma", "941", "txtDatOd", Januari, "btnSpisokVrab", True))
                         Assert.AreEqual(5600D, t.Suma("IznosB"), "compensation")
                         ' The payroll list and form F-1 are offered with KonfPL prikplspisok D.
                         Proc("pl_Konfig", "Pole", "prikplspisok", "DataType", "char", "Golemina", "1", "Vrednost", "D", "Akcija", "D")
                         Try
                             For Each k In New String() {"btnPlatenSpisok", "btnObrf1"}
-                                t = Edinstven(Otvori("a-primrab", "lstSifra_Firma", "941", "txtDatOd", M2, "txtDatDo", M2, k, True))
+                                t = Edinstven(Otvori("a-primrab", "lstSifra_Firma", "941", "txtDatOd", Fevruari, "txtDatDo", Fevruari, k, True))
                                 Assert.AreEqual(3, t.Redovi.Rows.Count, k)
                             Next
                         Finally
@@ -457,20 +457,20 @@ Public Module IzvestaiTests
     ' service report and the average number of employees.
     Public Sub TestStatistika()
         VoProgramot(Sub()
-                        Dim t As Izvestaj = Edinstven(Otvori("a-statizv", "lstSifra_Firma", "941", "txtDatDo", M1, "rVozrast", True))
+                        Dim t As Izvestaj = Edinstven(Otvori("a-statizv", "lstSifra_Firma", "941", "txtDatDo", Januari, "rVozrast", True))
                         Assert.AreEqual(2D, t.Suma("Br_Rabot"), "by age")
                         Assert.AreEqual(1D, t.Suma("NovoVrabRab"), "newly employed")
-                        t = Edinstven(Otvori("a-statizv", "lstSifra_Firma", "941", "txtDatDo", M1, "rObrazovanie", True))
+                        t = Edinstven(Otvori("a-statizv", "lstSifra_Firma", "941", "txtDatDo", Januari, "rObrazovanie", True))
                         Assert.AreEqual("2", CStr(t.Kol(0, "Neopredeleno")), "by education")
-                        t = Edinstven(Otvori("a-statizv", "lstSifra_Firma", "941", "txtDatDo", M1, "rTabela45", True))
+                        t = Edinstven(Otvori("a-statizv", "lstSifra_Firma", "941", "txtDatDo", Januari, "rTabela45", True))
                         Assert.IsTrue(t.Redovi.Rows.Count = 3 AndAlso CInt(t.Kol(0, "BolCas")) = 40, "tables 4 and 5")
-                        t = Edinstven(Otvori("a-statizv", "lstSifra_Firma", "941", "txtDatDo", M1, "rVisinaPrim", True))
+                        t = Edinstven(Otvori("a-statizv", "lstSifra_Firma", "941", "txtDatDo", Januari, "rVisinaPrim", True))
                         Assert.AreEqual(1D, t.Suma("Br_Rabot", "Rbr = '4'"), "100-150 % of the average pay")
-                        t = Edinstven(Otvori("a-statizv", "lstSifra_Firma", "941", "txtDatDo", M1, "rPrijavaOdjava", True))
+                        t = Edinstven(Otvori("a-statizv", "lstSifra_Firma", "941", "txtDatDo", Januari, "rPrijavaOdjava", True))
                         Assert.AreEqual(1D, t.Suma("Br_Prijaveni"), "registered")
                         t = Edinstven(Otvori("a-izvstaz", "lstSifra_Firma", "941", "chSite", False, "txtDatumOd", New Date(2033, 1, 1), "txtDatumDo", New Date(2033, 1, 31)))
                         Assert.IsTrue(t.Redovi.Rows.Count = 1 AndAlso CInt(t.Kol(0, "Sifra_Rab")) = 9412, "service started")
-                        t = Edinstven(Otvori("a-prosbrvrab", "lstSifra_Firma", "941", "txtDatOd", M1, "txtDatDo", M2))
+                        t = Edinstven(Otvori("a-prosbrvrab", "lstSifra_Firma", "941", "txtDatOd", Januari, "txtDatDo", Fevruari))
                         Assert.AreEqual(2D, CDec(t.Kol(0, "ProsSatiVrab")) / CDec(t.Kol(0, "ProsSatiMes")), "two employees on average")
                     End Sub)
     End Sub
@@ -478,14 +478,14 @@ Public Module IzvestaiTests
     ' Programmes (per employee, per month) and the treasury specification of payouts and deductions.
     Public Sub TestProgramiTrezor()
         VoProgramot(Sub()
-                        Dim t As Izvestaj = Edinstven(Otvori("a-rekapprogrami", "lstSifra_Firma", "941", "txtGodMes", M1, "btnRabotnik", True))
+                        Dim t As Izvestaj = Edinstven(Otvori("a-rekapprogrami", "lstSifra_Firma", "941", "txtGodMes", Januari, "btnRabotnik", True))
                         Assert.AreEqual(50877.92D, t.Suma("Izn_Neto"), "net")
-                        t = Edinstven(Otvori("a-preglprogramigodmes", "lstSifra_Firma", "941", "txtDatOd", M1, "txtDatDo", M2, "chBruto", True))
+                        t = Edinstven(Otvori("a-preglprogramigodmes", "lstSifra_Firma", "941", "txtDatOd", Januari, "txtDatDo", Fevruari, "chBruto", True))
                         Assert.AreEqual(146600D, t.Suma("Izn_Bruto"), "gross of the two months")
                         Assert.IsTrue(IsDBNull(t.Kol(0, "Izn_Neto")), "net not asked for")
-                        t = Edinstven(Otvori("a-spectrezor", "lstSifra_Firma", "941", "txtDatDo", M1, "txtFolio", "F941", "txtTreSka", "123", "txtRKB", "456", "txtOpc", "1"))
+                        t = Edinstven(Otvori("a-spectrezor", "lstSifra_Firma", "941", "txtDatDo", Januari, "txtFolio", "F941", "txtTreSka", "123", "txtRKB", "456", "txtOpc", "1"))
                         Assert.AreEqual(48877.92D, t.Suma("Iznos"), "net payouts")
-                        t = Edinstven(Otvori("a-spectrezor", "lstSifra_Firma", "941", "txtDatDo", M1, "txtFolio", "F941", "txtTreSka", "123", "txtRKB", "456", "txtOpc", "3"))
+                        t = Edinstven(Otvori("a-spectrezor", "lstSifra_Firma", "941", "txtDatDo", Januari, "txtFolio", "F941", "txtTreSka", "123", "txtRKB", "456", "txtOpc", "3"))
                         Assert.IsTrue(t.Redovi.Rows.Count = 1 AndAlso CStr(t.Kol(0, "Naziv")) = "Banka 941 krediti", "deductions")
                     End Sub)
     End Sub
@@ -530,8 +530,8 @@ Public Module IzvestaiTests
     Public Sub TestPecatiGrid()
         Dim pocetok As Date = Now, tekstovi As New List(Of String), zaseceni As String = ""
         VoProgramot(Sub()
-                        For Each o As Object() In {New Object() {"a-rekapplata", "txtDatDo", M1}, New Object() {"a-spisbanka", "txtDatDo", M1, "txtBanka", "000941"},
-                                                   New Object() {"a-preglvnzarab", "txtGodMes", M1}}
+                        For Each o As Object() In {New Object() {"a-rekapplata", "txtDatDo", Januari}, New Object() {"a-spisbanka", "txtDatDo", Januari, "txtBanka", "000941"},
+                                                   New Object() {"a-preglvnzarab", "txtGodMes", Januari}}
                             Dim pred As List(Of Form) = Pokreni.OtvoreniFormi(), f As Form = Otvori(CStr(o(0)), New Object() {"lstSifra_Firma", "941"}.Concat(o.Skip(1)).ToArray())
                             Pokreni.Clen(f, "btnEkran").Checked = True
                             DirectCast(Pokreni.Clen(f, "cmdPrikazi"), Button).PerformClick()
@@ -686,12 +686,12 @@ Public Module IzvestaiTests
         VoProgramot(Sub()
                         Dim t As Izvestaj = Edinstven(Otvori("a-pregaktrabotgodmes", "lstSifra_Firma", "941", "txtGodMes", "2032/12"))
                         Assert.IsTrue(t.Redovi.Rows.Count = 1 AndAlso CInt(t.Kol(0, "Sifra_Rab")) = 9411, "December")
-                        t = Edinstven(Otvori("a-pregaktrabotgodmes", "lstSifra_Firma", "941", "txtGodMes", M1, "btnIme", True))
+                        t = Edinstven(Otvori("a-pregaktrabotgodmes", "lstSifra_Firma", "941", "txtGodMes", Januari, "btnIme", True))
                         Assert.AreEqual(#1/10/2033#, CDate(t.Redovi.Select("Sifra_Rab = 9412")(0)("DatumOd")), "January, his start")
-                        t = Edinstven(Otvori("a-pregaktrabotgodmes", "lstSifra_Firma", "941", "txtGodMes", M1, "chZbirno", True))
+                        t = Edinstven(Otvori("a-pregaktrabotgodmes", "lstSifra_Firma", "941", "txtGodMes", Januari, "chZbirno", True))
                         Assert.AreEqual(2D, t.Suma("Br_Rabot"), "by unit")
                         Dim pecati As String = Environment.GetEnvironmentVariable("WPLATA_PRINT_DIR")
-                        Prikazi(Otvori("a-pregaktrabotgodmes", "lstSifra_Firma", "941", "txtGodMes", M1, "chBlankoLista", True), "P")
+                        Prikazi(Otvori("a-pregaktrabotgodmes", "lstSifra_Firma", "941", "txtGodMes", Januari, "chBlankoLista", True), "P")
                         Dim s As String = File.ReadAllText(New DirectoryInfo(pecati).GetFiles("*plAktRabotGodMesBlankoListi*").OrderByDescending(Function(x) x.LastWriteTime).First().FullName)
                         Assert.IsTrue(s.Contains("Prezime9411 Ime9411") AndAlso s.Contains("Prezime9412 Ime9412") AndAlso s.Contains(vbTab & "10/01/2033"), s)
                     End Sub)
