@@ -34,7 +34,7 @@ Public Module EmployeesTests
     End Function
 
     ' A control or field of a form, declared on the form or on one of its base forms.
-    Private Function K(ByVal o As Object, ByVal ime As String) As Object
+    Private Function Clen(ByVal o As Object, ByVal ime As String) As Object
         Dim t As Type = o.GetType()
         Do
             Dim p As PropertyInfo = t.GetProperty(ime, BindingFlags.NonPublic Or BindingFlags.Public Or BindingFlags.Instance Or BindingFlags.DeclaredOnly)
@@ -48,7 +48,7 @@ Public Module EmployeesTests
     ' Types values into fields (name, value, ...) and leaves each (its Validating and Validated run).
     Private Sub Vnesi(ByVal f As Form, ByVal ParamArray polinja() As String)
         For i As Integer = 0 To polinja.Length - 1 Step 2
-            Dim c As Control = K(f, polinja(i))
+            Dim c As Control = Clen(f, polinja(i))
             c.Text = polinja(i + 1)
             GetType(Control).GetMethod("OnValidating", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(c, {New ComponentModel.CancelEventArgs})
             GetType(Control).GetMethod("OnValidated", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(c, {EventArgs.Empty})
@@ -62,7 +62,7 @@ Public Module EmployeesTests
     ' A processing form: company, then the other fields, then its Run.
     Private Sub Obrabotka(ByVal kluc As String, ByVal firma As String, ByVal ParamArray polinja() As String)
         Dim f As Form = MeniAktSite.MeniAkt(kluc)
-        K(f, "lstSifra_Firma").NajdiPrikazi(firma, "")
+        Clen(f, "lstSifra_Firma").NajdiPrikazi(firma, "")
         Vnesi(f, polinja)
         Povikaj(f, "IzvrsiObrabotka")
         f.Dispose()
@@ -84,7 +84,7 @@ Public Module EmployeesTests
         Pokreni.VoProgramot(Sub(m)
                                 Dim f As MaskRabotnik = MeniAktSite.MeniAkt("a-rabotnici")
                                 For Each s As Integer In {701, 702}
-                                    Dim r As BazaRabotnik = K(f, "MoiRabotnik")
+                                    Dim r As BazaRabotnik = Clen(f, "MoiRabotnik")
                                     r.Podigni(s.ToString, PodigniOpcii.PostoiNepostoi, Nothing)
                                     r.ImeRab = "Rabotnik " & s : r.Sifra_Firma = "71" : r.Sifra_Oe = "71"
                                     r.Mat_Br = "01019904500" & s Mod 100 : r.Rab_Smetka = "30000000" & s
@@ -110,7 +110,7 @@ Public Module EmployeesTests
         Pokreni.Izvrsi(Pokreni.Najavi(),
                        Pokreni.So(Of mdiPrv)(Sub(m)
                                                  f = MeniAktSite.MeniAkt("a-rabotnici")
-                                                 Dim r As BazaRabotnik = K(f, "MoiRabotnik")
+                                                 Dim r As BazaRabotnik = Clen(f, "MoiRabotnik")
                                                  r.Podigni("712", PodigniOpcii.PostoiNepostoi, Nothing)
                                                  r.ImeRab = "Vtor 710" : r.Sifra_Firma = "71" : r.Sifra_Oe = "71" : r.Mat_Br = "0101990450710"
                                              End Sub),
@@ -130,12 +130,12 @@ Public Module EmployeesTests
         Podatoci()
         Pokreni.VoProgramot(Sub(m)
                                 Dim f As MaskRabotnik = MeniAktSite.MeniAkt("a-rabotnicikr")
-                                Dim kl As Control = K(f, "txtSifra")
+                                Dim kl As Control = Clen(f, "txtSifra")
                                 GetType(Control).GetMethod("OnEnter", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(kl, {EventArgs.Empty})
                                 Dim sled As Integer = CInt(Skalar("SELECT MAX(Sifra_Rab) FROM Rabotnik WHERE Sifra_Rab < 9999")) + 1
                                 Assert.AreEqual(sled.ToString, kl.Text, "next free code")
                                 Vnesi(f, "txtSifra", kl.Text)
-                                Dim r As BazaRabotnik = K(f, "MoiRabotnik")
+                                Dim r As BazaRabotnik = Clen(f, "MoiRabotnik")
                                 r.ImeRab = "Nov " & sled : r.Sifra_Firma = "71" : r.Sifra_Oe = "71"
                                 f.PotvrdiBezClick()
                                 f.Dispose()
@@ -150,7 +150,7 @@ Public Module EmployeesTests
         Dim f As MaskStaz = Nothing, g As DataGridView = Nothing
         Pokreni.VoMaska(Of MaskStaz)("a-promstaz", "txtSifra_Rab", Sub(m)
                                                                    f = m
-                                                                   g = K(m, "dgStaz")
+                                                                   g = Clen(m, "dgStaz")
                                                                End Sub,
                         Sub() Assert.AreEqual("2010-01-01 2019-12-31 Prva firma,2020-01-01 1900-01-01 Ovde", Skalar("SELECT GROUP_CONCAT(DATE(DatumOd), ' ', DATE(IFNULL(DatumDo, '1900-01-01')), ' ', Zabeleska ORDER BY DatumOd) FROM Staz WHERE Sifra_Rab = 720"), "periods"),
                         Pokreni.Kluci("720{TAB}"), Pokreni.Klik(Function() g, 4, 0), Pokreni.Kluci("Ovde{TAB}"),
@@ -165,7 +165,7 @@ Public Module EmployeesTests
                        Pokreni.So(Of mdiPrv)(Sub(m)
                                                  f = MeniAktSite.MeniAkt("a-promstaz")
                                                  Vnesi(f, "txtSifra_Rab", "722")
-                                                 Dim g As DataGridView = K(f, "dgStaz")
+                                                 Dim g As DataGridView = Clen(f, "dgStaz")
                                                  Red(g, "datumod", #1/1/2020#, "datumdo", #12/31/2020#)
                                              End Sub),
                        Pokreni.Posle(Sub() CType(f, MaskOpst).PotvrdiBezClick()), Pokreni.ZatvoriPoraka(),
@@ -182,7 +182,7 @@ Public Module EmployeesTests
         Pokreni.Sql("DELETE FROM PodMes WHERE Sifra_Firma = 71 AND GodMes IN ('2026/05', '2026/06');")
         Pokreni.VoProgramot(Sub(m)
                                 Dim f As MaskOpst = MeniAktSite.MeniAkt("a-podmes"), t As Keys = Keys.Tab
-                                Dim zdr As Decimal = Konv.TxtVoDec(K(f, "txtProc_ZDR").Text)
+                                Dim zdr As Decimal = Konv.TxtVoDec(Clen(f, "txtProc_ZDR").Text)
                                 ' Year/month, company, hours (counted on entry), average wage; F8 saves.
                                 Pokreni.Kucaj(f, "202605", t, "71", t, Keys.F8, "202606", t, "71", t, t, "50000", Keys.F8)
                                 f.Dispose()
@@ -212,7 +212,7 @@ Public Module EmployeesTests
         Pokreni.VoProgramot(Sub(m)
                                 Dim f As MaskVnZarab = MeniAktSite.MeniAkt("a-zarabeden")
                                 Vnesi(f, "txtSifra_Rab", "730", "txtGodMes", "2026/03")
-                                Dim l As NasLstEd = K(f, "lstVnZarab")
+                                Dim l As NasLstEd = Clen(f, "lstVnZarab")
                                 l.BrisiLista()
                                 l.DodajRedica({"1", "10", "Redovna", "", "", "", "", "", "71", "100", "168", "0", "0", "0", ""})
                                 l.DodajRedica({"1", "2", "Nokna", "", "", "", "", "", "71", "135", "8", "0", "0", "0", ""})
@@ -253,12 +253,12 @@ Public Module EmployeesTests
                                                  f = MeniAktSite.MeniAkt("a-zarabeden")
                                                  Vnesi(f, "txtSifra_Rab", "734", "txtGodMes", "2026/03")
                                              End Sub),
-                       Pokreni.Posle(Sub() CType(K(f, "cmdPecIspLista"), Button).PerformClick()), Pokreni.ZatvoriPoraka(True),
+                       Pokreni.Posle(Sub() CType(Clen(f, "cmdPecIspLista"), Button).PerformClick()), Pokreni.ZatvoriPoraka(True),
                        Function() Pokreni.OtvoreniFormi().Exists(Function(x) TypeOf x Is IzvPreglIzvestai),
                        Pokreni.VoGlavniotProzorec(Sub(m)
                                                       Dim v As Form = Pokreni.OtvoreniFormi().Find(Function(x) TypeOf x Is IzvPreglIzvestai)
                                                       Assert.IsTrue(v IsNot Nothing, "slip shown")
-                                                      Dim t As DataTable = CType(K(v, "dsTek"), DataSet).Tables("pl_IsplatnaSmetkaNeto")
+                                                      Dim t As DataTable = CType(Clen(v, "dsTek"), DataSet).Tables("pl_IsplatnaSmetkaNeto")
                                                       Assert.IsTrue(t.Rows.Count > 0 AndAlso CDec(t.Rows(0)("Iznos")) > 0, "net on the slip")
                                                       Assert.AreEqual(CDec(t.Rows(0)("Iznos")), CDec(Skalar("SELECT Izn_Neto FROM Pres_mak WHERE Sif_Rabot = 734 AND GodMes = '2026/03' AND Sif_Zadr = 0")), "net calculated")
                                                       v.Dispose() : f.Dispose()
@@ -409,7 +409,7 @@ Public Module EmployeesTests
                                 Assert.AreEqual(10000D, CDec(Skalar("SELECT Izn_Neto FROM Pres_mak WHERE Sif_Rabot = 772 AND Sif_Zadr = 72")), "net kept")
                                 f = MeniAktSite.MeniAkt("a-avansieden")
                                 Vnesi(f, "txtGodMes", "2026/03", "txtSif_Rabot", "772", "txtSif_Zadr", "72")
-                                Assert.AreEqual("N 10000", K(f, "txtBrutoNeto").Text & " " & CInt(Konv.TxtVoDec(K(f, "txtIznos").Text)), "re-opened as net")
+                                Assert.AreEqual("N 10000", Clen(f, "txtBrutoNeto").Text & " " & CInt(Konv.TxtVoDec(Clen(f, "txtIznos").Text)), "re-opened as net")
                                 f.Dispose()
                             End Sub)
     End Sub
@@ -432,10 +432,10 @@ Public Module EmployeesTests
         Pokreni.VoProgramot(Sub(m)
                                 For Each gm As String In {"2026/03", "2026/04"}
                                     Dim f As Form = MeniAktSite.MeniAkt("a-vndrisplatisite")
-                                    K(f, "lstSifra_Firma").NajdiPrikazi("75", "")
-                                    K(f, "lstSif_Isplata").NajdiPrikazi("71", "")
-                                    K(f, "txtDatum").Value = New Date(2026, CInt(gm.Substring(5)), 15)
-                                    CType(K(f, "chPrevzPrethMes"), CheckBox).Checked = (gm = "2026/04")
+                                    Clen(f, "lstSifra_Firma").NajdiPrikazi("75", "")
+                                    Clen(f, "lstSif_Isplata").NajdiPrikazi("71", "")
+                                    Clen(f, "txtDatum").Value = New Date(2026, CInt(gm.Substring(5)), 15)
+                                    CType(Clen(f, "chPrevzPrethMes"), CheckBox).Checked = (gm = "2026/04")
                                     Vnesi(f, "txtGodMes", gm, "txtBrutoNeto", "N", "txtIznos", "9000", "txtDanOsl", "0")
                                     Povikaj(f, "IzvrsiObrabotka")
                                     f.Dispose()
@@ -453,7 +453,7 @@ Public Module EmployeesTests
         Dim f As MaskOpst = Nothing, g As DataGridView = Nothing
         Pokreni.VoMaska(Of MaskVnDrIsplatiDat)("a-vndrisplati", "txtSif_Rabot", Sub(m)
                                                                                 f = m
-                                                                                g = K(m, "dgVnDrIsplatiDat")
+                                                                                g = Clen(m, "dgVnDrIsplatiDat")
                                                                             End Sub,
                         Sub() Assert.AreEqual("2026-03-05 10000.00 1000.00 9000.00,2026-03-20 5000.00 500.00 4500.00", Skalar("SELECT GROUP_CONCAT(DATE(Datum), ' ', Iznos_Bruto, ' ', Izn_PD, ' ', Iznos_Neto ORDER BY Datum) FROM DrIsplati WHERE Sif_Rabot = 782"), "payments"),
                         Pokreni.Kluci("782{TAB}2026/03{TAB}71{TAB}"), Pokreni.Klik(Function() g, 0, 0), Pokreni.Kluci("05032026{ENTER}N{ENTER}9000{ENTER}0{ENTER}{ENTER}{ENTER}"),
@@ -468,7 +468,7 @@ Public Module EmployeesTests
         Pokreni.VoProgramot(Sub(m)
                                 Dim f As MaskOpst = MeniAktSite.MeniAkt("a-vndrisplati")
                                 Vnesi(f, "txtSif_Rabot", "783", "txtGodMes", "2026/03", "txtSif_Isplata", "71")
-                                Dim g As DataGridView = K(f, "dgVnDrIsplatiDat")
+                                Dim g As DataGridView = Clen(f, "dgVnDrIsplatiDat")
                                 Assert.AreEqual(1000D, CDec(g.Rows(0).Cells("Izn_Bruto").Value), "loaded")
                                 g.Rows.RemoveAt(0)
                                 f.PotvrdiBezClick()
@@ -484,7 +484,7 @@ Public Module EmployeesTests
         Pokreni.VoProgramot(Sub(m)
                                 Dim f As MaskOpst = MeniAktSite.MeniAkt("a-vndrzadrski")
                                 Vnesi(f, "txtSif_Rabot", "784", "txtGodMes", "2026/03")
-                                Dim g As DataGridView = K(f, "dgVnDrZadrski")
+                                Dim g As DataGridView = Clen(f, "dgVnDrZadrski")
                                 Red(g, "Sif_Zadr", "71", "Sifra_Kup", "71", "Dogovor", "D-5", "Iznos", 1500D)
                                 Red(g, "Sif_Zadr", "72", "Iznos", 500D)
                                 f.PotvrdiBezClick()
@@ -493,7 +493,7 @@ Public Module EmployeesTests
                                 Assert.AreEqual(71, CInt(Skalar("SELECT Sif_Primatel FROM DrZadrski WHERE Sif_Rabot = 784 AND Dogovor = 'D-5'")), "payee")
                                 f = MeniAktSite.MeniAkt("a-vndrzadrski")
                                 Vnesi(f, "txtSif_Rabot", "784", "txtGodMes", "2026/03")
-                                Assert.AreEqual("Banka", CStr(K(f, "dgVnDrZadrski").Rows(0).Cells("ImeKup").Value), "payee's name")
+                                Assert.AreEqual("Banka", CStr(Clen(f, "dgVnDrZadrski").Rows(0).Cells("ImeKup").Value), "payee's name")
                                 f.Dispose()
                             End Sub)
     End Sub
@@ -506,7 +506,7 @@ Public Module EmployeesTests
         Dim f As MaskOpst = Nothing, g As DataGridView = Nothing
         Pokreni.VoMaska(Of MaskVnProgr)("a-vnprogr", "txtSif_Rabot", Sub(m)
                                                                       f = m
-                                                                      g = K(m, "dgVnProgr")
+                                                                      g = Clen(m, "dgVnProgr")
                                                                   End Sub,
                         Sub() Assert.AreEqual("P71:60.0000,P72:40.0000", Skalar("SELECT GROUP_CONCAT(Sif_Progr, ':', Procent ORDER BY Sif_Progr) FROM ProgramiRasp WHERE Sif_Rabot = 786"), "split"),
                         Pokreni.Kluci("786{TAB}10{TAB}"), Pokreni.Klik(Function() g, 0, 0), Pokreni.Kluci("P71{ENTER}{ENTER}60{ENTER}{ENTER}P72{ENTER}{ENTER}50"),
@@ -521,7 +521,7 @@ Public Module EmployeesTests
         Pokreni.VoProgramot(Sub(m)
                                 Dim f As MaskOpst = MeniAktSite.MeniAkt("a-vnprogr")
                                 Vnesi(f, "txtSif_Rabot", "787", "txtSif_Zarab", "10")
-                                Dim g As DataGridView = K(f, "dgVnProgr")
+                                Dim g As DataGridView = Clen(f, "dgVnProgr")
                                 Assert.AreEqual("P71", CStr(g.Rows(0).Cells("Sif_Progr").Value), "loaded")
                                 g.Rows.RemoveAt(0)
                                 f.PotvrdiBezClick()
@@ -542,18 +542,18 @@ Public Module EmployeesTests
                         Sub()
                             GetType(Control).GetMethod("OnKeyDown", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(kutija(), {New KeyEventArgs(Keys.End)})
                             Dim panel As Form = Pokreni.OtvoreniFormi().Last(Function(p) p.GetType().Name.StartsWith("NasPanelPopUp"))
-                            K(panel, pole).Text = tekst
-                            DirectCast(K(panel, "cmdBaraj"), Button).PerformClick()
+                            Clen(panel, pole).Text = tekst
+                            DirectCast(Clen(panel, "cmdBaraj"), Button).PerformClick()
                         End Sub)
         ' Step: what the list found; its first row is chosen (double click).
         Dim izberi = Pokreni.So(Of frmMatic)(Sub(fm)
-                                                 Dim l As NasLstEd = K(fm, "lsvMatic")
+                                                 Dim l As NasLstEd = Clen(fm, "lsvMatic")
                                                  redovi.Add(l.BrojNaRedici & ":" & l.Pole(If(redovi.Count = 0, "Sifra_Rab", "Sifra_Kup"), 1))
                                                  GetType(NasLstEd).GetMethod("OnDoubleClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(l, {EventArgs.Empty})
                                              End Sub)
         Pokreni.Izvrsi(Pokreni.Najavi(), Pokreni.Posle(Sub()
                                                            f = MeniAktSite.MeniAkt("a-avansieden")
-                                                           rab = K(f, "txtSif_Rabot")
+                                                           rab = Clen(f, "txtSif_Rabot")
                                                        End Sub),
                        baraj(Function() rab, "txtDelImeRabotnik", "tor 79"), izberi, Function() rab.Text <> "",
                        Pokreni.So(Of mdiPrv)(Sub(m)
@@ -574,8 +574,8 @@ Public Module EmployeesTests
         Pokreni.VoProgramot(Sub(m)
                                 Dim f As Form = MeniAktSite.MeniAkt("a-avansieden")
                                 Vnesi(f, "txtSif_Rabot", "+795")
-                                Assert.AreEqual("795", K(f, "txtSif_Rabot").Text, "the code")
-                                Assert.AreEqual("Vtor 794", K(f, "lblImeRab").Text.Trim, "the employee")
+                                Assert.AreEqual("795", Clen(f, "txtSif_Rabot").Text, "the code")
+                                Assert.AreEqual("Vtor 794", Clen(f, "lblImeRab").Text.Trim, "the employee")
                                 f.Dispose()
                             End Sub)
     End Sub
