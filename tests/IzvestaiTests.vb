@@ -590,9 +590,9 @@ Public Module IzvestaiTests
     ' The text (pdftotext with opcii) of a PDF printed since pocetok on a CUPS PDF printer (into ~/PDF, where other runs
     ' print too) that holds this text, and its file in dat; "" when none comes within 30 seconds.
     Public Function Pdf(ByVal pocetok As Date, ByVal tekst As String, Optional ByVal opcii As String = "", Optional ByRef dat As String = Nothing) As String
-        Dim papka As String = Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.UserProfile), "PDF")
+        Dim pdfPapka As String = Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.UserProfile), "PDF")
         For k As Integer = 1 To 300
-            For Each d As String In If(Directory.Exists(papka), Directory.GetFiles(papka, "*.pdf"), New String() {})
+            For Each d As String In If(Directory.Exists(pdfPapka), Directory.GetFiles(pdfPapka, "*.pdf"), New String() {})
                 If File.GetLastWriteTime(d) < pocetok Then Continue For
                 Dim s As String = Izlez("pdftotext", opcii & " """ & d & """ -")
                 If Not s.Contains(tekst) Then Continue For
