@@ -127,8 +127,7 @@ Public Module IzvestaiTests
     ' the report windows it opened, closed again; the form is closed too.
     Private Function Prikazi(ByVal f As Form, Optional ByVal kade As String = "E") As List(Of Izvestaj)
         Dim pred As List(Of Form) = Pokreni.OtvoreniFormi()
-        Dim r As Object = Pokreni.Clen(f, Choose(Array.IndexOf({"E", "G", "P", "XLS"}, kade) + 1, "btnPreview", "btnEkran", "btnPrint", "btnXLS"))
-        r.Checked = True
+        Pokreni.Clen(f, Choose(Array.IndexOf({"E", "G", "P", "XLS"}, kade) + 1, "btnPreview", "btnEkran", "btnPrint", "btnXLS")).Checked = True
         DirectCast(Pokreni.Clen(f, "cmdPrikazi"), Button).PerformClick()
         Dim l As New List(Of Izvestaj)
         For Each o As Form In Pokreni.OtvoreniFormi()
@@ -239,8 +238,7 @@ Public Module IzvestaiTests
                         Dim pecati As String = Environment.GetEnvironmentVariable("WPLATA_PRINT_DIR")
                         Dim pred As Integer = If(Directory.Exists(pecati), Directory.GetFiles(pecati).Length, 0)
                         Prikazi(Otvori("a-rekapplata", "lstSifra_Firma", "941", "txtDatDo", Januari), "P")
-                        Dim f As FileInfo = New DirectoryInfo(pecati).GetFiles("*plRekapPlata*").OrderByDescending(Function(x) x.LastWriteTime).First()
-                        Dim s As String = File.ReadAllText(f.FullName)
+                        Dim s As String = File.ReadAllText(New DirectoryInfo(pecati).GetFiles("*plRekapPlata*").OrderByDescending(Function(x) x.LastWriteTime).First().FullName)
                         Assert.AreEqual(pred + 1, Directory.GetFiles(pecati).Length, "one print job")
                         Assert.IsTrue(s.Contains("Naslov: REKAPITULACIJA NA PLATA") AndAlso s.Contains("Pecatar:") AndAlso
                                       s.Contains("Za isplata" & vbTab & vbTab & vbTab & "48877.92"), s)
@@ -504,8 +502,7 @@ Public Module IzvestaiTests
                             DirectCast(Pokreni.Clen(f, "cmdPrikazi"), Button).PerformClick()
                             f.Close()
                         Next
-                        Dim n As Object = Vred("SELECT CONCAT(Ska_Nal, ' ', Ska_Prim, ' ', Iznos, ' ', Sifra_Virman, ' ', Dat_Upl, ' ', Dat_Val) FROM Virmani WHERE Cel = '" & cel & "PP30'")
-                        Assert.AreEqual("210000000094100 300000000094202 1500.00 PP30 2031-11-13 00:00:00 2031-11-14 00:00:00", n, "the order")
+                        Assert.AreEqual("210000000094100 300000000094202 1500.00 PP30 2031-11-13 00:00:00 2031-11-14 00:00:00", Vred("SELECT CONCAT(Ska_Nal, ' ', Ska_Prim, ' ', Iznos, ' ', Sifra_Virman, ' ', Dat_Upl, ' ', Dat_Val) FROM Virmani WHERE Cel = '" & cel & "PP30'"), "the order")
                         ' Banks per client (kom_banki_sifr D) and none chosen: the next order takes no account of the one before.
                         Dim staro As Object = Vred("SELECT kom_banki_sifr FROM KonfPL")
                         Pokreni.Sql("UPDATE KonfPL SET kom_banki_sifr = 'D'")

@@ -319,13 +319,11 @@ Public Module PlataTests
     Public Sub TestExpXmlSR()
         VoProgramot(Sub()
                         Presmetaj("901")
-                        Dim f As Form = Otvori("a-expxml", "lstSifra_Firma", "901", "txtGodMes", Mes, "txtPatekaExport", Izv & "\")
-                        Dim t As String = Obrabotka(f)
+                        Dim t As String = Obrabotka(Otvori("a-expxml", "lstSifra_Firma", "901", "txtGodMes", Mes, "txtPatekaExport", Izv & "\"))
                         Dim x As New Xml.XmlDocument
                         x.Load(Path.Combine(Izv, "PlataXML_SR.xml"))
                         Assert.AreEqual(2, x.GetElementsByTagName("DeklarisaniPrihodi").Count, t)
-                        Dim b As String = x.GetElementsByTagName("Bruto")(0).InnerText
-                        Assert.AreEqual(153000D, Decimal.Parse(b.Replace(",", "."), Globalization.CultureInfo.InvariantCulture), "gross of the first employee")
+                        Assert.AreEqual(153000D, Decimal.Parse(x.GetElementsByTagName("Bruto")(0).InnerText.Replace(",", "."), Globalization.CultureInfo.InvariantCulture), "gross of the first employee")
                         ' The folder typed without the backslash at its end: the file still goes into it.
                         File.Delete(Path.Combine(Izv, "PlataXML_SR.xml"))
                         t = Obrabotka(Otvori("a-expxml", "lstSifra_Firma", "901", "txtGodMes", Mes, "txtPatekaExport", Izv))
