@@ -415,10 +415,9 @@ Public Module AttendanceTests
     Public Sub TestPreglIzrabPoNorma()
         VoProgramot(Sub()
                         Assert.IsTrue(Izvestaj("a-preglizrabponorma") Is Nothing, "no company")
-                        Dim f() As Object = {"lstSifra_Firma", "61", "txtDatOd", #1/1/2029#, "txtDatDo", #1/31/2029#}
-                        Assert.AreEqual(2, Izvestaj("a-preglizrabponorma", f).Rows.Count, "rows")
-                        Assert.AreEqual(266.67D, CDec(Red(Izvestaj("a-preglizrabponorma", f.Concat({"btnZbirno", True}).ToArray()), "Sif_rabot = 6101")("Iznos")), "total")
-                        Assert.AreEqual(10D, CDec(Izvestaj("a-preglizrabponorma", f.Concat({"btnPrijavenoPov", True}).ToArray()).Rows(0)("PrijaveniPoveke")), "110 of 100")
+                        Assert.AreEqual(2, Izvestaj("a-preglizrabponorma", Filter).Rows.Count, "rows")
+                        Assert.AreEqual(266.67D, CDec(Red(Izvestaj("a-preglizrabponorma", Filter.Concat({"btnZbirno", True}).ToArray()), "Sif_rabot = 6101")("Iznos")), "total")
+                        Assert.AreEqual(10D, CDec(Izvestaj("a-preglizrabponorma", Filter.Concat({"btnPrijavenoPov", True}).ToArray()).Rows(0)("PrijaveniPoveke")), "110 of 100")
                     End Sub)
     End Sub
 

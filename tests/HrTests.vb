@@ -333,7 +333,7 @@ Public Module HrTests
 
     ' The HR reports, each from its menu key, on the data of Boris (5102).
     Public Sub TestDosieVrab()
-        Dim t As DataTable = Izvestaj("a-dosievrab", "txtSifra_Rab", "5102", "txtDatum_Od", #1/1/2031#, "txtDatum_Do", #12/31/2031#, "chBezEval", True)
+        Dim t As DataTable = Izvestaj("a-dosievrab", "txtSifra_Rab", "5102", "txtDatum_Od", Godina2031(0), "txtDatum_Do", Godina2031(1), "chBezEval", True)
         Assert.AreEqual("Staz,Dogovor,Zdravstven pregled,Obuka,Oprema,Godisen odmor", Zapisi(t, "Opis"), "events by date, without evaluations")
     End Sub
 
