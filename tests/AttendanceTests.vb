@@ -264,7 +264,7 @@ Public Module AttendanceTests
                         Assert.AreEqual("9:30 1:30 8:00", d("VkSati") & " " & d("VkNokni") & " " & d("VkRedovni"), "day rule")
                         Assert.AreEqual("8:00 2:00", Red(t, "Datum = #1/1/2029#")("VkRedovni") & " " & Red(t, "Datum = #1/1/2029#")("VkPrekuvr"), "Monday")
                         t = Izvestaj("a-pregvlzil", "lstSifra_Firma", "61", "txtRab", "6101", "txtRabDo", "6101", "txtDatOd", #1/1/2029#, "txtDatDo", #1/12/2029#, "chNePrijaveni", True)
-                        Assert.AreEqual(4, t.Rows.Count, "not registered 9-12 March")
+                        Assert.AreEqual(4, t.Rows.Count, "not registered 9-12 January")
                     End Sub)
     End Sub
 
