@@ -826,7 +826,7 @@ Partial Public Class ObrPrevzPodatRabVreme
                 .CommandType = CommandType.StoredProcedure
                 .CommandText = "pl_DajVraboteniSoKArticki"
                 .Parameters.Clear()
-                .Parameters.Add(New SqlParameter("@Sifra_Firma", CStr(lstSifra_Firma.SelektiranaSifra())))
+                .Parameters.Add(New SqlParameter("@Sifra_Firma", lstSifra_Firma.SelektiranaSifra()))
             End With
 
             da.SelectCommand = cmd

@@ -156,16 +156,16 @@ Public Class ObrPopraviVlIzl
                 ' zero-width "cepnat" column carries that flag. Each row is its own call with no
                 ' transaction, so if one fails, the rows before it stay saved and the rest are
                 ' skipped.
-                If CType(lstStavki.Pole("cepnat", I), String) = "D" Then
+                If lstStavki.Pole("cepnat", I) = "D" Then
                     With wSQLKomanda
                         ' The same command is reused for every row, so its parameters are cleared
                         ' each time.
                         .Parameters.Clear()
-                        .Parameters.Add(New SqlParameter("@Sifra_Rab", CType(pSifRab, String)))
+                        .Parameters.Add(New SqlParameter("@Sifra_Rab", pSifRab))
                         ' The date was loaded with Convert.ToString and is turned back here with
                         ' the same culture. That text is all the save has to identify the record.
                         .Parameters.Add(New SqlParameter("@Datum", Convert.ToDateTime(lstStavki.Pole("datvre", I))))
-                        .Parameters.Add(New SqlParameter("@Kod", CType(lstStavki.Pole("kod", I), String)))
+                        .Parameters.Add(New SqlParameter("@Kod", lstStavki.Pole("kod", I)))
                         .ExecuteNonQuery()
                         BrVoDB += 1
                     End With
@@ -206,7 +206,7 @@ Public Class ObrPopraviVlIzl
                 .CommandText = "pl_PodigniViIzlRab"
 
                 .Parameters.Clear()
-                .Parameters.Add(New SqlParameter("@Sifra_Rab", CType(txtSifra_Rab.Text, String)))
+                .Parameters.Add(New SqlParameter("@Sifra_Rab", txtSifra_Rab.Text))
                 .Parameters.Add(New SqlParameter("@Datum_Od", txtDatOd.Value))
                 .Parameters.Add(New SqlParameter("@Datum_Do", txtDatDo.Value))
 
@@ -333,8 +333,8 @@ Public Class ObrPresmPlata
                 End If
                 .Transaction = SqlTrans
                 .Parameters.Clear()
-                .Parameters.Add(New SqlParameter("@Sifra_Firma", CType(lstSifra_Firma.SelektiranaSifra, String)))
-                .Parameters.Add(New SqlParameter("@GodMes", CType(txtMesec.Text, String)))
+                .Parameters.Add(New SqlParameter("@Sifra_Firma", lstSifra_Firma.SelektiranaSifra))
+                .Parameters.Add(New SqlParameter("@GodMes", txtMesec.Text))
                 ' An empty field is sent as NULL rather than an empty string.
                 .Parameters.Add(New SqlParameter("@Sifra_Oe", IIf(txtSifra_OeOd.Text = "", DBNull.Value, txtSifra_OeOd.Text)))
                 .Parameters.Add(New SqlParameter("@Sifra_Rab_Od", IIf(txtSifra_RabOd.Text = "", DBNull.Value, txtSifra_RabOd.Text)))
@@ -379,7 +379,7 @@ Public Class ObrPresmPlata
                 .CommandType = CommandType.StoredProcedure
                 .CommandText = "pl_DajMaxPodMes"
                 .Parameters.Clear()
-                .Parameters.Add(New SqlParameter("@Sifra_Firma", CType(ObjVoInt(wSifra_Firma), Integer)))
+                .Parameters.Add(New SqlParameter("@Sifra_Firma", ObjVoInt(wSifra_Firma)))
                 .Parameters.Add(New SqlParameter("@GodMes", SqlDbType.Char, 7))
                 .Parameters("@GodMes").Direction = ParameterDirection.Output
                 .Parameters("@GodMes").Value = ""

@@ -105,7 +105,7 @@ Public Class ObrVnAvansiSiteRab
 
                 .Parameters.Add(New SqlClient.SqlParameter("@Sifra_Firma", lstSifra_Firma.SelektiranaSifra()))
                 ' An empty org unit is sent as NULL.
-                .Parameters.Add(New SqlClient.SqlParameter("@Sifra_Oe", CType(IIf(txtOrgEd.Text = "", DBNull.Value, Konv.ObjVoInt(txtOrgEd.Text)), Object)))
+                .Parameters.Add(New SqlClient.SqlParameter("@Sifra_Oe", IIf(txtOrgEd.Text = "", DBNull.Value, Konv.ObjVoInt(txtOrgEd.Text))))
 
                 .Parameters.Add(New SqlClient.SqlParameter("@GodMes", txtGodMes.Text))
 
@@ -115,9 +115,9 @@ Public Class ObrVnAvansiSiteRab
                 ' the other two are NULL. A percentage takes precedence. Otherwise "N" sends it as
                 ' net, and any other value, including one never validated, sends it as gross. For
                 ' example, 20 with a percentage method goes only to @Procent.
-                .Parameters.Add(New SqlClient.SqlParameter("@Iznos", CType(IIf(procent, DBNull.Value, IIf(pBrutoneto = "N", DBNull.Value, Konv.ObjVoDec(txtIznos.Text))), Object)))
-                .Parameters.Add(New SqlClient.SqlParameter("@Iznos_neto", CType(IIf(procent, DBNull.Value, IIf(pBrutoneto = "N", Konv.ObjVoDec(txtIznos.Text), DBNull.Value)), Object)))
-                .Parameters.Add(New SqlClient.SqlParameter("@Procent", CType(IIf(procent, Konv.ObjVoDec(txtIznos.Text), DBNull.Value), Object)))
+                .Parameters.Add(New SqlClient.SqlParameter("@Iznos", IIf(procent, DBNull.Value, IIf(pBrutoneto = "N", DBNull.Value, Konv.ObjVoDec(txtIznos.Text)))))
+                .Parameters.Add(New SqlClient.SqlParameter("@Iznos_neto", IIf(procent, DBNull.Value, IIf(pBrutoneto = "N", Konv.ObjVoDec(txtIznos.Text), DBNull.Value))))
+                .Parameters.Add(New SqlClient.SqlParameter("@Procent", IIf(procent, Konv.ObjVoDec(txtIznos.Text), DBNull.Value)))
 
                 .ExecuteNonQuery()
 

@@ -105,8 +105,8 @@ Public Class PodgPotvrda
         ' taken from txtZabeleska.Bottom plus 5.
         txtZabeleska.Height = 75
         txtZabeleska.TabStop = True
-        txtZabeleska.Font = New Font("tahoma", CSng(9))
-        txtFile_Potvrda.Font = New Font("tahoma", CSng(9))
+        txtZabeleska.Font = New Font("tahoma", 9)
+        txtFile_Potvrda.Font = New Font("tahoma", 9)
         With cmdPotvrdaPlata
             .BackColor = Color.FromKnownColor(KnownColor.Control)
             .Width = 150
