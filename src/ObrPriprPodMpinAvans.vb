@@ -88,10 +88,10 @@ Public Class ObrPriprPodMpinAvans
         NovBezGroup()
         NadoluTekMe(0.7)
         DodPoleOpisMe("m-siffirma", 20, lblSifra_Firma, lstSifra_Firma, lblImeFirma, 20)
-        DodPoleMe("m-godmes", 7, lblMesec, CType(Me.txtMesec, Control))
+        DodPoleMe("m-godmes", 7, lblMesec, Me.txtMesec)
         DodPoleOpisMe("m-sifzadr", 5, lblSif_zadr, txtSif_Zadr, lblImeZadr, 25)
-        DodPoleMe("m-vidobv", 3, lblObvrska, CType(txtVidObvrska, Control))
-        DodPoleMe("m-pocodrbr", 3, lblPocOdRbr, CType(txtPocOdRbr, Control))
+        DodPoleMe("m-vidobv", 3, lblObvrska, txtVidObvrska)
+        DodPoleMe("m-pocodrbr", 3, lblPocOdRbr, txtPocOdRbr)
 
         ZavrsiNovBezGroup()
 

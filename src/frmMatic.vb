@@ -81,7 +81,7 @@ Public Class frmMatic
         Me.Text = resTek.GetString(sKojSifr)
 
         ' 'GreskaProv
-        GreskaProv.ContainerControl = CType(Me, ContainerControl)
+        GreskaProv.ContainerControl = Me
 
         ' 'cmdOdiVoVert
         With cmdOdiVoVert
