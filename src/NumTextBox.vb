@@ -169,7 +169,7 @@ Public Class NumTextBox
         If Not Char.IsDigit(e.KeyChar) And _
         e.KeyChar <> LorriBex.sDecCh And _
         e.KeyChar <> "-" And _
-        e.KeyChar <> Chr(8) Then
+        e.KeyChar <> ChrW(Keys.Back) Then
 
             If bSoBezDanok Then
                 ' FaktorDanok must be set before SoBezDanok is used, or this call fails on a null

@@ -136,11 +136,11 @@ Public Class OpstComboBox : Inherits ComboBox
   Private Sub OpstComboBox_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles Me.KeyPress
     ' Enter is turned into Tab to move focus to the next control. It is marked handled so the
     ' combo does not process it.
-    If e.KeyChar = Chr(13) Then
+    If e.KeyChar = ChrW(Keys.Enter) Then
       SendKeys.Send(vbTab)
 
       e.Handled = True
-    ElseIf e.KeyChar = Chr(27) Then
+    ElseIf e.KeyChar = ChrW(Keys.Escape) Then
       If Me.DroppedDown Then
         Me.DroppedDown = False
       End If

@@ -6,7 +6,7 @@ Public Class OpstListBox
     Private bDelOdKluc As Boolean = False
 
     Protected Overrides Sub OnKeyPress(ByVal e As System.Windows.Forms.KeyPressEventArgs)
-        If e.KeyChar = Chr(13) Then
+        If e.KeyChar = ChrW(Keys.Enter) Then
             Me.OnDoubleClick(e)
         End If
     End Sub

@@ -37,7 +37,7 @@ Public Class OpstSifComboBox
         If FWork = "1.0" Then SelectedText = KojUKLucB
         SegaNajdi(0, KojUKLucB, e)
         e.Handled = True
-      Case KojUKLucB = Chr(8)
+      Case KojUKLucB = ChrW(Keys.Back)
         SegaNajdi(-1, KojUKLucB, e)
       Case e.KeyChar = "."c
         SegaNajdi(0, KojUKLucB, e)
@@ -112,7 +112,7 @@ Public Class OpstSifComboBox
 
     ' Backspace and "." drop the character before the caret. Any other key cuts Text at the caret
     ' and appends the key, so for "1234" with the caret at 2, typing "5" gives "125".
-    If StegnalChar = Chr(8) OrElse StegnalChar = "."c Then
+    If StegnalChar = ChrW(Keys.Back) OrElse StegnalChar = "."c Then
       Dim mClickSelStart As Integer = SelectionStart
       If mClickSelStart > 0 Then Text = Text.Substring(0, mClickSelStart - 1)
     Else
@@ -214,7 +214,7 @@ Handles Me.KeyPress
     If (Now.Subtract(KogaVnesol)).TotalSeconds > SekundiPredReset Then Vnesol = ""
 
     Select Case e.KeyChar
-      Case Chr(27)
+      Case ChrW(Keys.Escape)
 
       ' "." and "+" clear the buffer, and Esc leaves it as it is.
       Case ".", "+"

@@ -105,7 +105,7 @@ Public Class PromTekOpcii
     Private Sub Preview_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles Me.KeyPress
         ' Enter moves to the next field like Tab. Marking it handled keeps the field from
         ' receiving it.
-        If e.KeyChar = Chr(13) Then 'Enter
+        If e.KeyChar = ChrW(Keys.Enter) Then 'Enter
             SendKeys.Send(vbTab)
             e.Handled = True
         End If

@@ -333,7 +333,7 @@ bValidiran = False : Me.Close()
 End Sub
 Private Sub Preview_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles Me.KeyPress
 ' Enter is turned into Tab to move to the next field; Handled stops the default Enter handling.
-If e.KeyChar = ChrW(13) Then SendKeys.Send(vbTab) : e.Handled = True
+If e.KeyChar = ChrW(Keys.Enter) Then SendKeys.Send(vbTab) : e.Handled = True
 End Sub
 Private Sub Preview_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyUp
 Dim OpstTXB As Boolean = False

@@ -162,7 +162,7 @@ Public Class PromLozinkaIstecena
 
     Private Sub Preview_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles MyBase.KeyPress
         ' Enter becomes Tab, and Handled stops the text box from also processing it.
-        If e.KeyChar = ChrW(13) Then
+        If e.KeyChar = ChrW(Keys.Enter) Then
             System.Windows.Forms.SendKeys.Send(vbTab)
             e.Handled = True
         End If

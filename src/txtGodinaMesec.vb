@@ -58,7 +58,7 @@ Public Class txtGodinaMesec
 	End Function
 
 	Protected Overrides Sub OnKeyPress(ByVal e As System.Windows.Forms.KeyPressEventArgs)
-		If Not Char.IsDigit(e.KeyChar) AndAlso e.KeyChar <> "." AndAlso e.KeyChar <> "/" AndAlso e.KeyChar <> Chr(8) Then
+		If Not Char.IsDigit(e.KeyChar) AndAlso e.KeyChar <> "." AndAlso e.KeyChar <> "/" AndAlso e.KeyChar <> ChrW(Keys.Back) Then
 			e.Handled = True
 		Else
 			Dim iPoz As Integer
