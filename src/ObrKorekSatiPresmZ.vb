@@ -105,7 +105,7 @@ Public Class ObrKorekSatiPresmZ
                 Trans.Commit()
 
                 ' Each message line ends in CR LF, so the detail appears on its own line.
-                TekstPoraki.Text &= "Gotovo " & Chr(13) & Chr(10)
+                TekstPoraki.Text &= "Gotovo " & vbCrLf
                 ' "D" reports a change from the hours shown before the save. "N" reports a newly
                 ' entered earnings code. Any other value adds nothing after "Gotovo".
                 If DaliPostoi = "D" Then
