@@ -100,17 +100,17 @@ Public Class PodgDanociZaKnizi
     Protected Overrides Sub IzvrsiPrikaz()
         PostTekFirma(lstSifra_Firma.SelektiranaSifra)
 
-        Dim dzz As String = lstSifra_Oe.DajCekiraniPoNovo
-        Dim dddd As String = "", ka As Integer = 0
+        Dim SifriOe As String = lstSifra_Oe.DajCekiraniPoNovo
+        Dim ImeOe As String = "", ka As Integer = 0
         ka = lstSifra_Oe.KolkuImaCekirani
         ' With 0, 1 or 2 units checked, their names describe the selection. With 3 or more,
         ' DajCekirani is used instead. For example, 2 checked gives names and 3 checked does not.
         If ka < 3 Then
-            dddd = lstSifra_Oe.DajImeCekirani
+            ImeOe = lstSifra_Oe.DajImeCekirani
         Else
-            dddd = lstSifra_Oe.DajCekirani
+            ImeOe = lstSifra_Oe.DajCekirani
         End If
-        IzvIzvestai.DanociZaKnizi(KadeIzv, lstSifra_Firma.SelektiranaSifra, txtGodMes.Text, dzz, dddd, chDaliRabot.Checked)
+        IzvIzvestai.DanociZaKnizi(KadeIzv, lstSifra_Firma.SelektiranaSifra, txtGodMes.Text, SifriOe, ImeOe, chDaliRabot.Checked)
 
     End Sub
 

@@ -408,18 +408,18 @@ Public Class PodgOpst
 
         ZavrsiGroupRadio(190)
 
-        Dim Kaa As String
+        Dim KadePregled As String
 
-        Kaa = PregledKadeDef()
+        KadePregled = PregledKadeDef()
         ' If EkranDef is not "D", preview is the default whatever PregledKadeDef returns.
         ' Unknown codes also fall back to preview.
         If TekParam.EkranDef <> "D" Then
             btnPreview.Checked = True
-        ElseIf Kaa = "P" Then
+        ElseIf KadePregled = "P" Then
             btnPrint.Checked = True
-        ElseIf Kaa = "G" Then
+        ElseIf KadePregled = "G" Then
             btnEkran.Checked = True
-        ElseIf Kaa = "XLS" Then
+        ElseIf KadePregled = "XLS" Then
             btnXLS.Checked = True
         Else
             btnPreview.Checked = True
@@ -427,12 +427,12 @@ Public Class PodgOpst
 
         ' A non-empty PregledKadeFors overrides the default above. An empty result leaves the
         ' default unchanged.
-        Kaa = PregledKadeFors()
-        If Kaa = "P" Then
+        KadePregled = PregledKadeFors()
+        If KadePregled = "P" Then
             btnPrint.Checked = True
-        ElseIf Kaa = "G" Then
+        ElseIf KadePregled = "G" Then
             btnEkran.Checked = True
-        ElseIf Kaa = "XLS" Then
+        ElseIf KadePregled = "XLS" Then
             btnXLS.Checked = True
         End If
 
