@@ -375,8 +375,7 @@ Public Class ObrImpZarabObdedor
             wReda = ""
 
             Dim MaxBrRed As Integer = 1
-            Dim oi As Integer = 50
-            ReDim KoiArt(oi)
+            ReDim KoiArt(50)
 
             ' Row 1 is the header. At most rows 2 to 300 are read, whatever the sheet's row count.
             For j = 2 To MaxRow

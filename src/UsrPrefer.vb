@@ -388,8 +388,7 @@ Public Class UsrPrefer
                     Kontrola = c
                     If ImePolinja.Trim = "" Then Continue For
                     For i = 0 To iUB
-                        Dim pomoc As Integer = i
-                        If ImePolinja = VovrednostXML(pomoc).ImePole Then
+                        If ImePolinja = VovrednostXML(i).ImePole Then
                             If TypeOf Kontrola Is DatumTextBox Then
                                 VoKontr = CType(Kontrola, DatumTextBox)
                                 VoKontr.Value = Date.Today
