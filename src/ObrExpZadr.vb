@@ -251,7 +251,7 @@ Partial Public Class ObrExpZadr
     ''' </summary>
     Private Function DopolnitelnoIme() As String
         Dim s As String = LorriBex.SrediSifra(txtZadr.Text, 6)
-        s &= "_" & LorriBex.SrediSifra(txtMesec.Text.ToString, 6)
+        s &= "_" & LorriBex.SrediSifra(txtMesec.Text, 6)
         Return s
     End Function
     '------------------------------------------------------------------------------------------------

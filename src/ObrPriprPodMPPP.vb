@@ -44,7 +44,7 @@ Public Class ObrPriprPodMPPP
     Private Function DopolnitelnoIme() As String
 
         DopolnitelnoIme = LorriBex.SrediSifra(lstSifra_Firma.SelektiranaSifra, 2) & "_" & _
-         txtVidObvrska.Text.Trim & "_" & LorriBex.SrediSifra(txtMesec.Text.ToString, 6)
+         txtVidObvrska.Text.Trim & "_" & LorriBex.SrediSifra(txtMesec.Text, 6)
     End Function
 
     ''' <summary>

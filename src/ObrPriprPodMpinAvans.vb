@@ -39,8 +39,8 @@ Public Class ObrPriprPodMpinAvans
     Private Function DopolnitelnoIme() As String
         Dim Del1 As String
         Del1 = LorriBex.SrediSifra(Me.lstSifra_Firma.SelektiranaSifra, 2)
-        Del1 = Del1 & "_" & LorriBex.SrediSifra(Me.txtMesec.Text.ToString, 6)
-        Del1 = Del1 & "_" & LorriBex.SrediSifra(Me.txtSif_Zadr.Text.ToString, 3)
+        Del1 = Del1 & "_" & LorriBex.SrediSifra(Me.txtMesec.Text, 6)
+        Del1 = Del1 & "_" & LorriBex.SrediSifra(Me.txtSif_Zadr.Text, 3)
         Return Del1
     End Function
 

@@ -576,8 +576,8 @@ Public Class PodgRekapDrIsplati
         ' The parts are joined with "_" in the fixed order firm, payout, period, bank.
         Ime = LorriBex.SrediSifra(Me.lstSifra_Firma.SelektiranaSifra, 2)
         Ime = Ime & "_" & Me.lstSif_Isplata.SelektiranaSifra()
-        Ime = Ime & "_" & LorriBex.SrediSifra(Me.txtGodMes.Text.ToString, 6)
-        Ime = Ime & "_" & LorriBex.SrediSifra(Me.txtBanka.Text.ToString, 6)
+        Ime = Ime & "_" & LorriBex.SrediSifra(Me.txtGodMes.Text, 6)
+        Ime = Ime & "_" & LorriBex.SrediSifra(Me.txtBanka.Text, 6)
         Return Ime
 
     End Function
