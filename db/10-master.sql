@@ -1,4 +1,4 @@
--- Master data (M2 masks, M3 list printouts), the lookups and the generic procedures driven by a
+-- Master data (Sifrarnici menu masks, Pregledi menu list printouts), the lookups and the generic procedures driven by a
 -- table name (BazaOpstObj, Kluc/BridanoSifra, frmMatic, combo and list boxes, IzvMatic).
 -- See 01-tables.sql for the convention. Table names come from the program in mixed case and
 -- sometimes blank-padded (Char(15)); they are trimmed and checked against the tables and views of
@@ -706,7 +706,7 @@ BEGIN
   UPDATE Jazici SET ImeJazik = p_ImeJazik WHERE Sif_Jazik = p_Sif_Jazik;
 END$$
 
--- ---------------------------------------------------------------- employee lists (M3)
+-- ---------------------------------------------------------------- employee lists (Pregledi menu)
 -- The employee list and its address labels (a-pregrabotnik: IzvIzvestai.PreglRabotnik, PecEtikNov): the
 -- employees of the company (all when NULL) and the checked org units (@Sifra_Oe "1, 2"), with their
 -- address, unit, programme and latest service period at the company (Staz: DatumOd, DatumDo). Each

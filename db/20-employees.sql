@@ -1,4 +1,4 @@
--- Employees and the monthly payroll input (M4): employee record with photo and languages, duplicate
+-- Employees and the monthly payroll input (Vnes menu): employee record with photo and languages, duplicate
 -- checks, service periods, monthly parameters, monthly earnings (MesPodRab + VnZarab) and their bulk
 -- entries, the Excel hours import, standing deductions (VnZadr), advances (Avansi), other payments
 -- (DrIsplati), one-off deductions (DrZadrski), programme splits, the advance and other-payment

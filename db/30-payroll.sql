@@ -1,4 +1,4 @@
--- Processing and exports (M5): the payroll calculation (pl_PresmPlata[KS|SR|OdNeto]), payment date,
+-- Processing and exports (Obrabotki menu): the payroll calculation (pl_PresmPlata[KS|SR|OdNeto]), payment date,
 -- achievement %, hour and previous-service corrections, the MPIN / PDD-GI / deductions / XML / treasury
 -- files, ledger posting and the time-clock import. See 01-tables.sql for the convention.
 --

@@ -1,4 +1,4 @@
--- Payroll reports (M6 and the tiles): the procedures whose rows fill the report viewer (IzvIzvestai ->
+-- Payroll reports (Izvestai menu and the tiles): the procedures whose rows fill the report viewer (IzvIzvestai ->
 -- IzvPreglIzvestai, table named after the procedure), the files and payment orders of other payments
 -- (PodgRekapDrIsplati) and the payment orders saved by IzvVirmani.PP (a-virman). See 01-tables.sql for
 -- the convention. The rows come from what the input and calculation store: the month's pay per employee

@@ -1,4 +1,4 @@
--- HR records and HR reports (M4 and M6, Kadrovo): medical examinations, trainings with their
+-- HR records and HR reports (Vnes and Izvestai menus, Kadrovo): medical examinations, trainings with their
 -- attendees, employment decisions (a confirmed decision moves the employee to its new unit, position,
 -- programme, status, agreed gross pay or contract; deleting the latest one moves the employee back),
 -- family members with the ZO-1 form, equipment handed over, evaluations, staffing needs, annual leave,

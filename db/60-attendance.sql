@@ -1,4 +1,4 @@
--- Working time and attendance (M7) and piece-rate production. See 01-tables.sql for the convention.
+-- Working time and attendance (Rabotno vreme menu) and piece-rate production. See 01-tables.sql for the convention.
 --
 -- The hour-counting rules the reports share (pl_AtSatiDen):
 -- - Clock events (VlezIzlezRab, as MaskVlIzlRab and the clock import give them): D arrival, Z end of the

@@ -1,4 +1,4 @@
--- Administration and utilities (M1): configuration fields, the lookup definitions, the log, the rights
+-- Administration and utilities (Sistem menu): configuration fields, the lookup definitions, the log, the rights
 -- of the user groups (operations, org units and companies, salary entry), the users-by-group and
 -- changed-employees reports, and the posting set-up (AvtKont, KonfPlFile, PodMesFile, KonfKolKartVrab).
 -- Groups are MariaDB roles (see 02-security.sql). See 01-tables.sql for the convention.
