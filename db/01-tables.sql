@@ -16,7 +16,7 @@
 --   (write NULLIF(p_x, '')), or the foreign key refuses the row.
 -- - Result sets are the procedure's SELECTs; "not found" is zero rows.
 -- - Files db/*.sql are loaded in name order with the mariadb client (DELIMITER $$ blocks); one file
---   per area (02-security.sql, 03-seed.sql, 10-master.sql, 20-payroll.sql ...).
+--   per area (02-security.sql, 03-seed.sql, 10-master.sql, 20-employees.sql ...).
 -- - The server runs with lower_case_table_names=1, utf8mb4_general_ci (case-insensitive, like
 --   SQL Server) and a non-strict sql_mode (so '' put into a number column gives 0 with a warning).
 -- - Procedures run as their definer (root); inside one, the signed-in user is
