@@ -21,12 +21,12 @@ END$$
 -- A contribution or tax rate of a company's month (PodMes, else KonfPL): PIO, ZDR, VRAB, DOPOL, PD.
 CREATE FUNCTION pl_fStapka (p_Firma INT, p_GodMes CHAR(7), p_Vid VARCHAR(5)) RETURNS DECIMAL(9,4) READS SQL DATA
 BEGIN
-  DECLARE v DECIMAL(9,4);
+  DECLARE vStapka DECIMAL(9,4);
   SELECT CASE p_Vid WHEN 'PIO' THEN IFNULL(pm.Proc_PIO, k.Proc_PIO) WHEN 'ZDR' THEN IFNULL(pm.Proc_ZDR, k.Proc_ZDR)
            WHEN 'VRAB' THEN IFNULL(pm.Proc_Vrab, k.Proc_VRAB) WHEN 'DOPOL' THEN IFNULL(pm.Proc_DopolZdr, k.Proc_DopolZdr)
-           WHEN 'PD' THEN IFNULL(pm.Proc_PD1, k.Proc_PD1) END INTO v
+           WHEN 'PD' THEN IFNULL(pm.Proc_PD1, k.Proc_PD1) END INTO vStapka
     FROM KonfPL k LEFT JOIN PodMes pm ON pm.Sifra_Firma = p_Firma AND pm.GodMes = p_GodMes LIMIT 1;
-  RETURN v;
+  RETURN vStapka;
 END$$
 
 -- ---------------------------------------------------------------- payslips (a-ispllisti)
@@ -345,16 +345,16 @@ END$$
 CREATE PROCEDURE pl_SmetkaBanka1 (IN p_Sifra_Firma INT, IN p_GodMes CHAR(7), IN p_Sifra_Ban VARCHAR(6),
   IN p_Sif_Isplata VARCHAR(10))
 BEGIN
-  DECLARE v1 CHAR(7) DEFAULT pl_fGodMesPred(p_GodMes, 1);
-  DECLARE v2 CHAR(7) DEFAULT pl_fGodMesPred(p_GodMes, 2);
-  SELECT r.Sifra_Rab, r.ImeRab, r.Mat_Br, r.Rab_Smetka, SUM(IF(x.GodMes = v1, x.Iznos, 0)) AS Iznos,
-         CAST(x.Sifra_Firma AS CHAR) AS Sifra_Firma, p_GodMes AS GodMes, b.ImeBanka, SUM(IF(x.GodMes = v2, x.Iznos, 0)) AS Iznos2,
+  DECLARE vGodMesPred1 CHAR(7) DEFAULT pl_fGodMesPred(p_GodMes, 1);
+  DECLARE vGodMesPred2 CHAR(7) DEFAULT pl_fGodMesPred(p_GodMes, 2);
+  SELECT r.Sifra_Rab, r.ImeRab, r.Mat_Br, r.Rab_Smetka, SUM(IF(x.GodMes = vGodMesPred1, x.Iznos, 0)) AS Iznos,
+         CAST(x.Sifra_Firma AS CHAR) AS Sifra_Firma, p_GodMes AS GodMes, b.ImeBanka, SUM(IF(x.GodMes = vGodMesPred2, x.Iznos, 0)) AS Iznos2,
          CAST(r.Sifra_Oe AS CHAR) AS Sifra_oe, o.ImeOrg, CAST(r.Sif_RabMesto AS CHAR) AS Sif_RabMesto, rm.Ime_RabMesto
   FROM (SELECT Sifra_Firma, Sif_Rabot, GodMes, Za_Isplata AS Iznos FROM Pres_mak
-          WHERE NULLIF(TRIM(p_Sif_Isplata), '') IS NULL AND Sif_Zadr = 0 AND GodMes IN (v1, v2)
+          WHERE NULLIF(TRIM(p_Sif_Isplata), '') IS NULL AND Sif_Zadr = 0 AND GodMes IN (vGodMesPred1, vGodMesPred2)
         UNION ALL
         SELECT Sifra_Firma, Sif_Rabot, GodMes, Iznos_Neto FROM DrIsplati
-          WHERE Sif_Isplata = NULLIF(TRIM(p_Sif_Isplata), '') AND GodMes IN (v1, v2)) x
+          WHERE Sif_Isplata = NULLIF(TRIM(p_Sif_Isplata), '') AND GodMes IN (vGodMesPred1, vGodMesPred2)) x
   JOIN Rabotnik r ON r.Sifra_Rab = x.Sif_Rabot
   LEFT JOIN Banki b ON b.Sifra_Ban = r.Sif_Banka
   LEFT JOIN OrgEd o ON o.Sifra_Oe = r.Sifra_Oe
