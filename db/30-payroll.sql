@@ -52,7 +52,7 @@ CREATE PROCEDURE pl_PresmDavacki (IN p_Firma INT, IN p_GodMes CHAR(7), IN p_Naci
   OUT o_PD DECIMAL(18,2), OUT o_Neto DECIMAL(18,2))
 BEGIN
   DECLARE vPIO, vZdr, vVrab, vDopol, vPD1, vPD2, vPD3 DECIMAL(9,4) DEFAULT 0;
-  DECLARE vMin, vMax, vL1, vL2, vOsnRab, vT, vB0 DECIMAL(18,2) DEFAULT 0;
+  DECLARE vMin, vMax, vL1, vL2, vOsnRab, vB0 DECIMAL(18,2) DEFAULT 0;
   DECLARE vPD DECIMAL(18,4);
   SELECT IFNULL(pm.Proc_PIO, k.Proc_PIO), IFNULL(pm.Proc_ZDR, k.Proc_ZDR), IFNULL(pm.Proc_Vrab, k.Proc_VRAB),
          IFNULL(pm.Proc_DopolZdr, k.Proc_DopolZdr), IFNULL(pm.Proc_PD1, k.Proc_PD1), IFNULL(pm.Proc_PD2, k.Proc_PD2),
@@ -70,18 +70,18 @@ BEGIN
   SET o_DoplPIO = ROUND((o_Osn - vOsnRab) * vPIO / 100, 2), o_DoplZdr = ROUND((o_Osn - vOsnRab) * vZdr / 100, 2),
       o_DoplVrab = ROUND((o_Osn - vOsnRab) * vVrab / 100, 2), o_DoplDopol = ROUND((o_Osn - vOsnRab) * vDopol / 100, 2);
   IF p_Nacin = 'SR' THEN
-    SET o_PDOsn = GREATEST(p_Bruto - p_DanOsl, 0), vT = o_PDOsn;
+    SET o_PDOsn = GREATEST(p_Bruto - p_DanOsl, 0);
   ELSEIF p_Nacin = 'KS' THEN
-    SET o_PDOsn = GREATEST(p_Bruto - o_PIO - o_Zdr - o_Vrab - o_Dopol, 0), vT = o_PDOsn, vB0 = p_DanOsl;
+    SET o_PDOsn = GREATEST(p_Bruto - o_PIO - o_Zdr - o_Vrab - o_Dopol, 0), vB0 = p_DanOsl;
   ELSE
-    SET o_PDOsn = GREATEST(p_Bruto - o_PIO - o_Zdr - o_Vrab - o_Dopol - p_DanOsl, 0), vT = o_PDOsn;
+    SET o_PDOsn = GREATEST(p_Bruto - o_PIO - o_Zdr - o_Vrab - o_Dopol - p_DanOsl, 0);
   END IF;
   -- Bands: PD1 from vB0 to Limit1, PD2 to Limit2, PD3 above (an empty limit: no further band).
   IF vL1 <= 0 THEN SET vL1 = 999999999999; END IF;
   IF vL2 <= vL1 THEN SET vL2 = 999999999999; END IF;
-  SET vPD = IFNULL(vPD1, 0) * GREATEST(LEAST(vT, vL1) - vB0, 0)
-          + IFNULL(vPD2, 0) * GREATEST(LEAST(vT, vL2) - vL1, 0)
-          + IFNULL(vPD3, 0) * GREATEST(vT - vL2, 0);
+  SET vPD = IFNULL(vPD1, 0) * GREATEST(LEAST(o_PDOsn, vL1) - vB0, 0)
+          + IFNULL(vPD2, 0) * GREATEST(LEAST(o_PDOsn, vL2) - vL1, 0)
+          + IFNULL(vPD3, 0) * GREATEST(o_PDOsn - vL2, 0);
   SET o_PD = IF(p_BezDanok = 'D', 0, ROUND(vPD / 100 * (100 - IFNULL(p_ProcOsl, 0)) / 100, 2));
   SET o_Neto = p_Bruto - o_PIO - o_Zdr - o_Vrab - o_Dopol - o_PD;
 END$$
