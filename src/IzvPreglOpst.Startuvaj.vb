@@ -51,9 +51,9 @@ Partial Public Class IzvPreglOpst
                 ElseIf Zemi.DefPaperSize <> "" Then
                     'Zemi i paper format-od objekt
                     If Zemi.DefPaperSize = "FanFold" Then
-                        oRpt.PrintOptions.PaperSize = CType(40, CrystalDecisions.Shared.PaperSize)
+                        oRpt.PrintOptions.PaperSize = CrystalDecisions.Shared.PaperSize.PaperFanfoldStdGerman
                     ElseIf Zemi.DefPaperSize = "A4" Then
-                        oRpt.PrintOptions.PaperSize = CType(9, CrystalDecisions.Shared.PaperSize)
+                        oRpt.PrintOptions.PaperSize = CrystalDecisions.Shared.PaperSize.PaperA4
                     End If
                 End If
                 ' Page range 0, 0 prints all pages, with collated copies.
@@ -144,9 +144,9 @@ Partial Public Class IzvPreglOpst
             ElseIf Zemi.DefPaperSize <> "" Then
                 'ZemiPaperFormat-od objekt
                 If Zemi.DefPaperSize = "FanFold" Then
-                    oRpt.PrintOptions.PaperSize = CType(40, CrystalDecisions.Shared.PaperSize)
+                    oRpt.PrintOptions.PaperSize = CrystalDecisions.Shared.PaperSize.PaperFanfoldStdGerman
                 ElseIf Zemi.DefPaperSize = "A4" Then
-                    oRpt.PrintOptions.PaperSize = CType(9, CrystalDecisions.Shared.PaperSize)
+                    oRpt.PrintOptions.PaperSize = CrystalDecisions.Shared.PaperSize.PaperA4
                 End If
             End If
             oRpt.PrintToPrinter(bKolkuKopii, True, 0, 0)
