@@ -546,7 +546,7 @@ nxtcol:
         MyGraphics = System.Drawing.Graphics.FromHwnd(TekForma.Handle)
         MyText = "ABCDEFGHIJKLMNOPQRSTUVWXYZ"
         MySizeF = MyGraphics.MeasureString(MyText, TekForma.Font)
-        xProsSirChar = Convert.ToInt32(MySizeF.Width / Convert.ToSingle(26))
+        xProsSirChar = Convert.ToInt32(MySizeF.Width / 26)
         MyGraphics.Dispose()
         Return xProsSirChar
     End Function

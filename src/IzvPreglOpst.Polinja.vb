@@ -33,7 +33,7 @@ Partial Public Class IzvPreglOpst
                         'a field (one of several ReportObject types) into a 
                         'strongly-typed FieldObject that you can work with. 
                         crFieldObject = CType(crReportObject, CrystalDecisions.CrystalReports.Engine.FieldObject)
-                        If MoiPolinja.NajdiPoleReportIma(CType(crFieldObject, CrystalDecisions.CrystalReports.Engine.ReportObject).Name.ToString, TekPolinjaRep) Then
+                        If MoiPolinja.NajdiPoleReportIma(crFieldObject.Name.ToString, TekPolinjaRep) Then
                             NajdiFont(TekPolinjaRep)
                             crFieldObject.ApplyFont(crTekFont)
                             crFieldObject.ObjectFormat.HorizontalAlignment = Align
@@ -43,7 +43,7 @@ Partial Public Class IzvPreglOpst
                         'into a strongly-typed TextObject that you can work with. 
                         crTextObject = CType(crReportObject, CrystalDecisions.CrystalReports.Engine.TextObject)
 
-                        If MoiPolinja.NajdiPoleReportIma(CType(crTextObject, CrystalDecisions.CrystalReports.Engine.ReportObject).Name.ToString, TekPolinjaRep) Then
+                        If MoiPolinja.NajdiPoleReportIma(crTextObject.Name.ToString, TekPolinjaRep) Then
                             ' Only text objects get their text replaced. Field objects keep their
                             ' data source and change only font and alignment.
                             crTextObject.Text = TekPolinjaRep.Tekst
@@ -193,7 +193,7 @@ Partial Public Class IzvPreglOpst
                         crBlobFieldObject = CType(crReportObject, CrystalDecisions.CrystalReports.Engine.BlobFieldObject)
                         ' Image fields are found by their database field name, but the text fields
                         ' further down are found by the object name in the report.
-                        If CType(crBlobFieldObject.DataSource, CrystalDecisions.CrystalReports.Engine.FieldDefinition).Name.ToLower = "slikagore" Then
+                        If crBlobFieldObject.DataSource.Name.ToLower = "slikagore" Then
                             If VisSlikaGore > 0 Then
                                 crBlobFieldObject.Height = VisSlikaGore
                             End If
@@ -206,7 +206,7 @@ Partial Public Class IzvPreglOpst
                             If SlikaGoreY > 0 Then
                                 crBlobFieldObject.Top = SlikaGoreY
                             End If
-                        ElseIf CType(crBlobFieldObject.DataSource, CrystalDecisions.CrystalReports.Engine.FieldDefinition).Name.ToLower = "slikadolu" Then
+                        ElseIf crBlobFieldObject.DataSource.Name.ToLower = "slikadolu" Then
                             If VisSlikaDolu > 0 Then
                                 crBlobFieldObject.Height = VisSlikaDolu
                             End If

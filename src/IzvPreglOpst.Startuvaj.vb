@@ -213,7 +213,7 @@ Partial Public Class IzvPreglOpst
             oExcelFormatOptions.ExcelUseConstantColumnWidth = True
             ' A width of 0 or 1 falls back to 4000; for example, a width of 1 gives 4000.
             If bFixSirKolExcel > 1 Then
-                oExcelFormatOptions.ExcelConstantColumnWidth = CDbl(bFixSirKolExcel)
+                oExcelFormatOptions.ExcelConstantColumnWidth = bFixSirKolExcel
             Else
                 oExcelFormatOptions.ExcelConstantColumnWidth = 4000
             End If
