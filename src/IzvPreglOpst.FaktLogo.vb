@@ -357,8 +357,6 @@ Partial Public Class IzvPreglOpst
         Dim tSearch As String
         Dim xPoz As Integer
 
-        Dim wRedIndex As Integer
-
         Dim tb As System.Data.DataTable
         Dim dtrw As System.Data.DataRow
 
@@ -414,8 +412,7 @@ Partial Public Class IzvPreglOpst
             If xPoz >= 0 Then
                 ' The hit is remembered here, and only here, so the next click continues after it.
                 bPoslRedSearch = xPoz
-                wRedIndex = xPoz
-                dgIzv.CurrentRowIndex = wRedIndex
+                dgIzv.CurrentRowIndex = xPoz
                 dgIzv.Focus()
             Else
                 MsgBox("No items found")

@@ -279,8 +279,7 @@ nxtcol:
 
     Private Sub btnTxt_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnTxt.Click
         ' Exports the first table of dsTek, which need not be the table shown in the grid.
-        Dim Tabelata As DataTable = dsTek.Tables(0)
-        PecVoTxtSoSaveDialog(Tabelata.TableName, dsTek, Nothing, Nothing)
+        PecVoTxtSoSaveDialog(dsTek.Tables(0).TableName, dsTek, Nothing, Nothing)
 
     End Sub
 
@@ -396,9 +395,7 @@ nxtcol:
                 Catch
                     jKomerc = 0
                 End Try
-                Dim PrRak As Decimal
-                PrRak = Konv.ObjVoDec(ooo1("Prodazba_Za1"))
-                ooo1("nar1") = PrRak
+                ooo1("nar1") = Konv.ObjVoDec(ooo1("Prodazba_Za1"))
                 ooo = Nothing
             Next
         End If

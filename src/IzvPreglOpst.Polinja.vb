@@ -286,11 +286,9 @@ Partial Public Class IzvPreglOpst
 
                     End If
                     If sPaperFormat <> "" Then
-                        Dim iPaper As Integer = 0
                         ' The printer name must be set first, because the paper ID is looked up
                         ' for that printer.
-                        iPaper = DajPaperID(oRpt.PrintOptions.PrinterName, sPaperFormat)
-                        oRpt.PrintOptions.PaperSize = CType(iPaper, PaperSize)
+                        oRpt.PrintOptions.PaperSize = CType(DajPaperID(oRpt.PrintOptions.PrinterName, sPaperFormat), PaperSize)
                         'Ja zema vrednosta za Paper size i ja zema vek definiranata 
                     ElseIf Zemi.DefPaperSize <> "" Then
                         If Zemi.DefPaperSize = "FanFold" Then
@@ -323,9 +321,7 @@ Partial Public Class IzvPreglOpst
                     End If
 
                     If sPaperFormat <> "" Then
-                        Dim iPaper As Integer = 0
-                        iPaper = DajPaperID(oRpt.PrintOptions.PrinterName, sPaperFormat)
-                        oRpt.PrintOptions.PaperSize = CType(iPaper, PaperSize)
+                        oRpt.PrintOptions.PaperSize = CType(DajPaperID(oRpt.PrintOptions.PrinterName, sPaperFormat), PaperSize)
                         'Ja zema vrednosta za Paper size i ja zema vek definiranata 
                     ElseIf Zemi.DefPaperSize <> "" Then
                         If Zemi.DefPaperSize = "FanFold" Then

@@ -43,11 +43,9 @@ Partial Public Class IzvPreglOpst
                     oRpt.PrintOptions.PrinterName = sCustomPrn
                 End If
                 If Not sPaperFormat = "" Then
-                    Dim iFmt As Integer = 0
                     ' The paper ID is looked up for the printer already assigned above, so the
                     ' printer must be chosen before the paper size.
-                    iFmt = DajPaperID(oRpt.PrintOptions.PrinterName, sPaperFormat)
-                    oRpt.PrintOptions.PaperSize = CType(iFmt, CrystalDecisions.Shared.PaperSize)
+                    oRpt.PrintOptions.PaperSize = CType(DajPaperID(oRpt.PrintOptions.PrinterName, sPaperFormat), CrystalDecisions.Shared.PaperSize)
                 ElseIf Zemi.DefPaperSize <> "" Then
                     'Zemi i paper format-od objekt
                     If Zemi.DefPaperSize = "FanFold" Then
@@ -138,9 +136,7 @@ Partial Public Class IzvPreglOpst
                 oRpt.PrintOptions.PrinterName = sCustomPrn
             End If
             If Not sPaperFormat = "" Then
-                Dim iFmt As Integer = 0
-                iFmt = DajPaperID(oRpt.PrintOptions.PrinterName, sPaperFormat)
-                oRpt.PrintOptions.PaperSize = CType(iFmt, CrystalDecisions.Shared.PaperSize)
+                oRpt.PrintOptions.PaperSize = CType(DajPaperID(oRpt.PrintOptions.PrinterName, sPaperFormat), CrystalDecisions.Shared.PaperSize)
             ElseIf Zemi.DefPaperSize <> "" Then
                 'ZemiPaperFormat-od objekt
                 If Zemi.DefPaperSize = "FanFold" Then

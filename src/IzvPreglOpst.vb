@@ -366,9 +366,7 @@ Partial Public Class IzvPreglOpst
         oRpt.PrintOptions.PaperSize = CrystalDecisions.Shared.PaperSize.PaperA5
       ElseIf sPaperFormat <> "" Then
 
-        Dim lPaperID As Integer = 0
-        lPaperID = DajPaperID(oRpt.PrintOptions.PrinterName, sPaperFormat)
-        oRpt.PrintOptions.PaperSize = lPaperID
+        oRpt.PrintOptions.PaperSize = DajPaperID(oRpt.PrintOptions.PrinterName, sPaperFormat)
 
       Else
         oRpt.PrintOptions.PaperSize = 0 'blank ne stava ni A4
