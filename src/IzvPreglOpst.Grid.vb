@@ -301,7 +301,7 @@ nxtcol:
         Proverka3 As String, xFontIme As String, DoKolkuSeProsiruvaPrviPat As String, imeKolIme As String
         Dim acRekapIzv() As DataGridIfc.RekapIzv
         Dim EndOfPocnariSoId As Integer
-        Dim xishmanN As NasDataGrid.FontGrid
+        Dim wFontGrid As NasDataGrid.FontGrid
         Const tiBr As System.Int32 = 11
         Dim FontIme As String
 
@@ -335,7 +335,7 @@ nxtcol:
                ImaKoloni, OpcPodredena, AcPodredenAfter, IdPageBreakFooter, DgKoloniNemaTotal, _
                acRekapIzv, macTekstPosle, ZgolFontTocki, MakSirKolStr, bSlikiParam, _
                NasloviPodred, Proverka3, bacOpcKoloni, bacNevidliviKoloni, bXMLParam, _
-               xishmanN, xFontIme, EndOfPocnariSoId, DoKolkuSeProsiruvaPrviPat, imeKolIme) Then Return False
+               wFontGrid, xFontIme, EndOfPocnariSoId, DoKolkuSeProsiruvaPrviPat, imeKolIme) Then Return False
         Catch exc As Exception
             Msg.Kazi("greska-param-rpt")
             Return False
@@ -383,19 +383,19 @@ nxtcol:
         ' dsSega.
         Call IzvrsiPresmetki(gTabelata, dgp, IdGrupOp, ImeKolonaSoZemiMakSir, acSpremniVrednosti, DgKoloniNemaTotal, acIdSumi, ImaKoloni, OpcPodredena, acRekapIzv)
 
-        Dim jKomerc As Integer, iBrKomerc As Integer, ooo As DataRow, ooo1 As DataRow
+        Dim jKomerc As Integer, iBrKomerc As Integer, ooo As DataRow, RedKomerc As DataRow
         ' Only for this procedure and company name, nar1 of each row is overwritten with
         ' Prodazba_Za1.
         If sImeProc = "sp_TopLista_Komerc" AndAlso TekParam.ImePret = "TORVEREL" Then
             For iBrKomerc = 0 To gTabelata.Rows.Count - 1
                 ooo = gTabelata.Rows(iBrKomerc)
-                ooo1 = gTabelata.Rows(iBrKomerc)
+                RedKomerc = gTabelata.Rows(iBrKomerc)
                 Try
-                    jKomerc = Konv.ObjVoInt(ooo1("ImaKomerc"))
+                    jKomerc = Konv.ObjVoInt(RedKomerc("ImaKomerc"))
                 Catch
                     jKomerc = 0
                 End Try
-                ooo1("nar1") = Konv.ObjVoDec(ooo1("Prodazba_Za1"))
+                RedKomerc("nar1") = Konv.ObjVoDec(RedKomerc("Prodazba_Za1"))
                 ooo = Nothing
             Next
         End If

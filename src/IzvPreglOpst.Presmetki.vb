@@ -342,15 +342,15 @@ Partial Public Class IzvPreglOpst
         Tabela.Rows.Add(KojRed)
 
 
-        Dim inexodKoj As Integer
+        Dim iRekap As Integer
 
         ' Kolku is taken once, so every recap scans only the rows that exist before any recap,
         ' never rows added by an earlier recap.
         Kolku = Tabela.Rows.Count
         If acRekap Is Nothing Then
         Else
-            For inexodKoj = 0 To UBound(acRekap)
-                Dodaj_1_Rekap(Tabela, acRekap(inexodKoj), Kolku, DetalniRediciGrupa)
+            For iRekap = 0 To UBound(acRekap)
+                Dodaj_1_Rekap(Tabela, acRekap(iRekap), Kolku, DetalniRediciGrupa)
             Next
 
         End If
@@ -636,14 +636,14 @@ Partial Public Class IzvPreglOpst
     ''' nothing to zero.
     ''' </summary>
     Public Shared Sub NulSum(ByVal acSuma() As Decimal)
-        Dim Ubound_Renamed As Integer
+        Dim Ubound_acSuma As Integer
         If acSuma Is Nothing Then
-            Ubound_Renamed = -1
+            Ubound_acSuma = -1
         Else
-            Ubound_Renamed = UBound(acSuma)
+            Ubound_acSuma = UBound(acSuma)
         End If
         Dim i As Integer
-        For i = 0 To Ubound_Renamed
+        For i = 0 To Ubound_acSuma
             acSuma(i) = 0
         Next i
 

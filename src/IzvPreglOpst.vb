@@ -373,10 +373,10 @@ Partial Public Class IzvPreglOpst
       End If
 
 
-      Dim Top As Integer
-      Dim Left As Integer
-      Dim Bottom As Integer
-      Dim Right As Integer
+      Dim DoluX As Integer
+      Dim GoreX As Integer
+      Dim DoluY As Integer
+      Dim GoreY As Integer
       Dim Margini As CrystalDecisions.Shared.PageMargins
 
       ' Excel output ("XLS") gets no orientation or margin change, only the label positions below.
@@ -388,31 +388,31 @@ Partial Public Class IzvPreglOpst
           Margini.leftMargin = 5
           oRpt.PrintOptions.ApplyPageMargins(Margini)
         End If
-        Top = 30
-        Left = 30
-        Bottom = 780
-        Right = 10
+        DoluX = 30
+        GoreX = 30
+        DoluY = 780
+        GoreY = 10
       Else
         If sOutput = "P" Or sOutput = "E" Then
           oRpt.PrintOptions.PaperOrientation = CrystalDecisions.Shared.PaperOrientation.Portrait
         End If
-        Top = 30
-        Left = 30
-        Bottom = 1120
-        Right = 10
+        DoluX = 30
+        GoreX = 30
+        DoluY = 1120
+        GoreY = 10
 
       End If
 
       With lblDolu
         ' lblDolu lands at x 30 and y 780 in landscape or y 1120 in portrait. lblGore lands at x
         ' 30, y 10.
-        .Location = New System.Drawing.Point(Top, Bottom)
+        .Location = New System.Drawing.Point(DoluX, DoluY)
         .BringToFront()
         .Text = " "
       End With
 
       With lblGore
-        .Location = New System.Drawing.Point(Left, Right)
+        .Location = New System.Drawing.Point(GoreX, GoreY)
         .BringToFront()
         .Text = " "
       End With
