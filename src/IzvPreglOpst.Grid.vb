@@ -383,12 +383,11 @@ nxtcol:
         ' dsSega.
         Call IzvrsiPresmetki(gTabelata, dgp, IdGrupOp, ImeKolonaSoZemiMakSir, acSpremniVrednosti, DgKoloniNemaTotal, acIdSumi, ImaKoloni, OpcPodredena, acRekapIzv)
 
-        Dim jKomerc As Integer, iBrKomerc As Integer, ooo As DataRow, RedKomerc As DataRow
+        Dim jKomerc As Integer, iBrKomerc As Integer, RedKomerc As DataRow
         ' Only for this procedure and company name, nar1 of each row is overwritten with
         ' Prodazba_Za1.
         If sImeProc = "sp_TopLista_Komerc" AndAlso TekParam.ImePret = "TORVEREL" Then
             For iBrKomerc = 0 To gTabelata.Rows.Count - 1
-                ooo = gTabelata.Rows(iBrKomerc)
                 RedKomerc = gTabelata.Rows(iBrKomerc)
                 Try
                     jKomerc = Konv.ObjVoInt(RedKomerc("ImaKomerc"))
@@ -396,7 +395,6 @@ nxtcol:
                     jKomerc = 0
                 End Try
                 RedKomerc("nar1") = Konv.ObjVoDec(RedKomerc("Prodazba_Za1"))
-                ooo = Nothing
             Next
         End If
 
