@@ -141,7 +141,7 @@ Partial Public Class IzvPreglOpst
             Dim sKey As String = ""
             With rowTekRed
                 For wColIndex As Int32 = 0 To wUBKlucRedovi
-                    ' Row-key values are not trimmed, unlike the column-key values at 47. Values
+                    ' Row-key values are not trimmed, unlike the column-key values above. Values
                     ' that differ only by spaces therefore give separate result rows.
                     sKey += .Item(acCrTabKlucRed(wColIndex)).ToString & "##"
                 Next
@@ -165,7 +165,7 @@ Partial Public Class IzvPreglOpst
                     Next
                     CrTabela.Rows.Add(CrRowTek)
                     ' The stored value is the new row's position in CrTabela. It matches
-                    ' Rows(iKlu) at 169 only while CrTabela holds no rows before this loop.
+                    ' Rows(iKlu) below only while CrTabela holds no rows before this loop.
                     htKlucevi(sKey) = iBrojacFinal
                     iBrojacFinal += 1
 
@@ -181,7 +181,7 @@ Partial Public Class IzvPreglOpst
 
                 Dim sSufiks As String = ""
                 For wTekIndex As Int32 = 0 To wUBKlucKol
-                    ' This suffix must be built the same way as at 82 (trimmed values, each
+                    ' This suffix must be built the same way as the column names above (trimmed values, each
                     ' preceded by "_"), or the column lookups below fail.
                     sSufiks += "_" & .Item(acKlucKol(wTekIndex)).ToString.Trim
                 Next
@@ -208,8 +208,8 @@ Partial Public Class IzvPreglOpst
 
         Dim koleaZaBrPomalCol As Int32 = -1
         Dim acNoviKoloniTip() As String = CrTabKlucTip.Trim.Split(" ".ToCharArray)
-        ' The type list is cut or padded to one entry per column key. Missing types become "S" at
-        ' 205.
+        ' The type list is cut or padded to one entry per column key. Missing types become "S"
+        ' below.
         ReDim Preserve acNoviKoloniTip(wUBKlucKol)
 
         ' Each entry alternates type and value for every column key, e.g. {"S","01","S","K"}. This
@@ -248,7 +248,7 @@ Partial Public Class IzvPreglOpst
         Next
 
         ' With more than one pivoted data column, the generated styles are not placed inline. They
-        ' are collected and appended after all other columns, sorted with PodrediCol at 325.
+        ' are collected and appended after all other columns, sorted with PodrediCol at the end.
         If wBrojPomalceni > 1 Then
             wDodadeniMaterCol = True
         End If
@@ -268,7 +268,7 @@ Partial Public Class IzvPreglOpst
                     Dim dgcsMatre As New DataGridMojColumnStyle(False, dgIzvSega, dgIzvSega.DviziDesnoNaEnter, "", dgcsCSZaLW.BojaStr, dgcsCSZaLW.xProblem)
 
                     ' For key values "01" and "K" and data column "Iznos", this gives
-                    ' "01_K_Iznos". The matching MappingName at 256 is "Iznos_01_K".
+                    ' "01_K_Iznos". The matching MappingName below is "Iznos_01_K".
                     dgcsMatre.Podredlivo = sSufix.Substring(1) & "_" & dgcsCSZaLW.ImeId
                     If Not wDodadeniMaterCol Then
                         CrRasporedKoloni.GridColumnStyles.Add(dgcsMatre)
@@ -314,7 +314,7 @@ Partial Public Class IzvPreglOpst
                         iFinalUbaviKolona += 1
 
                         ' The style buffer starts with 51 slots and grows by 100 when full. It is
-                        ' cut to the used count at 323 before sorting.
+                        ' cut to the used count before sorting.
                         If iFinalUbaviKolona > UBSaga Then
                             UBSaga += 100
                             ReDim Preserve acnoviCSZaLW(UBSaga)
