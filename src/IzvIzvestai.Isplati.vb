@@ -447,8 +447,8 @@ Partial Public Class IzvIzvestai
 
         ' The period line is always added, even when no other filter is set. In this format "/" is
         ' replaced by the current culture's date separator.
-        PodNaslov &= "od " & Format(Convert.ToDateTime(Datum), "dd/MM/yyyy") _
-              & " do " & Format(Convert.ToDateTime(DatumDo), "dd/MM/yyyy") & vbCrLf
+        PodNaslov &= "od " & Format(Datum, "dd/MM/yyyy") _
+              & " do " & Format(DatumDo, "dd/MM/yyyy") & vbCrLf
 
         If Oe <> "" Then
             Dim Oe1 As New BazaOrgEd

@@ -158,9 +158,9 @@ Partial Public Class IzvIzvestai
         End With
 
         If FiltProcenka Then
-            SopstPodnasl = "Datum na procenka od: " & Format(Convert.ToDateTime(DatumOd), "dd/MM/yyyy") & " do " & Format(Convert.ToDateTime(DatumDo), "dd/MM/yyyy") & vbCrLf
+            SopstPodnasl = "Datum na procenka od: " & Format(DatumOd, "dd/MM/yyyy") & " do " & Format(DatumDo, "dd/MM/yyyy") & vbCrLf
         Else
-            SopstPodnasl = "Datum na predavawe od: " & Format(Convert.ToDateTime(DatumOd), "dd/MM/yyyy") & " do " & Format(Convert.ToDateTime(DatumDo), "dd/MM/yyyy") & vbCrLf
+            SopstPodnasl = "Datum na predavawe od: " & Format(DatumOd, "dd/MM/yyyy") & " do " & Format(DatumDo, "dd/MM/yyyy") & vbCrLf
         End If
 
         If OrgEd <> "" Then
@@ -242,9 +242,7 @@ Partial Public Class IzvIzvestai
             End If
         End With
 
-        ' DatumOd and DatumDo are already Date values here, so Convert.ToDateTime only passes them
-        ' through to Format.
-        SopstPodnasl += "od " & Format(Convert.ToDateTime(IIf(IgnDat, Konv.DefDatum, DatumOd)), "dd/MM/yyyy") & " do " & Format(Convert.ToDateTime(DatumDo), "dd/MM/yyyy") & vbCrLf
+        SopstPodnasl += "od " & Format(IIf(IgnDat, Konv.DefDatum, DatumOd), "dd/MM/yyyy") & " do " & Format(DatumDo, "dd/MM/yyyy") & vbCrLf
 
         Dim ff As New IzvPreglIzvestai(RepName, RepStorPrAgr, Naslov, SopstPodnasl, PomString, EkranPrinter)
         ff.Text = Naslov

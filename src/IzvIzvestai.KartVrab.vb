@@ -420,7 +420,7 @@ Partial Public Class IzvIzvestai
         End With
 
         ' The date line is appended after any unit line, with both dates written as dd/MM/yyyy.
-        Faktori = Faktori & "Datum na evaluacija od " & Format(Convert.ToDateTime(Datum), "dd/MM/yyyy") & " do " & Format(Convert.ToDateTime(DatumDo), "dd/MM/yyyy") & vbCrLf
+        Faktori = Faktori & "Datum na evaluacija od " & Format(Datum, "dd/MM/yyyy") & " do " & Format(DatumDo, "dd/MM/yyyy") & vbCrLf
 
         Izv = New IzvPreglIzvestai(StrCmd, StorProc, Naslov, Faktori, Korisnici, EkranPrinter)
         Izv.Text = Naslov

@@ -567,8 +567,8 @@ Partial Public Class IzvIzvestai
 
         ' In the format "dd/MM/yyyy", "/" is the current culture's date separator, so the printed
         ' separator follows the machine's regional settings.
-        sFirma = "koi istekuvaat od " & Convert.ToString(Format(Convert.ToDateTime(DatOd), "dd/MM/yyyy")) & " do " & _
-                        Convert.ToString(Format(Convert.ToDateTime(DatDo), "dd/MM/yyyy")) & vbCrLf
+        sFirma = "koi istekuvaat od " & Format(DatOd, "dd/MM/yyyy") & " do " & _
+                        Format(DatDo, "dd/MM/yyyy") & vbCrLf
 
         If Sifra_Oe <> "" Then
             Dim TabOE As New BazaOrgEd
@@ -653,7 +653,7 @@ Partial Public Class IzvIzvestai
         ' The period line is built here but is needed only by the constructor below, so it must
         ' stay ahead of it. Unlike the other reports, stRegion has no earlier initial value, and
         ' this assignment is the only one.
-        stRegion = "od " & Format(Convert.ToDateTime(Datum_Od), "dd/MM/yyyy") & " do " & Format(Convert.ToDateTime(Datum_Do), "dd/MM/yyyy") & vbCrLf
+        stRegion = "od " & Format(Datum_Od, "dd/MM/yyyy") & " do " & Format(Datum_Do, "dd/MM/yyyy") & vbCrLf
 
         Rap = New IzvPreglIzvestai(sReportFile, sProcedure, stPodnasl, stRegion, sFirma, EkranPrinter)
         Rap.Text = stPodnasl

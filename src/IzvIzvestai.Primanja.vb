@@ -109,7 +109,7 @@ Partial Public Class IzvIzvestai
 
         ' With a custom format, "/" in VB Format is the culture's date separator, so the printed
         ' separator follows the current culture.
-        NizaPar = NizaPar & "od " & Format(CDate(DatOd), "dd/MM/yyyy") & " do " & Format(CDate(DatDo), "dd/MM/yyyy") & vbCrLf
+        NizaPar = NizaPar & "od " & Format(DatOd, "dd/MM/yyyy") & " do " & Format(DatDo, "dd/MM/yyyy") & vbCrLf
         Dim Gr As Greski
         If Oe <> "" Then
             Dim BazOE As New BazaOrgEd

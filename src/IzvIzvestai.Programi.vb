@@ -259,8 +259,8 @@ Partial Public Class IzvIzvestai
         ' Convert.ToDateTime throws on an empty or unparseable DatOd or DatDo, so both must hold
         ' dates before the query is built. The "/" in the format is the current culture's date
         ' separator, so the text shows day, month and four-digit year joined by that separator.
-        Memo = "od " & System.Convert.ToString(Format(System.Convert.ToDateTime(DatOd), "dd/MM/yyyy")) _
-              & " do " & System.Convert.ToString(Format(System.Convert.ToDateTime(DatDo), "dd/MM/yyyy")) & vbCrLf
+        Memo = "od " & Format(System.Convert.ToDateTime(DatOd), "dd/MM/yyyy") _
+              & " do " & Format(System.Convert.ToDateTime(DatDo), "dd/MM/yyyy") & vbCrLf
         Filteri = Filteri & "Rabotni sati vo mesecot:" & Konv.ObjVoStr(Sati)
 
         ' Only the procedure changes. The plRekapSati layout and the seven parameters below stay,

@@ -195,7 +195,7 @@ Partial Public Class IzvIzvestai
         ' Convert.ToDateTime throws on an empty or unparseable DatOd or DatDo before any command
         ' is built. In the format, "/" is the current culture's date separator, so the subtitle
         ' can read dd.MM.yyyy.
-        pom = "od " & Convert.ToString(Format(Convert.ToDateTime(DatOd), "dd/MM/yyyy")) & " do " & Convert.ToString(Format(Convert.ToDateTime(DatDo), "dd/MM/yyyy")) & vbCrLf
+        pom = "od " & Format(Convert.ToDateTime(DatOd), "dd/MM/yyyy") & " do " & Format(Convert.ToDateTime(DatDo), "dd/MM/yyyy") & vbCrLf
 
         If RabOd <> "" Then
             Dim Br5 As New BazaRabotnik
@@ -283,7 +283,7 @@ Partial Public Class IzvIzvestai
             End If
         End If
 
-        pom = "od " & Convert.ToString(Format(Convert.ToDateTime(DatOd), "dd/MM/yyyy")) & " do " & Convert.ToString(Format(Convert.ToDateTime(DatDo), "dd/MM/yyyy")) & vbCrLf
+        pom = "od " & Format(Convert.ToDateTime(DatOd), "dd/MM/yyyy") & " do " & Format(Convert.ToDateTime(DatDo), "dd/MM/yyyy") & vbCrLf
 
         If RabOd <> "" Then
             Dim Br5 As New BazaRabotnik
@@ -406,7 +406,7 @@ Partial Public Class IzvIzvestai
 
         ' This is appended after the type line, so the subtitle shows the type first and then the
         ' date range.
-        pom = pom & "od " & Format(Convert.ToDateTime(DatOd), "dd/MM/yyyy") & " do " & Format(Convert.ToDateTime(DatDo), "dd/MM/yyyy") & vbCrLf
+        pom = pom & "od " & Format(DatOd, "dd/MM/yyyy") & " do " & Format(DatDo, "dd/MM/yyyy") & vbCrLf
 
         ' The second argument is a fixed name, not proc. The command still runs pl_PreglResenija.
         Izv = New IzvPreglIzvestai(POMim, "ResenijaVrab", Naslov, prn, pom, EkranPrinter)
