@@ -71,10 +71,8 @@ Partial Public Class IzvIzvestai
         ' layouts keep whatever IzvPreglIzvestai uses by default.
         If PecatiNaDataMailer Then
 
-            Dim CustomPrn As String = Konv.ObjVoStr(Zemi.ZemiKonfig("CustomPrinter"))
-            Dim PaperFormat As String = Konv.ObjVoStr(Zemi.ZemiKonfig("CustomPaperSize"))
-            replIspl.CustomPrn = CustomPrn
-            replIspl.PaperFormat = PaperFormat
+            replIspl.CustomPrn = Konv.ObjVoStr(Zemi.ZemiKonfig("CustomPrinter"))
+            replIspl.PaperFormat = Konv.ObjVoStr(Zemi.ZemiKonfig("CustomPaperSize"))
 
         End If
         replIspl.PostTekRep(cmdIspl)
