@@ -232,15 +232,15 @@ Partial Public Class IzvPreglMater
                 If Podred = "A" Then
                     Prom = oRpt.Database.Tables.Item(1).Fields.Item("imeart")
                     oRpt.DataDefinition.SortFields(0).Field = Prom
-                    oRpt.DataDefinition.SortFields(0).SortDirection = CType(SortDirection.AscendingOrder, SortDirection)
+                    oRpt.DataDefinition.SortFields(0).SortDirection = SortDirection.AscendingOrder
                 ElseIf Podred = "S" Then
                     Prom = oRpt.Database.Tables.Item(1).Fields.Item("sifra_art")
                     oRpt.DataDefinition.SortFields(0).Field = Prom
-                    oRpt.DataDefinition.SortFields(0).SortDirection = CType(SortDirection.AscendingOrder, SortDirection)
+                    oRpt.DataDefinition.SortFields(0).SortDirection = SortDirection.AscendingOrder
                 ElseIf Podred = "K" Then
                     Prom = oRpt.Database.Tables.Item(1).Fields.Item("Kto")
                     oRpt.DataDefinition.SortFields(0).Field = Prom
-                    oRpt.DataDefinition.SortFields(0).SortDirection = CType(SortDirection.AscendingOrder, SortDirection)
+                    oRpt.DataDefinition.SortFields(0).SortDirection = SortDirection.AscendingOrder
                 End If
             End If
 
