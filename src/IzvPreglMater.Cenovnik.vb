@@ -30,8 +30,8 @@ Partial Public Class IzvPreglMater
 
             For iDef = 0 To KolkuSoProm
                 PromeniDali = False
-                Dim Qq As String = ""
-                Dim Qw As String = ""
+                Dim FlaCena As String = ""
+                Dim FlaCenaKomerc As String = ""
                 ' The report's formula fields are laid out by position. Field i holds the heading
                 ' for the i-th chosen price, field i+6 holds the price itself, and field i+12
                 ' holds that price multiplied by ImaKomerc. Reordering the formulas in the report
@@ -50,22 +50,22 @@ Partial Public Class IzvPreglMater
                         ' ProcOsn 18 gives 100*(1+18/100) = 118.
                         If SoDanok = "D" Then
                             If stKoiCeni(iDef).DaliDanok = "D" Then
-                                Qq = "{sp_soart_zaliha_oe.Dogcena}"
-                                Qw = "{sp_soart_zaliha_oe.Dogcena}*{sp_soart_zaliha_oe.ImaKomerc}"
+                                FlaCena = "{sp_soart_zaliha_oe.Dogcena}"
+                                FlaCenaKomerc = "{sp_soart_zaliha_oe.Dogcena}*{sp_soart_zaliha_oe.ImaKomerc}"
                             Else
-                                Qq = "{sp_soart_zaliha_oe.Dogcena}*(1+{sp_soart_zaliha_oe.ProcOsn}/100)"
-                                Qw = "{sp_soart_zaliha_oe.Dogcena}*(1+{sp_soart_zaliha_oe.ProcOsn}/100)*{sp_soart_zaliha_oe.ImaKomerc}"
+                                FlaCena = "{sp_soart_zaliha_oe.Dogcena}*(1+{sp_soart_zaliha_oe.ProcOsn}/100)"
+                                FlaCenaKomerc = "{sp_soart_zaliha_oe.Dogcena}*(1+{sp_soart_zaliha_oe.ProcOsn}/100)*{sp_soart_zaliha_oe.ImaKomerc}"
                             End If
                         Else
                             ' Without tax, an inclusive price is reduced. For example, 118 at
                             ' ProcOsn 18 gives 118/(1+18/100) = 100. An exclusive price is shown
                             ' unchanged.
                             If stKoiCeni(iDef).DaliDanok = "D" Then
-                                Qq = "{sp_soart_zaliha_oe.Dogcena}/(1+{sp_soart_zaliha_oe.ProcOsn}/100)"
-                                Qw = "{sp_soart_zaliha_oe.Dogcena}/(1+{sp_soart_zaliha_oe.ProcOsn}/100)*{sp_soart_zaliha_oe.ImaKomerc}"
+                                FlaCena = "{sp_soart_zaliha_oe.Dogcena}/(1+{sp_soart_zaliha_oe.ProcOsn}/100)"
+                                FlaCenaKomerc = "{sp_soart_zaliha_oe.Dogcena}/(1+{sp_soart_zaliha_oe.ProcOsn}/100)*{sp_soart_zaliha_oe.ImaKomerc}"
                             Else
-                                Qq = "{sp_soart_zaliha_oe.Dogcena}"
-                                Qw = "{sp_soart_zaliha_oe.Dogcena}*{sp_soart_zaliha_oe.ImaKomerc}"
+                                FlaCena = "{sp_soart_zaliha_oe.Dogcena}"
+                                FlaCenaKomerc = "{sp_soart_zaliha_oe.Dogcena}*{sp_soart_zaliha_oe.ImaKomerc}"
                             End If
                         End If
                         PromeniDali = True
@@ -73,19 +73,19 @@ Partial Public Class IzvPreglMater
                     ElseIf stKoiCeni(iDef).ImePole = "MalCena" Then
                         If SoDanok = "D" Then
                             If stKoiCeni(iDef).DaliDanok = "D" Then
-                                Qq = "{sp_soart_zaliha_oe.Malcena}"
-                                Qw = "{sp_soart_zaliha_oe.Malcena}*{sp_soart_zaliha_oe.ImaKomerc}"
+                                FlaCena = "{sp_soart_zaliha_oe.Malcena}"
+                                FlaCenaKomerc = "{sp_soart_zaliha_oe.Malcena}*{sp_soart_zaliha_oe.ImaKomerc}"
                             Else
-                                Qq = "{sp_soart_zaliha_oe.Malcena}*(1+{sp_soart_zaliha_oe.ProcOsn}/100)"
-                                Qw = "{sp_soart_zaliha_oe.Malcena}*(1+{sp_soart_zaliha_oe.ProcOsn}/100)*{sp_soart_zaliha_oe.ImaKomerc}"
+                                FlaCena = "{sp_soart_zaliha_oe.Malcena}*(1+{sp_soart_zaliha_oe.ProcOsn}/100)"
+                                FlaCenaKomerc = "{sp_soart_zaliha_oe.Malcena}*(1+{sp_soart_zaliha_oe.ProcOsn}/100)*{sp_soart_zaliha_oe.ImaKomerc}"
                             End If
                         Else
                             If stKoiCeni(iDef).DaliDanok = "D" Then
-                                Qq = "{sp_soart_zaliha_oe.Malcena}/(1+{sp_soart_zaliha_oe.ProcOsn}/100)"
-                                Qw = "{sp_soart_zaliha_oe.Malcena}/(1+{sp_soart_zaliha_oe.ProcOsn}/100)*{sp_soart_zaliha_oe.ImaKomerc}"
+                                FlaCena = "{sp_soart_zaliha_oe.Malcena}/(1+{sp_soart_zaliha_oe.ProcOsn}/100)"
+                                FlaCenaKomerc = "{sp_soart_zaliha_oe.Malcena}/(1+{sp_soart_zaliha_oe.ProcOsn}/100)*{sp_soart_zaliha_oe.ImaKomerc}"
                             Else
-                                Qq = "{sp_soart_zaliha_oe.Malcena}"
-                                Qw = "{sp_soart_zaliha_oe.Malcena}*{sp_soart_zaliha_oe.ImaKomerc}"
+                                FlaCena = "{sp_soart_zaliha_oe.Malcena}"
+                                FlaCenaKomerc = "{sp_soart_zaliha_oe.Malcena}*{sp_soart_zaliha_oe.ImaKomerc}"
                             End If
                         End If
                         PromeniDali = True
@@ -93,19 +93,19 @@ Partial Public Class IzvPreglMater
                     ElseIf stKoiCeni(iDef).ImePole = "GotCena" Then
                         If SoDanok = "D" Then
                             If stKoiCeni(iDef).DaliDanok = "D" Then
-                                Qq = "{sp_soart_zaliha_oe.Gotcena}"
-                                Qw = "{sp_soart_zaliha_oe.Gotcena}*{sp_soart_zaliha_oe.ImaKomerc}"
+                                FlaCena = "{sp_soart_zaliha_oe.Gotcena}"
+                                FlaCenaKomerc = "{sp_soart_zaliha_oe.Gotcena}*{sp_soart_zaliha_oe.ImaKomerc}"
                             Else
-                                Qq = "{sp_soart_zaliha_oe.Gotcena}*(1+{sp_soart_zaliha_oe.ProcOsn}/100)"
-                                Qw = "{sp_soart_zaliha_oe.Gotcena}*(1+{sp_soart_zaliha_oe.ProcOsn}/100)*{sp_soart_zaliha_oe.ImaKomerc}"
+                                FlaCena = "{sp_soart_zaliha_oe.Gotcena}*(1+{sp_soart_zaliha_oe.ProcOsn}/100)"
+                                FlaCenaKomerc = "{sp_soart_zaliha_oe.Gotcena}*(1+{sp_soart_zaliha_oe.ProcOsn}/100)*{sp_soart_zaliha_oe.ImaKomerc}"
                             End If
                         Else
                             If stKoiCeni(iDef).DaliDanok = "D" Then
-                                Qq = "{sp_soart_zaliha_oe.Gotcena}/(1+{sp_soart_zaliha_oe.ProcOsn}/100)"
-                                Qw = "{sp_soart_zaliha_oe.Gotcena}/(1+{sp_soart_zaliha_oe.ProcOsn}/100)*{sp_soart_zaliha_oe.ImaKomerc}"
+                                FlaCena = "{sp_soart_zaliha_oe.Gotcena}/(1+{sp_soart_zaliha_oe.ProcOsn}/100)"
+                                FlaCenaKomerc = "{sp_soart_zaliha_oe.Gotcena}/(1+{sp_soart_zaliha_oe.ProcOsn}/100)*{sp_soart_zaliha_oe.ImaKomerc}"
                             Else
-                                Qq = "{sp_soart_zaliha_oe.Gotcena}"
-                                Qw = "{sp_soart_zaliha_oe.Gotcena}*{sp_soart_zaliha_oe.ImaKomerc}"
+                                FlaCena = "{sp_soart_zaliha_oe.Gotcena}"
+                                FlaCenaKomerc = "{sp_soart_zaliha_oe.Gotcena}*{sp_soart_zaliha_oe.ImaKomerc}"
                             End If
                         End If
                         PromeniDali = True
@@ -113,19 +113,19 @@ Partial Public Class IzvPreglMater
                     ElseIf stKoiCeni(iDef).ImePole = "SpeCena" Then
                         If SoDanok = "D" Then
                             If stKoiCeni(iDef).DaliDanok = "D" Then
-                                Qq = "{sp_soart_zaliha_oe.SpeCena}"
-                                Qw = "{sp_soart_zaliha_oe.SpeCena}*{sp_soart_zaliha_oe.ImaKomerc}"
+                                FlaCena = "{sp_soart_zaliha_oe.SpeCena}"
+                                FlaCenaKomerc = "{sp_soart_zaliha_oe.SpeCena}*{sp_soart_zaliha_oe.ImaKomerc}"
                             Else
-                                Qq = "{sp_soart_zaliha_oe.SpeCena}*(1+{sp_soart_zaliha_oe.ProcOsn}/100)"
-                                Qw = "{sp_soart_zaliha_oe.SpeCena}*(1+{sp_soart_zaliha_oe.ProcOsn}/100)*{sp_soart_zaliha_oe.ImaKomerc}"
+                                FlaCena = "{sp_soart_zaliha_oe.SpeCena}*(1+{sp_soart_zaliha_oe.ProcOsn}/100)"
+                                FlaCenaKomerc = "{sp_soart_zaliha_oe.SpeCena}*(1+{sp_soart_zaliha_oe.ProcOsn}/100)*{sp_soart_zaliha_oe.ImaKomerc}"
                             End If
                         Else
                             If stKoiCeni(iDef).DaliDanok = "D" Then
-                                Qq = "{sp_soart_zaliha_oe.SpeCena}/(1+{sp_soart_zaliha_oe.ProcOsn}/100)"
-                                Qw = "{sp_soart_zaliha_oe.SpeCena}/(1+{sp_soart_zaliha_oe.ProcOsn}/100)*{sp_soart_zaliha_oe.ImaKomerc}"
+                                FlaCena = "{sp_soart_zaliha_oe.SpeCena}/(1+{sp_soart_zaliha_oe.ProcOsn}/100)"
+                                FlaCenaKomerc = "{sp_soart_zaliha_oe.SpeCena}/(1+{sp_soart_zaliha_oe.ProcOsn}/100)*{sp_soart_zaliha_oe.ImaKomerc}"
                             Else
-                                Qq = "{sp_soart_zaliha_oe.SpeCena}"
-                                Qw = "{sp_soart_zaliha_oe.SpeCena}*{sp_soart_zaliha_oe.ImaKomerc}"
+                                FlaCena = "{sp_soart_zaliha_oe.SpeCena}"
+                                FlaCenaKomerc = "{sp_soart_zaliha_oe.SpeCena}*{sp_soart_zaliha_oe.ImaKomerc}"
                             End If
                         End If
                         PromeniDali = True
@@ -133,19 +133,19 @@ Partial Public Class IzvPreglMater
                     ElseIf stKoiCeni(iDef).ImePole = "Nabavna" Then
                         If SoDanok = "D" Then
                             If stKoiCeni(iDef).DaliDanok = "D" Then
-                                Qq = "{sp_soart_zaliha_oe.Nabavna}"
-                                Qw = "{sp_soart_zaliha_oe.Nabavna}*{sp_soart_zaliha_oe.ImaKomerc}"
+                                FlaCena = "{sp_soart_zaliha_oe.Nabavna}"
+                                FlaCenaKomerc = "{sp_soart_zaliha_oe.Nabavna}*{sp_soart_zaliha_oe.ImaKomerc}"
                             Else
-                                Qq = "{sp_soart_zaliha_oe.Nabavna}*(1+{sp_soart_zaliha_oe.ProcOsn}/100)"
-                                Qw = "{sp_soart_zaliha_oe.Nabavna}*(1+{sp_soart_zaliha_oe.ProcOsn}/100)*{sp_soart_zaliha_oe.ImaKomerc}"
+                                FlaCena = "{sp_soart_zaliha_oe.Nabavna}*(1+{sp_soart_zaliha_oe.ProcOsn}/100)"
+                                FlaCenaKomerc = "{sp_soart_zaliha_oe.Nabavna}*(1+{sp_soart_zaliha_oe.ProcOsn}/100)*{sp_soart_zaliha_oe.ImaKomerc}"
                             End If
                         Else
                             If stKoiCeni(iDef).DaliDanok = "D" Then
-                                Qq = "{sp_soart_zaliha_oe.Nabavna}/(1+{sp_soart_zaliha_oe.ProcOsn}/100)"
-                                Qw = "{sp_soart_zaliha_oe.Nabavna}/(1+{sp_soart_zaliha_oe.ProcOsn}/100)*{sp_soart_zaliha_oe.ImaKomerc}"
+                                FlaCena = "{sp_soart_zaliha_oe.Nabavna}/(1+{sp_soart_zaliha_oe.ProcOsn}/100)"
+                                FlaCenaKomerc = "{sp_soart_zaliha_oe.Nabavna}/(1+{sp_soart_zaliha_oe.ProcOsn}/100)*{sp_soart_zaliha_oe.ImaKomerc}"
                             Else
-                                Qq = "{sp_soart_zaliha_oe.Nabavna}"
-                                Qw = "{sp_soart_zaliha_oe.Nabavna}*{sp_soart_zaliha_oe.ImaKomerc}"
+                                FlaCena = "{sp_soart_zaliha_oe.Nabavna}"
+                                FlaCenaKomerc = "{sp_soart_zaliha_oe.Nabavna}*{sp_soart_zaliha_oe.ImaKomerc}"
                             End If
                         End If
                         PromeniDali = True
@@ -155,11 +155,11 @@ Partial Public Class IzvPreglMater
                         ' than from the selected price's DaliDanok flag. That is why the decision
                         ' is written into the formula instead of being made here.
                         If SoDanok = "D" Then
-                            Qq = "if {sp_soart_zaliha_oe.DanCena}=""D"" then {sp_soart_zaliha_oe.Cena} else {sp_soart_zaliha_oe.Cena}*(1+{sp_soart_zaliha_oe.ProcOsn}/100)"
-                            Qw = "if {sp_soart_zaliha_oe.DanCena}=""D"" then {sp_soart_zaliha_oe.Cena}*{sp_soart_zaliha_oe.ImaKomerc} else {sp_soart_zaliha_oe.Cena}*(1+{sp_soart_zaliha_oe.ProcOsn}/100)*{sp_soart_zaliha_oe.ImaKomerc}"
+                            FlaCena = "if {sp_soart_zaliha_oe.DanCena}=""D"" then {sp_soart_zaliha_oe.Cena} else {sp_soart_zaliha_oe.Cena}*(1+{sp_soart_zaliha_oe.ProcOsn}/100)"
+                            FlaCenaKomerc = "if {sp_soart_zaliha_oe.DanCena}=""D"" then {sp_soart_zaliha_oe.Cena}*{sp_soart_zaliha_oe.ImaKomerc} else {sp_soart_zaliha_oe.Cena}*(1+{sp_soart_zaliha_oe.ProcOsn}/100)*{sp_soart_zaliha_oe.ImaKomerc}"
                         Else
-                            Qq = "if {sp_soart_zaliha_oe.DanCena}=""D"" then {sp_soart_zaliha_oe.Cena}/(1+{sp_soart_zaliha_oe.ProcOsn}/100) else {sp_soart_zaliha_oe.Cena}"
-                            Qw = "if {sp_soart_zaliha_oe.DanCena}=""D"" then {sp_soart_zaliha_oe.Cena}/(1+{sp_soart_zaliha_oe.ProcOsn}/100)*{sp_soart_zaliha_oe.ImaKomerc} else {sp_soart_zaliha_oe.Cena}*{sp_soart_zaliha_oe.ImaKomerc}"
+                            FlaCena = "if {sp_soart_zaliha_oe.DanCena}=""D"" then {sp_soart_zaliha_oe.Cena}/(1+{sp_soart_zaliha_oe.ProcOsn}/100) else {sp_soart_zaliha_oe.Cena}"
+                            FlaCenaKomerc = "if {sp_soart_zaliha_oe.DanCena}=""D"" then {sp_soart_zaliha_oe.Cena}/(1+{sp_soart_zaliha_oe.ProcOsn}/100)*{sp_soart_zaliha_oe.ImaKomerc} else {sp_soart_zaliha_oe.Cena}*{sp_soart_zaliha_oe.ImaKomerc}"
                         End If
                         PromeniDali = True
                     End If
@@ -167,19 +167,19 @@ Partial Public Class IzvPreglMater
                     If stKoiCeni(iDef).ImePole = "DogCena" Then
                         If SoDanok = "D" Then
                             If stKoiCeni(iDef).DaliDanok = "D" Then
-                                Qq = "{sp_Cenovnik_Gr_Orged.Dogcena}"
-                                Qw = "{sp_Cenovnik_Gr_Orged.Dogcena}*{sp_Cenovnik_Gr_Orged.ImaKomerc}"
+                                FlaCena = "{sp_Cenovnik_Gr_Orged.Dogcena}"
+                                FlaCenaKomerc = "{sp_Cenovnik_Gr_Orged.Dogcena}*{sp_Cenovnik_Gr_Orged.ImaKomerc}"
                             Else
-                                Qq = "{sp_Cenovnik_Gr_Orged.Dogcena}*(1+{sp_Cenovnik_Gr_Orged.ProcOsn}/100)"
-                                Qw = "{sp_Cenovnik_Gr_Orged.Dogcena}*(1+{sp_Cenovnik_Gr_Orged.ProcOsn}/100)*{sp_Cenovnik_Gr_Orged.ImaKomerc}"
+                                FlaCena = "{sp_Cenovnik_Gr_Orged.Dogcena}*(1+{sp_Cenovnik_Gr_Orged.ProcOsn}/100)"
+                                FlaCenaKomerc = "{sp_Cenovnik_Gr_Orged.Dogcena}*(1+{sp_Cenovnik_Gr_Orged.ProcOsn}/100)*{sp_Cenovnik_Gr_Orged.ImaKomerc}"
                             End If
                         Else
                             If stKoiCeni(iDef).DaliDanok = "D" Then
-                                Qq = "{sp_Cenovnik_Gr_Orged.Dogcena}/(1+{sp_Cenovnik_Gr_Orged.ProcOsn}/100)"
-                                Qw = "{sp_Cenovnik_Gr_Orged.Dogcena}/(1+{sp_Cenovnik_Gr_Orged.ProcOsn}/100)*{sp_Cenovnik_Gr_Orged.ImaKomerc}"
+                                FlaCena = "{sp_Cenovnik_Gr_Orged.Dogcena}/(1+{sp_Cenovnik_Gr_Orged.ProcOsn}/100)"
+                                FlaCenaKomerc = "{sp_Cenovnik_Gr_Orged.Dogcena}/(1+{sp_Cenovnik_Gr_Orged.ProcOsn}/100)*{sp_Cenovnik_Gr_Orged.ImaKomerc}"
                             Else
-                                Qq = "{sp_Cenovnik_Gr_Orged.Dogcena}"
-                                Qw = "{sp_Cenovnik_Gr_Orged.Dogcena}*{sp_Cenovnik_Gr_Orged.ImaKomerc}"
+                                FlaCena = "{sp_Cenovnik_Gr_Orged.Dogcena}"
+                                FlaCenaKomerc = "{sp_Cenovnik_Gr_Orged.Dogcena}*{sp_Cenovnik_Gr_Orged.ImaKomerc}"
                             End If
                         End If
                         PromeniDali = True
@@ -187,19 +187,19 @@ Partial Public Class IzvPreglMater
                     ElseIf stKoiCeni(iDef).ImePole = "MalCena" Then
                         If SoDanok = "D" Then
                             If stKoiCeni(iDef).DaliDanok = "D" Then
-                                Qq = "{sp_Cenovnik_Gr_Orged.Malcena}"
-                                Qw = "{sp_Cenovnik_Gr_Orged.Malcena}*{sp_Cenovnik_Gr_Orged.ImaKomerc}"
+                                FlaCena = "{sp_Cenovnik_Gr_Orged.Malcena}"
+                                FlaCenaKomerc = "{sp_Cenovnik_Gr_Orged.Malcena}*{sp_Cenovnik_Gr_Orged.ImaKomerc}"
                             Else
-                                Qq = "{sp_Cenovnik_Gr_Orged.Malcena}*(1+{sp_Cenovnik_Gr_Orged.ProcOsn}/100)"
-                                Qw = "{sp_Cenovnik_Gr_Orged.Malcena}*(1+{sp_Cenovnik_Gr_Orged.ProcOsn}/100)*{sp_Cenovnik_Gr_Orged.ImaKomerc}"
+                                FlaCena = "{sp_Cenovnik_Gr_Orged.Malcena}*(1+{sp_Cenovnik_Gr_Orged.ProcOsn}/100)"
+                                FlaCenaKomerc = "{sp_Cenovnik_Gr_Orged.Malcena}*(1+{sp_Cenovnik_Gr_Orged.ProcOsn}/100)*{sp_Cenovnik_Gr_Orged.ImaKomerc}"
                             End If
                         Else
                             If stKoiCeni(iDef).DaliDanok = "D" Then
-                                Qq = "{sp_Cenovnik_Gr_Orged.Malcena}/(1+{sp_Cenovnik_Gr_Orged.ProcOsn}/100)"
-                                Qw = "{sp_Cenovnik_Gr_Orged.Malcena}/(1+{sp_Cenovnik_Gr_Orged.ProcOsn}/100)*{sp_Cenovnik_Gr_Orged.ImaKomerc}"
+                                FlaCena = "{sp_Cenovnik_Gr_Orged.Malcena}/(1+{sp_Cenovnik_Gr_Orged.ProcOsn}/100)"
+                                FlaCenaKomerc = "{sp_Cenovnik_Gr_Orged.Malcena}/(1+{sp_Cenovnik_Gr_Orged.ProcOsn}/100)*{sp_Cenovnik_Gr_Orged.ImaKomerc}"
                             Else
-                                Qq = "{sp_Cenovnik_Gr_Orged.Malcena}"
-                                Qw = "{sp_Cenovnik_Gr_Orged.Malcena}*{sp_Cenovnik_Gr_Orged.ImaKomerc}"
+                                FlaCena = "{sp_Cenovnik_Gr_Orged.Malcena}"
+                                FlaCenaKomerc = "{sp_Cenovnik_Gr_Orged.Malcena}*{sp_Cenovnik_Gr_Orged.ImaKomerc}"
                             End If
                         End If
                         PromeniDali = True
@@ -207,19 +207,19 @@ Partial Public Class IzvPreglMater
                     ElseIf stKoiCeni(iDef).ImePole = "GotCena" Then
                         If SoDanok = "D" Then
                             If stKoiCeni(iDef).DaliDanok = "D" Then
-                                Qq = "{sp_Cenovnik_Gr_Orged.Gotcena}"
-                                Qw = "{sp_Cenovnik_Gr_Orged.Gotcena}*{sp_Cenovnik_Gr_Orged.ImaKomerc}"
+                                FlaCena = "{sp_Cenovnik_Gr_Orged.Gotcena}"
+                                FlaCenaKomerc = "{sp_Cenovnik_Gr_Orged.Gotcena}*{sp_Cenovnik_Gr_Orged.ImaKomerc}"
                             Else
-                                Qq = "{sp_Cenovnik_Gr_Orged.Gotcena}*(1+{sp_Cenovnik_Gr_Orged.ProcOsn}/100)"
-                                Qw = "{sp_Cenovnik_Gr_Orged.Gotcena}*(1+{sp_Cenovnik_Gr_Orged.ProcOsn}/100)*{sp_Cenovnik_Gr_Orged.ImaKomerc}"
+                                FlaCena = "{sp_Cenovnik_Gr_Orged.Gotcena}*(1+{sp_Cenovnik_Gr_Orged.ProcOsn}/100)"
+                                FlaCenaKomerc = "{sp_Cenovnik_Gr_Orged.Gotcena}*(1+{sp_Cenovnik_Gr_Orged.ProcOsn}/100)*{sp_Cenovnik_Gr_Orged.ImaKomerc}"
                             End If
                         Else
                             If stKoiCeni(iDef).DaliDanok = "D" Then
-                                Qq = "{sp_Cenovnik_Gr_Orged.Gotcena}/(1+{sp_Cenovnik_Gr_Orged.ProcOsn}/100)"
-                                Qw = "{sp_Cenovnik_Gr_Orged.Gotcena}/(1+{sp_Cenovnik_Gr_Orged.ProcOsn}/100)*{sp_Cenovnik_Gr_Orged.ImaKomerc}"
+                                FlaCena = "{sp_Cenovnik_Gr_Orged.Gotcena}/(1+{sp_Cenovnik_Gr_Orged.ProcOsn}/100)"
+                                FlaCenaKomerc = "{sp_Cenovnik_Gr_Orged.Gotcena}/(1+{sp_Cenovnik_Gr_Orged.ProcOsn}/100)*{sp_Cenovnik_Gr_Orged.ImaKomerc}"
                             Else
-                                Qq = "{sp_Cenovnik_Gr_Orged.Gotcena}"
-                                Qw = "{sp_Cenovnik_Gr_Orged.Gotcena}*{sp_Cenovnik_Gr_Orged.ImaKomerc}"
+                                FlaCena = "{sp_Cenovnik_Gr_Orged.Gotcena}"
+                                FlaCenaKomerc = "{sp_Cenovnik_Gr_Orged.Gotcena}*{sp_Cenovnik_Gr_Orged.ImaKomerc}"
                             End If
                         End If
                         PromeniDali = True
@@ -227,19 +227,19 @@ Partial Public Class IzvPreglMater
                     ElseIf stKoiCeni(iDef).ImePole = "SpeCena" Then
                         If SoDanok = "D" Then
                             If stKoiCeni(iDef).DaliDanok = "D" Then
-                                Qq = "{sp_Cenovnik_Gr_Orged.SpeCena}"
-                                Qw = "{sp_Cenovnik_Gr_Orged.SpeCena}*{sp_Cenovnik_Gr_Orged.ImaKomerc}"
+                                FlaCena = "{sp_Cenovnik_Gr_Orged.SpeCena}"
+                                FlaCenaKomerc = "{sp_Cenovnik_Gr_Orged.SpeCena}*{sp_Cenovnik_Gr_Orged.ImaKomerc}"
                             Else
-                                Qq = "{sp_Cenovnik_Gr_Orged.SpeCena}*(1+{sp_Cenovnik_Gr_Orged.ProcOsn}/100)"
-                                Qw = "{sp_Cenovnik_Gr_Orged.SpeCena}*(1+{sp_Cenovnik_Gr_Orged.ProcOsn}/100)*{sp_Cenovnik_Gr_Orged.ImaKomerc}"
+                                FlaCena = "{sp_Cenovnik_Gr_Orged.SpeCena}*(1+{sp_Cenovnik_Gr_Orged.ProcOsn}/100)"
+                                FlaCenaKomerc = "{sp_Cenovnik_Gr_Orged.SpeCena}*(1+{sp_Cenovnik_Gr_Orged.ProcOsn}/100)*{sp_Cenovnik_Gr_Orged.ImaKomerc}"
                             End If
                         Else
                             If stKoiCeni(iDef).DaliDanok = "D" Then
-                                Qq = "{sp_Cenovnik_Gr_Orged.SpeCena}/(1+{sp_Cenovnik_Gr_Orged.ProcOsn}/100)"
-                                Qw = "{sp_Cenovnik_Gr_Orged.SpeCena}/(1+{sp_Cenovnik_Gr_Orged.ProcOsn}/100)*{sp_Cenovnik_Gr_Orged.ImaKomerc}"
+                                FlaCena = "{sp_Cenovnik_Gr_Orged.SpeCena}/(1+{sp_Cenovnik_Gr_Orged.ProcOsn}/100)"
+                                FlaCenaKomerc = "{sp_Cenovnik_Gr_Orged.SpeCena}/(1+{sp_Cenovnik_Gr_Orged.ProcOsn}/100)*{sp_Cenovnik_Gr_Orged.ImaKomerc}"
                             Else
-                                Qq = "{sp_Cenovnik_Gr_Orged.SpeCena}"
-                                Qw = "{sp_Cenovnik_Gr_Orged.SpeCena}*{sp_Cenovnik_Gr_Orged.ImaKomerc}"
+                                FlaCena = "{sp_Cenovnik_Gr_Orged.SpeCena}"
+                                FlaCenaKomerc = "{sp_Cenovnik_Gr_Orged.SpeCena}*{sp_Cenovnik_Gr_Orged.ImaKomerc}"
                             End If
                         End If
                         PromeniDali = True
@@ -247,39 +247,39 @@ Partial Public Class IzvPreglMater
                     ElseIf stKoiCeni(iDef).ImePole = "Nabavna" Then
                         If SoDanok = "D" Then
                             If stKoiCeni(iDef).DaliDanok = "D" Then
-                                Qq = "{sp_Cenovnik_Gr_Orged.Nabavna}"
-                                Qw = "{sp_Cenovnik_Gr_Orged.Nabavna}*{sp_Cenovnik_Gr_Orged.ImaKomerc}"
+                                FlaCena = "{sp_Cenovnik_Gr_Orged.Nabavna}"
+                                FlaCenaKomerc = "{sp_Cenovnik_Gr_Orged.Nabavna}*{sp_Cenovnik_Gr_Orged.ImaKomerc}"
                             Else
-                                Qq = "{sp_Cenovnik_Gr_Orged.Nabavna}*(1+{sp_Cenovnik_Gr_Orged.ProcOsn}/100)"
-                                Qw = "{sp_Cenovnik_Gr_Orged.Nabavna}*(1+{sp_Cenovnik_Gr_Orged.ProcOsn}/100)*{sp_Cenovnik_Gr_Orged.ImaKomerc}"
+                                FlaCena = "{sp_Cenovnik_Gr_Orged.Nabavna}*(1+{sp_Cenovnik_Gr_Orged.ProcOsn}/100)"
+                                FlaCenaKomerc = "{sp_Cenovnik_Gr_Orged.Nabavna}*(1+{sp_Cenovnik_Gr_Orged.ProcOsn}/100)*{sp_Cenovnik_Gr_Orged.ImaKomerc}"
                             End If
                         Else
                             If stKoiCeni(iDef).DaliDanok = "D" Then
-                                Qq = "{sp_Cenovnik_Gr_Orged.Nabavna}/(1+{sp_Cenovnik_Gr_Orged.ProcOsn}/100)"
-                                Qw = "{sp_Cenovnik_Gr_Orged.Nabavna}/(1+{sp_Cenovnik_Gr_Orged.ProcOsn}/100)*{sp_Cenovnik_Gr_Orged.ImaKomerc}"
+                                FlaCena = "{sp_Cenovnik_Gr_Orged.Nabavna}/(1+{sp_Cenovnik_Gr_Orged.ProcOsn}/100)"
+                                FlaCenaKomerc = "{sp_Cenovnik_Gr_Orged.Nabavna}/(1+{sp_Cenovnik_Gr_Orged.ProcOsn}/100)*{sp_Cenovnik_Gr_Orged.ImaKomerc}"
                             Else
-                                Qq = "{sp_Cenovnik_Gr_Orged.Nabavna}"
-                                Qw = "{sp_Cenovnik_Gr_Orged.Nabavna}*{sp_Cenovnik_Gr_Orged.ImaKomerc}"
+                                FlaCena = "{sp_Cenovnik_Gr_Orged.Nabavna}"
+                                FlaCenaKomerc = "{sp_Cenovnik_Gr_Orged.Nabavna}*{sp_Cenovnik_Gr_Orged.ImaKomerc}"
                             End If
                         End If
                         PromeniDali = True
 
                     ElseIf stKoiCeni(iDef).ImePole = "Cena" Then
                         If SoDanok = "D" Then
-                            Qq = "if {sp_Cenovnik_Gr_Orged.DanCena}=""D"" then {sp_Cenovnik_Gr_Orged.Cena} else {sp_Cenovnik_Gr_Orged.Cena}*(1+{sp_Cenovnik_Gr_Orged.ProcOsn}/100)"
-                            Qw = "if {sp_Cenovnik_Gr_Orged.DanCena}=""D"" then {sp_Cenovnik_Gr_Orged.Cena}*{sp_Cenovnik_Gr_Orged.ImaKomerc} else {sp_Cenovnik_Gr_Orged.Cena}*(1+{sp_Cenovnik_Gr_Orged.ProcOsn}/100)*{sp_Cenovnik_Gr_Orged.ImaKomerc}"
+                            FlaCena = "if {sp_Cenovnik_Gr_Orged.DanCena}=""D"" then {sp_Cenovnik_Gr_Orged.Cena} else {sp_Cenovnik_Gr_Orged.Cena}*(1+{sp_Cenovnik_Gr_Orged.ProcOsn}/100)"
+                            FlaCenaKomerc = "if {sp_Cenovnik_Gr_Orged.DanCena}=""D"" then {sp_Cenovnik_Gr_Orged.Cena}*{sp_Cenovnik_Gr_Orged.ImaKomerc} else {sp_Cenovnik_Gr_Orged.Cena}*(1+{sp_Cenovnik_Gr_Orged.ProcOsn}/100)*{sp_Cenovnik_Gr_Orged.ImaKomerc}"
                         Else
-                            Qq = "if {sp_Cenovnik_Gr_Orged.DanCena}=""D"" then {sp_Cenovnik_Gr_Orged.Cena}/(1+{sp_Cenovnik_Gr_Orged.ProcOsn}/100) else {sp_Cenovnik_Gr_Orged.Cena}"
-                            Qw = "if {sp_Cenovnik_Gr_Orged.DanCena}=""D"" then {sp_Cenovnik_Gr_Orged.Cena}/(1+{sp_Cenovnik_Gr_Orged.ProcOsn}/100)*{sp_Cenovnik_Gr_Orged.ImaKomerc} else {sp_Cenovnik_Gr_Orged.Cena}*{sp_Cenovnik_Gr_Orged.ImaKomerc}"
+                            FlaCena = "if {sp_Cenovnik_Gr_Orged.DanCena}=""D"" then {sp_Cenovnik_Gr_Orged.Cena}/(1+{sp_Cenovnik_Gr_Orged.ProcOsn}/100) else {sp_Cenovnik_Gr_Orged.Cena}"
+                            FlaCenaKomerc = "if {sp_Cenovnik_Gr_Orged.DanCena}=""D"" then {sp_Cenovnik_Gr_Orged.Cena}/(1+{sp_Cenovnik_Gr_Orged.ProcOsn}/100)*{sp_Cenovnik_Gr_Orged.ImaKomerc} else {sp_Cenovnik_Gr_Orged.Cena}*{sp_Cenovnik_Gr_Orged.ImaKomerc}"
                         End If
                         PromeniDali = True
                     End If
                 End If
 
-                ' When ImePole matches none of the known names, Qq and Qw stay empty. Both formula
+                ' When ImePole matches none of the known names, FlaCena and FlaCenaKomerc stay empty. Both formula
                 ' fields are then set to empty text.
-                DefinCene(iDef).Text = Qq
-                DefinUslovi(iDef).Text = Qw
+                DefinCene(iDef).Text = FlaCena
+                DefinUslovi(iDef).Text = FlaCenaKomerc
 
                 ' The heading is written only for a recognised price. For an unrecognised one,
                 ' field iDef keeps the text it has in the report design.
