@@ -129,7 +129,7 @@ Partial Public Class IzvIzvestai
         Dim Naslov As String = "REKAPITULACIJA NA AVANSI"
         Dim PodNaslov As String = ""
         Dim PodNaslovDole As String = ""
-        Dim A As Greski
+        Dim Greska As Greski
 
         If TekParam.Drzava = "KS" Then
             NazSP = "plRekapAvansiKS"
@@ -146,7 +146,7 @@ Partial Public Class IzvIzvestai
         ' still filters the data but the subtitle does not mention it.
         If Oe <> "" Then
             Dim Oe1 As New BazaOrgEd
-            If Oe1.Podigni(Oe, PodigniOpcii.Postoecki, A) Then
+            If Oe1.Podigni(Oe, PodigniOpcii.Postoecki, Greska) Then
                 PodNaslov &= "za organizaciona edinica: " & Oe & " " & Oe1.ImeOE & vbCrLf
             End If
         End If
@@ -190,7 +190,7 @@ Partial Public Class IzvIzvestai
         Dim Naslov As String = "REKAPITULACIJA NA DRUGI ISPLATI"
         Dim PodNaslov As String = ""
         Dim PodNaslovDole As String = ""
-        Dim A As Greski
+        Dim Greska As Greski
 
         If TekParam.Drzava = "KS" Then
             NazSP = "plRekapDrIsplatiKS"
@@ -204,7 +204,7 @@ Partial Public Class IzvIzvestai
 
         If Oe <> "" Then
             Dim Oe1 As New BazaOrgEd
-            If Oe1.Podigni(Oe, PodigniOpcii.Postoecki, A) Then
+            If Oe1.Podigni(Oe, PodigniOpcii.Postoecki, Greska) Then
                 PodNaslov &= "za organizaciona edinica: " & Oe & " " & Oe1.ImeOE & vbCrLf
             End If
         End If
@@ -265,7 +265,7 @@ Partial Public Class IzvIzvestai
         Dim Naslov As String = "REKAPITULACIJA NA DRUGI ISPLATI"
         Dim PodNaslov As String = ""
         Dim PodNaslovDole As String = ""
-        Dim A As Greski
+        Dim Greska As Greski
 
         If TekParam.Drzava = "KS" Then
             NazSP = "plRekapPDOpstKS"
@@ -280,7 +280,7 @@ Partial Public Class IzvIzvestai
 
         If Oe <> "" Then
             Dim Oe1 As New BazaOrgEd
-            If Oe1.Podigni(Oe, PodigniOpcii.Postoecki, A) Then
+            If Oe1.Podigni(Oe, PodigniOpcii.Postoecki, Greska) Then
                 PodNaslov &= "za organizaciona edinica: " & Oe & " " & Oe1.ImeOE & vbCrLf
             End If
         End If
@@ -433,7 +433,7 @@ Partial Public Class IzvIzvestai
         Dim PodNaslov As String = ""
         Dim PodNaslovDole As String = ""
         Dim Rep As String = "x"
-        Dim A As Greski
+        Dim Greska As Greski
 
         If TekParam.Drzava = "KS" Then
             NazSP = "plZdravPreglVrabKS"
@@ -452,7 +452,7 @@ Partial Public Class IzvIzvestai
 
         If Oe <> "" Then
             Dim Oe1 As New BazaOrgEd
-            If Oe1.Podigni(Oe, PodigniOpcii.Postoecki, A) Then
+            If Oe1.Podigni(Oe, PodigniOpcii.Postoecki, Greska) Then
                 PodNaslov &= "za organizaciona edinica: " & Oe & " " & Oe1.ImeOE & vbCrLf
             End If
         End If
