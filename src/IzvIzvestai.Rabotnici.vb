@@ -12,21 +12,21 @@ Partial Public Class IzvIzvestai
                                          ByVal Sifra_Oe As String, _
                                          ByVal Vid_Isplata As String)
 
-        Dim Titl, Tex, Izv, Sprocedura, pod, copy As String
+        Dim Titl, Tex, StorProc, CrRept, pod, copy As String
         Dim cmd As New System.data.SqlClient.SqlCommand
         Dim IzvP As IzvPreglIzvestai
 
-        Sprocedura = "plIsplataObvrznikZbirno"
-        Izv = "pl_IsplataNaObvrznikZbirno"
+        CrRept = "plIsplataObvrznikZbirno"
+        StorProc = "pl_IsplataNaObvrznikZbirno"
         Titl = "PODATOCI ZA ISPLATATA NA PLATA NA OBVRZNIKOT"
 
         pod = ""
         copy = ""
 
-        ' For KS only the procedure and title change; the report name Izv stays the same for every
+        ' For KS only the report and title change; the procedure StorProc stays the same for every
         ' country.
         If TekParam.Drzava = "KS" Then
-            Sprocedura = "plIsplataObvrznikZbirnoKS"
+            CrRept = "plIsplataObvrznikZbirnoKS"
             Titl = "TE DHENAT E PAGESES SE PAGES SE TATIMPAGUESIT"
         End If
 
@@ -50,9 +50,9 @@ Partial Public Class IzvIzvestai
             .CommandTimeout = TekOpc.TimeOutGolem
             .CommandType = System.Data.CommandType.StoredProcedure
             .Parameters.Clear()
-            ' CommandText takes the report name Izv. The procedure name Sprocedura reaches
+            ' CommandText takes the procedure name StorProc. The report name CrRept reaches
             ' IzvPreglIzvestai only through its constructor.
-            .CommandText = Izv
+            .CommandText = StorProc
 
             ' An empty Firma has already exited above, so this parameter is always the converted
             ' integer and never DBNull.
@@ -70,7 +70,7 @@ Partial Public Class IzvIzvestai
 
         End With
 
-        IzvP = New IzvPreglIzvestai(Sprocedura, Izv, Titl, pod, copy, EkranPrinter)
+        IzvP = New IzvPreglIzvestai(CrRept, StorProc, Titl, pod, copy, EkranPrinter)
         ' Title and output target are set after construction and before PostTekRep and Startuvaj
         ' are called.
         IzvP.Text = Titl
@@ -95,25 +95,25 @@ Partial Public Class IzvIzvestai
                                                ByVal DatumOd As String, _
                                                ByVal DatumDo As String, _
                                                ByVal Oe As String)
-        Dim Titl, Tex, Izv, Sprocedura, pod, copy As String
+        Dim Titl, Tex, StorProc, CrRept, pod, copy As String
         Dim cmd As New System.data.SqlClient.SqlCommand
         Dim IzvP As IzvPreglIzvestai
 
-        Sprocedura = "plIzvStaz"
-        Izv = "pl_IzvStaz"
+        CrRept = "plIzvStaz"
+        StorProc = "pl_IzvStaz"
         Titl = "IZVE[TAJ ZA PROMENA NA STA@"
         pod = ""
         copy = ""
 
         If TekParam.Drzava = "KS" Then
-            Sprocedura = "plIzvStazKS"
+            CrRept = "plIzvStazKS"
             Titl = "RAPORTOJNE PER TE NDRYSHUAR SHERBIMIN"
         End If
 
         ' SR is tested separately from KS. Drzava holds one value, so at most one of the two
         ' branches applies.
         If TekParam.Drzava = "SR" Then
-            Sprocedura = "plIzvStazSR"
+            CrRept = "plIzvStazSR"
             Titl = "Izvestaj za promena staža"
         End If
 
@@ -139,7 +139,7 @@ Partial Public Class IzvIzvestai
             .CommandTimeout = TekOpc.TimeOutGolem
             .CommandType = System.Data.CommandType.StoredProcedure
             .Parameters.Clear()
-            .CommandText = Izv
+            .CommandText = StorProc
 
             ' Firma 0 has already exited, so the DBNull branch is never taken here.
             .Parameters.Add(New SqlClient.SqlParameter("@Sifra_Firma", IIf(Firma = 0, DBNull.Value, Konv.ObjVoInt(Firma))))
@@ -149,7 +149,7 @@ Partial Public Class IzvIzvestai
 
         End With
 
-        IzvP = New IzvPreglIzvestai(Sprocedura, Izv, Titl, pod, copy, EkranPrinter)
+        IzvP = New IzvPreglIzvestai(CrRept, StorProc, Titl, pod, copy, EkranPrinter)
         IzvP.Text = Titl
         IzvP.OutPutNa = EkranPrinter
         IzvP.PostTekRep(cmd)
@@ -173,19 +173,19 @@ Partial Public Class IzvIzvestai
                                                ByVal Sifra_Oe As String, _
                                                ByVal Sif_Rabot As String)
 
-        Dim Titl, Tex, Izv, Sprocedura, pod, copy As String
+        Dim Titl, Tex, StorProc, CrRept, pod, copy As String
         Dim cmd As New System.data.SqlClient.SqlCommand
         Dim IzvP As IzvPreglIzvestai
 
-        Sprocedura = "plKartDrIsplati"
-        Izv = "pl_Kartdrisplati"
+        CrRept = "plKartDrIsplati"
+        StorProc = "pl_Kartdrisplati"
         Titl = "KARTICA NA DRUGI ISPLATI"
         pod = ""
         copy = ""
 
 
         If TekParam.Drzava = "KS" Then
-            Sprocedura = "plKartDrIsplatiKS"
+            CrRept = "plKartDrIsplatiKS"
             Titl = "PAGESA ME KARTE TE TJERA"
         End If
 
@@ -213,7 +213,7 @@ Partial Public Class IzvIzvestai
             .CommandTimeout = TekOpc.TimeOutGolem
             .CommandType = System.Data.CommandType.StoredProcedure
             .Parameters.Clear()
-            .CommandText = Izv
+            .CommandText = StorProc
 
             ' An empty Firma has already exited, so this is always the converted integer.
             .Parameters.Add(New SqlClient.SqlParameter("@Sifra_Firma", IIf(Firma = "", DBNull.Value, Konv.ObjVoInt(Firma))))
@@ -227,7 +227,7 @@ Partial Public Class IzvIzvestai
 
         End With
 
-        IzvP = New IzvPreglIzvestai(Sprocedura, Izv, Titl, pod, copy, EkranPrinter)
+        IzvP = New IzvPreglIzvestai(CrRept, StorProc, Titl, pod, copy, EkranPrinter)
         IzvP.Text = Titl
         IzvP.OutPutNa = EkranPrinter
         IzvP.PostTekRep(cmd)
@@ -250,13 +250,13 @@ Partial Public Class IzvIzvestai
                                         ByVal Sifra_ArtOd As String, _
                                         ByVal Sifra_ArtDo As String)
 
-        Dim Titl, Tex, Izv, Sprocedura, pod, copy, Orient As String
+        Dim Titl, Tex, StorProc, CrRept, pod, copy, Orient As String
         Dim cmd As New System.data.SqlClient.SqlCommand
         Dim IzvP As IzvPreglIzvestai
 
 
-        Sprocedura = "plOperacListaArt"
-        Izv = "pl_OperacListaArt"
+        CrRept = "plOperacListaArt"
+        StorProc = "pl_OperacListaArt"
         Titl = "PREGLED NA DEFINIRANI OPERACII PO ARTIKLI"
         pod = ""
         copy = ""
@@ -265,7 +265,7 @@ Partial Public Class IzvIzvestai
 
 
         If TekParam.Drzava = "KS" Then
-            Sprocedura = "plOperacListaArtKS"
+            CrRept = "plOperacListaArtKS"
             Titl = "PASQYRE E VEPRIMEVE TE PERCAKTUARA PER MALLRAT"
         End If
 
@@ -284,12 +284,12 @@ Partial Public Class IzvIzvestai
             .CommandTimeout = TekOpc.TimeOutGolem
             .CommandType = System.Data.CommandType.StoredProcedure
             .Parameters.Clear()
-            .CommandText = Izv
+            .CommandText = StorProc
             .Parameters.Add(New SqlClient.SqlParameter("@Sifra_ArtOd", IIf(Sifra_ArtOd = "", DBNull.Value, Sifra_ArtOd)))
             .Parameters.Add(New SqlClient.SqlParameter("@Sifra_ArtDo", IIf(Sifra_ArtDo = "", DBNull.Value, Sifra_ArtDo)))
         End With
 
-        IzvP = New IzvPreglIzvestai(Sprocedura, Izv, Titl, pod, copy, EkranPrinter)
+        IzvP = New IzvPreglIzvestai(CrRept, StorProc, Titl, pod, copy, EkranPrinter)
         IzvP.Text = Titl
         IzvP.OutPutNa = EkranPrinter
         IzvP.Orientacija = Orient
@@ -312,18 +312,18 @@ Partial Public Class IzvIzvestai
                                                ByVal GodMesOd As String, _
                                                ByVal GodMesDo As String, _
                                                ByVal Oe As String)
-        Dim Titl, Tex, Izv, Sprocedura, pod, copy As String
+        Dim Titl, Tex, StorProc, CrRept, pod, copy As String
         Dim cmd As New System.data.SqlClient.SqlCommand
         Dim IzvP As IzvPreglIzvestai
 
-        Sprocedura = "plPrimVrab"
-        Izv = "pl_PlatenSpisok"
+        CrRept = "plPrimVrab"
+        StorProc = "pl_PlatenSpisok"
         Titl = "PLATEN SPISOK"
         pod = ""
         copy = ""
 
         If TekParam.Drzava = "KS" Then
-            Sprocedura = "plPrimVrabKS"
+            CrRept = "plPrimVrabKS"
             Titl = "PAGESE LISTE"
         End If
 
@@ -357,7 +357,7 @@ Partial Public Class IzvIzvestai
             .CommandTimeout = TekOpc.TimeOutGolem
             .CommandType = System.Data.CommandType.StoredProcedure
             .Parameters.Clear()
-            .CommandText = Izv
+            .CommandText = StorProc
             ' Firma 0 has already exited, so this parameter is always an integer.
             .Parameters.Add(New SqlClient.SqlParameter("@Sifra_Firma", IIf(Firma = 0, DBNull.Value, Konv.ObjVoInt(Firma))))
             ' The procedure's @GodMes receives the start month.
@@ -366,7 +366,7 @@ Partial Public Class IzvIzvestai
             .Parameters.Add(New SqlClient.SqlParameter("@Sifra_Oe", IIf(Oe = "", DBNull.Value, Konv.ObjVoInt(Oe))))
         End With
 
-        IzvP = New IzvPreglIzvestai(Sprocedura, Izv, Titl, pod, copy, EkranPrinter)
+        IzvP = New IzvPreglIzvestai(CrRept, StorProc, Titl, pod, copy, EkranPrinter)
         IzvP.Text = Titl
         IzvP.OutPutNa = EkranPrinter
         IzvP.PostTekRep(cmd)
@@ -389,19 +389,19 @@ Partial Public Class IzvIzvestai
                                                ByVal Oe As String, _
                                                ByVal razdel As String, _
                                                ByVal rkb As String)
-        Dim Titl, Tex, Izv, Sprocedura, pod, copy As String
+        Dim Titl, Tex, StorProc, CrRept, pod, copy As String
         Dim cmd As New System.data.SqlClient.SqlCommand
         Dim IzvP As IzvPreglIzvestai
 
-        Sprocedura = "plPrimVrab"
-        Izv = "pl_PlatenSpisokObrf1"
+        CrRept = "plPrimVrab"
+        StorProc = "pl_PlatenSpisokObrf1"
         ' The title shows only the start month. GodMesDo reaches only the procedure.
         Titl = "PRESMETKA NA PLATA ZA MESEC " + GodMesOd
         pod = ""
         copy = ""
 
         If TekParam.Drzava = "KS" Then
-            Sprocedura = "plPrimVrabKS"
+            CrRept = "plPrimVrabKS"
             Titl = "FORME F1"
         End If
 
@@ -436,7 +436,7 @@ Partial Public Class IzvIzvestai
             .CommandTimeout = TekOpc.TimeOutGolem
             .CommandType = System.Data.CommandType.StoredProcedure
             .Parameters.Clear()
-            .CommandText = Izv
+            .CommandText = StorProc
             ' Firma 0 has already exited, so this parameter is always an integer.
             .Parameters.Add(New SqlClient.SqlParameter("@Sifra_Firma", IIf(Firma = 0, DBNull.Value, Konv.ObjVoInt(Firma))))
             .Parameters.Add(New SqlClient.SqlParameter("@GodMes", GodMesOd))
@@ -447,7 +447,7 @@ Partial Public Class IzvIzvestai
             .Parameters.Add(New SqlClient.SqlParameter("@RKB", rkb))
         End With
 
-        IzvP = New IzvPreglIzvestai(Sprocedura, Izv, Titl, pod, copy, EkranPrinter)
+        IzvP = New IzvPreglIzvestai(CrRept, StorProc, Titl, pod, copy, EkranPrinter)
         IzvP.Text = Titl
         IzvP.OutPutNa = EkranPrinter
         IzvP.PostTekRep(cmd)
@@ -469,18 +469,18 @@ Partial Public Class IzvIzvestai
                                                 ByVal GodMes As String, _
                                                 ByVal Podred As String, _
                                                 ByVal Zbirno As String)
-        Dim Titl, Tex, Izv, Sprocedura, pod, copy As String
+        Dim Titl, Tex, StorProc, CrRept, pod, copy As String
         Dim cmd As New System.data.SqlClient.SqlCommand
         Dim IzvP As IzvPreglIzvestai
 
-        Sprocedura = "plAktRabotGodMes"
-        Izv = "pl_AktRabotGodMes"
+        CrRept = "plAktRabotGodMes"
+        StorProc = "pl_AktRabotGodMes"
         Titl = "PREGLED NA AKTIVNI VRABOTENI"
         pod = ""
         copy = ""
 
         If TekParam.Drzava = "KS" Then
-            Sprocedura = "plAktRabotGodMesKS"
+            CrRept = "plAktRabotGodMesKS"
             Titl = "SHQYRTIMI I PUNONJESVE AKTIVE"
         End If
 
@@ -499,7 +499,7 @@ Partial Public Class IzvIzvestai
         ' Only exactly "D" switches to pl_AktRabotGodMesZB. Any other value keeps
         ' pl_AktRabotGodMes.
         If Zbirno = "D" Then
-            Izv = "pl_AktRabotGodMesZB"
+            StorProc = "pl_AktRabotGodMesZB"
         End If
 
         With cmd
@@ -508,7 +508,7 @@ Partial Public Class IzvIzvestai
             .CommandType = System.Data.CommandType.StoredProcedure
             .Parameters.Clear()
 
-            .CommandText = Izv
+            .CommandText = StorProc
             .Parameters.Add(New SqlClient.SqlParameter("@Sifra_Firma", IIf(Sifra_Firma = "", DBNull.Value, Konv.ObjVoInt(Sifra_Firma))))
             ' The unit code is passed as a string here, not converted with Konv.ObjVoInt as in the
             ' other reports.
@@ -518,7 +518,7 @@ Partial Public Class IzvIzvestai
 
         End With
 
-        IzvP = New IzvPreglIzvestai(Sprocedura, Izv, Titl, pod, copy, EkranPrinter)
+        IzvP = New IzvPreglIzvestai(CrRept, StorProc, Titl, pod, copy, EkranPrinter)
         IzvP.Text = Titl
         IzvP.OutPutNa = EkranPrinter
         IzvP.PostTekRep(cmd)
@@ -541,21 +541,21 @@ Partial Public Class IzvIzvestai
                                         ByVal Sifra_Rab_Od As String, _
                                         ByVal Sifra_Rab_Do As String)
 
-        Dim Titl, Tex, Izv, Sprocedura, pod, copy As String
+        Dim Titl, Tex, StorProc, CrRept, pod, copy As String
         Dim cmd As New System.data.SqlClient.SqlCommand
         Dim IzvP As IzvPreglIzvestai
 
 
-        ' Both branches leave the procedure name as a single space; only the title differs by
+        ' Both branches leave the report name as a single space; only the title differs by
         ' country.
-        Sprocedura = " "
-        Izv = "pl_ListIzmenetiRabotnici"
+        CrRept = " "
+        StorProc = "pl_ListIzmenetiRabotnici"
         Titl = "IZMENETI RABOTNICI VO PEROID"
         pod = ""
         copy = ""
 
         If TekParam.Drzava = "KS" Then
-            Sprocedura = " "
+            CrRept = " "
             Titl = "PUNETORET MODIFIKUARA NE PERIUDHEN"
         End If
 
@@ -585,7 +585,7 @@ Partial Public Class IzvIzvestai
             .CommandTimeout = TekOpc.TimeOutGolem
             .CommandType = System.Data.CommandType.StoredProcedure
             .Parameters.Clear()
-            .CommandText = Izv
+            .CommandText = StorProc
             .Parameters.Add(New SqlClient.SqlParameter("@Sifra_Oe", IIf(Sifra_Oe = "", DBNull.Value, Konv.ObjVoInt(Sifra_Oe))))
             .Parameters.Add(New SqlClient.SqlParameter("@DatumOd", If(DatumOd = "", DBNull.Value, CObj(Convert.ToDateTime(DatumOd)))))
             ' The upper bound sent is midnight of the day after DatumDo. For an end day D the
@@ -597,7 +597,7 @@ Partial Public Class IzvIzvestai
 
         ' Trim removes the vbCrLf appended at the end of copy, and any leading or trailing break
         ' or space in pod, before they reach the report header.
-        IzvP = New IzvPreglIzvestai(Sprocedura, Izv, Titl, pod.Trim(), copy.Trim(), EkranPrinter)
+        IzvP = New IzvPreglIzvestai(CrRept, StorProc, Titl, pod.Trim(), copy.Trim(), EkranPrinter)
         IzvP.Text = Titl
         IzvP.OutPutNa = EkranPrinter
 
