@@ -15,8 +15,8 @@ Partial Public Class IzvIzvestai
         Dim cmdPrv As New SqlCommand
         Dim rep As IzvPreglIzvestai
         Dim Greska As Greski
-        Dim spr As String = "plRekapDanPridSR"
-        Dim sprSR As String = "pl_Rekapitular_DanPridSR"
+        Dim CrRept As String = "plRekapDanPridSR"
+        Dim StorProc As String = "pl_Rekapitular_DanPridSR"
         Dim Naslov As String = "PORESKA PRIJAVA O OBRACUNATOM I PLACENOM POREZU NA ZARADE"
         Dim Celija As String = ""
         Dim dopis1 As String = ""
@@ -36,14 +36,15 @@ Partial Public Class IzvIzvestai
         If OrgEd <> "" Then Celija = Celija & "za org. ed " & ImeOrgEd & vbCrLf
 
         If TekParam.Drzava = "SR" Then
-            spr = "plRekapDanPridSR"
-            sprSR = "pl_Rekapitular_DanPridSR"
+            CrRept = "plRekapDanPridSR"
+            StorProc = "pl_Rekapitular_DanPridSR"
             Naslov = "PORESKA PRIJAVA O OBRACUNATOM I PLACENOM POREZU NA ZARADE"
         End If
-        ' Only sprSR is set as CommandText and executed. spr is passed to the report separately.
+        ' Only StorProc is set as CommandText and executed. The report name CrRept is passed
+        ' separately.
         With cmdPrv
             .Connection = cn : .CommandTimeout = TekOpc.TimeOutGolem : .CommandType = CommandType.StoredProcedure : .Parameters.Clear()
-            .CommandText = sprSR
+            .CommandText = StorProc
             ' The Firma = 0 exit above means this parameter always carries a company code here.
             .Parameters.Add(New SqlParameter("@Sifra_Firma", IIf(Firma = 0, DBNull.Value, Konv.ObjVoInt(Firma))))
             .Parameters.Add(New SqlParameter("@GodMes", GodMes))
@@ -54,7 +55,7 @@ Partial Public Class IzvIzvestai
 
         ' The header text (Celija) and the extra note (dopis1) must be complete before this point,
         ' because they are passed in the constructor.
-        rep = New IzvPreglIzvestai(spr, sprSR, Naslov, Celija, dopis1, EkranPrinter)
+        rep = New IzvPreglIzvestai(CrRept, StorProc, Naslov, Celija, dopis1, EkranPrinter)
         rep.Text = Naslov
         rep.OutPutNa = EkranPrinter
         rep.PostTekRep(cmdPrv)
@@ -64,13 +65,14 @@ Partial Public Class IzvIzvestai
         If EkranPrinter = "E" Or EkranPrinter = "G" Then rep.Show()
     End Sub
     ''' <summary>
-    ''' Specification attached to the PP-OPJ filing. spr and sprSR name the same procedure.
+    ''' Specification attached to the PP-OPJ filing. The report CrRept and the procedure StorProc
+    ''' share one name.
     ''' </summary>
     Public Shared Sub SpecPPOPJ(ByVal EkranPrinter As String, ByVal Firma As Integer, ByVal GodMes As String, ByVal OrgEd As String, ByVal ImeOrgEd As String)
         Dim cmdPrv As New SqlCommand
         Dim rep As IzvPreglIzvestai
-        Dim spr As String = "pl_Spec_PPOPJ"
-        Dim sprSR As String = "pl_Spec_PPOPJ"
+        Dim CrRept As String = "pl_Spec_PPOPJ"
+        Dim StorProc As String = "pl_Spec_PPOPJ"
         Dim Naslov As String = "SPECIFIKACIJA UZ PORESKU PRIJAVU PP-OPJ"
         Dim Celija As String = ""
         Dim dopis1 As String = ""
@@ -81,13 +83,13 @@ Partial Public Class IzvIzvestai
 
         With cmdPrv
             .Connection = cn : .CommandTimeout = TekOpc.TimeOutGolem : .CommandType = CommandType.StoredProcedure : .Parameters.Clear()
-            .CommandText = sprSR
+            .CommandText = StorProc
             .Parameters.Add(New SqlParameter("@Sifra_Firma", IIf(Firma = 0, DBNull.Value, Konv.ObjVoInt(Firma))))
             .Parameters.Add(New SqlParameter("@GodMes", GodMes))
             .Parameters.Add(New SqlParameter("@OrgEd", IIf(OrgEd = "", DBNull.Value, OrgEd)))
         End With
 
-        rep = New IzvPreglIzvestai(spr, sprSR, Naslov, Celija, dopis1, EkranPrinter)
+        rep = New IzvPreglIzvestai(CrRept, StorProc, Naslov, Celija, dopis1, EkranPrinter)
         rep.Text = Naslov
         rep.OutPutNa = EkranPrinter
         rep.PostTekRep(cmdPrv)
@@ -101,8 +103,8 @@ Partial Public Class IzvIzvestai
     Public Shared Sub SpecPPOD(ByVal EkranPrinter As String, ByVal Firma As Integer, ByVal GodMes As String, ByVal OrgEd As String, ByVal ImeOrgEd As String)
         Dim cmdPrv As New SqlCommand
         Dim rep As IzvPreglIzvestai
-        Dim spr As String = "pl_Spec_PPOD"
-        Dim sprSR As String = "pl_Spec_PPOD"
+        Dim CrRept As String = "pl_Spec_PPOD"
+        Dim StorProc As String = "pl_Spec_PPOD"
         Dim Naslov As String = "SPECIFIKACIJA UZ PORESKU PRIJAVU PP-OD"
         Dim Celija As String = ""
         Dim dopis1 As String = ""
@@ -113,13 +115,13 @@ Partial Public Class IzvIzvestai
 
         With cmdPrv
             .Connection = cn : .CommandTimeout = TekOpc.TimeOutGolem : .CommandType = CommandType.StoredProcedure : .Parameters.Clear()
-            .CommandText = sprSR
+            .CommandText = StorProc
             .Parameters.Add(New SqlParameter("@Sifra_Firma", IIf(Firma = 0, DBNull.Value, Konv.ObjVoInt(Firma))))
             .Parameters.Add(New SqlParameter("@GodMes", GodMes))
             .Parameters.Add(New SqlParameter("@OrgEd", IIf(OrgEd = "", DBNull.Value, OrgEd)))
         End With
 
-        rep = New IzvPreglIzvestai(spr, sprSR, Naslov, Celija, dopis1, EkranPrinter)
+        rep = New IzvPreglIzvestai(CrRept, StorProc, Naslov, Celija, dopis1, EkranPrinter)
         rep.Text = Naslov
         rep.OutPutNa = EkranPrinter
         rep.PostTekRep(cmdPrv)
@@ -133,8 +135,8 @@ Partial Public Class IzvIzvestai
     Public Shared Sub PreglIsplatnaListaSR(ByVal EkranPrinter As String, ByVal Sifra_Firma As String, ByVal Sifra_Rab As String, ByVal DatDo As String, ByVal OE As String, ByVal Podred As String)
         Dim cmdPrv As New SqlCommand
         Dim rep As IzvPreglIzvestai
-        Dim spr As String = "plIsplatnaSmetkaSR"
-        Dim SprSR As String = "pl_IsplatnaSmetkaSR"
+        Dim CrRept As String = "plIsplatnaSmetkaSR"
+        Dim StorProc As String = "pl_IsplatnaSmetkaSR"
         Dim Naslov As String = "ISPLATNA LISTA"
         Dim Celija As String = ""
         Dim dopis1 As String = ""
@@ -144,7 +146,7 @@ Partial Public Class IzvIzvestai
         With cmdPrv
             .Connection = cn : .CommandTimeout = TekOpc.TimeOutGolem : .CommandType = CommandType.StoredProcedure
             .Parameters.Clear()
-            .CommandText = SprSR
+            .CommandText = StorProc
             ' IIf evaluates both branches, so Konv.ObjVoInt also runs on an empty string. Only the
             ' chosen result reaches the parameter.
             .Parameters.Add(New SqlParameter("@Sifra_Firma", IIf(Sifra_Firma = "", DBNull.Value, Konv.ObjVoInt(Sifra_Firma))))
@@ -154,7 +156,7 @@ Partial Public Class IzvIzvestai
             .Parameters.Add(New SqlParameter("@GodMes", DatDo))
         End With
 
-        rep = New IzvPreglIzvestai(spr, SprSR, Naslov, Celija, dopis1, EkranPrinter)
+        rep = New IzvPreglIzvestai(CrRept, StorProc, Naslov, Celija, dopis1, EkranPrinter)
         rep.Text = Naslov
         rep.OutPutNa = EkranPrinter
         rep.PostTekRep(cmdPrv)
@@ -167,8 +169,8 @@ Partial Public Class IzvIzvestai
     Public Shared Sub PreglIsplatnaListaKS(ByVal EkranPrinter As String, ByVal Sifra_Firma As String, ByVal Sifra_Rab As String, ByVal DatDo As String, ByVal OE As String, ByVal Podred As String)
         Dim cmdPrv As New SqlCommand
         Dim rep As IzvPreglIzvestai
-        Dim spr As String = "plIsplatnaSmetkaKS"
-        Dim SprSR As String = "pl_IsplatnaSmetkaKS"
+        Dim CrRept As String = "plIsplatnaSmetkaKS"
+        Dim StorProc As String = "pl_IsplatnaSmetkaKS"
         Dim Naslov As String = "PAGESAT LISTA"
         Dim Celija As String = ""
         Dim dopis1 As String = ""
@@ -178,14 +180,14 @@ Partial Public Class IzvIzvestai
         With cmdPrv
             .Connection = cn : .CommandTimeout = TekOpc.TimeOutGolem : .CommandType = CommandType.StoredProcedure
             .Parameters.Clear()
-            .CommandText = SprSR
+            .CommandText = StorProc
             .Parameters.Add(New SqlParameter("@Sifra_Firma", IIf(Sifra_Firma = "", DBNull.Value, Konv.ObjVoInt(Sifra_Firma))))
             .Parameters.Add(New SqlParameter("@Sif_Rabot", IIf(Sifra_Rab = "", DBNull.Value, Konv.ObjVoInt(Sifra_Rab))))
             .Parameters.Add(New SqlParameter("@Sifra_Oe", IIf(OE = "", DBNull.Value, Konv.ObjVoInt(OE))))
             .Parameters.Add(New SqlParameter("@GodMes", DatDo))
         End With
 
-        rep = New IzvPreglIzvestai(spr, SprSR, Naslov, Celija, dopis1, EkranPrinter)
+        rep = New IzvPreglIzvestai(CrRept, StorProc, Naslov, Celija, dopis1, EkranPrinter)
         rep.Text = Naslov
         rep.OutPutNa = EkranPrinter
         rep.PostTekRep(cmdPrv)
@@ -194,20 +196,20 @@ Partial Public Class IzvIzvestai
     End Sub
 
     ''' <summary>
-    ''' Statistical report on income levels. For KS only spr and the title change; the executed
-    ''' procedure is still sprSR.
+    ''' Statistical report on income levels. For KS only CrRept and the title change; the executed
+    ''' procedure is still StorProc.
     ''' </summary>
     Public Shared Sub VisinaPrim(ByVal EkranPrinter As String, ByVal Firma As Integer, ByVal GodMes As String, ByVal Oe As String, ByVal ImeOe As String)
         Dim cmdPrv As New SqlCommand
         Dim rep As IzvPreglIzvestai
-        Dim spr As String = "plVisinaPrim"
-        Dim sprSR As String = "pl_VisinaPrimanja"
+        Dim CrRept As String = "plVisinaPrim"
+        Dim StorProc As String = "pl_VisinaPrimanja"
         Dim Naslov As String = "STATISTI^KI PREGLED ZA VISINATA NA PRIMAWATA"
         Dim Celija As String = ""
         Dim dopis1 As String = ""
         If TekParam.Drzava = "KS" Then
             Naslov = "NDARJE STATISTIKORE E SHUMËS SË TË ARDHURAVE"
-            spr = "plVisinaPrimKS"
+            CrRept = "plVisinaPrimKS"
         End If
 
         If Firma = 0 Then Msg.Por("VnFirma") : Exit Sub
@@ -217,13 +219,13 @@ Partial Public Class IzvIzvestai
 
         With cmdPrv
             .Connection = cn : .CommandTimeout = TekOpc.TimeOutGolem : .CommandType = CommandType.StoredProcedure : .Parameters.Clear()
-            .CommandText = sprSR
+            .CommandText = StorProc
             .Parameters.Add(New SqlParameter("@Sifra_Firma", IIf(Firma = 0, DBNull.Value, Konv.ObjVoInt(Firma))))
             .Parameters.Add(New SqlParameter("@GodMes", GodMes))
             .Parameters.Add(New SqlParameter("@OrgEd", IIf(Oe = "", DBNull.Value, Oe)))
         End With
 
-        rep = New IzvPreglIzvestai(spr, sprSR, Naslov, Celija, dopis1, EkranPrinter)
+        rep = New IzvPreglIzvestai(CrRept, StorProc, Naslov, Celija, dopis1, EkranPrinter)
         rep.Text = Naslov
         rep.OutPutNa = EkranPrinter
         rep.PostTekRep(cmdPrv)
@@ -238,14 +240,14 @@ Partial Public Class IzvIzvestai
     Public Shared Sub IsplataObvrZnik(ByVal EkranPrinter As String, ByVal Firma As String, ByVal Sifra_RAb As String, ByVal DatumOd As String, ByVal DatumDo As String, ByVal Sifra_Oe As String, ByVal Vid_Isplata As String, ByVal FormatHronorar As Boolean)
         Dim cmdPrv As New SqlCommand
         Dim rep As IzvPreglIzvestai
-        Dim spr As String = "plIsplataObvrznik"
-        Dim sprSR As String = "pl_IsplataNaObvrznik"
+        Dim CrRept As String = "plIsplataObvrznik"
+        Dim StorProc As String = "pl_IsplataNaObvrznik"
         Dim Naslov As String = "PODATOCI ZA ISPLATATA NA PLATA NA OBVRZNIKOT"
         Dim Celija As String = ""
         Dim dopis1 As String = ""
         If TekParam.Drzava = "KS" Then
             Naslov = "TË DHËNAT PËR PAGESËN E RROGËS PËR TATIMPAGUESIT"
-            spr = "plIsplataObvrznikKS"
+            CrRept = "plIsplataObvrznikKS"
         End If
 
         If Firma = "" Then Msg.Por("VnFirma") : Exit Sub
@@ -257,12 +259,12 @@ Partial Public Class IzvIzvestai
             If BazaIsp.Podigni(Vid_Isplata, PodigniOpcii.PostoiNepostoi, greska) Then Naslov = "PODATOCI ZA ISPLATA NA " & BazaIsp.Vid_Isplata.ToUpper & " NA OBVRZNIKOT"
         End If
         ' This runs after the payment-type title, so FormatHronorar always ends with the title
-        ' "Potvrda" and the hronorar spr. It also overrides the KS spr.
-        If FormatHronorar Then spr = "plIsplObvrHronorar" : Naslov = "Potvrda"
+        ' "Potvrda" and the hronorar report. It also overrides the KS report.
+        If FormatHronorar Then CrRept = "plIsplObvrHronorar" : Naslov = "Potvrda"
 
         With cmdPrv
             .Connection = cn : .CommandTimeout = TekOpc.TimeOutGolem : .CommandType = CommandType.StoredProcedure : .Parameters.Clear()
-            .CommandText = sprSR
+            .CommandText = StorProc
             .Parameters.Add(New SqlParameter("@Sifra_Firma", IIf(Firma = "", DBNull.Value, Konv.ObjVoInt(Firma))))
             .Parameters.Add(New SqlParameter("@Sifra_Oe", IIf(Sifra_Oe = "", DBNull.Value, Konv.ObjVoInt(Sifra_Oe))))
             .Parameters.Add(New SqlParameter("@Sif_Rabot", IIf(Sifra_RAb = "", DBNull.Value, Konv.ObjVoInt(Sifra_RAb))))
@@ -273,7 +275,7 @@ Partial Public Class IzvIzvestai
             .Parameters.Add(New SqlParameter("@Sif_Isplata", IIf(Vid_Isplata = "", DBNull.Value, Vid_Isplata)))
         End With
 
-        rep = New IzvPreglIzvestai(spr, sprSR, Naslov, Celija, dopis1, EkranPrinter)
+        rep = New IzvPreglIzvestai(CrRept, StorProc, Naslov, Celija, dopis1, EkranPrinter)
         rep.Text = Naslov
         rep.OutPutNa = EkranPrinter
         rep.PostTekRep(cmdPrv)
@@ -288,14 +290,14 @@ Partial Public Class IzvIzvestai
     Public Shared Sub PreglNenapZadr(ByVal EkranPrinter As String, ByVal Firma As String, ByVal RabOd As String, ByVal RabDo As String, ByVal GodMes As String)
         Dim cmdPrv As New SqlCommand
         Dim rep As IzvPreglIzvestai
-        Dim spr As String = "plPreglNenapZadr"
-        Dim sprSR As String = "pl_PreglNenapZadr"
+        Dim CrRept As String = "plPreglNenapZadr"
+        Dim StorProc As String = "pl_PreglNenapZadr"
         Dim Naslov As String = "PREGLED NA NENAPLATENI ZADR[KI"
         Dim Celija As String = ""
         Dim dopis1 As String = ""
         If TekParam.Drzava = "KS" Then
             Naslov = "RISHIKIMI I ZBRITJEVE TË PAZGJIDHURA"
-            spr = "plPreglNenapZadrKS"
+            CrRept = "plPreglNenapZadrKS"
         End If
 
         ' The period is shown as the report's extra note line.
@@ -303,12 +305,12 @@ Partial Public Class IzvIzvestai
 
         With cmdPrv
             .Connection = cn : .CommandTimeout = TekOpc.TimeOutGolem : .CommandType = CommandType.StoredProcedure : .Parameters.Clear()
-            .CommandText = sprSR
+            .CommandText = StorProc
             .Parameters.Add(New SqlParameter("@Sifra_Firma", IIf(Firma = "", DBNull.Value, Konv.ObjVoInt(Firma))))
             .Parameters.Add(New SqlParameter("@GodMes", GodMes))
         End With
 
-        rep = New IzvPreglIzvestai(spr, sprSR, Naslov, Celija, dopis1, EkranPrinter)
+        rep = New IzvPreglIzvestai(CrRept, StorProc, Naslov, Celija, dopis1, EkranPrinter)
         rep.Text = Naslov
         rep.OutPutNa = EkranPrinter
         rep.PostTekRep(cmdPrv)
@@ -323,24 +325,24 @@ Partial Public Class IzvIzvestai
     Public Shared Sub DanociZaKnizi(ByVal EkranPrinter As String, ByVal Firma As String, ByVal GodMes As String, ByVal orged As String, ByVal imeorged As String, ByVal DaliRabot As Boolean)
         Dim cmdPrv As New SqlCommand
         Dim rep As IzvPreglIzvestai
-        Dim spr As String = "plDanociZaKnizi"
-        Dim sprSR As String = "pl_DanociZaKnizi"
+        Dim CrRept As String = "plDanociZaKnizi"
+        Dim StorProc As String = "pl_DanociZaKnizi"
         Dim Naslov As String = "PREGLED NA DANOCI I PRIDONESI ZA KNI@EWE"
         Dim Celija As String = ""
         Dim dopis1 As String = ""
         If TekParam.Drzava = "KS" Then
-            spr = "plDanociZaKniziKS"
+            CrRept = "plDanociZaKniziKS"
             Naslov = "RISHIKIMI I TAKSAVE DHE POSTIMI"
         End If
 
         If Firma = "" Then Msg.Por("VnFirma") : Exit Sub
-        ' This comes after the KS branch, so with DaliRabot the per-employee spr replaces both the
-        ' default and the KS name. CommandText still uses sprSR.
-        If DaliRabot Then spr = "plDanociZaKniziRabot"
+        ' This comes after the KS branch, so with DaliRabot the per-employee report replaces both the
+        ' default and the KS name. CommandText still uses StorProc.
+        If DaliRabot Then CrRept = "plDanociZaKniziRabot"
 
         With cmdPrv
             .Connection = cn : .CommandTimeout = TekOpc.TimeOutGolem : .CommandType = CommandType.StoredProcedure : .Parameters.Clear()
-            .CommandText = sprSR
+            .CommandText = StorProc
             .Parameters.Add(New SqlParameter("@Sifra_Firma", IIf(Firma = "", DBNull.Value, Konv.ObjVoInt(Firma))))
             .Parameters.Add(New SqlParameter("@GodMes", GodMes))
             .Parameters.Add(New SqlParameter("@OrgEd", IIf(orged = "", DBNull.Value, orged)))
@@ -351,7 +353,7 @@ Partial Public Class IzvIzvestai
         ' Building the header after the command is fine, because Celija is only used by the
         ' constructor below.
         If orged <> "" Then Celija = Celija & "za org. ed " & imeorged & vbCrLf
-        rep = New IzvPreglIzvestai(spr, sprSR, Naslov, Celija, dopis1, EkranPrinter)
+        rep = New IzvPreglIzvestai(CrRept, StorProc, Naslov, Celija, dopis1, EkranPrinter)
         rep.Text = Naslov
         rep.OutPutNa = EkranPrinter
         rep.Orientacija = "L"
@@ -360,18 +362,18 @@ Partial Public Class IzvIzvestai
         If EkranPrinter = "E" Or EkranPrinter = "G" Then rep.Show()
     End Sub
     ''' <summary>
-    ''' Statistical report on employee age. The KS variant changes only spr and the title.
+    ''' Statistical report on employee age. The KS variant changes only CrRept and the title.
     ''' </summary>
     Public Shared Sub Vozrast(ByVal EkranPrinter As String, ByVal Firma As Integer, ByVal GodMes As String, ByVal Oe As String, ByVal ImeOe As String)
         Dim cmdPrv As New SqlCommand
         Dim rep As IzvPreglIzvestai
-        Dim spr As String = "plVozrast"
-        Dim sprSR As String = "pl_VozrastVraboteni"
+        Dim CrRept As String = "plVozrast"
+        Dim StorProc As String = "pl_VozrastVraboteni"
         Dim Naslov As String = "STATISTI^KI PREGLED ZA VOZRASTA NA VRABOTENITE"
         Dim Celija As String = ""
         Dim dopis1 As String = ""
         If TekParam.Drzava = "KS" Then
-            spr = "plVozrastKS"
+            CrRept = "plVozrastKS"
             Naslov = "PASQYRE STATISTIKORE TE MOSHES E TE PUNESUARVE"
         End If
 
@@ -381,13 +383,13 @@ Partial Public Class IzvIzvestai
 
         With cmdPrv
             .Connection = cn : .CommandTimeout = TekOpc.TimeOutGolem : .CommandType = CommandType.StoredProcedure : .Parameters.Clear()
-            .CommandText = sprSR
+            .CommandText = StorProc
             .Parameters.Add(New SqlParameter("@Sifra_Firma", IIf(Firma = 0, DBNull.Value, Konv.ObjVoInt(Firma))))
             .Parameters.Add(New SqlParameter("@GodMes", GodMes))
             .Parameters.Add(New SqlParameter("@OrgEd", IIf(Oe = "", DBNull.Value, Oe)))
         End With
 
-        rep = New IzvPreglIzvestai(spr, sprSR, Naslov, Celija, dopis1, EkranPrinter)
+        rep = New IzvPreglIzvestai(CrRept, StorProc, Naslov, Celija, dopis1, EkranPrinter)
         rep.Text = Naslov
         rep.OutPutNa = EkranPrinter
         rep.PostTekRep(cmdPrv)
@@ -401,13 +403,13 @@ Partial Public Class IzvIzvestai
     Public Shared Sub Obrazovanie(ByVal EkranPrinter As String, ByVal Firma As Integer, ByVal GodMes As String, ByVal Oe As String, ByVal ImeOe As String)
         Dim cmdPrv As New SqlCommand
         Dim rep As IzvPreglIzvestai
-        Dim spr As String = "plObrazovanie"
-        Dim sprSR As String = "pl_ObrazovanieVraboteni"
+        Dim CrRept As String = "plObrazovanie"
+        Dim StorProc As String = "pl_ObrazovanieVraboteni"
         Dim Naslov As String = "STATISTI^KI PREGLED ZA OBRAZOVANIETO NA VRABOTENITE"
         Dim Celija As String = ""
         Dim dopis1 As String = ""
         If TekParam.Drzava = "KS" Then
-            spr = "plObrazovanieKS"
+            CrRept = "plObrazovanieKS"
             Naslov = "PASQYRE STATISTIKORE TE PUNETOREVE TE ARSIMIT"
         End If
 
@@ -417,13 +419,13 @@ Partial Public Class IzvIzvestai
 
         With cmdPrv
             .Connection = cn : .CommandTimeout = TekOpc.TimeOutGolem : .CommandType = CommandType.StoredProcedure : .Parameters.Clear()
-            .CommandText = sprSR
+            .CommandText = StorProc
             .Parameters.Add(New SqlParameter("@Sifra_Firma", IIf(Firma = 0, DBNull.Value, Konv.ObjVoInt(Firma))))
             .Parameters.Add(New SqlParameter("@GodMes", GodMes))
             .Parameters.Add(New SqlParameter("@OrgEd", IIf(Oe = "", DBNull.Value, Oe)))
         End With
 
-        rep = New IzvPreglIzvestai(spr, sprSR, Naslov, Celija, dopis1, EkranPrinter)
+        rep = New IzvPreglIzvestai(CrRept, StorProc, Naslov, Celija, dopis1, EkranPrinter)
         rep.Text = Naslov
         rep.OutPutNa = EkranPrinter
         rep.PostTekRep(cmdPrv)
