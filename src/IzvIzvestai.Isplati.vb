@@ -10,14 +10,14 @@ Partial Public Class IzvIzvestai
 
         Dim RepCmd As New SqlClient.SqlCommand
 
-        Dim NazSP As String = "plSpisokFZO"
-        Dim NazFajl As String = "pl_SpisokFZO"
+        Dim CrRept As String = "plSpisokFZO"
+        Dim StorProc As String = "pl_SpisokFZO"
         Dim Naslov As String = "SPISOK ZA ISPLATENI PLATI, DANOCI I PRIDONESI"
         Dim PodNaslov As String = ""
         Dim PodNaslovDole As String = ""
 
         If TekParam.Drzava = "KS" Then
-            NazSP = "plSpisokFZOKS"
+            CrRept = "plSpisokFZOKS"
             Naslov = "LISTA E PAGAVE TË PAGUARA, TAKSAT DHE"
         End If
 
@@ -53,7 +53,7 @@ Partial Public Class IzvIzvestai
             .CommandTimeout = TekOpc.TimeOutGolem
             .CommandType = CommandType.StoredProcedure
             .Parameters.Clear()
-            .CommandText = NazFajl
+            .CommandText = StorProc
             ' Firma = 0 has already left the method, so this always sends the integer. IIf
             ' evaluates both branches, so the conversion always runs.
             .Parameters.Add(New SqlClient.SqlParameter("@Sifra_Firma", IIf(Firma = 0, System.DBNull.Value, Konv.ObjVoInt(Firma))))
@@ -93,7 +93,7 @@ Partial Public Class IzvIzvestai
         End If
 
 
-        Dim iz As New IzvPreglIzvestai(NazSP, NazFajl, Naslov, PodNaslov, PodNaslovDole, EkranPrinter)
+        Dim iz As New IzvPreglIzvestai(CrRept, StorProc, Naslov, PodNaslov, PodNaslovDole, EkranPrinter)
         iz.Text = Naslov
         iz.OutPutNa = EkranPrinter
 
@@ -123,16 +123,16 @@ Partial Public Class IzvIzvestai
 
         Dim RepCmd As New SqlClient.SqlCommand
 
-        Dim NazSP As String = "plRekapAvansi"
+        Dim CrRept As String = "plRekapAvansi"
 
-        Dim NazFajl1 As String = "pl_RekapAvansi"
+        Dim StorProc As String = "pl_RekapAvansi"
         Dim Naslov As String = "REKAPITULACIJA NA AVANSI"
         Dim PodNaslov As String = ""
         Dim PodNaslovDole As String = ""
         Dim Greska As Greski
 
         If TekParam.Drzava = "KS" Then
-            NazSP = "plRekapAvansiKS"
+            CrRept = "plRekapAvansiKS"
             Naslov = "PËRPARIMET E PËRMBLEDHJES"
 
         End If
@@ -157,7 +157,7 @@ Partial Public Class IzvIzvestai
             .CommandTimeout = TekOpc.TimeOutGolem
             .CommandType = CommandType.StoredProcedure
             .Parameters.Clear()
-            .CommandText = NazFajl1
+            .CommandText = StorProc
             .Parameters.Add(New SqlClient.SqlParameter("@Sifra_Firma", IIf(Firma = 0, System.DBNull.Value, Konv.ObjVoInt(Firma))))
             .Parameters.Add(New SqlClient.SqlParameter("@GodMes", GodMes))
             ' IIf evaluates both arguments, so Konv.ObjVoInt is called on Zadr even when it is
@@ -166,7 +166,7 @@ Partial Public Class IzvIzvestai
             .Parameters.Add(New SqlClient.SqlParameter("@Sifra_Oe", IIf(Oe = "", System.DBNull.Value, Konv.ObjVoInt(Oe))))
         End With
 
-        Dim iz As New IzvPreglIzvestai(NazSP, NazFajl1, Naslov, PodNaslov, PodNaslovDole, EkranPrinter)
+        Dim iz As New IzvPreglIzvestai(CrRept, StorProc, Naslov, PodNaslov, PodNaslovDole, EkranPrinter)
         iz.Text = Naslov
         iz.OutPutNa = EkranPrinter
 
@@ -185,15 +185,15 @@ Partial Public Class IzvIzvestai
 
         Dim RepCmd As New SqlClient.SqlCommand
 
-        Dim NazSP As String = "plRekapDrIsplati" 'za crystal report
-        Dim NazFajl1 As String = "pl_rekapdrisplati"
+        Dim CrRept As String = "plRekapDrIsplati" 'za crystal report
+        Dim StorProc As String = "pl_rekapdrisplati"
         Dim Naslov As String = "REKAPITULACIJA NA DRUGI ISPLATI"
         Dim PodNaslov As String = ""
         Dim PodNaslovDole As String = ""
         Dim Greska As Greski
 
         If TekParam.Drzava = "KS" Then
-            NazSP = "plRekapDrIsplatiKS"
+            CrRept = "plRekapDrIsplatiKS"
             Naslov = "PËRMBLEDHJA E PAGESAVE TË TJERA"
         End If
 
@@ -212,7 +212,7 @@ Partial Public Class IzvIzvestai
         ' The firm marker is trimmed before the comparison, so padding in the stored setting still
         ' selects the PKB procedure.
         If TekParam.ZemiStr("firmaozn").Trim = "PKB" Then
-            NazFajl1 = "pl_rekapdrisplati_PKB"
+            StorProc = "pl_rekapdrisplati_PKB"
 
         End If
 
@@ -221,7 +221,7 @@ Partial Public Class IzvIzvestai
             .CommandTimeout = TekOpc.TimeOutGolem
             .CommandType = CommandType.StoredProcedure
             .Parameters.Clear()
-            .CommandText = NazFajl1
+            .CommandText = StorProc
             .Parameters.Add(New SqlClient.SqlParameter("@Sifra_Firma", IIf(Firma = "", System.DBNull.Value, Konv.ObjVoInt(Firma))))
             .Parameters.Add(New SqlClient.SqlParameter("@GodMes", GodMes))
             .Parameters.Add(New SqlClient.SqlParameter("@Sif_Isplata", IIf(Sif_Isplata.Trim = "", System.DBNull.Value, Konv.ObjVoStr(Sif_Isplata))))
@@ -229,7 +229,7 @@ Partial Public Class IzvIzvestai
             .Parameters.Add(New SqlClient.SqlParameter("@Sifra_Ban", IIf(Banka = "", System.DBNull.Value, Banka)))
             ' This test has to come before the reset below. Only the PKB procedure gets the date
             ' range, and the base procedure is called without @DatOd and @DatDo.
-            If NazFajl1 = "pl_rekapdrisplati_PKB" Then
+            If StorProc = "pl_rekapdrisplati_PKB" Then
                 .Parameters.Add(New SqlClient.SqlParameter("@DatOd", DatOd))
                 .Parameters.Add(New SqlClient.SqlParameter("@DatDo", DatDo))
             End If
@@ -239,8 +239,8 @@ Partial Public Class IzvIzvestai
         ' The command text is already fixed by this point, so this reset only changes the name
         ' handed to the viewer. The PKB procedure still runs the query, but the viewer gets the
         ' base name.
-        NazFajl1 = "pl_rekapdrisplati"
-        Dim iz As New IzvPreglIzvestai(NazSP, NazFajl1, Naslov, PodNaslov, PodNaslovDole, EkranPrinter)
+        StorProc = "pl_rekapdrisplati"
+        Dim iz As New IzvPreglIzvestai(CrRept, StorProc, Naslov, PodNaslov, PodNaslovDole, EkranPrinter)
         iz.Text = Naslov
         iz.OutPutNa = EkranPrinter
 
@@ -260,15 +260,15 @@ Partial Public Class IzvIzvestai
 
         Dim RepCmd As New SqlClient.SqlCommand
 
-        Dim NazSP As String = "plRekapPDOpst" 'za crystal report
-        Dim NazFajl1 As String = "pl_rekap_persdanok_opstini"
+        Dim CrRept As String = "plRekapPDOpst" 'za crystal report
+        Dim StorProc As String = "pl_rekap_persdanok_opstini"
         Dim Naslov As String = "REKAPITULACIJA NA DRUGI ISPLATI"
         Dim PodNaslov As String = ""
         Dim PodNaslovDole As String = ""
         Dim Greska As Greski
 
         If TekParam.Drzava = "KS" Then
-            NazSP = "plRekapPDOpstKS"
+            CrRept = "plRekapPDOpstKS"
             Naslov = "PËRMBLEDHJA E PAGESAVE TË TJERA"
         End If
 
@@ -290,14 +290,14 @@ Partial Public Class IzvIzvestai
             .CommandTimeout = TekOpc.TimeOutGolem
             .CommandType = CommandType.StoredProcedure
             .Parameters.Clear()
-            .CommandText = NazFajl1
+            .CommandText = StorProc
             .Parameters.Add(New SqlClient.SqlParameter("@Sifra_Firma", IIf(Firma = "", System.DBNull.Value, Konv.ObjVoInt(Firma))))
             .Parameters.Add(New SqlClient.SqlParameter("@GodMes", GodMes))
             .Parameters.Add(New SqlClient.SqlParameter("@Sif_Isplata", IIf(Sif_Isplata.Trim = "", System.DBNull.Value, Konv.ObjVoStr(Sif_Isplata))))
             .Parameters.Add(New SqlClient.SqlParameter("@Sifra_Oe", IIf(Oe = "", System.DBNull.Value, Konv.ObjVoInt(Oe))))
         End With
 
-        Dim iz As New IzvPreglIzvestai(NazSP, NazFajl1, Naslov, PodNaslov, PodNaslovDole, EkranPrinter)
+        Dim iz As New IzvPreglIzvestai(CrRept, StorProc, Naslov, PodNaslov, PodNaslovDole, EkranPrinter)
         iz.Text = Naslov
         iz.OutPutNa = EkranPrinter
 
@@ -325,22 +325,22 @@ Partial Public Class IzvIzvestai
 
         Dim RepCmd As New SqlClient.SqlCommand
 
-        Dim NazSP As String = "plKadrovo"
-        Dim NazFajl1 As String = "pl_Kadrovo"
+        Dim CrRept As String = "plKadrovo"
+        Dim StorProc As String = "pl_Kadrovo"
         Dim Naslov As String = "OP[IREN PREGLED NA VRABOTENI"
         Dim PodNaslov As String = ""
         Dim PodNaslovDole As String = ""
         Dim Rep As String = "x"
 
         If TekParam.Drzava = "KS" Then
-            NazSP = "plKadrovoKS"
+            CrRept = "plKadrovoKS"
             Naslov = "SHQYRTIM GJITHËPËRFSHIRËS I PERSONELIT"
         End If
 
         ' KS and SR are checked separately, and any other country keeps the default procedure and
         ' title.
         If TekParam.Drzava = "SR" Then
-            NazSP = "plKadrovoSR"
+            CrRept = "plKadrovoSR"
             Naslov = "PREGLED ZAPOSLENIH"
         End If
 
@@ -349,7 +349,7 @@ Partial Public Class IzvIzvestai
             .CommandTimeout = TekOpc.TimeOutGolem
             .CommandType = CommandType.StoredProcedure
             .Parameters.Clear()
-            .CommandText = NazFajl1
+            .CommandText = StorProc
             .Parameters.Add(New SqlClient.SqlParameter("@Firma", IIf(Firma = "", System.DBNull.Value, Firma)))
             .Parameters.Add(New SqlClient.SqlParameter("@StrSprema", IIf(StrSprema = "", System.DBNull.Value, StrSprema)))
             .Parameters.Add(New SqlClient.SqlParameter("@RabMesto", IIf(RabMesto = "", System.DBNull.Value, RabMesto)))
@@ -404,7 +404,7 @@ Partial Public Class IzvIzvestai
             PodNaslovDole &= "Op{tina: " & ImeOpstina & vbCrLf
         End If
 
-        Dim iz As New IzvPreglIzvestai(NazSP, NazFajl1, Naslov, PodNaslov, PodNaslovDole, EkranPrinter)
+        Dim iz As New IzvPreglIzvestai(CrRept, StorProc, Naslov, PodNaslov, PodNaslovDole, EkranPrinter)
         iz.Text = Naslov
         iz.OutPutNa = EkranPrinter
 
@@ -427,8 +427,8 @@ Partial Public Class IzvIzvestai
      ByVal TipRez As String, ByVal DatumDo As Date, ByVal Oe As String, Optional ByVal BezPregled As Boolean = False)
 
         Dim RepCmd As New SqlClient.SqlCommand
-        Dim NazSP As String = "plZdravPreglVrab"
-        Dim NazFajl1 As String = "pl_PregZdravpregl"
+        Dim CrRept As String = "plZdravPreglVrab"
+        Dim StorProc As String = "pl_PregZdravpregl"
         Dim Naslov As String = "IZVE[TAJ - ZDRAVSTVENI PREGLEDI"
         Dim PodNaslov As String = ""
         Dim PodNaslovDole As String = ""
@@ -436,12 +436,12 @@ Partial Public Class IzvIzvestai
         Dim Greska As Greski
 
         If TekParam.Drzava = "KS" Then
-            NazSP = "plZdravPreglVrabKS"
+            CrRept = "plZdravPreglVrabKS"
             Naslov = "RAPORTI - KONTROLLE SHËNDETËSORE"
         End If
 
         If TekParam.Drzava = "SR" Then
-            NazSP = "plZdravPreglVrabSR"
+            CrRept = "plZdravPreglVrabSR"
             Naslov = "DOSIE NA ZAPOSLENI"
         End If
 
@@ -462,7 +462,7 @@ Partial Public Class IzvIzvestai
             .CommandTimeout = TekOpc.TimeOutGolem
             .CommandType = CommandType.StoredProcedure
             .Parameters.Clear()
-            .CommandText = NazFajl1
+            .CommandText = StorProc
             .Parameters.Add(New SqlClient.SqlParameter("@Firma", IIf(Firma = "", System.DBNull.Value, Firma)))
             .Parameters.Add(New SqlClient.SqlParameter("@Rabotnik", IIf(Rabotnik = "", System.DBNull.Value, Rabotnik)))
             .Parameters.Add(New SqlClient.SqlParameter("@Datum", Datum))
@@ -480,7 +480,7 @@ Partial Public Class IzvIzvestai
             End If
         End With
 
-        Dim iz As New IzvPreglIzvestai(NazSP, NazFajl1, Naslov, PodNaslov, PodNaslovDole, EkranPrinter)
+        Dim iz As New IzvPreglIzvestai(CrRept, StorProc, Naslov, PodNaslov, PodNaslovDole, EkranPrinter)
         iz.Text = Naslov
         iz.OutPutNa = EkranPrinter
 

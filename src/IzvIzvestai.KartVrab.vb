@@ -17,7 +17,7 @@ Partial Public Class IzvIzvestai
         Dim Izv As IzvPreglIzvestai
         Dim Faktori As String
         Dim Korisnici As String
-        Dim StrCmd As String = "plKartVrab"
+        Dim CrRept As String = "plKartVrab"
         Dim StorProc As String = "pl_KartVrab"
         Dim SoStaz As String = "N"
         Dim Naslov As String = "KARTON ZA LI^EN DOHOD"
@@ -35,23 +35,23 @@ Partial Public Class IzvIzvestai
         ' The report follows both SoBruto and country, while the stored procedure stays
         ' pl_KartVrab for every combination.
         If SoBruto = True Then
-            StrCmd = "plKartVrabSoBruto"
+            CrRept = "plKartVrabSoBruto"
             If TekParam.Drzava = "SR" Then
-                StrCmd = "plKartVrabSoBrutoSR"
+                CrRept = "plKartVrabSoBrutoSR"
             End If
 
             If TekParam.Drzava = "KS" Then
-                StrCmd = "plKartVrabSoBrutoKS"
+                CrRept = "plKartVrabSoBrutoKS"
             End If
 
         Else
-            StrCmd = "plKartVrab"
+            CrRept = "plKartVrab"
             If TekParam.Drzava = "SR" Then
-                StrCmd = "plKartVrabSR"
+                CrRept = "plKartVrabSR"
             End If
 
             If TekParam.Drzava = "KS" Then
-                StrCmd = "plKartVrabKS"
+                CrRept = "plKartVrabKS"
             End If
 
         End If
@@ -85,7 +85,7 @@ Partial Public Class IzvIzvestai
             SoStaz = "D"
         End If
 
-        Izv = New IzvPreglIzvestai(StrCmd, StorProc, Naslov, Faktori, Korisnici, EkranPrinter)
+        Izv = New IzvPreglIzvestai(CrRept, StorProc, Naslov, Faktori, Korisnici, EkranPrinter)
         Izv.Text = Naslov
         Izv.OutPutNa = EkranPrinter
         Izv.Orientacija = "L"
@@ -131,7 +131,7 @@ Partial Public Class IzvIzvestai
         Dim Izv As IzvPreglIzvestai
         Dim Faktori As String
         Dim Korisnici As String
-        Dim StrCmd As String = "plKartVrab"
+        Dim CrRept As String = "plKartVrab"
         Dim StorProc As String = "pl_KartVrab"
         Dim SoStaz As String = "N"
         Dim Naslov As String = "KARTON ZA LI^EN DOHOD"
@@ -147,23 +147,23 @@ Partial Public Class IzvIzvestai
         End If
 
         If SoBruto = True Then
-            StrCmd = "plKartVrabSoBruto"
+            CrRept = "plKartVrabSoBruto"
             If TekParam.Drzava = "SR" Then
-                StrCmd = "plKartVrabSoBrutoSR"
+                CrRept = "plKartVrabSoBrutoSR"
             End If
 
             If TekParam.Drzava = "KS" Then
-                StrCmd = "plKartVrabSoBrutoKS"
+                CrRept = "plKartVrabSoBrutoKS"
             End If
 
         Else
-            StrCmd = "plKartVrab"
+            CrRept = "plKartVrab"
             If TekParam.Drzava = "SR" Then
-                StrCmd = "plKartVrabSR"
+                CrRept = "plKartVrabSR"
             End If
 
             If TekParam.Drzava = "KS" Then
-                StrCmd = "plKartVrabKS"
+                CrRept = "plKartVrabKS"
             End If
 
         End If
@@ -194,7 +194,7 @@ Partial Public Class IzvIzvestai
         End If
 
 
-        Izv = New IzvPreglIzvestai(StrCmd, StorProc, Naslov, Faktori, Korisnici, EkranPrinter)
+        Izv = New IzvPreglIzvestai(CrRept, StorProc, Naslov, Faktori, Korisnici, EkranPrinter)
         Izv.Text = Naslov
         Izv.OutPutNa = EkranPrinter
         Izv.Orientacija = "L"
@@ -218,7 +218,7 @@ Partial Public Class IzvIzvestai
         Dim Izv As IzvPreglIzvestai
         Dim Faktori As String
         Dim Korisnici As String
-        Dim StrCmd As String = "plStatIzv"
+        Dim CrRept As String = "plStatIzv"
         Dim StorProc As String = "pl_StatIzv"
         Dim Naslov As String = "STATISTI^KI IZVE[TAJ"
 
@@ -226,7 +226,7 @@ Partial Public Class IzvIzvestai
         Korisnici = ""
 
         If TekParam.Drzava = "KS" Then
-            StrCmd = "plStatIzvKS"
+            CrRept = "plStatIzvKS"
             Naslov = "RAPORTI STATISTIKOR"
         End If
 
@@ -263,7 +263,7 @@ Partial Public Class IzvIzvestai
 
         End With
 
-        Izv = New IzvPreglIzvestai(StrCmd, StorProc, Naslov, Faktori, Korisnici, EkranPrinter)
+        Izv = New IzvPreglIzvestai(CrRept, StorProc, Naslov, Faktori, Korisnici, EkranPrinter)
         Izv.Text = Naslov
         Izv.OutPutNa = EkranPrinter
 
@@ -285,17 +285,17 @@ Partial Public Class IzvIzvestai
         Dim Izv As IzvPreglIzvestai
         Dim Faktori As String
         Dim Filtri As String
-        Dim StrCmd As String = "plGodPrijava"
+        Dim CrRept As String = "plGodPrijava"
         Dim StorProc As String = "pl_GodPrijava"
         Dim Naslov As String = "GODI[NA PRIJAVA"
         Dim PomF As Greski
         Faktori = ""
         Filtri = ""
-        StrCmd = "plGodPrijava"
+        CrRept = "plGodPrijava"
 
         If TekParam.Drzava = "KS" Then
             Naslov = "AKUZAT VJETORE"
-            StrCmd = "plGodPrijavaKS"
+            CrRept = "plGodPrijavaKS"
         End If
 
         If Firma = "" Then
@@ -339,7 +339,7 @@ Partial Public Class IzvIzvestai
 
         End With
 
-        Izv = New IzvPreglIzvestai(StrCmd, StorProc, Naslov, Faktori, Filtri, EkranPrinter)
+        Izv = New IzvPreglIzvestai(CrRept, StorProc, Naslov, Faktori, Filtri, EkranPrinter)
         Izv.Text = Naslov
         Izv.OutPutNa = EkranPrinter
         Izv.Orientacija = "L"
@@ -361,7 +361,7 @@ Partial Public Class IzvIzvestai
         Dim Izv As IzvPreglIzvestai
         Dim Faktori As String
         Dim Korisnici As String
-        Dim StrCmd As String = "plEvalRabot"
+        Dim CrRept As String = "plEvalRabot"
         Dim StorProc As String = "pl_EvalRabot"
         Dim Naslov As String = "PODATOCI ZA EVALUACIJA"
         Dim PomF As Greski
@@ -369,28 +369,28 @@ Partial Public Class IzvIzvestai
         Korisnici = ""
 
         If TekParam.Drzava = "KS" Then
-            StrCmd = "plEvalRabotKS"
+            CrRept = "plEvalRabotKS"
             Naslov = "TË DHËNAT E VLERËSIMIT"
         End If
 
         ' Filtriraj picks both the report and the procedure: plEvalRabotOsn with pl_EvalRabot, or
         ' plEvalRabot with pl_EvalRabotAVG. KS picks its layout of each below.
         If Filtriraj = True Then
-            StrCmd = "plEvalRabotOsn"
+            CrRept = "plEvalRabotOsn"
             StorProc = "pl_EvalRabot"
         Else
-            StrCmd = "plEvalRabot"
+            CrRept = "plEvalRabot"
             StorProc = "pl_EvalRabotAVG"
         End If
 
         ' SR replaces only the report and title. The procedure chosen by Filtriraj stays.
         If TekParam.Drzava = "SR" Then
-            StrCmd = "plEvalRabotSR"
+            CrRept = "plEvalRabotSR"
             Naslov = "PODATCI ZA EVALUACIJU"
         End If
 
         If TekParam.Drzava = "KS" Then
-            StrCmd = IIf(Filtriraj, "plEvalRabotOsnKS", "plEvalRabotKS")
+            CrRept = IIf(Filtriraj, "plEvalRabotOsnKS", "plEvalRabotKS")
         End If
 
 
@@ -422,7 +422,7 @@ Partial Public Class IzvIzvestai
         ' The date line is appended after any unit line, with both dates written as dd/MM/yyyy.
         Faktori = Faktori & "Datum na evaluacija od " & Format(Datum, "dd/MM/yyyy") & " do " & Format(DatumDo, "dd/MM/yyyy") & vbCrLf
 
-        Izv = New IzvPreglIzvestai(StrCmd, StorProc, Naslov, Faktori, Korisnici, EkranPrinter)
+        Izv = New IzvPreglIzvestai(CrRept, StorProc, Naslov, Faktori, Korisnici, EkranPrinter)
         Izv.Text = Naslov
         Izv.OutPutNa = EkranPrinter
         ' The unfiltered averaged view prints in landscape; the filtered one keeps the default
@@ -450,7 +450,7 @@ Partial Public Class IzvIzvestai
         Dim Izv As IzvPreglIzvestai
         Dim Faktori As String
         Dim Filtri As String
-        Dim StrCmd As String = "plPregVnZadr"
+        Dim CrRept As String = "plPregVnZadr"
         Dim StorProc As String = "pl_PregVnZadr"
         Dim Naslov As String = "PREGLED NA VNESENI ZADR[KI"
         Dim orijentacija As String = "P"
@@ -460,12 +460,12 @@ Partial Public Class IzvIzvestai
 
         If TekParam.Drzava = "SR" Then
             Naslov = "PREGLED UNETIH OBUSTAVA"
-            StrCmd = "plPregVnZadrSR"
+            CrRept = "plPregVnZadrSR"
         End If
 
         If TekParam.Drzava = "KS" Then
             Naslov = "SHQYRTIM PËRFSHIRË FITIMET"
-            StrCmd = "plPregVnZadrKS"
+            CrRept = "plPregVnZadrKS"
         End If
 
         ' The year-month goes into the filter text as entered, followed by a line break.
@@ -518,7 +518,7 @@ Partial Public Class IzvIzvestai
 
         End With
 
-        Izv = New IzvPreglIzvestai(StrCmd, StorProc, Naslov, Faktori, Filtri, EkranPrinter)
+        Izv = New IzvPreglIzvestai(CrRept, StorProc, Naslov, Faktori, Filtri, EkranPrinter)
         Izv.Text = Naslov
         Izv.OutPutNa = EkranPrinter
         Izv.Orientacija = orijentacija

@@ -12,26 +12,26 @@ Partial Public Class IzvIzvestai
         Dim Tekst As String
         Dim TekstIzgled, Param, TekstPodnozje As String
         Dim nizErr As Greski
-        Dim ImeSP, rs As String
+        Dim CrRept, StorProc As String
 
-        ' ImeSP is only the first constructor argument. rs is what the command runs, and the
-        ' country checks never change rs here, so every country executes pl_Potvrda.
-        ImeSP = "plPotvrda"
-        rs = "pl_Potvrda"
+        ' CrRept is only the first constructor argument. StorProc is what the command runs, and the
+        ' country checks never change StorProc here, so every country executes pl_Potvrda.
+        CrRept = "plPotvrda"
+        StorProc = "pl_Potvrda"
         Tekst = "POTVRDA ZA VRABOTEN"
         TekstIzgled = ""
         Param = ""
         TekstPodnozje = ""
 
-        ' A non-empty CijaPotvrda setting is trimmed and later appended to ImeSP.
+        ' A non-empty CijaPotvrda setting is trimmed and later appended to CrRept.
         TekstIzgled = TekParam.ZemiStr("CijaPotvrda").Trim
         If TekParam.Drzava = "SR" Then
             Tekst = "POTVRDA"
-            ImeSP = "plPotvrdaSR"
+            CrRept = "plPotvrdaSR"
         End If
         If TekParam.Drzava = "KS" Then
             Tekst = "CERTIFIKATËN E PUNONJËSIT"
-            ImeSP = "plPotvrdaKS"
+            CrRept = "plPotvrdaKS"
         End If
 
         ' The employee line appears in the header only if the lookup succeeds. The query still
@@ -49,7 +49,7 @@ Partial Public Class IzvIzvestai
             .CommandType = CommandType.StoredProcedure
 
             .Parameters.Clear()
-            .CommandText = rs
+            .CommandText = StorProc
 
             ' IIf is an ordinary function and evaluates both branches, so the conversion runs even
             ' when the code is empty. Only the result is discarded.
@@ -68,18 +68,18 @@ Partial Public Class IzvIzvestai
         ' plPotvrdaPoMeseci, not plPotvrdaSR.
         If VkMes = "M" Then
             If TekParam.Drzava = "KS" Then
-                ImeSP = "plPotvrdaPoMeseciKS"
+                CrRept = "plPotvrdaPoMeseciKS"
             Else
-                ImeSP = "plPotvrdaPoMeseci"
+                CrRept = "plPotvrdaPoMeseci"
             End If
 
         End If
-        ' The suffix must be appended after every assignment to ImeSP. Moving it above the VkMes
-        ' block would lose it, because that block replaces ImeSP. For example, a CijaPotvrda
+        ' The suffix must be appended after every assignment to CrRept. Moving it above the VkMes
+        ' block would lose it, because that block replaces CrRept. For example, a CijaPotvrda
         ' setting of "2" with KS monthly gives plPotvrdaPoMeseciKS2.
-        If TekstIzgled <> "" Then ImeSP = ImeSP & TekstIzgled
+        If TekstIzgled <> "" Then CrRept = CrRept & TekstIzgled
 
-        repIzv = New IzvPreglIzvestai(ImeSP, rs, Tekst, Param, TekstPodnozje, EkranPrinter)
+        repIzv = New IzvPreglIzvestai(CrRept, StorProc, Tekst, Param, TekstPodnozje, EkranPrinter)
         repIzv.Text = Tekst
         repIzv.OutPutNa = EkranPrinter
         repIzv.PostTekRep(cmdPreg)
@@ -93,29 +93,29 @@ Partial Public Class IzvIzvestai
     End Sub
     Public Shared Sub PreglIsplatnaLista(ByVal EkranPrinter As String, ByVal Sifra_Firma As String, ByVal Sifra_Rab As String, ByVal DatDo As String, _
                                          ByVal OE As String, ByVal Podred As String)
-        Dim Param, rs As String
+        Dim Param, StorProc As String
         Dim cmd As New SqlCommand
         Dim repIzv As IzvPreglIzvestai
-        Dim Tekst, ImeSP, TekstIzgled, JaveliSobraniByRab As String
+        Dim Tekst, CrRept, TekstIzgled, JaveliSobraniByRab As String
         Dim TekstPodnozje As String
-        ImeSP = "plIsplatnaSmetka"
-        rs = "pl_IsplatnaSmetka"
+        CrRept = "plIsplatnaSmetka"
+        StorProc = "pl_IsplatnaSmetka"
         Tekst = "ISPLATNA LISTA"
         TekstIzgled = ""
         Param = ""
         JaveliSobraniByRab = "x"
         TekstPodnozje = ""
 
-        ' A non-empty CijaIspLista setting is appended to ImeSP after the ordering and country
+        ' A non-empty CijaIspLista setting is appended to CrRept after the ordering and country
         ' choices.
         TekstIzgled = TekParam.ZemiStr("CijaIspLista").Trim
         If Sifra_Rab <> "" Then JaveliSobraniByRab = "D"
-        If Podred = "I" Then ImeSP = "plIsplatnaSmetIme"
+        If Podred = "I" Then CrRept = "plIsplatnaSmetIme"
         ' The KS check comes after the Podred check, so in KS the "I" ordering has no effect on
-        ' ImeSP.
+        ' CrRept.
         If TekParam.Drzava = "KS" Then
             Tekst = "CERTIFIKATËN E PUNONJËSIT"
-            ImeSP = "plIsplatnaSmetkaKS"
+            CrRept = "plIsplatnaSmetkaKS"
         End If
 
         'Stored procedure naziv: PL_IsplatnaSmetka
@@ -132,7 +132,7 @@ Partial Public Class IzvIzvestai
             .CommandType = CommandType.StoredProcedure
             .Parameters.Clear()
 
-            .CommandText = rs
+            .CommandText = StorProc
 
             .Parameters.Add(New SqlParameter("@Sifra_Firma", IIf(Sifra_Firma = "", DBNull.Value, Konv.ObjVoInt(Sifra_Firma))))
             .Parameters.Add(New SqlParameter("@Sif_Rabot", IIf(Sifra_Rab = "", DBNull.Value, Konv.ObjVoInt(Sifra_Rab))))
@@ -143,9 +143,9 @@ Partial Public Class IzvIzvestai
             If TekParam.ZemiStr("ImaBenStaz") = "D" Then .Parameters.Add(New SqlParameter("@BenStaz", "D"))
         End With
 
-        If TekstIzgled <> "" Then ImeSP = ImeSP & TekstIzgled
+        If TekstIzgled <> "" Then CrRept = CrRept & TekstIzgled
 
-        repIzv = New IzvPreglIzvestai(ImeSP, rs, Tekst, Param, TekstPodnozje, EkranPrinter)
+        repIzv = New IzvPreglIzvestai(CrRept, StorProc, Tekst, Param, TekstPodnozje, EkranPrinter)
         repIzv.Text = Tekst
         repIzv.OutPutNa = EkranPrinter
         repIzv.PostTekRep(cmd)
@@ -165,15 +165,15 @@ Partial Public Class IzvIzvestai
         Dim Tekst, Param As String
         Dim TekstIzgled As String
         Dim nizErr As Greski
-        Dim rs As String
-        Dim ImeSP As String = "plRabotnik"
-        rs = "pl_DajRabotnik"
+        Dim StorProc As String
+        Dim CrRept As String = "plRabotnik"
+        StorProc = "pl_DajRabotnik"
         Tekst = "SPISOK NA VRABOTENI"
         Param = ""
         TekstIzgled = ""
         If TekParam.Drzava = "KS" Then
             Tekst = "LISTA E TË PUNËSUARVE"
-            ImeSP = "plRabotnikKS"
+            CrRept = "plRabotnikKS"
         End If
 
         ' Header lines for the unit and the program are added only when the lookup finds them. The
@@ -208,7 +208,7 @@ Partial Public Class IzvIzvestai
             .CommandType = CommandType.StoredProcedure
             .Parameters.Clear()
 
-            .CommandText = rs
+            .CommandText = StorProc
 
             .Parameters.Add(New SqlParameter("@Sifra_Firma", IIf(Sifra_Firma = "", DBNull.Value, Konv.ObjVoInt(Sifra_Firma))))
             .Parameters.Add(New SqlParameter("@Rab_Odnos", RabOdnos))
@@ -239,9 +239,9 @@ Partial Public Class IzvIzvestai
             .Parameters.Add(New SqlParameter("@Invalid", Invalid))
         End With
 
-        ' The second argument is the literal "Rabotnik", not rs. The command still runs
+        ' The second argument is the literal "Rabotnik", not StorProc. The command still runs
         ' pl_DajRabotnik. TekstIzgled is always empty here.
-        repIzv = New IzvPreglIzvestai(ImeSP, "Rabotnik", Tekst, Param, TekstIzgled, EkranPrinter)
+        repIzv = New IzvPreglIzvestai(CrRept, "Rabotnik", Tekst, Param, TekstIzgled, EkranPrinter)
         repIzv.Text = Tekst
         repIzv.OutPutNa = EkranPrinter
         repIzv.PostTekRep(cmd)
@@ -260,9 +260,9 @@ Partial Public Class IzvIzvestai
         Dim cmd As New SqlCommand
         Dim SoPodrobno As String
         Dim repIzv As IzvPreglIzvestai
-        Dim Tekst, ImeSP, TekstIzgled, rs As String
-        ImeSP = "plRekapZadrski"
-        rs = "pl_zadrskizanalozi"
+        Dim Tekst, CrRept, TekstIzgled, StorProc As String
+        CrRept = "plRekapZadrski"
+        StorProc = "pl_zadrskizanalozi"
         Tekst = "REKAPITULACIJA NA ZADR[KI"
         TekstIzgled = ""
         Param = ""
@@ -270,11 +270,11 @@ Partial Public Class IzvIzvestai
 
         If TekParam.Drzava = "SR" Then
             Tekst = "REKAPITULACIJA OBUSTAVA"
-            ImeSP = "plRekapZadrskiSR"
+            CrRept = "plRekapZadrskiSR"
         End If
         If TekParam.Drzava = "KS" Then
             Tekst = "PERMBLEDHJE BURIM"
-            ImeSP = "plRekapZadrskiKS"
+            CrRept = "plRekapZadrskiKS"
         End If
 
         ' bez detali 
@@ -293,7 +293,7 @@ Partial Public Class IzvIzvestai
             .CommandType = CommandType.StoredProcedure
             .Parameters.Clear()
 
-            .CommandText = rs
+            .CommandText = StorProc
 
             .Parameters.Add(New SqlParameter("@Sifra_Firma", IIf(Firma = "", DBNull.Value, Konv.ObjVoStr(Firma))))
             .Parameters.Add(New SqlParameter("@Sifra_Oe", IIf(OrgEd = "", DBNull.Value, Konv.ObjVoStr(OrgEd))))
@@ -307,7 +307,7 @@ Partial Public Class IzvIzvestai
 
         End With
 
-        repIzv = New IzvPreglIzvestai(ImeSP, rs, Tekst, Param, TekstIzgled, EkranPrinter)
+        repIzv = New IzvPreglIzvestai(CrRept, StorProc, Tekst, Param, TekstIzgled, EkranPrinter)
         repIzv.Text = Tekst
         repIzv.OutPutNa = EkranPrinter
 
@@ -329,17 +329,17 @@ Partial Public Class IzvIzvestai
 
         Dim repIzv As IzvPreglIzvestai
         Dim cmd As New SqlCommand
-        Dim Tekst, ImeSP, Param, rs, TekstIzgled As String
+        Dim Tekst, CrRept, Param, StorProc, TekstIzgled As String
         Dim Error1 As Greski
 
-        ImeSP = "plRekapZadrskiOe"
-        rs = "pl_RekapZadrskiOe"
+        CrRept = "plRekapZadrskiOe"
+        StorProc = "pl_RekapZadrskiOe"
         Tekst = "PREGLED NA ZADR{KI PO ORGANIZACIONI EDINICI"
         TekstIzgled = ""
         Param = ""
 
         If TekParam.Drzava = "KS" Then
-            ImeSP = "plRekapZadrskiOeKS"
+            CrRept = "plRekapZadrskiOeKS"
             Tekst = "PASQYRË E ZBRITJEVE PËR NJËSITË"
         End If
         If Firma = "" Then
@@ -363,7 +363,7 @@ Partial Public Class IzvIzvestai
             .CommandType = CommandType.StoredProcedure
             .Parameters.Clear()
 
-            .CommandText = rs
+            .CommandText = StorProc
             .Parameters.Add(New SqlParameter("@Sifra_Firma", IIf(Firma = "", DBNull.Value, Konv.ObjVoInt(Firma))))
             .Parameters.Add(New SqlParameter("@Sif_Zadr", IIf(Zadr = "", DBNull.Value, Konv.ObjVoInt(Zadr))))
             .Parameters.Add(New SqlParameter("@GodMes", GodMes))
@@ -374,7 +374,7 @@ Partial Public Class IzvIzvestai
         If OrgEd <> "" Then
             Param = Param & "za org. ed " & ImeOrgEd & vbCrLf
         End If
-        repIzv = New IzvPreglIzvestai(ImeSP, rs, Tekst, Param, TekstIzgled, EkranPrinter)
+        repIzv = New IzvPreglIzvestai(CrRept, StorProc, Tekst, Param, TekstIzgled, EkranPrinter)
         repIzv.Text = Tekst
         repIzv.OutPutNa = EkranPrinter
         ' Landscape is set only for this report, and before PostTekRep and Startuvaj.
@@ -393,13 +393,13 @@ Partial Public Class IzvIzvestai
         Dim Param As String
 
         Dim cmd As New SqlCommand
-        Dim rs, Del As String
+        Dim StorProc, Del As String
         Dim repIzv As IzvPreglIzvestai
         Dim nizErr, nizErr2 As Greski
-        Dim Tekst, ImeSP, Dejnost, Mat_Br As String
+        Dim Tekst, CrRept, Dejnost, Mat_Br As String
         Dim Smetka, Danocen As String
-        ImeSP = "plRekapPlata"
-        rs = "pl_RekapPlata"
+        CrRept = "plRekapPlata"
+        StorProc = "pl_RekapPlata"
         Tekst = "REKAPITULACIJA NA PLATA"
         Param = ""
         Del = ""
@@ -425,8 +425,8 @@ Partial Public Class IzvIzvestai
             Del = Del & "Ra~un isplatioca: " & Smetka & vbCrLf
             Del = Del & "Sifra detalnosti ispl: " & Dejnost
 
-            ImeSP = "plRekapPlataSR"
-            rs = "pl_RekapPlataSR"
+            CrRept = "plRekapPlataSR"
+            StorProc = "pl_RekapPlataSR"
             Tekst = "REKAPITULACIJA POREZA I DOPRINOSA NA LI^NA PRIMANJA"
         End If
         If TekParam.Drzava = "KS" Then
@@ -435,8 +435,8 @@ Partial Public Class IzvIzvestai
             Del = Del & "Pagues faturën: " & Smetka & vbCrLf
             Del = Del & "Pagesa identifikimit: " & Dejnost
 
-            ImeSP = "plRekapPlataKS"
-            rs = "pl_RekapPlataKS"
+            CrRept = "plRekapPlataKS"
+            StorProc = "pl_RekapPlataKS"
             Tekst = "PËRMBLEDHJES DHE KONTRIBUTET E TATIMIT MBI TË ARDHURAT PERSONALE"
         End If
         ' Each unit line is added only if its lookup succeeds. The range lines print as "Za Org.
@@ -460,11 +460,11 @@ Partial Public Class IzvIzvestai
             End If
         End If
 
-        ' This runs after the SR and KS branches and overwrites both rs and ImeSP, so the per-unit
+        ' This runs after the SR and KS branches and overwrites both StorProc and CrRept, so the per-unit
         ' breakdown uses the same procedure in every country. Only Del stays country-specific.
         If PoOrged = DaNe.Da Then
-            rs = "pl_RekapPlata_PoOrgEd"
-            ImeSP = "plRekapPlataPoOrged"
+            StorProc = "pl_RekapPlata_PoOrgEd"
+            CrRept = "plRekapPlataPoOrged"
         End If
 
         With cmd
@@ -473,7 +473,7 @@ Partial Public Class IzvIzvestai
             .CommandType = CommandType.StoredProcedure
             .Parameters.Clear()
 
-            .CommandText = rs
+            .CommandText = StorProc
             .Parameters.Add(New SqlParameter("@Sifra_Firma", IIf(Firma = 0, DBNull.Value, Konv.ObjVoInt(Firma))))
             .Parameters.Add(New SqlParameter("@GodMes", GodMes))
             .Parameters.Add(New SqlParameter("@Sifra_Oe", IIf(Oe = "", DBNull.Value, Konv.ObjVoInt(Oe))))
@@ -487,7 +487,7 @@ Partial Public Class IzvIzvestai
 
         ' Del fills the footer argument of the constructor. It is empty for any country other than
         ' SR and KS.
-        repIzv = New IzvPreglIzvestai(ImeSP, rs, Tekst, Param, Del, EkranPrinter)
+        repIzv = New IzvPreglIzvestai(CrRept, StorProc, Tekst, Param, Del, EkranPrinter)
         repIzv.Text = Tekst
         repIzv.OutPutNa = EkranPrinter
         repIzv.PostTekRep(cmd)
