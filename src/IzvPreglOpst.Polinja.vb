@@ -78,7 +78,6 @@ Partial Public Class IzvPreglOpst
     ''' bold, right-aligned. The result goes into crTekFont and Align, not a return value.
     ''' </summary>
     Private Sub NajdiFont(ByVal TekPole As IzvIfc.PolinjaReport)
-        Dim ima As String
         Dim iks() As String
         ReDim iks(10)
         Dim Bold As System.Drawing.FontStyle
@@ -86,10 +85,9 @@ Partial Public Class IzvPreglOpst
         ' With an empty Font, crTekFont and Align keep the values from the previously matched
         ' field. Before any field has set them, crTekFont is Nothing.
         If TekPole.Font <> "" Then
-            ima = TekPole.Font
             ' Split replaces the 11-slot array from ReDim, so a font string with fewer than four
             ' comma parts throws IndexOutOfRangeException at iks(2) or iks(3).
-            iks = Split(ima, ",")
+            iks = Split(TekPole.Font, ",")
             If iks(2) = "B" Then
                 Bold = System.Drawing.FontStyle.Bold
             ElseIf iks(2) = "I" Then

@@ -373,8 +373,7 @@ Partial Public Class IzvPreglOpst
     ''' </summary>
     Private Sub Dodaj_1_Rekap(ByVal Tabela As System.Data.DataTable, ByVal Rekap As DataGridIfc.RekapIzv, ByVal wKolkuRediciTabela As Integer, ByVal DetalniRediciGrupa As String)
         Dim mySekoj As String
-        Dim KeyPocetnoPrebrojuvanje As String
-        Dim OstatokNastap, OstatokCount As String
+        Dim OstatokCount As String
         Dim RekapKeyLen As Integer
         Dim BrojNaFakturi As Integer
         Dim SubKey As String
@@ -395,12 +394,10 @@ Partial Public Class IzvPreglOpst
         Dim wImaVrednost As Boolean
         Dim VoKey As String
 
-        KeyPocetnoPrebrojuvanje = Rekap.RekapKluc
-        KeyBroj = KeyPocetnoPrebrojuvanje.Split(" "c)
+        KeyBroj = Rekap.RekapKluc.Split(" "c)
         VoPoleKeyBroj = Rekap.RekapVoPoleKluc.Split(" "c)
 
-        OstatokNastap = Rekap.RekapOstatok
-        OstatokBroj = OstatokNastap.Split(" "c)
+        OstatokBroj = Rekap.RekapOstatok.Split(" "c)
         VoPoleOstatokBroj = Rekap.RekapVoPoleOstatok.Split(" "c)
 
         OstatokCount = Rekap.RekapCount
