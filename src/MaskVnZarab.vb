@@ -126,11 +126,11 @@ Public Class MaskVnZarab
     End Sub
 
     Protected Overrides Sub NacrtajEkran()
-        Dim zz_FontImeL As Font
-        zz_FontImeL = New Font("Tahoma", 10)
+        Dim FontImeL As Font
+        FontImeL = New Font("Tahoma", 10)
 
-        Dim zz_FontImeK As Font
-        zz_FontImeK = New Font("Tahoma", 10)
+        Dim FontImeK As Font
+        FontImeK = New Font("Tahoma", 10)
 
         ' The form is 300 pixels wider when either programs or grid comments are enabled. Program
         ' columns become visible only with programs.
@@ -169,7 +169,7 @@ Public Class MaskVnZarab
 
         DodPoleDesno("m-sumasati", 4, lblImeSumaSati, lblSumaSati)
 
-        lstVnZarab = New NasLstEd("VnZarab", 15, 250, 600, 240, Nothing, True, zz_FontImeL, zz_FontImeK)
+        lstVnZarab = New NasLstEd("VnZarab", 15, 250, 600, 240, Nothing, True, FontImeL, FontImeK)
 
         If TekParam.ZemiStr("ImaKomentarZarab") = "D" Then
             NadoluTekMe(-1)
@@ -183,7 +183,7 @@ Public Class MaskVnZarab
 
             .PocniCrtanje()
             ' Column keys are the names used by Pole, Stavi, OdiNaKolonaTekRedica and
-            ' PoleSetReadOnly. The column order must match the 15-element zz_pole arrays built in
+            ' PoleSetReadOnly. The column order must match the 15-element pole arrays built in
             ' MojVnZarab_DodeliOdObj and PrecrtajGrid.
             .DodajKolona("brprijava", resTek.GetString("m-brprijava"), txtBr_Prijava, 60, False, AddressOf txtBr_Prijava_Izlez)
             .DodajKolona("sifzarab", resTek.GetString("m-sifzar"), txtSif_Zarab, 60, False, AddressOf txtZarab_Izlez)
@@ -390,16 +390,16 @@ Public Class MaskVnZarab
 
 #Region "MojVnZarabDodeliOdObj"
     Private Sub MojVnZarab_DodeliOdObj() Handles MojVnZarab.DodeliOdObj
-        Dim zz_ok As Greski
-        Dim zz_BtF As New BazaRabotnik
+        Dim ok As Greski
+        Dim BtF As New BazaRabotnik
 
         ' *** proverka na pristap do rabotnici
-        If zz_BtF.Podigni(txtSifra_Rab.Text.Trim, PodigniOpcii.Postoecki, zz_ok) Then
+        If BtF.Podigni(txtSifra_Rab.Text.Trim, PodigniOpcii.Postoecki, ok) Then
             ' The access check runs only when the employee loads and the data object is in a
             ' defined state. Without privilege for the employee's unit and firm, the action is
             ' cancelled.
             If Not MojVnZarab.SostObj = SostDataObj.Nedefiniran Then
-                If Not TekKorisnik.ProvDozvOrgTip(zz_BtF.Sifra_Oe, zz_BtF.Sifra_Firma, _
+                If Not TekKorisnik.ProvDozvOrgTip(BtF.Sifra_Oe, BtF.Sifra_Firma, _
                     MojVnZarab.SostObj, False) Then
                     Korisnik.NemaPriv()
                     Ponisti_Akc(True)
@@ -417,38 +417,38 @@ Public Class MaskVnZarab
         ' not share the array.
         ReDim Stavki(UBound(MojVnZarab.StavkiVnZarab))
         Array.Copy(MojVnZarab.StavkiVnZarab, Stavki, UBound(MojVnZarab.StavkiVnZarab) + 1)
-        Dim zz_br As Integer
+        Dim br As Integer
 
         With lstVnZarab
             .PocniCrtanje()
             .BrisiLista()
 
-            Dim zz_i As Integer
+            Dim i As Integer
 
-            Dim zz_pole() As String
-            For zz_br = 0 To UBound(Stavki)
+            Dim pole() As String
+            For br = 0 To UBound(Stavki)
 
                 ' Index order must match the column order set up in NacrtajEkran. The project code
                 ' sits at 6, after the N field at 5.
-                ReDim zz_pole(14)
-                zz_pole(0) = Stavki(zz_br).Br_Prijava
-                zz_pole(1) = Stavki(zz_br).Sif_Zarab
-                zz_pole(2) = Stavki(zz_br).Ime_Zarab
-                zz_pole(3) = Stavki(zz_br).Sif_Progr
-                zz_pole(4) = Stavki(zz_br).Ime_Progr
-                zz_pole(5) = Konv.ObjVoStr(Stavki(zz_br).PoleN)
-                zz_pole(6) = Stavki(zz_br).Sifra_Prj
-                zz_pole(7) = Stavki(zz_br).ImePrj
-                zz_pole(8) = Stavki(zz_br).Sifra_Oe
-                zz_pole(9) = Convert.ToString(Stavki(zz_br).Procent)
-                zz_pole(10) = Convert.ToString(Stavki(zz_br).Sati)
-                zz_pole(11) = Convert.ToString(Stavki(zz_br).Bodovi)
-                zz_pole(12) = Convert.ToString(Stavki(zz_br).Kolicina)
-                zz_pole(13) = Convert.ToString(Stavki(zz_br).Iznos)
-                zz_pole(14) = Konv.ObjVoStr(Stavki(zz_br).KomentG)
+                ReDim pole(14)
+                pole(0) = Stavki(br).Br_Prijava
+                pole(1) = Stavki(br).Sif_Zarab
+                pole(2) = Stavki(br).Ime_Zarab
+                pole(3) = Stavki(br).Sif_Progr
+                pole(4) = Stavki(br).Ime_Progr
+                pole(5) = Konv.ObjVoStr(Stavki(br).PoleN)
+                pole(6) = Stavki(br).Sifra_Prj
+                pole(7) = Stavki(br).ImePrj
+                pole(8) = Stavki(br).Sifra_Oe
+                pole(9) = Convert.ToString(Stavki(br).Procent)
+                pole(10) = Convert.ToString(Stavki(br).Sati)
+                pole(11) = Convert.ToString(Stavki(br).Bodovi)
+                pole(12) = Convert.ToString(Stavki(br).Kolicina)
+                pole(13) = Convert.ToString(Stavki(br).Iznos)
+                pole(14) = Konv.ObjVoStr(Stavki(br).KomentG)
 
-                zz_i += 1
-                .DodajRedica(zz_pole)
+                i += 1
+                .DodajRedica(pole)
 
             Next
             .DodajRedica()
@@ -469,19 +469,19 @@ Public Class MaskVnZarab
 
 #Region "Provera Akcija"
     Protected Overrides Function DrugoProveriAkc() As Boolean
-        Dim zz_OK As Boolean = ProveriStavki()
+        Dim OK As Boolean = ProveriStavki()
 
-        Return zz_OK
+        Return OK
     End Function
 
     Private Function ProveriStavki() As Boolean
-        Dim zz_i, zz_LastNonEmpty, zz_BrStavki As Integer
-        zz_BrStavki = lstVnZarab.BrojNaRedici
-        Dim zz_BrPrijava As String
-        Dim zz_BrSifZar As String
+        Dim i, LastNonEmpty, BrStavki As Integer
+        BrStavki = lstVnZarab.BrojNaRedici
+        Dim BrPrijava As String
+        Dim BrSifZar As String
 
 
-        Dim zz_Greska As New Greski
+        Dim Greska As New Greski
 
         Dim Proc_Ost As Decimal = 0
 
@@ -489,11 +489,11 @@ Public Class MaskVnZarab
 
         oForm.staPrv.Panels(0).Text = ""
 
-        Dim zz_BtF As New BazaRabotnik
+        Dim BtF As New BazaRabotnik
 
         ' --- Smetna br boda na Firma
-        If zz_BtF.Podigni(txtSifra_Rab.Text.Trim, PodigniOpcii.Postoecki, zz_Greska) Then
-            MojVnZarab.Br_Boda = zz_BtF.Br_Boda
+        If BtF.Podigni(txtSifra_Rab.Text.Trim, PodigniOpcii.Postoecki, Greska) Then
+            MojVnZarab.Br_Boda = BtF.Br_Boda
         End If
         ' --- KRAJ  -------------------
 
@@ -501,40 +501,40 @@ Public Class MaskVnZarab
 
         ReDim Stavki(-1)
 
-        If zz_BrStavki > 0 Then
-            ' One slot per grid row plus one. Slot zz_i matches grid row zz_i + 1, because Pole
+        If BrStavki > 0 Then
+            ' One slot per grid row plus one. Slot i matches grid row i + 1, because Pole
             ' counts rows from 1.
-            ReDim Stavki(zz_BrStavki)
+            ReDim Stavki(BrStavki)
 
-            zz_LastNonEmpty = -1
+            LastNonEmpty = -1
 
-            For zz_i = 0 To zz_BrStavki - 1
-                zz_BrSifZar = lstVnZarab.Pole("sifzarab", zz_i + 1).Trim
-                zz_BrPrijava = lstVnZarab.Pole("brprijava", zz_i + 1).Trim
+            For i = 0 To BrStavki - 1
+                BrSifZar = lstVnZarab.Pole("sifzarab", i + 1).Trim
+                BrPrijava = lstVnZarab.Pole("brprijava", i + 1).Trim
                 ' A row is taken only when both code and registration number are filled. Slots of
                 ' other rows stay at their default values and are still handed to MojVnZarab.
-                If Not (zz_BrSifZar = "") And Not (zz_BrPrijava = "") Then
-                    zz_LastNonEmpty = zz_LastNonEmpty + 1
-                    Stavki(zz_i).Sif_Progr = lstVnZarab.Pole("sifprogr", zz_i + 1).Trim
-                    Stavki(zz_i).Ime_Progr = lstVnZarab.Pole("imeprogr", zz_i + 1).Trim
-                    Stavki(zz_i).Sifra_Prj = lstVnZarab.Pole("sifprj", zz_i + 1).Trim
-                    Stavki(zz_i).ImePrj = lstVnZarab.Pole("imeprj", zz_i + 1).Trim
+                If Not (BrSifZar = "") And Not (BrPrijava = "") Then
+                    LastNonEmpty = LastNonEmpty + 1
+                    Stavki(i).Sif_Progr = lstVnZarab.Pole("sifprogr", i + 1).Trim
+                    Stavki(i).Ime_Progr = lstVnZarab.Pole("imeprogr", i + 1).Trim
+                    Stavki(i).Sifra_Prj = lstVnZarab.Pole("sifprj", i + 1).Trim
+                    Stavki(i).ImePrj = lstVnZarab.Pole("imeprj", i + 1).Trim
 
-                    Stavki(zz_i).Br_Prijava = zz_BrPrijava
-                    Stavki(zz_i).Sif_Zarab = zz_BrSifZar
-                    Stavki(zz_i).Ime_Zarab = lstVnZarab.Pole("imezarab", zz_i + 1).Trim
-                    Stavki(zz_i).Sifra_Oe = lstVnZarab.Pole("sifoe", zz_i + 1).Trim
-                    Stavki(zz_i).Procent = Konv.ObjVoDec(lstVnZarab.Pole("procent", zz_i + 1))
-                    Stavki(zz_i).Sati = Konv.ObjVoInt(lstVnZarab.Pole("sati", zz_i + 1))
-                    Stavki(zz_i).Bodovi = Konv.ObjVoDec(lstVnZarab.Pole("bodovi", zz_i + 1))
-                    Stavki(zz_i).Kolicina = Konv.ObjVoDec(lstVnZarab.Pole("kolic", zz_i + 1))
-                    Stavki(zz_i).Iznos = Konv.ObjVoDec(lstVnZarab.Pole("iznos", zz_i + 1))
-                    Stavki(zz_i).KomentG = Konv.ObjVoStr(lstVnZarab.Pole("komentar", zz_i + 1))
-                    Stavki(zz_i).PoleN = Konv.ObjVoStr(lstVnZarab.Pole("polen", zz_i + 1))
+                    Stavki(i).Br_Prijava = BrPrijava
+                    Stavki(i).Sif_Zarab = BrSifZar
+                    Stavki(i).Ime_Zarab = lstVnZarab.Pole("imezarab", i + 1).Trim
+                    Stavki(i).Sifra_Oe = lstVnZarab.Pole("sifoe", i + 1).Trim
+                    Stavki(i).Procent = Konv.ObjVoDec(lstVnZarab.Pole("procent", i + 1))
+                    Stavki(i).Sati = Konv.ObjVoInt(lstVnZarab.Pole("sati", i + 1))
+                    Stavki(i).Bodovi = Konv.ObjVoDec(lstVnZarab.Pole("bodovi", i + 1))
+                    Stavki(i).Kolicina = Konv.ObjVoDec(lstVnZarab.Pole("kolic", i + 1))
+                    Stavki(i).Iznos = Konv.ObjVoDec(lstVnZarab.Pole("iznos", i + 1))
+                    Stavki(i).KomentG = Konv.ObjVoStr(lstVnZarab.Pole("komentar", i + 1))
+                    Stavki(i).PoleN = Konv.ObjVoStr(lstVnZarab.Pole("polen", i + 1))
                 End If
-            Next zz_i
+            Next i
 
-            ReDim Preserve Stavki(zz_BrStavki)
+            ReDim Preserve Stavki(BrStavki)
 
             MojVnZarab.StavkiVnZarab = Stavki
 
@@ -557,8 +557,8 @@ Public Class MaskVnZarab
         If ImaBoled Then
 
             With lstVnZarab
-                For zz_i = 1 To .BrojNaRedici
-                    If lstVnZarab.Pole("sifzarab", zz_i).Trim = "110" Then
+                For i = 1 To .BrojNaRedici
+                    If lstVnZarab.Pole("sifzarab", i).Trim = "110" Then
                         lstVnZarab.Stavi("sati", BrRed110, Konv.ObjVoStr(sati110 - SumaSatiBoled))
                         If BrRed110 > 0 AndAlso BrRed110 <= UBound(Stavki) Then
                             Stavki(BrRed110 - 1).Sati = sati110 - SumaSatiBoled
@@ -597,15 +597,15 @@ Public Class MaskVnZarab
     Private Sub txtGodMes_Validated(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtGodMes.Validated
         ' BAZA PODATOCI
         MojVnZarab.GodMes = Me.txtGodMes.Text           ' Pole : GodMes Tip : nvarchar
-        Dim zz_Subquery As String
+        Dim Subquery As String
         If txtSifra_Rab.Text.Trim <> "" Then
             ' Employment periods and attendance are reloaded on every month change, but only when
             ' an employee is entered.
             ProveriStavkiStaz()
             PodigniEvPrisutnost(txtSifra_Rab.Text.Trim, txtGodMes.Text.Trim)
-            Dim zz_cmd As New System.Data.SqlClient.SqlCommand
+            Dim cmd As New System.Data.SqlClient.SqlCommand
             Try
-                With zz_cmd
+                With cmd
 
                     .Connection = cn
                     .CommandType = CommandType.StoredProcedure
@@ -623,12 +623,12 @@ Public Class MaskVnZarab
                     .Parameters("@TukaE").Value = ""
 
                     .ExecuteNonQuery()
-                    zz_Subquery = Konv.ObjVoStr(.Parameters("@TukaE").Value)
+                    Subquery = Konv.ObjVoStr(.Parameters("@TukaE").Value)
                 End With
             Catch oExc As Exception
                 MsgBox(oExc.Message & oExc.Source & oExc.GetBaseException.ToString)
             End Try
-            If zz_Subquery = "N" Then
+            If Subquery = "N" Then
                 Msg.Por("rabnetuka")
                 Me.ActiveControl = txtSifra_Rab
             End If
@@ -638,11 +638,11 @@ Public Class MaskVnZarab
 
         '---------------------------
         If txtGodMes.Text.Trim <> "" And lblSifra_Firma.Text.Trim <> "" Then
-            Dim zz_bp As New BazaPodMes
-            Dim zz_ok As Greski
+            Dim bp As New BazaPodMes
+            Dim ok As Greski
             Dim SatiMes As Integer
-            If zz_bp.Podigni1(txtGodMes.Text, lblSifra_Firma.Text.Trim, PodigniOpcii.Postoecki, zz_ok) Then
-                SatiMes = Konv.ObjVoInt(zz_bp.Sati_Mes)
+            If bp.Podigni1(txtGodMes.Text, lblSifra_Firma.Text.Trim, PodigniOpcii.Postoecki, ok) Then
+                SatiMes = Konv.ObjVoInt(bp.Sati_Mes)
             End If
             Dim x As String = lblNetoPlata.Text
 
@@ -668,38 +668,38 @@ Public Class MaskVnZarab
         BrBoda = 0
         '-----------------------------
         If mSifRab <> "" Then
-            Dim zz_ok As Greski
-            Dim zz_BtF As New BazaRabotnik
-            Dim zz_BtFrm As New BazaFirmi
+            Dim ok As Greski
+            Dim BtF As New BazaRabotnik
+            Dim BtFrm As New BazaFirmi
 
-            zz_BtF.ImeBridanoSifra = True
+            BtF.ImeBridanoSifra = True
 
-            If zz_BtF.Podigni(txtSifra_Rab.Text.Trim, PodigniOpcii.Postoecki, zz_ok) Then
+            If BtF.Podigni(txtSifra_Rab.Text.Trim, PodigniOpcii.Postoecki, ok) Then
 
-                lblSifra_Firma.Text = zz_BtF.Sifra_Firma
-                lblIme_Firma.Text = zz_BtF.ImeFirma
+                lblSifra_Firma.Text = BtF.Sifra_Firma
+                lblIme_Firma.Text = BtF.ImeFirma
                 MojVnZarab.Sifra_Firma = lblSifra_Firma.Text
-                bSifOEOdRab = zz_BtF.Sifra_Oe
-                lblVidStaz.Text = zz_BtF.Vid_Staz
+                bSifOEOdRab = BtF.Sifra_Oe
+                lblVidStaz.Text = BtF.Vid_Staz
                 ' lblNetoPlata shows the employee's Br_Boda. The hourly rate in
                 ' txtGodMes_Validated divides that value.
-                lblNetoPlata.Text = Konv.ObjVoStr(zz_BtF.Br_Boda)
-                MojVnZarab.Br_Boda = zz_BtF.Br_Boda
+                lblNetoPlata.Text = Konv.ObjVoStr(BtF.Br_Boda)
+                MojVnZarab.Br_Boda = BtF.Br_Boda
 
             End If
-            If zz_BtFrm.Podigni(zz_BtF.Sifra_Firma, PodigniOpcii.Postoecki, zz_ok) Then
+            If BtFrm.Podigni(BtF.Sifra_Firma, PodigniOpcii.Postoecki, ok) Then
                 ' The firm's current period overwrites whatever month was typed, once the employee
                 ' is validated.
-                If zz_BtFrm.Tek_GodMes_Pres <> "" Then
-                    txtGodMes.Text = zz_BtFrm.Tek_GodMes_Pres
+                If BtFrm.Tek_GodMes_Pres <> "" Then
+                    txtGodMes.Text = BtFrm.Tek_GodMes_Pres
                 End If
             End If
 
             'prezemanje na podatokot ime za oe
-            If zz_BtF.Sifra_Oe <> "" Then
-                Dim zz_oe As New BazaOrgEd
-                If zz_oe.Podigni(zz_BtF.Sifra_Oe, PodigniOpcii.Postoecki, zz_ok) Then
-                    lblImeOe.Text = zz_oe.ImeOE
+            If BtF.Sifra_Oe <> "" Then
+                Dim oe As New BazaOrgEd
+                If oe.Podigni(BtF.Sifra_Oe, PodigniOpcii.Postoecki, ok) Then
+                    lblImeOe.Text = oe.ImeOE
                 End If
             End If
             '---KOREKCIJA-- ako ima korekcija da se izbrise---
@@ -742,7 +742,7 @@ Public Class MaskVnZarab
     ' ------------ dodadeno 09.08.06
     Private Function txtZarab_Izlez() As Boolean
 
-        Dim zz_Ok As Greski
+        Dim Ok As Greski
         Dim KadeDupla As Integer
         Dim wBrPr As String = txtBr_Prijava.Text.Trim
         Dim wSifZ As String = txtSif_Zarab.Text.Trim
@@ -778,7 +778,7 @@ Public Class MaskVnZarab
         If txtSifra_Oe.Text = "" Then txtSifra_Oe.Text = bSifOEOdRab
 
         Dim FoZar As New BazaZarab
-        If FoZar.Podigni(wSifZ, PodigniOpcii.Postoecki, zz_Ok) Then
+        If FoZar.Podigni(wSifZ, PodigniOpcii.Postoecki, Ok) Then
             txtProcent.Text = FoZar.Procent.ToString
         End If
 
@@ -1061,30 +1061,30 @@ Public Class MaskVnZarab
     Private Function ProvIstaZar(ByVal wSifProgr As String, ByVal wSifPrj As String, ByVal wBrPrijava As String, ByVal wSifZarab As String, ByVal NaKojaRedica As Integer, ByRef KadeDupla As Integer) As Boolean
         ' With code, registration and project all empty, nothing is treated as a duplicate.
         If wSifZarab = "" And wBrPrijava = "" And wSifPrj = "" Then Return False
-        Dim zz_i As Integer
-        Dim zz_BrPrijava, zz_SifZarab As String
-        Dim zz_SifProgr, zz_sifprj As String
+        Dim i As Integer
+        Dim BrPrijava, SifZarab As String
+        Dim SifProgr, sifprj As String
         With lstVnZarab
 
 
-            For zz_i = 1 To .BrojNaRedici
+            For i = 1 To .BrojNaRedici
 
-                zz_SifProgr = .Pole("sifprogr", zz_i)
-                zz_sifprj = .Pole("sifprj", zz_i)
+                SifProgr = .Pole("sifprogr", i)
+                sifprj = .Pole("sifprj", i)
 
-                zz_BrPrijava = .Pole("brprijava", zz_i)
+                BrPrijava = .Pole("brprijava", i)
 
-                zz_SifZarab = .Pole("sifzarab", zz_i)
+                SifZarab = .Pole("sifzarab", i)
 
-                If (zz_SifZarab = wSifZarab) And (zz_BrPrijava = wBrPrijava) And _
-                    (zz_SifProgr = wSifProgr) And (zz_sifprj = wSifPrj) Then
+                If (SifZarab = wSifZarab) And (BrPrijava = wBrPrijava) And _
+                    (SifProgr = wSifProgr) And (sifprj = wSifPrj) Then
                     ' The row being edited never counts as its own duplicate.
-                    If zz_i <> NaKojaRedica Then
-                        KadeDupla = zz_i
+                    If i <> NaKojaRedica Then
+                        KadeDupla = i
                         Return True
                     End If
                 End If
-            Next zz_i
+            Next i
         End With
         Return False
 
@@ -1144,22 +1144,22 @@ Public Class MaskVnZarab
     Private Sub PrikSumaSati()
         SumaMesSati = 0
         SumaSati = 0
-        Dim zz_i As Integer
-        Dim zz_br As Integer = lstVnZarab.BrojNaRedici
+        Dim i As Integer
+        Dim br As Integer = lstVnZarab.BrojNaRedici
         Dim oZar As New BazaZarab
-        Dim zz_Greska As Greski
+        Dim Greska As Greski
         Dim SifZarab As String = ""
-        For zz_i = 1 To zz_br
-            SifZarab = lstVnZarab.Pole("sifzarab", zz_i).Trim
+        For i = 1 To br
+            SifZarab = lstVnZarab.Pole("sifzarab", i).Trim
             ' Rows with an empty code or a code that does not load add nothing to either total.
-            If SifZarab <> "" AndAlso oZar.Podigni(SifZarab, PodigniOpcii.Postoecki, zz_Greska) Then
+            If SifZarab <> "" AndAlso oZar.Podigni(SifZarab, PodigniOpcii.Postoecki, Greska) Then
 
                 ' The monthly-fund total counts only codes flagged Vo_MesFondSati. lblSumaSati
                 ' counts every loaded code.
                 If oZar.Vo_MesFondSati = "D" Then
-                    SumaMesSati = SumaMesSati + Konv.TxtVoInt(lstVnZarab.Pole("sati", zz_i))
+                    SumaMesSati = SumaMesSati + Konv.TxtVoInt(lstVnZarab.Pole("sati", i))
                 End If
-                SumaSati = SumaSati + Konv.TxtVoInt(lstVnZarab.Pole("sati", zz_i))
+                SumaSati = SumaSati + Konv.TxtVoInt(lstVnZarab.Pole("sati", i))
             End If
         Next
         lblSumaMesSati.Text = SumaMesSati.ToString
@@ -1168,11 +1168,11 @@ Public Class MaskVnZarab
         If TekParam.ZemiStr("DaliAvic") = "D" Then
 
 
-            Dim zz_bp As New BazaPodMes
-            Dim zz_ok As Greski
+            Dim bp As New BazaPodMes
+            Dim ok As Greski
             Dim SatiMes As Integer
-            If zz_bp.Podigni1(txtGodMes.Text, lblSifra_Firma.Text.Trim, PodigniOpcii.Postoecki, zz_ok) Then
-                SatiMes = Konv.ObjVoInt(zz_bp.Sati_Mes)
+            If bp.Podigni1(txtGodMes.Text, lblSifra_Firma.Text.Trim, PodigniOpcii.Postoecki, ok) Then
+                SatiMes = Konv.ObjVoInt(bp.Sati_Mes)
             End If
             ' If the month's data is missing, SatiMes stays 0 and any positive total raises the
             ' warning.
@@ -1186,8 +1186,8 @@ Public Class MaskVnZarab
     Private Sub ProveriStavkiStaz()
 
         Dim BrDenovi As Integer
-        Dim zz_ok As Greski
-        Dim zz_i As Integer
+        Dim ok As Greski
+        Dim i As Integer
 
         Dim BrPrijavi As Integer = 0
         Dim BrRab_Sati2 As Integer = 0
@@ -1201,7 +1201,7 @@ Public Class MaskVnZarab
         Dim Datum2 As DateTime = New DateTime(Konv.ObjVoInt(txtGodMes.Godina), Konv.ObjVoInt(txtGodMes.Mesec), BrDenovi)
 
 
-        Dim zz_bRab As New BazaStaz
+        Dim bRab As New BazaStaz
 
         Dim Poraka As Boolean = False
 
@@ -1210,17 +1210,17 @@ Public Class MaskVnZarab
         lblImeBrPrijava.Visible = False
 
 
-        If zz_bRab.Podigni(txtSifra_Rab.Text.Trim, PodigniOpcii.Postoecki, zz_ok) Then
+        If bRab.Podigni(txtSifra_Rab.Text.Trim, PodigniOpcii.Postoecki, ok) Then
             Dim RabDat() As Staz
             Dim Num As Integer = 0
-            For zz_i = 0 To UBound(zz_bRab.StavkiStaz)
+            For i = 0 To UBound(bRab.StavkiStaz)
                 ' A period counts if it ends within the month, or starts within the month and has
                 ' no end date. A missing end date is stored as 1900-01-01.
-                If (zz_bRab.StavkiStaz(zz_i).DatumDo >= Datum1 And zz_bRab.StavkiStaz(zz_i).DatumDo <= Datum2) Or _
-                    (zz_bRab.StavkiStaz(zz_i).DatumOd >= Datum1 And zz_bRab.StavkiStaz(zz_i).DatumOd <= Datum2 And zz_bRab.StavkiStaz(zz_i).DatumDo = Convert.ToDateTime("1900-01-01")) Then
+                If (bRab.StavkiStaz(i).DatumDo >= Datum1 And bRab.StavkiStaz(i).DatumDo <= Datum2) Or _
+                    (bRab.StavkiStaz(i).DatumOd >= Datum1 And bRab.StavkiStaz(i).DatumOd <= Datum2 And bRab.StavkiStaz(i).DatumDo = Convert.ToDateTime("1900-01-01")) Then
                     ReDim Preserve RabDat(Num)
-                    RabDat(Num).DatumOd = zz_bRab.StavkiStaz(zz_i).DatumOd
-                    RabDat(Num).DatumDo = zz_bRab.StavkiStaz(zz_i).DatumDo
+                    RabDat(Num).DatumOd = bRab.StavkiStaz(i).DatumOd
+                    RabDat(Num).DatumDo = bRab.StavkiStaz(i).DatumDo
                     Num = Num + 1
                     Poraka = True
                 End If
@@ -1311,11 +1311,11 @@ Public Class MaskVnZarab
         If Not ObrPresmPlata.ProveriPresmOdminatMesec(wSifFirma, wGodMes) Then
             Exit Sub
         End If
-        Dim zz_Greska As New Greski
+        Dim Greska As New Greski
         ' Saving happens only when ProveriStavki accepts the rows. The net-pay procedure and the
         ' slip preview follow in either case.
         If ProveriStavki() Then
-            MojVnZarab.Zacuvaj(zz_Greska)
+            MojVnZarab.Zacuvaj(Greska)
         End If
         Dim cmd As New System.Data.SqlClient.SqlCommand
         Try
@@ -1360,28 +1360,28 @@ Public Class MaskVnZarab
 
     Private Sub PodigniEvPrisutnost(ByVal wSif_Rabot As String, ByVal wGodMes As String)
 
-        Dim zz_Dss As New DataSet
+        Dim Dss As New DataSet
         ' The text is rebuilt from scratch: job and status lines first, then one line per
         ' attendance entry with its from and to dates.
         txtEvPrisutnost.Text = ""
-        Dim zz_Ok As Greski = Nothing
-        Dim zz_i As Integer
+        Dim Ok As Greski = Nothing
+        Dim i As Integer
 
-        Dim zz_OER As New BazaRabotnik : zz_OER.ImeBridanoSifra = True
+        Dim OER As New BazaRabotnik : OER.ImeBridanoSifra = True
 
-        If zz_OER.Podigni(wSif_Rabot, 1) Then
-            Dim zz_rm As String
-            Dim zz_sr As String
-            txtEvPrisutnost.Text = "Rab.Mesto:" & zz_rm & " " & zz_OER.ImeRabMesto & vbCrLf
-            txtEvPrisutnost.Text = txtEvPrisutnost.Text & "Status:" & zz_sr & " " & zz_OER.ImeStsRabMesto & vbCrLf
+        If OER.Podigni(wSif_Rabot, 1) Then
+            Dim rm As String
+            Dim sr As String
+            txtEvPrisutnost.Text = "Rab.Mesto:" & rm & " " & OER.ImeRabMesto & vbCrLf
+            txtEvPrisutnost.Text = txtEvPrisutnost.Text & "Status:" & sr & " " & OER.ImeStsRabMesto & vbCrLf
 
         End If
 
-        BazaEvPrisutnost.PodigniEvPrisutnostZaGodMes(zz_Ok, wSif_Rabot, wGodMes, zz_Dss)
+        BazaEvPrisutnost.PodigniEvPrisutnostZaGodMes(Ok, wSif_Rabot, wGodMes, Dss)
         ' No table returned means only the job and status lines are shown.
-        If zz_Dss.Tables.Count > 0 Then
-            For zz_i = 0 To zz_Dss.Tables(0).Rows.Count - 1
-                With zz_Dss.Tables(0).Rows(zz_i)
+        If Dss.Tables.Count > 0 Then
+            For i = 0 To Dss.Tables(0).Rows.Count - 1
+                With Dss.Tables(0).Rows(i)
                     txtEvPrisutnost.Text = txtEvPrisutnost.Text & Konv.ObjVoStr(.Item("Sto")) & " од: " & Konv.ObjVoDate(.Item("Datum_Od")) & " до: " & Konv.ObjVoDate(.Item("Datum_Do")) & vbCrLf
                 End With
 
@@ -1394,39 +1394,39 @@ Public Class MaskVnZarab
     End Sub
 
     Private Sub ProveriVnesZarab()
-        Dim zz_i, zz_br As Integer
+        Dim i, br As Integer
 
         Dim oZar As New BazaZarab
-        Dim zz_Greska As Greski
+        Dim Greska As Greski
         Dim SifZarab As String = ""
-        zz_br = lstVnZarab.BrojNaRedici
+        br = lstVnZarab.BrojNaRedici
         SumaSatiBoled = 0
-        For zz_i = 1 To zz_br
-            SifZarab = lstVnZarab.Pole("sifzarab", zz_i).Trim
+        For i = 1 To br
+            SifZarab = lstVnZarab.Pole("sifzarab", i).Trim
 
             ' Records the last grid row holding code "110" and its hours. ProveriStavki later
             ' writes those hours, less SumaSatiBoled, back into that row.
             If SifZarab = "110" Then
-                BrRed110 = zz_i
-                sati110 = Konv.ObjVoInt(lstVnZarab.Pole("sati", zz_i).Trim)
+                BrRed110 = i
+                sati110 = Konv.ObjVoInt(lstVnZarab.Pole("sati", i).Trim)
 
 
             End If
             If SifZarab = "290" Then
-                brRed290 = zz_i
+                brRed290 = i
             End If
             ' Hours of these five codes add to SumaSatiBoled and set ImaBoled. Code "120" below
             ' adds its hours but does not set ImaBoled on its own.
             If (SifZarab = "264") OrElse (SifZarab = "265") _
             OrElse (SifZarab = "267") OrElse (SifZarab = "268") OrElse (SifZarab = "270") Then
-                SumaSatiBoled = SumaSatiBoled + Konv.TxtVoInt(lstVnZarab.Pole("sati", zz_i))
+                SumaSatiBoled = SumaSatiBoled + Konv.TxtVoInt(lstVnZarab.Pole("sati", i))
                 ImaBoled = True
             End If
             If SifZarab = "120" Then
-                SumaSatiBoled = SumaSatiBoled + Konv.TxtVoInt(lstVnZarab.Pole("sati", zz_i))
+                SumaSatiBoled = SumaSatiBoled + Konv.TxtVoInt(lstVnZarab.Pole("sati", i))
             End If
 
-        Next zz_i
+        Next i
 
         ' The rebuild happens only once per record, because PrecrtajGrid sets DaliZamena.
         If ImaBoled And Not DaliZamena Then
@@ -1445,59 +1445,59 @@ Public Class MaskVnZarab
     ''' </summary>
     Private Sub PrecrtajGrid(ByVal SkokajRed As Integer)
 
-        Dim zz_br, zz_i, zz_uc As Integer
-        Dim zz_m As BazaVnZarab = MojVnZarab
-        zz_uc = UBound(zz_m.StavkiVnZarab)
-        ReDim Stavki(zz_uc)
-        Array.Copy(zz_m.StavkiVnZarab, Stavki, zz_uc + 1)
+        Dim br, i, uc As Integer
+        Dim m As BazaVnZarab = MojVnZarab
+        uc = UBound(m.StavkiVnZarab)
+        ReDim Stavki(uc)
+        Array.Copy(m.StavkiVnZarab, Stavki, uc + 1)
 
         ' Only clears the local reference. MojVnZarab still holds the object.
-        zz_m = Nothing ' da go oslobodi
+        m = Nothing ' da go oslobodi
         With lstVnZarab
             .PocniCrtanje()
             .BrisiLista()
-            Dim zz_pole() As String
-            For zz_i = 0 To zz_uc
-                If zz_i <> SkokajRed Then
-                    ReDim zz_pole(14)
-                    zz_pole(0) = Konv.ObjVoStr(Stavki(zz_i).Br_Prijava)
-                    zz_pole(1) = Konv.ObjVoStr(Stavki(zz_i).Sif_Zarab)
-                    zz_pole(2) = Konv.ObjVoStr(Stavki(zz_i).Ime_Zarab)
-                    zz_pole(3) = Konv.ObjVoStr(Stavki(zz_i).Sif_Progr)
-                    zz_pole(4) = Konv.ObjVoStr(Stavki(zz_i).Ime_Progr)
-                    zz_pole(5) = Konv.ObjVoStr(Stavki(zz_i).PoleN)
-                    zz_pole(6) = Konv.ObjVoStr(Stavki(zz_i).Sifra_Prj)
-                    zz_pole(7) = Konv.ObjVoStr(Stavki(zz_i).ImePrj)
-                    zz_pole(8) = Konv.ObjVoStr(Stavki(zz_i).Sifra_Oe)
-                    zz_pole(9) = Konv.ObjVoStr(Stavki(zz_i).Procent)
-                    zz_pole(10) = Konv.ObjVoStr(Stavki(zz_i).Sati)
-                    zz_pole(11) = Konv.ObjVoStr(Stavki(zz_i).Bodovi)
-                    zz_pole(12) = Konv.ObjVoStr(Stavki(zz_i).Kolicina)
-                    zz_pole(13) = Konv.ObjVoStr(Stavki(zz_i).Iznos)
-                    zz_pole(14) = Konv.ObjVoStr(Stavki(zz_i).KomentG)
-                    zz_br += 1
-                    .DodajRedica(zz_pole)
+            Dim pole() As String
+            For i = 0 To uc
+                If i <> SkokajRed Then
+                    ReDim pole(14)
+                    pole(0) = Konv.ObjVoStr(Stavki(i).Br_Prijava)
+                    pole(1) = Konv.ObjVoStr(Stavki(i).Sif_Zarab)
+                    pole(2) = Konv.ObjVoStr(Stavki(i).Ime_Zarab)
+                    pole(3) = Konv.ObjVoStr(Stavki(i).Sif_Progr)
+                    pole(4) = Konv.ObjVoStr(Stavki(i).Ime_Progr)
+                    pole(5) = Konv.ObjVoStr(Stavki(i).PoleN)
+                    pole(6) = Konv.ObjVoStr(Stavki(i).Sifra_Prj)
+                    pole(7) = Konv.ObjVoStr(Stavki(i).ImePrj)
+                    pole(8) = Konv.ObjVoStr(Stavki(i).Sifra_Oe)
+                    pole(9) = Konv.ObjVoStr(Stavki(i).Procent)
+                    pole(10) = Konv.ObjVoStr(Stavki(i).Sati)
+                    pole(11) = Konv.ObjVoStr(Stavki(i).Bodovi)
+                    pole(12) = Konv.ObjVoStr(Stavki(i).Kolicina)
+                    pole(13) = Konv.ObjVoStr(Stavki(i).Iznos)
+                    pole(14) = Konv.ObjVoStr(Stavki(i).KomentG)
+                    br += 1
+                    .DodajRedica(pole)
                 End If
             Next
 
-            ReDim zz_pole(14)
-            zz_pole(0) = tmpprijava
-            zz_pole(1) = tmpSifZarab
-            zz_pole(2) = tmpIme
-            zz_pole(3) = ""
-            zz_pole(4) = ""
-            zz_pole(5) = ""
-            zz_pole(6) = ""
-            zz_pole(7) = ""
-            zz_pole(8) = tmpOrg
-            zz_pole(9) = tmpProc
-            zz_pole(10) = tmpSati
-            zz_pole(11) = ""
-            zz_pole(12) = ""
-            zz_pole(13) = ""
-            zz_pole(14) = ""
+            ReDim pole(14)
+            pole(0) = tmpprijava
+            pole(1) = tmpSifZarab
+            pole(2) = tmpIme
+            pole(3) = ""
+            pole(4) = ""
+            pole(5) = ""
+            pole(6) = ""
+            pole(7) = ""
+            pole(8) = tmpOrg
+            pole(9) = tmpProc
+            pole(10) = tmpSati
+            pole(11) = ""
+            pole(12) = ""
+            pole(13) = ""
+            pole(14) = ""
 
-            .DodajRedica(zz_pole)
+            .DodajRedica(pole)
 
 
             .DodajRedica()
