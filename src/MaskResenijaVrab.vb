@@ -1284,7 +1284,7 @@ Public Class MaskResenijaVrab
     End Sub
 
     ''' <summary>
-    ''' Same flow as cmdResGodOdmor_Click, with template R_DogVrab.doc and GenerirajResDоgVrab. The
+    ''' Same flow as cmdResGodOdmor_Click, with template R_DogVrab.doc and GenerirajResDogVrab. The
     ''' button sits in grDogRab, which is shown only for type G.
     ''' </summary>
     Private Sub cmdDogRab_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmdDogRab.Click
@@ -1313,7 +1313,7 @@ Public Class MaskResenijaVrab
 
         If MojResenijaVrab.SostObj = SostDataObj.DefiniranNov Then
             If System.IO.File.Exists(strFilePathResenie & "\" & strFileNameResenie & ".doc") = False Then
-                If GenerirajResDоgVrab(wApp) = True Then
+                If GenerirajResDogVrab(wApp) = True Then
                     If Msg.Pras("zacuvano", strFilePathResenie & "\" & strFileNameResenie, DaNe.Da, False, "otvori", "izlez") Then
                         doc = Nothing
 
@@ -1335,7 +1335,7 @@ Public Class MaskResenijaVrab
 
             Else
                 If Msg.Pras("postoi", strFilePathResenie & "\" & strFileNameResenie, DaNe.Da, False, "prezapisi", "izlez") Then
-                    If GenerirajResDоgVrab(wApp) = True Then
+                    If GenerirajResDogVrab(wApp) = True Then
                         If Msg.Pras("zacuvano", strFilePathResenie & "\" & strFileNameResenie, DaNe.Da, False, "otvori", "izlez") Then
                             doc = Nothing
 
@@ -1375,7 +1375,7 @@ Public Class MaskResenijaVrab
                     wApp.Quit()
                 End If
             Else
-                If GenerirajResDоgVrab(wApp) = True Then
+                If GenerirajResDogVrab(wApp) = True Then
                     If Msg.Pras("zacuvano", strFilePathResenie & "\" & strFileNameResenie, DaNe.Da, False, "otvori", "izlez") Then
                         doc = Nothing
 
@@ -1793,7 +1793,7 @@ Public Class MaskResenijaVrab
     ''' Employment contract (type G). A ticked chDatPraz means no end date: the contract is for an
     ''' indefinite time.
     ''' </summary>
-    Private Function GenerirajResDоgVrab(ByVal wApp As Word.Application) As Boolean
+    Private Function GenerirajResDogVrab(ByVal wApp As Word.Application) As Boolean
         Dim Vremetraenje As String = "neopredeleno vreme"
         If Not chDatPraz.Checked Then Vremetraenje = "opredeleno vreme do " & DatumVoTekst(txtDatum_Do.Value)
         Return GenerirajRes(wApp, "BrojDogovor", txtBrojDogovor.Text, "Oe", lblImeOe.Text, "RabMesto", lblImeRabMes.Text, _
