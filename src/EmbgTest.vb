@@ -19,7 +19,7 @@ Public Class EmbgTest
     ''' caller.
     ''' </summary>
     Public Shared Function ProveriEMBG(ByVal KojEMBG As String) As Boolean
-        Return Proveri(KojEMBG, "", 0)
+        Return Proveri(KojEMBG, "", EmbgErr.VoRed)
     End Function
 
     ''' <summary>
@@ -27,7 +27,7 @@ Public Class EmbgTest
     ''' back.
     ''' </summary>
     Public Shared Function ProveriEMBG(ByVal KojEMBG As String, ByRef wPor As String) As Boolean
-        Return Proveri(KojEMBG, wPor, 0)
+        Return Proveri(KojEMBG, wPor, EmbgErr.VoRed)
     End Function
 
     ''' <summary>

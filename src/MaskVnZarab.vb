@@ -788,7 +788,7 @@ Public Class MaskVnZarab
     Private Function txtProcent_Izlez() As Boolean
         Dim Sif_NacPres As String = ""
         Dim wZar As New BazaZarab
-        If wZar.Podigni(txtSif_Zarab.Text.Trim, 1) Then
+        If wZar.Podigni(txtSif_Zarab.Text.Trim, PodigniOpcii.Postoecki) Then
 
             ' prevzemanje na pole SifNacPresZ
 
@@ -818,7 +818,7 @@ Public Class MaskVnZarab
         tmpProc = txtProcent.Text
         tmpSati = txtSati.Text
 
-        If wZar.Podigni(txtSif_Zarab.Text.Trim, 1) Then
+        If wZar.Podigni(txtSif_Zarab.Text.Trim, PodigniOpcii.Postoecki) Then
             Sif_NacPres = wZar.Sif_NacPresZ
         End If
 
@@ -836,7 +836,7 @@ Public Class MaskVnZarab
     Private Function txtIznos_Izlez() As Boolean
         Dim wZar As New BazaZarab
         Dim Sif_NacPres As String = ""
-        If wZar.Podigni(txtSif_Zarab.Text.Trim, 1) Then
+        If wZar.Podigni(txtSif_Zarab.Text.Trim, PodigniOpcii.Postoecki) Then
             Sif_NacPres = wZar.Sif_NacPresZ
         End If
         ' Only a literal "0" or an empty field counts as a zero amount for these methods.
@@ -882,7 +882,7 @@ Public Class MaskVnZarab
     Private Sub OdiNaSlednoPole()
         Dim wZar As New BazaZarab
         Dim Sif_NacPres As String = ""
-        If wZar.Podigni(txtSif_Zarab.Text.Trim, 1) Then
+        If wZar.Podigni(txtSif_Zarab.Text.Trim, PodigniOpcii.Postoecki) Then
             Sif_NacPres = wZar.Sif_NacPresZ
         End If
         ' A code that does not load, or a method not listed here, leaves focus where it is and all
@@ -986,7 +986,7 @@ Public Class MaskVnZarab
     Private Sub OdiNaSlednoPoleSoProgrami()
         Dim wZar As New BazaZarab
         Dim Sif_NacPres As String = ""
-        If wZar.Podigni(txtSif_Zarab.Text.Trim, 1) Then
+        If wZar.Podigni(txtSif_Zarab.Text.Trim, PodigniOpcii.Postoecki) Then
             Sif_NacPres = wZar.Sif_NacPresZ
         End If
         ' This table is separate from the one in OdiNaSlednoPole. The same method code may lead to
@@ -1369,7 +1369,7 @@ Public Class MaskVnZarab
 
         Dim OER As New BazaRabotnik : OER.ImeBridanoSifra = True
 
-        If OER.Podigni(wSif_Rabot, 1) Then
+        If OER.Podigni(wSif_Rabot, PodigniOpcii.Postoecki) Then
             Dim rm As String
             Dim sr As String
             txtEvPrisutnost.Text = "Rab.Mesto:" & rm & " " & OER.ImeRabMesto & vbCrLf
