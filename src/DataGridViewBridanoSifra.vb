@@ -140,8 +140,8 @@ Public Class DataGridViewBridanoSifra
         Dim KadeDaOdi As KadeDaOdi
         If bDviziDesnoNaEnter Then
             ' WParam is the virtual-key code without modifiers, so this branch runs for Enter with
-            ' Shift or Ctrl as well. 13 is Enter.
-            If msg.WParam.ToInt32() = 13 Then
+            ' Shift or Ctrl as well.
+            If msg.WParam.ToInt32() = Keys.Enter Then
                 ' If bRutinaIzlezOdPole refuses to leave the cell, the key is swallowed and the
                 ' caret stays where it is.
                 If Not PustiNormalnoDaSeDviziNaEnter() Then
@@ -188,8 +188,8 @@ Public Class DataGridViewBridanoSifra
         End If
 
         Dim e As KeyEventArgs
-        ' 39 is Right and 9 is Tab. Modifiers are not checked, so Shift+Tab lands here too.
-        If msg.WParam.ToInt32() = 39 OrElse msg.WParam.ToInt32 = 9 Then
+        ' Modifiers are not checked, so Shift+Tab lands here too.
+        If msg.WParam.ToInt32() = Keys.Right OrElse msg.WParam.ToInt32 = Keys.Tab Then
             If Not PustiNormalnoDaSeDviziNaEnter() Then
                 Return True
             End If
@@ -215,7 +215,7 @@ Public Class DataGridViewBridanoSifra
                 Return True
             End If
         End If
-        If msg.WParam.ToInt32() = 37 Then
+        If msg.WParam.ToInt32() = Keys.Left Then
             If Not PustiNormalnoDaSeDviziNaEnter() Then
                 Return True
             End If
@@ -232,7 +232,7 @@ Public Class DataGridViewBridanoSifra
                 Return True
             End If
         End If
-        If msg.WParam.ToInt32() = 38 Then
+        If msg.WParam.ToInt32() = Keys.Up Then
             If Not PustiNormalnoDaSeDviziNaEnter() Then
                 Return True
             End If
@@ -247,7 +247,7 @@ Public Class DataGridViewBridanoSifra
             End If
         End If
 
-        If msg.WParam.ToInt32() = 40 Then
+        If msg.WParam.ToInt32() = Keys.Down Then
             If Not PustiNormalnoDaSeDviziNaEnter() Then
                 Return True
             End If
@@ -322,7 +322,7 @@ Public Class DataGridViewBridanoSifra
                 Return True
             End If
         Else
-            If keyData = Keys.OemPeriod OrElse CInt(msg.WParam.ToInt32) = 110 Then
+            If keyData = Keys.OemPeriod OrElse CInt(msg.WParam.ToInt32) = Keys.Decimal Then
                 ' On a column tagged "N", the separator key is replaced by bDecZnak when the two
                 ' differ, and the original key is swallowed. With bDecZnak ",", a press of "." or
                 ' the keypad separator (110) sends ",". That arrives as OemComma, where the check
@@ -364,11 +364,11 @@ Public Class DataGridViewBridanoSifra
         ' bStuff and swallowed, and the next Enter hands the buffer on. Keypad codes 96 to 105 map
         ' to "0" to "9" by subtracting 48; for example, keypad 7 (103) gives Chr(55) = "7".
         ' CurrentRow must not be Nothing here.
-        If (kody >= 96 AndAlso kody <= 105) OrElse (kody >= 48 AndAlso kody <= 57) Then
+        If (kody >= Keys.NumPad0 AndAlso kody <= Keys.NumPad9) OrElse (kody >= Keys.D0 AndAlso kody <= Keys.D9) Then
             Dim noviRed As DataGridViewRow
             noviRed = Me.CurrentRow
             If noviRed.[ReadOnly] Then
-                If (kody >= 96 AndAlso kody <= 105) Then
+                If (kody >= Keys.NumPad0 AndAlso kody <= Keys.NumPad9) Then
                     bStuff &= Chr(kody - 48)
                 Else
                     bStuff &= Chr(kody)

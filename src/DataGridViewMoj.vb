@@ -52,9 +52,9 @@ Public Class DataGridViewMoj
                 Return True
             End If
         End If
-        ' Any key whose virtual-key code is 111 raises PobaraBarKod and is swallowed, whatever the
-        ' modifiers. This check runs even when DviziDesnoNaEnter is off.
-        If msg.WParam.ToInt32 = 111 Then
+        ' The keypad / key (Divide) raises PobaraBarKod and is swallowed, whatever the modifiers.
+        ' This check runs even when DviziDesnoNaEnter is off.
+        If msg.WParam.ToInt32 = Keys.Divide Then
             RaiseEvent PobaraBarKod()
             Return True
         End If
