@@ -278,7 +278,7 @@ Public Class BazaPrivKoncept
     ''' Stores the value as read, without mapping it to "D" or "N".
     ''' </summary>
     Private Shared Sub SrediKonceptBridano(ByVal wPriv As String, ByVal wPrivKoncept As Korisnik.PrivKoncept, ByVal acPrivKoncept() As String)
-        acPrivKoncept(wPrivKoncept) = CStr(wPriv)
+        acPrivKoncept(wPrivKoncept) = wPriv
     End Sub
 
 End Class

@@ -41,11 +41,11 @@ Public Class BazaVnZarab
     Public Overrides Sub DrugoReset()
         bCelo_Osl = ""
         bKomentar = ""
-        bProc_Osl = CDec(0)
-        bVred_Bod = CDec(0)
-        bProc_Ostv = CDec(0)
-        bBr_Boda = CDec(0)
-        bKorekcija = CDec(0)
+        bProc_Osl = 0
+        bVred_Bod = 0
+        bProc_Ostv = 0
+        bBr_Boda = 0
+        bKorekcija = 0
         ' ReDim to -1 gives an empty array, so UBound is -1 and the line loops run zero times.
         ReDim bStavki(-1)
         RaiseEvent DodeliOdObj()

@@ -130,7 +130,7 @@ Public Class BridanoSifra
 
         If sKojSifr = "Katart" Then
             ' Article code width comes from the ArtSir parameter, overriding Dolz.
-            iDolz = CInt(TekParam.ArtSir)
+            iDolz = TekParam.ArtSir
         End If
     End Sub
 
@@ -228,7 +228,7 @@ Public Class BridanoSifra
             .CommandText = sParCommand
             .Connection = cn
             .Parameters.Clear()
-            .Parameters.Add(New SqlParameter(sParBaraj, CType(sBaraj, String)))
+            .Parameters.Add(New SqlParameter(sParBaraj, sBaraj))
             .Parameters.Add(New SqlParameter("@Tabela", sKojSifr))
             .Parameters.Add(New SqlParameter("@Nacin", KojaNasoka))
             If PoIme Then

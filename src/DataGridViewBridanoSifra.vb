@@ -258,7 +258,7 @@ Public Class DataGridViewBridanoSifra
                 Return True
             End If
         End If
-        Dim kody As Integer = CInt(msg.WParam.ToInt32)
+        Dim kody As Integer = msg.WParam.ToInt32
         ' Ctrl+B jumps to the first editable column of the last row.
         If keyData = (Keys.Control Or Keys.B) Then
             OdiNaNovRed()
@@ -322,7 +322,7 @@ Public Class DataGridViewBridanoSifra
                 Return True
             End If
         Else
-            If keyData = Keys.OemPeriod OrElse CInt(msg.WParam.ToInt32) = Keys.Decimal Then
+            If keyData = Keys.OemPeriod OrElse msg.WParam.ToInt32 = Keys.Decimal Then
                 ' On a column tagged "N", the separator key is replaced by bDecZnak when the two
                 ' differ, and the original key is swallowed. With bDecZnak ",", a press of "." or
                 ' the keypad separator (110) sends ",". That arrives as OemComma, where the check
@@ -678,7 +678,7 @@ Public Class DataGridViewBridanoSifra
         Dim MnuItem As MenuItem
         MnuItem = CType(sender, MenuItem)
         Dim sItem As String
-        sItem = CType(MnuItem.Text, String)
+        sItem = MnuItem.Text
         ' Items are told apart by their text, so the two MNU_ strings must stay different.
         Select Case sItem
 
@@ -1134,7 +1134,7 @@ Public Class DataGridViewBridanoSifra
             ' when nothing is chosen.
             If Not (bRutinaStuffKod Is Nothing) Then
                 If bRutinaStuffKod.Invoke(sFilterZadazi) Then
-                    CurrentCell.Value = CType(sFilterZadazi, String)
+                    CurrentCell.Value = sFilterZadazi
                     BeginEdit(False)
                     SendKeys.Send(vbCr)
                 End If

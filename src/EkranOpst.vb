@@ -1599,17 +1599,17 @@ Public Class EkranOpst
                Kont.GetType().Name = "Panel" Then
                 Pon = NajdiPrvaTextKontrola(Kont)
                 If Not Pon Is Nothing Then
-                    Return CType(Pon, Control)
+                    Return Pon
                 End If
             ElseIf Kont.GetType().Name = "TextBox" OrElse Kont.GetType().Name = "NumTextBox" OrElse _
                 Kont.GetType().Name = "BridanoSifra" OrElse Kont.GetType().Name = "StrTextBox" OrElse _
                 Kont.GetType().Name = "Kluc" OrElse Kont.GetType().Name = "OpstTextBox" OrElse _
                 Kont.GetType().Name = "BarTextBox" OrElse Kont.GetType().Name = "OpstTextMultBox" Then
-                Return CType(Kont, Control)
+                Return Kont
             ElseIf Kont.GetType().Name = "OpstSifComboBox" OrElse _
                 Kont.GetType().Name = "OpstBridanoComboBox" OrElse _
                 Kont.GetType().Name = "OpstComboBox" Then
-                Return CType(Kont, Control)
+                Return Kont
             End If
         Next Kont
         Return Nothing

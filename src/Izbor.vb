@@ -862,7 +862,7 @@ Public Class Izbor
                         ByRef Vrednost2 As Date, ByVal SirinaDat2 As Integer, _
                         ByVal Kod3 As String, ByRef Vrednost3 As String, _
                                ByVal SirinaChar3 As Integer) As Boolean
-        Using izbo As New IzborOpst(DaNe.Da, 3, True, False, ImeTabelaBridanoSifra1, "", CBool(True))
+        Using izbo As New IzborOpst(DaNe.Da, 3, True, False, ImeTabelaBridanoSifra1, "", True)
         Dim slY, slN, Naslov, Poraka1, Poraka2, Poraka3 As String
         Dim Res As ResN = ResNasi.ResPrasDaj
         Dim bVikajEsc As Boolean = True
@@ -921,7 +921,7 @@ Public Class Izbor
                          ByVal SirinaChar1 As Integer, _
                          ByVal Kod2 As String, _
                          ByRef Vrednost2 As Date, ByVal SirinaDat2 As Integer) As Boolean
-        Using izbo As New IzborOpst(DaNe.Da, 2, True, False, ImeTabelaBridanoSifra1, "", CBool(True))
+        Using izbo As New IzborOpst(DaNe.Da, 2, True, False, ImeTabelaBridanoSifra1, "", True)
         Dim slY, slN, Naslov, Poraka1, Poraka2, Poraka3 As String
         Dim Res As ResN = ResNasi.ResPrasDaj
         Dim bVikajEsc As Boolean = True

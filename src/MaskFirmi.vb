@@ -525,7 +525,7 @@ Public Class MaskFirmi
         ' Only the last backslash counts, and forward slashes are ignored. For "C:\data\file.xml"
         ' the last backslash is at index 7, so br becomes 8 and the result is "C:\data\" with its
         ' trailing backslash. With no backslash, br becomes 0 and the result is an empty string.
-        br = Pateka.LastIndexOfAny(CStr("\"))
+        br = Pateka.LastIndexOfAny("\")
         br += 1
 
         Return Pateka.Substring(0, br)
@@ -537,7 +537,7 @@ Public Class MaskFirmi
         Dim br As Integer
         ' Uses the same split as SamoPateka. "C:\data\file.xml" gives br = 8 and returns
         ' "file.xml". With no backslash the whole string comes back.
-        br = Pateka.LastIndexOfAny(CStr("\"))
+        br = Pateka.LastIndexOfAny("\")
         br += 1
 
         Return Pateka.Substring(br, Len(Pateka) - br)
@@ -564,10 +564,10 @@ Public Class MaskFirmi
                 End If
 
             Catch ex As IO.IOException
-                MsgBox("Greshka vo parametrite za MPIN:" & vbNewLine & ex.Message, CType(MsgBoxStyle.Critical, MsgBoxStyle), "IO EXCEPTION")
+                MsgBox("Greshka vo parametrite za MPIN:" & vbNewLine & ex.Message, MsgBoxStyle.Critical, "IO EXCEPTION")
                 bValidDir = False
             Catch ex As Exception
-                MsgBox("Greshka vo parametrite za MPIN:" & vbNewLine & ex.Message, CType(MsgBoxStyle.Critical, MsgBoxStyle), "EXCEPTION")
+                MsgBox("Greshka vo parametrite za MPIN:" & vbNewLine & ex.Message, MsgBoxStyle.Critical, "EXCEPTION")
                 bValidDir = False
             End Try
 

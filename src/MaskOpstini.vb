@@ -13,13 +13,13 @@ Public Class MaskOpstini
     Private sPoraka As String = ""
 
     Public Sub New(ByVal LokObj As BazaOpstini, ByVal AktMoznost As String)
-        MyBase.New(CType(LokObj, BazaOpstObj), AktMoznost)
+        MyBase.New(LokObj, AktMoznost)
         InitializeComponent()
         MoiOpstini = LokObj
         MoiOpstini.ImeBridanoSifra = True
         ' The key box is bound to the "Opstini" table and the four navigation buttons. It is built
         ' here rather than with the other fields.
-        txtSifra = New Kluc("Opstini", CType(MoiOpstini, BazaOpstObj), cmdNazad, cmdNapred, cmdPrv, cmdPosleden)
+        txtSifra = New Kluc("Opstini", MoiOpstini, cmdNazad, cmdNapred, cmdPrv, cmdPosleden)
     End Sub
 
     Protected Overrides Sub NacrtajEkran()

@@ -84,7 +84,7 @@ Public Class MaskRabZadolzOprema
 
 
     Public Sub New(ByVal LokObj As BazaRabZadolzOprema, ByVal AktMoznost As String)
-        MyBase.New(CType(LokObj, BazaOpstObj), AktMoznost)
+        MyBase.New(LokObj, AktMoznost)
         InitializeComponent()
         MojOprema = LokObj
 

@@ -105,7 +105,7 @@ Partial Public Class MaskStaz
         ' run before PozicionirajDataGrid, because the grid's size is taken from the box. For
         ' example, a 750 height with the box at 60 gives 590 for the box and 590 - 15 - 10 = 565
         ' for the grid.
-        grboxOsn.Height = CInt(Me.Height - grboxOsn.Top - 100)
+        grboxOsn.Height = Me.Height - grboxOsn.Top - 100
         With dgStaz
             .TabStop = True
             .ShowEditingIcon = True
@@ -333,19 +333,19 @@ Partial Public Class MaskStaz
             i = 0
         End If
         If (Boja.R + i > 255) Then
-            Cer = CInt(255 - i)
+            Cer = 255 - i
         Else
-            Cer = CInt(Boja.R + i)
+            Cer = Boja.R + i
         End If
         If (Boja.G + i > 255) Then
-            Ze = CInt(255 - i)
+            Ze = 255 - i
         Else
-            Ze = CInt(Boja.G + i)
+            Ze = Boja.G + i
         End If
         If (Boja.B + i > 255) Then
-            Baz = CInt(255 - i)
+            Baz = 255 - i
         Else
-            Baz = CInt(Boja.B + i)
+            Baz = Boja.B + i
         End If
         stil.BackColor = Color.FromArgb(Cer, Ze, Baz)
 

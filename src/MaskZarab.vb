@@ -71,7 +71,7 @@ Public Class MaskZarab
 
 	Sub New(ByVal LokObj As BazaZarab, ByVal AktMoznost As String)
 
-		MyBase.New(CType(LokObj, BazaOpstObj), AktMoznost)
+		MyBase.New(LokObj, AktMoznost)
 
 		'This call is required by the Windows Form Designer.
 		InitializeComponent()
