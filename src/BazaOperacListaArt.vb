@@ -274,13 +274,11 @@ Public Class BazaOperacListaArt
         sOdart = bSifra_Art
         pSifra_Art = wSifra_Art
         eCepnat = False
-        Dim DrugPodigniRet As Boolean = Podigni(False, OpcPostoi, NasaGreska)
-        Return DrugPodigniRet
+        Return Podigni(False, OpcPostoi, NasaGreska)
     End Function
     Private Function SebePodigni() As Boolean
         Dim NemGre As Greski
-        Dim SebePodigniRet As Boolean = Podigni(True, PodigniOpcii.PostoiNepostoi, NemGre)
-        Return SebePodigniRet
+        Return Podigni(True, PodigniOpcii.PostoiNepostoi, NemGre)
     End Function
 
     Public Property Sifra_Art() As String

@@ -295,8 +295,7 @@ Public Class BazaVnDrIsplatiDat
     End Function
 
     Private Function SebePodigni() As Boolean
-        Dim dalira As Boolean = Podigni(True, PodigniOpcii.PostoiNepostoi, Nothing)
-        Return dalira
+        Return Podigni(True, PodigniOpcii.PostoiNepostoi, Nothing)
     End Function
 
     Public Property Sifra_Firma() As String

@@ -289,9 +289,7 @@ Public Class BazaVnDrZadrski
 
     Private Function SebePodigni() As Boolean
         Dim N As Greski
-        Dim Uspeh As Boolean
-        Uspeh = Podigni(True, PodigniOpcii.PostoiNepostoi, N)
-        Return Uspeh
+        Return Podigni(True, PodigniOpcii.PostoiNepostoi, N)
 
     End Function
 #End Region

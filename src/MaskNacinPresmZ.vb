@@ -97,8 +97,7 @@ Partial Public Class MaskNacinPresmZ
 #Region " Override-Funkcii "
     Protected Overrides Function DefMeniLevo() As String()
         ' One empty entry is returned, not an empty array.
-        Dim tmp As String() = New String(0) {""}
-        Return tmp
+        Return New String(0) {""}
     End Function
 
 #End Region

@@ -110,8 +110,7 @@ Public Class MaskVnZadr3
     End Sub
 
     Protected Overrides Function DrugoProveriAkc() As Boolean
-        Dim OK As Boolean = ProveriIznos()
-        Return OK
+        Return ProveriIznos()
     End Function
 
     Private Function ProveriIznos() As Boolean

@@ -469,9 +469,7 @@ Public Class MaskVnZarab
 
 #Region "Provera Akcija"
     Protected Overrides Function DrugoProveriAkc() As Boolean
-        Dim OK As Boolean = ProveriStavki()
-
-        Return OK
+        Return ProveriStavki()
     End Function
 
     Private Function ProveriStavki() As Boolean

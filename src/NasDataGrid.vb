@@ -147,8 +147,7 @@ Public Class NasDataGrid
             Return ""
         End If
         Try
-            Dim sTmp As String = Konv.ObjVoStr(bTabela.Rows(KojRedNulaBaziran).Item("xProblem"))
-            Return sTmp
+            Return Konv.ObjVoStr(bTabela.Rows(KojRedNulaBaziran).Item("xProblem"))
         Catch ex As Exception
             Return ""
         End Try
