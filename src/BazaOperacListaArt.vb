@@ -288,8 +288,7 @@ Public Class BazaOperacListaArt
         Set(ByVal Value As String)
             ' Any non-empty code, even the current one, triggers an immediate reload of that
             ' article's list.
-            Dim sPom As String = Trim(Value)
-            bSifra_Art = sPom
+            bSifra_Art = Trim(Value)
             If KompletenKluc(True) Then SebePodigni()
         End Set
     End Property

@@ -303,8 +303,7 @@ Public Class BazaVnDrIsplatiDat
             Return bSifra_Firma
         End Get
         Set(ByVal Value As String)
-            Dim StrTemp As String = Trim(Value)
-            bSifra_Firma = StrTemp
+            bSifra_Firma = Trim(Value)
             If KompletenKluc(True) = True Then
                 SebePodigni()
             End If
@@ -316,8 +315,7 @@ Public Class BazaVnDrIsplatiDat
             Return bSif_Rabot
         End Get
         Set(ByVal Value As String)
-            Dim StrTemp As String = Trim(Value)
-            bSif_Rabot = StrTemp
+            bSif_Rabot = Trim(Value)
             If KompletenKluc(True) = True Then
                 SebePodigni()
             End If
@@ -329,8 +327,7 @@ Public Class BazaVnDrIsplatiDat
             Return bGodMes
         End Get
         Set(ByVal Value As String)
-            Dim strTemp As String = Trim(Value)
-            bGodMes = strTemp
+            bGodMes = Trim(Value)
             If KompletenKluc(True) = True Then
                 SebePodigni()
             End If

@@ -301,11 +301,9 @@ Public Class BazaVnDrZadrski
             Return bSifra_Firma
         End Get
         Set(ByVal Vrednost As String)
-            Dim V As String
             ' Each key setter trims its input. Once all three parts are non-empty, every further
             ' key change reloads the record at once, even when only one part has changed.
-            V = Trim(Vrednost)
-            bSifra_Firma = V
+            bSifra_Firma = Trim(Vrednost)
             If KompletenKluc(True) Then
                 SebePodigni()
             End If
@@ -318,9 +316,7 @@ Public Class BazaVnDrZadrski
             Return bSif_Rabot
         End Get
         Set(ByVal Vrednost As String)
-            Dim V As String
-            V = Trim(Vrednost)
-            bSif_Rabot = V
+            bSif_Rabot = Trim(Vrednost)
             If KompletenKluc(True) Then
                 SebePodigni()
             End If
@@ -333,9 +329,7 @@ Public Class BazaVnDrZadrski
             Return bGodMes
         End Get
         Set(ByVal Vrednost As String)
-            Dim V As String
-            V = Trim(Vrednost)
-            bGodMes = V
+            bGodMes = Trim(Vrednost)
             If KompletenKluc(True) Then
                 SebePodigni()
             End If

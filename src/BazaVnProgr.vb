@@ -305,11 +305,9 @@ Public Class BazaVnProgr
             Return bSif_Rabot
         End Get
         Set(ByVal Vrednost As String)
-            Dim V As String
             ' Once both key parts are non-empty, setting either one loads the record at once
             ' through SebePodigni.
-            V = Trim(Vrednost)
-            bSif_Rabot = V
+            bSif_Rabot = Trim(Vrednost)
             If KompletenKluc(True) Then
                 SebePodigni()
             End If
