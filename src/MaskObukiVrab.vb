@@ -234,7 +234,7 @@ Public Class MaskObukiVrab
 
     Private Sub ObeleziGreska(ByVal Redica As Integer, ByVal Kolona As Integer, ByVal Boja As System.Drawing.Color, Optional ByVal Ofset As Integer = 1)
         Dim StilZaVraboten As New DataGridViewCellStyle
-        Dim nb, ng, nc, nof As Integer
+        Dim novR, novG, novB, nof As Integer
 
         ' The placeholder row has no employee to mark.
         If dgObukaVrab.Rows(Redica).IsNewRow Then Exit Sub
@@ -247,21 +247,21 @@ Public Class MaskObukiVrab
         ' and 0 becomes 40.
         If nof > 255 Then nof = 0
         If Boja.R + nof > 255 Then
-            nb = 255 - nof
+            novR = 255 - nof
         Else
-            nb = Boja.R + nof
+            novR = Boja.R + nof
         End If
         If Boja.G + nof > 255 Then
-            ng = 255 - nof
+            novG = 255 - nof
         Else
-            ng = Boja.G + nof
+            novG = Boja.G + nof
         End If
         If Boja.B + nof > 255 Then
-            nc = 255 - nof
+            novB = 255 - nof
         Else
-            nc = Boja.B + nof
+            novB = Boja.B + nof
         End If
-        StilZaVraboten.BackColor = Color.FromArgb(nb, ng, nc)
+        StilZaVraboten.BackColor = Color.FromArgb(novR, novG, novB)
         StilZaVraboten.Font = New Font("Mac C Swiss", 11, FontStyle.Regular, GraphicsUnit.Point, CType(0, Byte))
         ' obelezuvanje na greskata
         Try
