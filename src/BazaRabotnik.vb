@@ -552,11 +552,11 @@ Public Class BazaRabotnik
         End With
 
         sqlReadbark = sqlUpdate.ExecuteReader
-        SmestiOrgEd(sqlReadbark)
+        SmestiJazici(sqlReadbark)
         sqlReadbark.Close()
         Return br
     End Function
-    Private Sub SmestiOrgEd(ByVal sqlReadbark As SqlDataReader)
+    Private Sub SmestiJazici(ByVal sqlReadbark As SqlDataReader)
         Dim i As Integer
         i = -1
         ' Fixed room for 301 entries (indices 0 to 300). A 302nd row from pl_PodigniSJazici would
