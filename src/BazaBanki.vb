@@ -43,7 +43,7 @@ Public Class BazaBanki
     ''' </summary>
     Protected Overrides Sub ParamPodigni(ByVal MojCmd As SqlClient.SqlCommand, ByRef pSifra_Ban As String)
         With MojCmd
-            pSifra_Ban = Convert.ToString(LorriBex.SrediSifra(pSifra_Ban, 6))
+            pSifra_Ban = LorriBex.SrediSifra(pSifra_Ban, 6)
             .CommandText = "pl_PodigniMatic"
             .Parameters.Clear()
             .Parameters.Add(New SqlClient.SqlParameter("@Sifra", pSifra_Ban))

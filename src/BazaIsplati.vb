@@ -122,7 +122,7 @@ Public Class BazaIsplati
         With MojCmd
 
             ' The normalised code is written back to the caller's variable through ByRef.
-            pSif_Isplata = Convert.ToString(LorriBex.SrediSifra(pSif_Isplata, 2))
+            pSif_Isplata = LorriBex.SrediSifra(pSif_Isplata, 2)
             .CommandText = "pl_PodigniMatic"
             .Parameters.Clear()
             .Parameters.Add(New SqlClient.SqlParameter("@Sifra", pSif_Isplata))

@@ -52,7 +52,7 @@ Public Class BazaPodMesFile
 #Region " SQL "
     Protected Overrides Sub ParamPodigni(ByVal MojCmd As System.Data.SqlClient.SqlCommand, ByRef pSifra_Ban As String)
         With MojCmd
-            pSifra_Ban = Convert.ToString(LorriBex.SrediSifra(pSifra_Ban, 6))
+            pSifra_Ban = LorriBex.SrediSifra(pSifra_Ban, 6)
             .CommandText = "pl_PodigniMatic"
             .Parameters.Clear()
             .Parameters.Add(New SqlParameter("@Sifra", pSifra_Ban))

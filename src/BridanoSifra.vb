@@ -174,7 +174,7 @@ Public Class BridanoSifra
             ' Numeric codes are normalised to iDolz characters by SrediSifra before the lookup,
             ' and all other input is upper-cased.
             If bSamoNum OrElse (bAkoCistNumDodajNuli AndAlso LorriBex.SamoNumVoStr(sBaraj)) Then
-                sBaraj = Convert.ToString(LorriBex.SrediSifra(sBaraj, iDolz))
+                sBaraj = LorriBex.SrediSifra(sBaraj, iDolz)
 
             Else
                 sBaraj = UCase(sBaraj)

@@ -130,12 +130,12 @@ Public Class FixOpt
         If bKarakter.CistoNumericki = True AndAlso _
             bKarakter.VodeckiNuli = KakviVodeckiNuli.VodeckiNuli Then
 
-            Sifrata = Convert.ToString(LorriBex.SrediSifra(Sifrata, bKarakter.Dolzina))
+            Sifrata = LorriBex.SrediSifra(Sifrata, bKarakter.Dolzina)
 
         ElseIf bKarakter.VodeckiNuli = KakviVodeckiNuli.VodeckiNuliAkoPocnuvaSoNum AndAlso _
                 LorriBex.SamoNumVoStr(Sifrata) Then
 
-            Sifrata = Convert.ToString(LorriBex.SrediSifra(Sifrata, bKarakter.Dolzina))
+            Sifrata = LorriBex.SrediSifra(Sifrata, bKarakter.Dolzina)
 
         Else
             Sifrata = Sifrata.Trim()

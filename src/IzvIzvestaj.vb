@@ -80,7 +80,7 @@ Partial Public Class IzvIzvestai
         ' Convert.ToDateTime parses DatOd and DatDo with the current culture. Text that can't be
         ' parsed throws here, before any query runs. Inside Format, "/" is the culture's date
         ' separator, not a literal slash.
-        Pod = "od " & System.Convert.ToString(Format(System.Convert.ToDateTime(DatOd), "dd/MM/yyyy")) & " do " & System.Convert.ToString(Format(System.Convert.ToDateTime(DatDo), "dd/MM/yyyy")) & vbNewLine
+        Pod = "od " & Format(System.Convert.ToDateTime(DatOd), "dd/MM/yyyy") & " do " & Format(System.Convert.ToDateTime(DatDo), "dd/MM/yyyy") & vbNewLine
 
         With cmd
             .Connection = cn
@@ -263,7 +263,7 @@ Partial Public Class IzvIzvestai
                 ImeFirma = Firma + " " + Fir.ImeFirma + vbNewLine
             End If
         End If
-        Pod = "od " & System.Convert.ToString(Format(System.Convert.ToDateTime(DatOd), "dd/MM/yyyy")) & " do " & System.Convert.ToString(Format(System.Convert.ToDateTime(DatDo), "dd/MM/yyyy")) & vbNewLine
+        Pod = "od " & Format(System.Convert.ToDateTime(DatOd), "dd/MM/yyyy") & " do " & Format(System.Convert.ToDateTime(DatDo), "dd/MM/yyyy") & vbNewLine
         ' The cut-off time for late arrival comes from the stored parameter "CasDocni". It is sent
         ' to the query along with the other filters.
         vreme = TekParam.ZemiStr("CasDocni")

@@ -186,7 +186,7 @@ Public Class Kluc
             ' Numeric codes are padded to iDolz with SrediSifra before the lookup, so they match
             ' the stored form. Name searches are upper-cased instead.
             If bSamoNum Or (bAkoCistNumDodajNuli AndAlso SamoNumVoStr(sBaraj)) Then
-                sBaraj = System.Convert.ToString(SrediSifra(sBaraj, iDolz))
+                sBaraj = SrediSifra(sBaraj, iDolz)
             End If
         Else
             sBaraj = UCase(sBaraj)
@@ -465,7 +465,7 @@ Public Class Kluc
                 Return False
             End If
         ElseIf bAkoCistNumDodajNuli AndAlso SamoNumVoStr(Text) Then
-            Text = Global.System.Convert.ToString(SrediSifra(Text, iDolz))
+            Text = SrediSifra(Text, iDolz)
         End If
 
         Dim DaliNajdeno As Boolean

@@ -212,7 +212,7 @@ Public Class BazaKonfPlFile
 
             ' The parameter is ByRef, so the caller also receives the code returned by
             ' LorriBex.SrediSifra with length argument 6, not the value it passed in.
-            pSifra_Ban = Convert.ToString(LorriBex.SrediSifra(pSifra_Ban, 6))
+            pSifra_Ban = LorriBex.SrediSifra(pSifra_Ban, 6)
 
             .CommandText = "pl_PodigniMatic"
 
