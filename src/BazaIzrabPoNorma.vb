@@ -343,7 +343,7 @@ Public Class BazaIzrabPoNorma
             Return bDatum
         End Get
         Set(ByVal Value As Date)
-            bDatum = CDate(Value)
+            bDatum = Value
             If KompletenKluc(True) Then
                 SebePodigni()
             End If
