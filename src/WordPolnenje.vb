@@ -31,7 +31,7 @@ Public Module WordPolnenje
     ''' Date as dd.MM.yyyy; the empty-date marker 1900-01-01 (and anything before) gives "".
     ''' </summary>
     Public Function DatumVoTekst(ByVal Datum As Date) As String
-        If Datum <= #1/1/1900# Then Return ""
+        If Datum <= Konv.DefDatum Then Return ""
         Return Datum.ToString("dd.MM.yyyy")
     End Function
 
