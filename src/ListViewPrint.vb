@@ -147,7 +147,7 @@ Public Class ListViewPrint
             Vkupno += ch.Width
         Next
         Dim Faktor As Single = k
-        If Vkupno * k > Mar.Width Then Faktor = CSng(Mar.Width / Vkupno)
+        If Vkupno * k > Mar.Width Then Faktor = Mar.Width / Vkupno
         Dim Mera As Single = Faktor / k
         FntNsl = Fnt(Osnova, Mera)
 
