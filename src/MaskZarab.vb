@@ -328,7 +328,7 @@ Public Class MaskZarab
 	End Sub
 
 	Private Sub txtKolonaVoKartica_Validated(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtKolonaVoKartica.Validated
-		MojZarab.KolonaVoKartica = CInt(Konv.TxtVoDec(txtKolonaVoKartica.Text))
+		MojZarab.KolonaVoKartica = Konv.TxtVoInt(txtKolonaVoKartica.Text)
 	End Sub
 
 	Private Sub txtKol_Sati_Oz_Validated(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtKol_Sati_Oz.Validated
