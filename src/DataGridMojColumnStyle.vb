@@ -42,8 +42,8 @@ Public Class DataGridMojColumnStyle
         Me.ReadOnly = Not DaliEdit
         bGrid = Grid
         bBojaStr = Boja
-        Dim Boja1 As Color = Color.FromName(Konv.ObjVoStr(Boja).Trim)
-        If Boja1.IsKnownColor Then bPozadina = New SolidBrush(Boja1)
+        Dim BojaKolona As Color = Color.FromName(Konv.ObjVoStr(Boja).Trim)
+        If BojaKolona.IsKnownColor Then bPozadina = New SolidBrush(BojaKolona)
         bxProblem = xProblem
         AddHandler TextBox.KeyDown, AddressOf Pole_KeyDown
         AddHandler TextBox.DoubleClick, AddressOf Pole_DoubleClick
