@@ -300,7 +300,7 @@ Partial Public Class IzvPreglOpst
         KOpisi = UBound(stv)
 
         For JOpisi = 0 To KOpisi
-          str = str & Chr(13) & Chr(10) & stv(JOpisi)
+          str = str & vbCrLf & stv(JOpisi)
         Next
 
         ' Descriptions alternate between labels: even indexes are appended to the left label and

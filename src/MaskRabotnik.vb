@@ -580,7 +580,7 @@ Public Class MaskRabotnik
         Try
             odbrSl.Filter = "Image Files(*.jpg, *.jpeg, *.bmp, *.gif, *.png, *.ico)|*.jpg;*.jpeg;*.bmp;*.gif;*.png;*.ico|All files (*.*)|*.*"
         Catch erEx As ArgumentException
-            MsgBox("Argument exception: " + Chr(13) + Chr(10) + erEx.Message, MsgBoxStyle.Critical)
+            MsgBox("Argument exception: " + vbCrLf + erEx.Message, MsgBoxStyle.Critical)
         End Try
         If odbrSl.ShowDialog() = DialogResult.OK Then
             Dim dtName As String = odbrSl.FileName.Trim ' Full path!
@@ -605,7 +605,7 @@ Public Class MaskRabotnik
                 br.Close()
                 MoiRabotnik.Slika = LokSl
             Catch erIO As IO.IOException
-                MsgBox("IOException" + Chr(13) + Chr(10) + erIO.Message, MsgBoxStyle.Exclamation)
+                MsgBox("IOException" + vbCrLf + erIO.Message, MsgBoxStyle.Exclamation)
             Catch er As Exception
                 MsgBox(er.Message, MsgBoxStyle.Exclamation)
             Finally
@@ -633,7 +633,7 @@ Public Class MaskRabotnik
                 pboxSlika.Image = Image.FromStream(LokSl)
             End If
         Catch erIO As IO.IOException
-            MsgBox("IOException" + Chr(13) + Chr(10) + erIO.Message, MsgBoxStyle.Critical)
+            MsgBox("IOException" + vbCrLf + erIO.Message, MsgBoxStyle.Critical)
         Catch er As Exception
             MsgBox(er.Message, MsgBoxStyle.Critical)
         End Try
@@ -959,9 +959,9 @@ Public Class MaskRabotnik
                 reader.Close()
             End With
         Catch er As SqlClient.SqlException
-            MsgBox("MaskRabotnik.ProveriFirmi()" + Chr(13) + Chr(10) + "BR: " + CStr(er.Number) + Chr(13) + Chr(10) + "GRESKA: " + er.Message, MsgBoxStyle.Critical, "SQL EXCEPTION")
+            MsgBox("MaskRabotnik.ProveriFirmi()" + vbCrLf + "BR: " + CStr(er.Number) + vbCrLf + "GRESKA: " + er.Message, MsgBoxStyle.Critical, "SQL EXCEPTION")
         Catch er As Exception
-            MsgBox("MaskRabotnik.ProveriFirmi()" + Chr(13) + Chr(10) + "GRESKA: " + er.Message, MsgBoxStyle.Critical, "EXCEPTION")
+            MsgBox("MaskRabotnik.ProveriFirmi()" + vbCrLf + "GRESKA: " + er.Message, MsgBoxStyle.Critical, "EXCEPTION")
         End Try
         Return daliImaFirmi
     End Function
