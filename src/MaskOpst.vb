@@ -92,9 +92,10 @@ Public Class MaskOpst
 
         MojObj = OpstObjekt
 
-        ' Zero or less keeps the size from InitializeComponent.
+        ' Zero or less keeps the size from InitializeComponent; a height given is also the one Load sets.
         If VisinaForma > 0 Then
             Me.Height = VisinaForma
+            KonfDefVisinaForma = VisinaForma
         End If
         If SirinaForma > 0 Then
             Me.Width = SirinaForma

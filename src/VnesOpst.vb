@@ -113,8 +113,10 @@ Public Class VnesOpst
 
     Private Sub DrugoInic(ByVal OpstObjekt As BazaOpstObj, ByVal SirinaForma As Integer, ByVal VisinaForma As Integer, ByVal ImaPotvPec As Boolean, ByVal ImaKopceBrisi As Boolean, ByVal ImaKopcePotv As Boolean, ByVal ImaKopceF2 As Boolean)
         MojObj = OpstObjekt
-        ' A zero or negative width or height from the caller leaves that dimension unchanged here.
+        ' A zero or negative width or height from the caller leaves that dimension unchanged here; a
+        ' height given is also the one Load sets.
         If VisinaForma > 0 Then Me.Height = VisinaForma
+        If VisinaForma > 0 Then KonfDefVisinaForma = VisinaForma
         If SirinaForma > 0 Then Me.Width = SirinaForma
         bImaPotv = ImaKopcePotv
         bImaF2 = ImaKopceF2

@@ -150,6 +150,19 @@ Public Module StartTests
         Assert.AreEqual("MaskOpstini", formi, "opened from the menu of the maximized form")
     End Sub
 
+    ' The base forms of the masks built with the constructor that gives their width and height open at that height.
+    Public Sub TestOsnovniFormiSoVisina()
+        Dim visini As String = ""
+        Pokreni.Izvrsi(Pokreni.Najavi(), Pokreni.VoGlavniotProzorec(Sub(m)
+                                For Each f As Form In {New MaskOpst(New BazaOpstini, 760, 640, "a-opstini"), New VnesOpst(New BazaOpstini, 760, 640, "a-opstini")}
+                                    f.MdiParent = m
+                                    f.Show()
+                                    visini &= f.Height & " "
+                                Next
+                            End Sub))
+        Assert.AreEqual("640 640 ", visini, "heights of MaskOpst and VnesOpst")
+    End Sub
+
     ' a-about shows the program's name and version; a-tekopc sets the server time-outs.
     Public Sub TestZaNasITekOpcii()
         Dim zaNas As String = ""
