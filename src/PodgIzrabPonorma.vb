@@ -82,6 +82,8 @@ Partial Public Class PodgIzrabPonorma
     Protected Overrides Sub IzvrsiPrikaz()
         ' The chosen firm is posted as current before the report is built.
         UnvFunkcii.PostTekFirma(lstSifra_Firma.SelektiranaSifra)
+        ' A failed privilege check for the unit and firm ends here and no report is built.
+        If Not ProveriPrivil(txtSifra_Oe.Text, lstSifra_Firma.SelektiranaSifra) Then Exit Sub
         ' Firm, unit and employee codes are trimmed, but both dates go as typed text. An empty
         ' unit or employee field is passed as an empty string.
         IzvIzvestai.IzrabPoNorma(KadeIzv, lstSifra_Firma.SelektiranaSifra.Trim, txtDatOd.Text, txtDatDo.Text, _

@@ -411,13 +411,21 @@ Public Module AttendanceTests
                         Pokreni.Kluci("{TAB}"), Pokreni.So(Of MaskIzrabPoNorma)(Sub(m) Pokreni.Kucaj(m, Keys.Escape, Keys.F8)))
     End Sub
 
-    ' a-preglizrabponorma: without a company nothing; the rows, the totals, the orders reported over.
+    ' a-preglizrabponorma: without a company nothing; the rows, the totals, the orders reported over; nothing
+    ' of a company the user may not view.
     Public Sub TestPreglIzrabPoNorma()
         VoProgramot(Sub()
                         Assert.IsTrue(Izvestaj("a-preglizrabponorma") Is Nothing, "no company")
                         Assert.AreEqual(2, Izvestaj("a-preglizrabponorma", Filter).Rows.Count, "rows")
                         Assert.AreEqual(266.67D, CDec(Red(Izvestaj("a-preglizrabponorma", Filter.Concat({"btnZbirno", True}).ToArray()), "Sif_rabot = 6101")("Iznos")), "total")
                         Assert.AreEqual(10D, CDec(Izvestaj("a-preglizrabponorma", Filter.Concat({"btnPrijavenoPov", True}).ToArray()).Rows(0)("PrijaveniPoveke")), "110 of 100")
+                        ' A group that may view company 62 only gets no report of company 61.
+                        Pokreni.Sql("INSERT INTO PrivOrgTip (Sifra_GrKor, Sifra_Firma, Pregled) VALUES ('ADMINI', 62, 'D')")
+                        Try
+                            Assert.IsTrue(Izvestaj("a-preglizrabponorma", Filter) Is Nothing, "company 61 not allowed")
+                        Finally
+                            Pokreni.Sql("DELETE FROM PrivOrgTip WHERE Sifra_GrKor = 'ADMINI' AND Sifra_Firma = 62")
+                        End Try
                     End Sub)
     End Sub
 
