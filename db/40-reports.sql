@@ -229,8 +229,8 @@ END$$
 
 -- Uncollected deductions of a calculated month: the instalment due of each running fixed-instalment
 -- deduction (the first instalment in its start month, else the monthly one, at most what is left of the
--- total) less what the calculation took.
-CREATE PROCEDURE pl_PreglNenapZadr (IN p_Sifra_Firma INT, IN p_GodMes CHAR(7))
+-- total) less what the calculation took; of the employees from @Sif_RabotOd to @Sif_RabotDo.
+CREATE PROCEDURE pl_PreglNenapZadr (IN p_Sifra_Firma INT, IN p_Sif_RabotOd INT, IN p_Sif_RabotDo INT, IN p_GodMes CHAR(7))
 BEGIN
   SELECT CAST(x.Sif_Rabot AS CHAR) AS Sif_Rabot, r.ImeRab, CAST(x.Sif_Zadr AS CHAR) AS Sif_Zadr, z.Ime_Zadr AS ImeZadr,
          x.Dolg - x.Zemeno AS iznos
@@ -246,6 +246,7 @@ BEGIN
                   FROM VnZadr d JOIN Zadrski zd ON zd.Sif_Zadr = d.Sif_Zadr
                   WHERE (p_Sifra_Firma IS NULL OR d.Sifra_Firma = p_Sifra_Firma) AND d.Poc_Mesec <= p_GodMes
                     AND IFNULL(NULLIF(d.Kr_Mesec, ''), '9999/99') >= p_GodMes
+                    AND (p_Sif_RabotOd IS NULL OR d.Sif_Rabot >= p_Sif_RabotOd) AND (p_Sif_RabotDo IS NULL OR d.Sif_Rabot <= p_Sif_RabotDo)
                     AND IFNULL(zd.NacinObr, '') NOT IN ('0090', '0095')) v) x
   JOIN Rabotnik r ON r.Sifra_Rab = x.Sif_Rabot JOIN Zadrski z ON z.Sif_Zadr = x.Sif_Zadr
   WHERE x.Dolg - x.Zemeno > 0

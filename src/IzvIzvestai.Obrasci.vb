@@ -307,6 +307,8 @@ Partial Public Class IzvIzvestai
             .Connection = cn : .CommandTimeout = TekOpc.TimeOutGolem : .CommandType = CommandType.StoredProcedure : .Parameters.Clear()
             .CommandText = StorProc
             .Parameters.Add(New SqlParameter("@Sifra_Firma", IIf(Firma = "", DBNull.Value, Konv.ObjVoInt(Firma))))
+            .Parameters.Add(New SqlParameter("@Sif_RabotOd", IIf(RabOd = "", DBNull.Value, Konv.ObjVoInt(RabOd))))
+            .Parameters.Add(New SqlParameter("@Sif_RabotDo", IIf(RabDo = "", DBNull.Value, Konv.ObjVoInt(RabDo))))
             .Parameters.Add(New SqlParameter("@GodMes", GodMes))
         End With
 

@@ -258,7 +258,8 @@ Public Module IzvestaiTests
                     End Sub)
     End Sub
 
-    ' Running deductions of February, and the instalment of the loan entered after the calculation.
+    ' Running deductions of February, and the instalment of the loan entered after the calculation (of all
+    ' employees and of a range).
     Public Sub TestPreglVnZadr()
         VoProgramot(Sub()
                         Dim t As Izvestaj = Edinstven(Otvori("a-preglvnzadr", "lstSifra_Firma", "941", "txtGodMes", Fevruari))
@@ -266,6 +267,8 @@ Public Module IzvestaiTests
                         t = Edinstven(Otvori("a-preglvnzadr", "lstSifra_Firma", "941", "txtGodMes", Fevruari, "chNenapZadr", True))
                         Assert.AreEqual(1, t.Redovi.Rows.Count, "one not taken")
                         Assert.AreEqual(500D, CDec(t.Kol(0, "iznos")), "its instalment")
+                        t = Edinstven(Otvori("a-preglvnzadr", "lstSifra_Firma", "941", "txtGodMes", Fevruari, "chNenapZadr", True, "txtRab", "9411", "txtRabDo", "9411"))
+                        Assert.AreEqual(0, t.Redovi.Rows.Count, "none of 9411")
                     End Sub)
     End Sub
 
