@@ -48,8 +48,11 @@ Public Class PodgIzmenaRabotnik
 	End Function
 	Protected Overrides Sub IzvrsiPrikaz()
 		Dim tDatOd, tDatDo As String
-		tDatOd = txtOd.Value.ToString
-		tDatDo = txtDo.Value.ToString
+		' With all dates ticked, both dates stay Nothing, so the dates do not limit the report.
+		If Not chSiteDat.Checked Then
+			tDatOd = txtOd.Value.ToString
+			tDatDo = txtDo.Value.ToString
+		End If
 		' The org unit and employee range codes are trimmed before the call, while the dates are
 		' passed as the string form of each control's Value.
 		Call IzvIzvestai.IzmenetiRabotnici(KadeIzv, tDatOd, tDatDo, txtOrgEd.Text.Trim, txtSif_RabotOd.Text.Trim, txtSif_RabotDo.Text.Trim)

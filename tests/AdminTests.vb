@@ -213,20 +213,28 @@ Public Module AdminTests
         Assert.AreEqual(0, t.Select("Korisnik = 'root'").Length, "no administrator rows")
     End Sub
 
-    ' a-preglIzmRab: employees of OE 70 added or changed in January 2031 (the last day included).
+    ' a-preglIzmRab: employees of OE 70 added or changed in January 2031 (the last day included); with all
+    ' dates, those of a range of codes whenever they changed.
     Public Sub TestPreglIzmRab()
         NovaGrupa()
         Pokreni.Sql("DELETE FROM Rabotnik WHERE Sifra_Rab BETWEEN 7001 AND 7003; INSERT INTO Rabotnik (Sifra_Rab, ImeRab, Sifra_Oe, DatumDodaden, DatumIzmenet)" &
                     " VALUES (7001, 'Nov', 70, '2031-01-05', NULL), (7002, 'Izmenet', 70, '2020-01-01', '2031-01-31 15:00'), (7003, 'Star', 70, '2020-01-01', '2030-12-31')")
-        Dim t As DataTable = Nothing
+        Dim t As DataTable = Nothing, sitedat As DataTable = Nothing
         VoProgramot(Sub()
                         Dim f As Form = MeniAktSite.MeniAkt("a-preglIzmRab")
                         DirectCast(Pokreni.Clen(f, "txtOd"), DateTimePicker).Value = #1/1/2031#
                         DirectCast(Pokreni.Clen(f, "txtDo"), DateTimePicker).Value = #1/31/2031#
                         Pokreni.Clen(f, "txtOrgEd").Text = "70"
                         t = Izvestaj(f)
+                        f = MeniAktSite.MeniAkt("a-preglIzmRab")
+                        DirectCast(Pokreni.Clen(f, "chSiteDat"), CheckBox).Checked = True
+                        Pokreni.Clen(f, "txtOrgEd").Text = "70"
+                        Pokreni.Clen(f, "txtSif_RabotOd").Text = "7001"
+                        Pokreni.Clen(f, "txtSif_RabotDo").Text = "7003"
+                        sitedat = Izvestaj(f)
                     End Sub)
         Assert.AreEqual("7001,7002", String.Join(",", t.Select("", "Sifra_Rab").Select(Function(r) CStr(r("Sifra_Rab")))), "changed employees")
+        Assert.AreEqual("7001,7002,7003", String.Join(",", sitedat.Select("", "Sifra_Rab").Select(Function(r) CStr(r("Sifra_Rab")))), "all dates")
     End Sub
 
     ' a-konfkolkartvrab: two pay-card columns, the first renamed.
