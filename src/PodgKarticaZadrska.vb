@@ -50,6 +50,7 @@ Public Class PodgKarticaZadrska
 		NovBezGroup()
 		NadoluTekMe(1.0F)
 
+		DodPoleOpisMe("m-siffirma", 20, lblSifra_Firma, lstSifra_Firma, lblIme_Firma, 10)
 		DodPoleMe("m-datumod", 8, lblDatum_Od, txtDatum_Od)
 		DodPoleMe("m-datumdo", 8, lblDatum_Do, txtDatum_Do)
 

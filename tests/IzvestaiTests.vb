@@ -316,7 +316,8 @@ Public Module IzvestaiTests
                     End Sub)
     End Sub
 
-    ' Deductions for payment orders (also exported to Excel), by org unit, and an employee's loan card.
+    ' Deductions for payment orders (also exported to Excel), by org unit, and an employee's loan card of a
+    ' chosen company.
     Public Sub TestZadrski()
         VoProgramot(Sub()
                         Dim t As Izvestaj = Edinstven(Otvori("a-rekapzadrs", "lstSifra_Firma", "941", "txtDatDo", Januari, "chStavki", True))
@@ -331,8 +332,11 @@ Public Module IzvestaiTests
                         Assert.IsTrue(s.StartsWith("Sif_Zadr,Ime_Zadr,GodMes") AndAlso s.Contains("K-941,9411"), s)
                         t = Edinstven(Otvori("a-pregzadrOe", "lstSifra_Firma", "941", "txtDatDo", Januari, "lstSifra_Oe", {"941"}))
                         Assert.IsTrue(t.Redovi.Rows.Count = 1 AndAlso CStr(t.Kol(0, "ImeOrgEd")) = "Uprava 941", "by unit")
-                        t = Edinstven(Otvori("a-kartzadrs", "txtSifra_Rab", "9411", "txtDatum_Od", Januari, "txtDatum_Do", Fevruari))
+                        Dim f As Form = Otvori("a-kartzadrs", "lstSifra_Firma", "941", "txtSifra_Rab", "9411", "txtDatum_Od", Januari, "txtDatum_Do", Fevruari)
+                        Assert.IsTrue(f.Contains(DirectCast(Pokreni.Clen(f, "lstSifra_Firma"), Control)), "the company list on the form")
+                        t = Edinstven(f)
                         Assert.AreEqual(6000D, CDec(t.Kol(0, "Vk_Iznos")), "the loan")
+                        Assert.IsTrue(t.Naslov.Contains("IMEPRET = Firma 941"), t.Naslov)
                     End Sub)
     End Sub
 
