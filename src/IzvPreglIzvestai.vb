@@ -223,6 +223,9 @@ Partial Public Class IzvPreglIzvestai
             pvCollection.Clear()
             pvCollection.Add(pInParam2)
             oRpt.DataDefinition.ParameterFields.Item("GodMesDo").ApplyCurrentValues(pvCollection)
+            pvCollection.Clear()
+            pvCollection.Add(pInParam3)
+            oRpt.DataDefinition.ParameterFields.Item("PodrediPo").ApplyCurrentValues(pvCollection)
         End If
     End Sub
     ''' <summary>

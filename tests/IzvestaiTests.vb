@@ -359,6 +359,15 @@ Public Module IzvestaiTests
                         Assert.AreEqual(85000D, t.Suma("Bruto", "Sif_Rabot = 9411"), "gross of 9411")
                         t = Edinstven(Otvori("a-spisokfzo", "lstSifra_Firma", "941", "txtDatOd", Januari, "txtDatDo", Fevruari, "chPoGodMes", True))
                         Assert.AreEqual(4, t.Redovi.Rows.Count, "per employee and month")
+                        ' The preview redrawn (zoomed in) shows the report's parameters: its grouping and order.
+                        Dim f As Form = Otvori("a-spisokfzo", "lstSifra_Firma", "941", "txtDatOd", Januari, "txtDatDo", Fevruari, "btnPoIme", True, "btnPreview", True)
+                        DirectCast(Pokreni.Clen(f, "cmdPrikazi"), Button).PerformClick()
+                        Dim v As IzvPreglOpst = Pokreni.Forma(Of IzvPreglOpst)()
+                        f.Close()
+                        Pokreni.Kucaj(v, Keys.Add)
+                        Dim z As String = DirectCast(Pokreni.Clen(Pokreni.Clen(v, "crViewer"), "txtZaglavie"), TextBox).Text
+                        v.Close()
+                        Assert.IsTrue(z.Contains("GrupirajPo = R") AndAlso z.Contains("PodrediPo = I"), z)
                         t = Edinstven(Otvori("a-rekapavansi", "lstSifra_Firma", "941", "txtDatDo", Fevruari))
                         Assert.IsTrue(t.Redovi.Rows.Count = 1 AndAlso CDec(t.Kol(0, "Iznos")) = 5000D, "the advance")
                     End Sub)
