@@ -264,9 +264,9 @@ Public Class MaskOpst
                         Select Case MojKontrola.GetType.Name
                             Case "TextBox", "NumTextBox", "BridanoSifra", "StrTextBox", "Kluc", "OpstTextBox", _
                                 "BarTextBox", "OpstTextMultBox", "txtGodinaMesec"
-                                TekstObj = CType(MojKontrola, OpstTextBox)
+                                TekstObj = TryCast(MojKontrola, OpstTextBox)
                                 ' Text controls become read-only rather than disabled.
-                                TekstObj.MojReadOnly(Not DrugoEnabled)
+                                If TekstObj IsNot Nothing Then TekstObj.MojReadOnly(Not DrugoEnabled) Else CType(MojKontrola, TextBox).ReadOnly = Not DrugoEnabled
                             Case "OpstSifComboBox", "OpstBridanoComboBox"
                                 If DrugoEnabled Then
                                     MojKontrola.Enabled = True

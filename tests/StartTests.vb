@@ -163,6 +163,18 @@ Public Module StartTests
         Assert.AreEqual("640 640 ", visini, "heights of MaskOpst and VnesOpst")
     End Sub
 
+    ' A plain text box on a mask opens read-only with the other fields while no record is loaded.
+    Public Sub TestMaskaSoObicnaKutija()
+        Dim kutija As New TextBox
+        Pokreni.Izvrsi(Pokreni.Najavi(), Pokreni.VoGlavniotProzorec(Sub(m)
+                                Dim f As New MaskOpst(New BazaOpstini, "a-opstini")
+                                f.Controls.Add(kutija)
+                                f.MdiParent = m
+                                f.Show()
+                            End Sub))
+        Assert.IsTrue(kutija.ReadOnly, "the plain text box read-only")
+    End Sub
+
     ' a-about shows the program's name and version; a-tekopc sets the server time-outs.
     Public Sub TestZaNasITekOpcii()
         Dim zaNas As String = ""
