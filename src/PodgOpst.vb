@@ -472,15 +472,15 @@ Public Class PodgOpst
                 Case "DatumTextBox"
                     kont.Enabled = DrugoEnabled
 
-                ' The casts require every type listed here to be an OpstTextBox.
+                ' A plain TextBox is set read-only itself; the other types listed here are OpstTextBox.
                 Case "TextBox", "NumTextBox", "BridanoSifra", "StrTextBox", "Kluc", "OpstTextBox", "BarTextBox", "OpstTextMultBox", "txtGodinaMesec"
                     If kont.GetType.Name = "txtGodinaMesec" Then
                         Tekst = CType(kont, txtGodinaMesec)
                     Else
-                        Tekst = CType(kont, OpstTextBox)
+                        Tekst = TryCast(kont, OpstTextBox)
                     End If
 
-                    Tekst.MojReadOnly(Not DrugoEnabled)
+                    If Tekst IsNot Nothing Then Tekst.MojReadOnly(Not DrugoEnabled) Else CType(kont, TextBox).ReadOnly = Not DrugoEnabled
             End Select
         Next
 

@@ -163,16 +163,23 @@ Public Module StartTests
         Assert.AreEqual("640 640 ", visini, "heights of MaskOpst and VnesOpst")
     End Sub
 
-    ' A plain text box on a mask opens read-only with the other fields while no record is loaded.
+    ' A plain text box on a mask opens read-only with the other fields while no record is loaded; on a report
+    ' form it opens for typing.
     Public Sub TestMaskaSoObicnaKutija()
         Dim kutija As New TextBox
+        Dim kutijaPodg As New TextBox With {.ReadOnly = True}
         Pokreni.Izvrsi(Pokreni.Najavi(), Pokreni.VoGlavniotProzorec(Sub(m)
                                 Dim f As New MaskOpst(New BazaOpstini, "a-opstini")
                                 f.Controls.Add(kutija)
                                 f.MdiParent = m
                                 f.Show()
+                                Dim p As New PodgKarticaZadrska("a-kartzadrs")
+                                p.Controls.Add(kutijaPodg)
+                                p.MdiParent = m
+                                p.Show()
                             End Sub))
         Assert.IsTrue(kutija.ReadOnly, "the plain text box read-only")
+        Assert.IsTrue(Not kutijaPodg.ReadOnly, "the plain text box on the report form open for typing")
     End Sub
 
     ' a-about shows the program's name and version; a-tekopc sets the server time-outs.
