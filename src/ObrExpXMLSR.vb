@@ -230,11 +230,14 @@ Public Class ObrExpXMLSR
         elTmp = xmlDocTemp.CreateElement("VrstaIdentifikatorIsplatioca")
         elTmp.InnerText = "0"
         elIsplatioc.AppendChild(elTmp)
+        ' The payer is the selected company: its tax number and its address with the house number.
+        Dim Firma As New BazaFirmi, Gr As Greski
+        Firma.Podigni(lstSifra_Firma.SelektiranaSifra, PodigniOpcii.Postoecki, Gr)
         elTmp = xmlDocTemp.CreateElement("PoreskiIdentifikacioniBroj")
-        elTmp.InnerText = "123456789"
+        elTmp.InnerText = Firma.Danocen
         elIsplatioc.AppendChild(elTmp)
         elTmp = xmlDocTemp.CreateElement("SedistePrebivaliste")
-        elTmp.InnerText = "Primerna 1"
+        elTmp.InnerText = (Firma.Adresa & " " & Firma.Broj).Trim
         elIsplatioc.AppendChild(elTmp)
         elTmp = xmlDocTemp.CreateElement("eMail")
         elTmp.InnerText = String.Empty

@@ -319,9 +319,18 @@ Public Module PlataTests
     Public Sub TestExpXmlSR()
         VoProgramot(Sub()
                         Presmetaj("901")
-                        Dim t As String = Obrabotka(Otvori("a-expxml", "lstSifra_Firma", "901", "txtGodMes", Mes, "txtPatekaExport", Izv & "\"))
+                        Dim t As String
+                        Pokreni.Sql("UPDATE Firmi SET Adresa = 'Partizanska', Broj = '12' WHERE Sifra_Firma = 901")
+                        Try
+                            t = Obrabotka(Otvori("a-expxml", "lstSifra_Firma", "901", "txtGodMes", Mes, "txtPatekaExport", Izv & "\"))
+                        Finally
+                            Pokreni.Sql("UPDATE Firmi SET Adresa = NULL, Broj = NULL WHERE Sifra_Firma = 901")
+                        End Try
                         Dim x As New Xml.XmlDocument
                         x.Load(Path.Combine(Izv, "PlataXML_SR.xml"))
+                        ' The payer is the company chosen.
+                        Assert.AreEqual("40309990901", x.GetElementsByTagName("PoreskiIdentifikacioniBroj")(0).InnerText, "the company's tax number")
+                        Assert.AreEqual("Partizanska 12", x.GetElementsByTagName("SedistePrebivaliste")(0).InnerText, "the company's address")
                         Assert.AreEqual(2, x.GetElementsByTagName("DeklarisaniPrihodi").Count, t)
                         Assert.AreEqual(153000D, Decimal.Parse(x.GetElementsByTagName("Bruto")(0).InnerText.Replace(",", "."), Globalization.CultureInfo.InvariantCulture), "gross of the first employee")
                         ' The folder typed without the backslash at its end: the file still goes into it.
