@@ -834,6 +834,9 @@ Partial Public Class ObrPrevzPodatRabVreme
 
         Catch ex As Exception
             TekstPoraki.AppendText(vbCrLf & Naslov & ": " & ex.Message)
+            ' Without the list no file is written and the device keeps the cards it has.
+            dsCsvPoed.Reset()
+            Exit Sub
         End Try
 
         Try
@@ -852,6 +855,7 @@ Partial Public Class ObrPrevzPodatRabVreme
             TekstPoraki.AppendText("GRESKA: " & ex.Message & vbCrLf)
             TekstPoraki.ScrollToCaret()
             System.Windows.Forms.Application.DoEvents()
+            Exit Sub
         Finally
             dsCsvPoed.Reset()
         End Try

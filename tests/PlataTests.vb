@@ -386,6 +386,37 @@ Public Module PlataTests
                     End Sub)
     End Sub
 
+    ' The cards for the clock device: the company's employees with a card go into Vrab.txt, then its batch file
+    ' writes them to the device. With the server session lost the list can't be read: the file keeps the list
+    ' and the batch file does not run.
+    Public Sub TestVnesiKarticki()
+        Dim papka As String = Path.Combine(Path.GetTempPath(), "wplata-kartici"), zapis As String = Path.Combine(papka, "zapisano")
+        Directory.CreateDirectory(papka)
+        File.WriteAllText(Path.Combine(papka, "ZAPISVOURED.BAT"), "#!/bin/sh" & vbLf & "touch '" & zapis & "'" & vbLf)
+        Diagnostics.Process.Start("chmod", "+x " & Path.Combine(papka, "ZAPISVOURED.BAT")).WaitForExit()
+        File.Delete(zapis)
+        VoProgramot(Sub()
+                        TekParam.PatekaCentrala = papka
+                        Dim f As Form = Otvori("a-prevzrabvreme", "lstSifra_Firma", "901")
+                        Dim kopce As Button = DirectCast(Pokreni.Clen(f, "cmdVnesiKartRab"), Button)
+                        kopce.PerformClick()
+                        Dim lista As String = File.ReadAllText(Path.Combine(papka, "Vrab.txt"))
+                        Assert.IsTrue(lista.StartsWith("00000000009011 009011 Prezime9011 Ime9011") AndAlso lista.Contains("00000000009012 009012"), lista)
+                        Assert.IsTrue(File.Exists(zapis), "written to the device")
+                        File.Delete(zapis)
+                        Pokreni.Sql("KILL USER admin")
+                        Try
+                            kopce.PerformClick()
+                        Finally
+                            SqlConnection.ClearPool(modPrv.cn) : modPrv.cn.Close() : modPrv.cn.Open()
+                        End Try
+                        Dim t As String = DirectCast(Pokreni.Clen(f, "TekstPoraki"), Control).Text
+                        f.Close()
+                        Assert.AreEqual(lista, File.ReadAllText(Path.Combine(papka, "Vrab.txt")), "the list is kept: " & t)
+                        Assert.IsTrue(Not File.Exists(zapis), "nothing written to the device: " & t)
+                    End Sub)
+    End Sub
+
     ' Posting the month into a journal through the posting rules (gross debit, net and tax credit), over a
     ' second connection (KonfPL KniziVoDrBaza names the database); lines run 1, 2, 3, a rule with no amount
     ' (water fee) takes none.
