@@ -629,7 +629,7 @@ Partial Public Class ObrPrevzPodatRabVreme
                     BrStavki += 1
 
                     ' A wrong length is only reported. A line shorter than 37 characters then
-                    ' throws in Substring, which jumps to the Catch below.
+                    ' throws in Substring, which jumps to the Catch below and stops the import.
                     If St.Length <> 40 Then
                         MsgBox("Greska vo dol~ina redot" & BrStavki)
                     End If
@@ -658,8 +658,7 @@ Partial Public Class ObrPrevzPodatRabVreme
                     End If
 
                 End While
-                ' Trims the array to 0..BrStavki. This is skipped when an exception ends the loop
-                ' early.
+                ' Trims the array to 0..BrStavki.
                 ReDim Preserve StavkiVrab(BrStavki)
             Else
                 TekstPoraki.Text = resTek.GetString("greskacitamacc")
@@ -671,6 +670,7 @@ Partial Public Class ObrPrevzPodatRabVreme
         Catch ex As Exception
 
             MsgBox(ex.Message)
+            Exit Sub
 
         Finally
             If Not r Is Nothing Then r.Close()

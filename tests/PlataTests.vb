@@ -386,6 +386,27 @@ Public Module PlataTests
                     End Sub)
     End Sub
 
+    ' A line of Reg.txt cut short (no date) stops the import with its message: no event is stored from the file.
+    Public Sub TestPrevzRabVremeKratokRed()
+        Dim papka As String = Path.Combine(Path.GetTempPath(), "wplata-centrala-red")
+        Directory.CreateDirectory(papka)
+        File.WriteAllText(Path.Combine(papka, "CITAJURED.BAT"), "#!/bin/sh" & vbLf)
+        Diagnostics.Process.Start("chmod", "+x " & Path.Combine(papka, "CITAJURED.BAT")).WaitForExit()
+        File.WriteAllLines(Path.Combine(papka, "Reg.txt"), {"00000000009011 01 07:58    06.03.2037   ", "00000000009011 01 16:0",
+                           "00000000009012 01 08:00    06.03.2037   "})
+        VoProgramot(Sub()
+                        Pokreni.Sql("UPDATE KonfPL SET FirmaOzn = 'PKB'")
+                        TekParam.PatekaCentrala = papka
+                        Dim pred As Integer = CInt(Vred("SELECT COUNT(*) FROM VlezIzlezRab"))
+                        Try
+                            Obrabotka(Otvori("a-prevzrabvreme", "lstSifra_Firma", "901", "txtDatIsp", New Date(2037, 3, 31)))
+                        Finally
+                            Pokreni.Sql("UPDATE KonfPL SET FirmaOzn = ''")
+                        End Try
+                        Assert.AreEqual(pred, CInt(Vred("SELECT COUNT(*) FROM VlezIzlezRab")), "nothing stored " & String.Join(" | ", Pokreni.Poraki))
+                    End Sub)
+    End Sub
+
     ' The cards for the clock device: the company's employees with a card go into Vrab.txt, then its batch file
     ' writes them to the device. With the server session lost the list can't be read: the file keeps the list
     ' and the batch file does not run.
