@@ -5,7 +5,7 @@ Imports System.Data.DataTable
 Namespace OfficeExcel
 ''' <summary>
 ''' Exports every DataTable of a DataSet into a single new worksheet. The first table gets a title
-''' block above its header row, and the second table is placed below the first.
+''' block above its header row, and each later table is placed below the one before it.
 ''' </summary>
 Public Class ExcelGenerator
 
@@ -206,9 +206,10 @@ Public Class ExcelGenerator
             ''Important - Comment this out for which 3rd level data tables are not there
             lArrSummaryColumns = ArrSumNeKumul
 
-            ' Only the table at index 1 is moved, to row 6 + rows of the first table + 9. For
-            ' example, 20 rows in the first table put its header on row 35.
-            If (liCnt = 1) Then
+            ' The table at index 1 is moved to row 6 + rows of the first table + 9, and each later
+            ' table to the header row of the one before + its rows + 9. For example, 20 rows in the
+            ' first table put the second header on row 35.
+            If (liCnt >= 1) Then
                 lArrSummaryColumns = ArrSumNeKumul
                 liNaslov = liNaslov + (liTotalRows + 9)
                 lsStartCell = Microsoft.VisualBasic.Left(lsPrvTabelaIme, 1) & liNaslov
