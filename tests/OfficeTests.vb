@@ -49,4 +49,12 @@ Public Module OfficeTests
         Assert.AreEqual("Sifra,Ime,Iznos|c1,Ime c1,4.00", l(26) & "|" & l(27), "the third table")
         Assert.AreEqual(28, l.Length, String.Join(" | ", l))
     End Sub
+
+    ' A table with no rows shows its header alone; the next table goes below it.
+    Public Sub TestExcelPraznaTabela()
+        Dim l() As String = VoExcel(New String() {}, {"b1:3"})
+        Assert.AreEqual("Sifra,Ime,Iznos", l(4), "the empty table's captions")
+        Assert.AreEqual("Sifra,Ime,Iznos|b1,Ime b1,3.00", l(14) & "|" & l(15), "the second table")
+        Assert.AreEqual(16, l.Length, String.Join(" | ", l))
+    End Sub
 End Module

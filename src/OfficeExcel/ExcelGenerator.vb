@@ -239,8 +239,8 @@ Public Class ExcelGenerator
                     lxlRange.NumberFormat = "dd.mm.yyyy"
                 End If
                 lxlRange = lxlSheet.Range(lxlSheet.Cells(liPrvTabela + 1, liStartCellIndex + j), lxlSheet.Cells(liPrvTabela + liTotalRows, liStartCellIndex + j))
-                ' Reads Rows(0), so each table needs at least one row.
-                lxlRange.Value = CreateArray(lObjDataTable.Rows(0).Item(j), lObjDataTable, j)
+                ' A table with no rows writes no values: it shows its header alone.
+                If liTotalRows > 0 Then lxlRange.Value = CreateArray(lObjDataTable.Rows(0).Item(j), lObjDataTable, j)
             Next
 
             ' Only row 0 is filled. The target range is a single row, so only that row is written.
