@@ -101,9 +101,10 @@ Public Class MaskVnAvansi
         greskaBib = New Greski()
         PrRabot = New BazaRabotnik
         With MojVnAvansi
-            ' If the employee loads and the object is in a defined state, the user must be allowed
-            ' for that employee's org unit and company. Otherwise the action is cancelled.
-            If PrRabot.Podigni(txtSif_Rabot.Text, PodigniOpcii.Postoecki, greskaLoc) AndAlso .SostObj <> SostDataObj.Nedefiniran AndAlso Not modPrv.TekKorisnik.ProvDozvOrgTip(PrRabot.Sifra_Oe, PrRabot.Sifra_Firma, .SostObj, False) Then
+            ' If the object's employee is found (passed as a copy: writing it back would load the record again)
+            ' and the object is in a defined state, the user must be allowed for that employee's org unit and
+            ' company. Otherwise the action is cancelled.
+            If PrRabot.Podigni((.Sif_Rabot), PodigniOpcii.Postoecki, greskaLoc) AndAlso .SostObj <> SostDataObj.Nedefiniran AndAlso Not modPrv.TekKorisnik.ProvDozvOrgTip(PrRabot.Sifra_Oe, PrRabot.Sifra_Firma, .SostObj, False) Then
                 Korisnik.NemaPriv()
                 Ponisti_Akc(True)
             End If
