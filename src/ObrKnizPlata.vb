@@ -162,11 +162,12 @@ Partial Public Class ObrKnizPlata
             Dim StatusNal As String = Konv.ObjVoStr(Cmd.Parameters("@Status").Value).Trim
             datNal = Konv.ObjVoDate(Cmd.Parameters("@Datum_Nal").Value)
             ' Closing the connection also ends the reader that ExecuteReader left open. Each
-            ' branch that posts reopens it before running more commands.
+            ' branch reopens it, so the program's own connection stays usable.
             cnKniz.Close()
             ' "D" means the journal is closed, so nothing is posted. "N" posts into the existing
             ' journal. Any other value, including empty, creates the journal first.
             If StatusNal.Trim = "D" Then
+                cnKniz.Open()
                 Me.TekstPoraki.Text = "Ne moze da se knizi vo nalogot bidejki toj e ZATVOREN!"
                 Me.TekstPoraki.BackColor = Color.Red
             ElseIf StatusNal.Trim = "N" Then

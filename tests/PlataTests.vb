@@ -464,4 +464,26 @@ Public Module PlataTests
                         Assert.AreEqual("4200:1,2300:2,2310:3", CStr(Vred("SELECT GROUP_CONCAT(Kto_Anal, ':', RbrNalog ORDER BY GStID) FROM GStav WHERE Sifra_Nal = 40 AND Broj_Nal = 37")), "line numbers")
                     End Sub)
     End Sub
+
+    ' A journal that exists keeps its state: a closed one takes no posting, an open one is posted into with
+    ' its own date (the program's connection stays usable after either).
+    Public Sub TestKniziPlataPostoeckiNalog()
+        VoProgramot(Sub()
+                        Presmetaj("901")
+                        Pokreni.Sql("DELETE FROM GStav WHERE Sifra_Nal = 40; DELETE FROM Nalozi WHERE Sifra_Nal = 40; " &
+                                    "INSERT IGNORE INTO TipNal (Sifra_Nal, ImeNal) VALUES (40, 'Plati'); " &
+                                    "INSERT IGNORE INTO Anal VALUES ('4200', 'Bruto plati'), ('2300', 'Neto plati'), ('2310', 'Danok'); " &
+                                    "DELETE FROM AvtKont; INSERT INTO AvtKont (Kto_Anal, KojIznos, DP) VALUES ('4200', 'A', 'D'), ('2300', '1', 'P'); " &
+                                    "INSERT INTO Nalozi VALUES (40, 38, '2037-03-10', 'D', 'D'), (40, 39, '2037-03-15', 'N', 'D')")
+                        Dim t As String = Obrabotka(Otvori("a-kniziplata", "lstSifra_Firma", "901", "txtGodMes", Mes, "txtSifNal", "40", "txtBrNal", "38"))
+                        Assert.IsTrue(t.Contains("ZATVOREN"), t & " " & String.Join(" | ", Pokreni.Poraki))
+                        Assert.AreEqual(ConnectionState.Open, modPrv.cn.State, "the program's connection")
+                        Assert.AreEqual(0, CInt(Vred("SELECT COUNT(*) FROM GStav WHERE Sifra_Nal = 40 AND Broj_Nal = 38")), "closed journal")
+                        Assert.AreEqual("D", CStr(Vred("SELECT Sts_Kniz FROM Nalozi WHERE Sifra_Nal = 40 AND Broj_Nal = 38")), "still closed")
+                        t = Obrabotka(Otvori("a-kniziplata", "lstSifra_Firma", "901", "txtGodMes", Mes, "txtSifNal", "40", "txtBrNal", "39"))
+                        Assert.IsTrue(t.StartsWith("Gotovo"), t & " " & String.Join(" | ", Pokreni.Poraki))
+                        Assert.AreEqual("2037-03-15", CDate(Vred("SELECT Datum_Nal FROM Nalozi WHERE Sifra_Nal = 40 AND Broj_Nal = 39")).ToString("yyyy-MM-dd"), "journal date")
+                        Assert.AreEqual(2, CInt(Vred("SELECT COUNT(*) FROM GStav WHERE Sifra_Nal = 40 AND Broj_Nal = 39 AND Datum_Nal = '2037-03-15'")), "posted lines")
+                    End Sub)
+    End Sub
 End Module
