@@ -115,8 +115,10 @@ Public Class VnesOpst
         MojObj = OpstObjekt
         ' A zero or negative width or height from the caller leaves that dimension unchanged here; a
         ' height given is also the one Load sets.
-        If VisinaForma > 0 Then Me.Height = VisinaForma
-        If VisinaForma > 0 Then KonfDefVisinaForma = VisinaForma
+        If VisinaForma > 0 Then
+            Me.Height = VisinaForma
+            KonfDefVisinaForma = VisinaForma
+        End If
         If SirinaForma > 0 Then Me.Width = SirinaForma
         bImaPotv = ImaKopcePotv
         bImaF2 = ImaKopceF2
