@@ -358,53 +358,49 @@ Public Module PlataTests
                     End Sub)
     End Sub
 
+    ' Runs a-prevzrabvreme of company 901 (KonfPL FirmaOzn PKB, then the SQL given) on a Reg.txt of these lines,
+    ' with the batch file in the named folder under the temporary folder; then the checks, given the number of
+    ' events before the run.
+    Private Sub PrevzemiOdUred(ByVal ime As String, ByVal redovi() As String, ByVal sql As String, ByVal proveri As Action(Of Integer))
+        Dim papka As String = Path.Combine(Path.GetTempPath(), ime)
+        Directory.CreateDirectory(papka)
+        File.WriteAllText(Path.Combine(papka, "CITAJURED.BAT"), "#!/bin/sh" & vbLf)
+        Diagnostics.Process.Start("chmod", "+x " & Path.Combine(papka, "CITAJURED.BAT")).WaitForExit()
+        File.WriteAllLines(Path.Combine(papka, "Reg.txt"), redovi)
+        VoProgramot(Sub()
+                        Pokreni.Sql("UPDATE KonfPL SET FirmaOzn = 'PKB'" & sql)
+                        TekParam.PatekaCentrala = papka
+                        Dim pred As Integer = CInt(Vred("SELECT COUNT(*) FROM VlezIzlezRab"))
+                        Try
+                            Obrabotka(Otvori("a-prevzrabvreme", "lstSifra_Firma", "901", "txtDatIsp", New Date(2037, 3, 31)))
+                        Finally
+                            Pokreni.Sql("UPDATE KonfPL SET FirmaOzn = ''")
+                        End Try
+                        proveri(pred)
+                    End Sub)
+    End Sub
+
     ' The clock device's batch file and its Reg.txt (card 0-13, code 15-16, time 18-22, date 27-36):
     ' arrival, then leaving nine hours later (the file's last line); an unknown card is skipped, and so is a blank
     ' one, even with an employee whose card field is empty; nothing else is stored.
     Public Sub TestPrevzRabVreme()
-        Dim papka As String = Path.Combine(Path.GetTempPath(), "wplata-centrala")
-        Directory.CreateDirectory(papka)
-        File.WriteAllText(Path.Combine(papka, "CITAJURED.BAT"), "#!/bin/sh" & vbLf)
-        Diagnostics.Process.Start("chmod", "+x " & Path.Combine(papka, "CITAJURED.BAT")).WaitForExit()
         Dim red = Function(k As String, v As String, d As String) k & " 01 " & v & "    " & d & "   "
-        File.WriteAllLines(Path.Combine(papka, "Reg.txt"), {red("00000000009011", "07:58", "05.03.2037"), red("00000000009012", "08:00", "05.03.2037"),
-                           red("00000000000099", "08:01", "05.03.2037"), red(Space(14), "08:02", "05.03.2037"), red("00000000009011", "16:05", "05.03.2037")})
-        VoProgramot(Sub()
-                        Pokreni.Sql("UPDATE KonfPL SET FirmaOzn = 'PKB'; UPDATE Rabotnik SET Id_Card = '' WHERE Sifra_Rab = 9013")
-                        TekParam.PatekaCentrala = papka
-                        Dim pred As Integer = CInt(Vred("SELECT COUNT(*) FROM VlezIzlezRab"))
-                        Try
-                            Obrabotka(Otvori("a-prevzrabvreme", "lstSifra_Firma", "901", "txtDatIsp", New Date(2037, 3, 31)))
-                        Finally
-                            Pokreni.Sql("UPDATE KonfPL SET FirmaOzn = ''")
-                        End Try
-                        Assert.AreEqual("D", CStr(Vred("SELECT Kod FROM VlezIzlezRab WHERE Sifra_Rab = 9011 AND Datum = '2037-03-05 07:58'")), "arrival")
-                        Assert.AreEqual("Z", CStr(Vred("SELECT Kod FROM VlezIzlezRab WHERE Sifra_Rab = 9011 AND Datum = '2037-03-05 16:05'")), "after 487 minutes")
-                        Assert.AreEqual(1, CInt(Vred("SELECT COUNT(*) FROM VlezIzlezRab WHERE Sifra_Rab = 9012")), "second employee")
-                        Assert.AreEqual(0, CInt(Vred("SELECT COUNT(*) FROM VlezIzlezRab WHERE Sifra_Rab = 9013")), "no event for a blank card")
-                        Assert.AreEqual(pred + 3, CInt(Vred("SELECT COUNT(*) FROM VlezIzlezRab")), "three events")
-                    End Sub)
+        PrevzemiOdUred("wplata-centrala", {red("00000000009011", "07:58", "05.03.2037"), red("00000000009012", "08:00", "05.03.2037"),
+                       red("00000000000099", "08:01", "05.03.2037"), red(Space(14), "08:02", "05.03.2037"), red("00000000009011", "16:05", "05.03.2037")},
+                       "; UPDATE Rabotnik SET Id_Card = '' WHERE Sifra_Rab = 9013",
+                       Sub(pred)
+                           Assert.AreEqual("D", CStr(Vred("SELECT Kod FROM VlezIzlezRab WHERE Sifra_Rab = 9011 AND Datum = '2037-03-05 07:58'")), "arrival")
+                           Assert.AreEqual("Z", CStr(Vred("SELECT Kod FROM VlezIzlezRab WHERE Sifra_Rab = 9011 AND Datum = '2037-03-05 16:05'")), "after 487 minutes")
+                           Assert.AreEqual(1, CInt(Vred("SELECT COUNT(*) FROM VlezIzlezRab WHERE Sifra_Rab = 9012")), "second employee")
+                           Assert.AreEqual(0, CInt(Vred("SELECT COUNT(*) FROM VlezIzlezRab WHERE Sifra_Rab = 9013")), "no event for a blank card")
+                           Assert.AreEqual(pred + 3, CInt(Vred("SELECT COUNT(*) FROM VlezIzlezRab")), "three events")
+                       End Sub)
     End Sub
 
     ' A line of Reg.txt cut short (no date) stops the import with its message: no event is stored from the file.
     Public Sub TestPrevzRabVremeKratokRed()
-        Dim papka As String = Path.Combine(Path.GetTempPath(), "wplata-centrala-red")
-        Directory.CreateDirectory(papka)
-        File.WriteAllText(Path.Combine(papka, "CITAJURED.BAT"), "#!/bin/sh" & vbLf)
-        Diagnostics.Process.Start("chmod", "+x " & Path.Combine(papka, "CITAJURED.BAT")).WaitForExit()
-        File.WriteAllLines(Path.Combine(papka, "Reg.txt"), {"00000000009011 01 07:58    06.03.2037   ", "00000000009011 01 16:0",
-                           "00000000009012 01 08:00    06.03.2037   "})
-        VoProgramot(Sub()
-                        Pokreni.Sql("UPDATE KonfPL SET FirmaOzn = 'PKB'")
-                        TekParam.PatekaCentrala = papka
-                        Dim pred As Integer = CInt(Vred("SELECT COUNT(*) FROM VlezIzlezRab"))
-                        Try
-                            Obrabotka(Otvori("a-prevzrabvreme", "lstSifra_Firma", "901", "txtDatIsp", New Date(2037, 3, 31)))
-                        Finally
-                            Pokreni.Sql("UPDATE KonfPL SET FirmaOzn = ''")
-                        End Try
-                        Assert.AreEqual(pred, CInt(Vred("SELECT COUNT(*) FROM VlezIzlezRab")), "nothing stored " & String.Join(" | ", Pokreni.Poraki))
-                    End Sub)
+        PrevzemiOdUred("wplata-centrala-red", {"00000000009011 01 07:58    06.03.2037   ", "00000000009011 01 16:0", "00000000009012 01 08:00    06.03.2037   "}, "",
+                       Sub(pred) Assert.AreEqual(pred, CInt(Vred("SELECT COUNT(*) FROM VlezIzlezRab")), "nothing stored " & String.Join(" | ", Pokreni.Poraki)))
     End Sub
 
     ' The cards for the clock device: the company's employees with a card go into Vrab.txt, then its batch file
