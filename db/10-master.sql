@@ -115,24 +115,27 @@ END$$
 
 -- Deletes the record(s) of a code. A row in use elsewhere is refused by its foreign key (547 in
 -- the program). ZarIzvedOsnovici by the derived earning removes all its base links; PodMes comes
--- with the month only (the mask sends GodMes alone).
-CREATE PROCEDURE pl_BrisiMatic (IN p_Sifra VARCHAR(60), IN p_Tabela VARCHAR(128))
+-- with the month and the company (BazaPodMes), and only that company's month goes.
+CREATE PROCEDURE pl_BrisiMatic (IN p_Sifra VARCHAR(60), IN p_Tabela VARCHAR(128), IN p_Sifra_Firma INT)
 BEGIN
   DECLARE v_Tab VARCHAR(64);
   CALL pl_MaticNajdi(p_Tabela, v_Tab);
-  SET @pl_sql = CONCAT('DELETE FROM `', v_Tab, '` WHERE `',
-                       IF(v_Tab = 'podmes', 'GodMes', pl_MaticSifPole(v_Tab)), '` = ?');
-  SET @pl_p1 = p_Sifra;
-  PREPARE pl_st FROM @pl_sql;
-  EXECUTE pl_st USING @pl_p1;
-  DEALLOCATE PREPARE pl_st;
+  IF v_Tab = 'podmes' THEN
+    DELETE FROM PodMes WHERE GodMes = p_Sifra AND Sifra_Firma = p_Sifra_Firma;
+  ELSE
+    SET @pl_sql = CONCAT('DELETE FROM `', v_Tab, '` WHERE `', pl_MaticSifPole(v_Tab), '` = ?');
+    SET @pl_p1 = p_Sifra;
+    PREPARE pl_st FROM @pl_sql;
+    EXECUTE pl_st USING @pl_p1;
+    DEALLOCATE PREPARE pl_st;
+  END IF;
 END$$
 
 -- Deletes a bank account of a business partner (BazaKBanki); with @Tabela it is pl_BrisiMatic.
 CREATE PROCEDURE SP_BrisiMatic (IN p_Sifra_kup INT, IN p_RbrBan INT, IN p_Sifra VARCHAR(60), IN p_Tabela VARCHAR(128))
 BEGIN
   IF p_Tabela IS NOT NULL THEN
-    CALL pl_BrisiMatic(p_Sifra, p_Tabela);
+    CALL pl_BrisiMatic(p_Sifra, p_Tabela, NULL);
   ELSE
     DELETE FROM KBanki WHERE Sifra_Kup = p_Sifra_kup AND RbrBan = p_RbrBan;
   END IF;

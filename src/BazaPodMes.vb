@@ -131,8 +131,8 @@ Public Class BazaPodMes
     End Sub
 
     ''' <summary>
-    ''' Deletion goes through the shared pl_BrisiMatic procedure, which takes the key and the table
-    ''' name instead of a procedure per table.
+    ''' Deletion goes through the shared pl_BrisiMatic procedure, which takes the key (here the month
+    ''' and the company) and the table name instead of a procedure per table.
     ''' </summary>
     Protected Overrides Sub ParamBrisi(ByVal MojCmd As System.Data.SqlClient.SqlCommand)
         With MojCmd
@@ -140,6 +140,7 @@ Public Class BazaPodMes
             .Parameters.Clear()
             .Parameters.Add(New SqlParameter("@Sifra", bGodMes))
             .Parameters.Add(New SqlParameter("@Tabela", "PODMES"))
+            .Parameters.Add(New SqlParameter("@Sifra_Firma", bSifra_Firma))
         End With
     End Sub
 

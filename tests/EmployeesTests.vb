@@ -179,7 +179,8 @@ Public Module EmployeesTests
     ' configured defaults), the second month's average wage typed.
     Public Sub TestPodMes()
         Podatoci()
-        Pokreni.Sql("DELETE FROM PodMes WHERE Sifra_Firma = 71 AND GodMes IN ('2026/05', '2026/06');")
+        Pokreni.Sql("DELETE FROM PodMes WHERE Sifra_Firma = 71 AND GodMes IN ('2026/05', '2026/06');" &
+                    "INSERT IGNORE INTO PodMes (Sifra_Firma, GodMes, Sati_Mes) VALUES (72, '2026/06', 176);")
         Pokreni.VoProgramot(Sub(m)
                                 Dim f As MaskOpst = MeniAktSite.MeniAkt("a-podmes"), t As Keys = Keys.Tab
                                 Dim zdr As Decimal = Konv.TxtVoDec(Clen(f, "txtProc_ZDR").Text)
@@ -190,6 +191,16 @@ Public Module EmployeesTests
                                 Assert.AreEqual("2026/05 168 " & zdr & " 0.00,2026/06 176 " & zdr & " 50000.00", Skalar("SELECT GROUP_CONCAT(GodMes, ' ', Sati_Mes, ' ', Proc_ZDR, ' ', MesProsPlata ORDER BY GodMes) FROM PodMes WHERE Sifra_Firma = 71 AND GodMes IN ('2026/05', '2026/06')"), "months saved")
                                 ' The PIO minimum wage the mask derives from the average wage (half of it) is saved as shown.
                                 Assert.AreEqual("25000.00", Convert.ToString(Skalar("SELECT Min_Plata_PIO FROM PodMes WHERE Sifra_Firma = 71 AND GodMes = '2026/06'")), "PIO minimum saved")
+                                ' The month loaded again and deleted (the delete button, Da) goes for that company alone.
+                                f = MeniAktSite.MeniAkt("a-podmes")
+                                Pokreni.Kucaj(f, "202606", t, "71", t)
+                                Using z As New Timer With {.Interval = 200}
+                                    AddHandler z.Tick, Sub() Pokreni.ZatvoriPoraka()()
+                                    z.Start()
+                                    DirectCast(Clen(f, "cmdBrisi"), Button).PerformClick()
+                                End Using
+                                f.Dispose()
+                                Assert.AreEqual("72", Convert.ToString(Skalar("SELECT GROUP_CONCAT(Sifra_Firma) FROM PodMes WHERE GodMes = '2026/06' AND Sifra_Firma IN (71, 72)")), "one company's month deleted")
                             End Sub)
     End Sub
 
