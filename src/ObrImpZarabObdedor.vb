@@ -220,34 +220,32 @@ Public Class ObrImpZarabObdedor
                     wTrudovi = BrbodoZarab.Br_Boda
 
                     ' Hours are the text before the first ':' of the cell as Excel displays it, so
-                    ' "163:40" gives 163 and the minutes are dropped. A value with no ':' makes
-                    ' Substring throw. The outer Catch then shows the error and no later row is
-                    ' processed, while entries already written stay committed. wRabVre is filled
-                    ' from the BolCas column, not from RabVre.
-                    wRabVre = Konv.ObjVoInt(wImport(lenSp).BolCas.Substring(0, wImport(lenSp).BolCas.IndexOf(":")))
-                    wOdRabSat = Konv.ObjVoInt(wImport(lenSp).OdRabSat.Substring(0, wImport(lenSp).OdRabSat.IndexOf(":")))
-                    wPrCas = Konv.ObjVoInt(wImport(lenSp).PrCas.Substring(0, wImport(lenSp).PrCas.IndexOf(":")))
-                    wPrekCas = Konv.ObjVoInt(wImport(lenSp).PrekCas.Substring(0, wImport(lenSp).PrekCas.IndexOf(":")))
-                    ' Dod may be blank, which gives 0. Every other time column read here must
-                    ' contain ':'.
+                    ' "163:40" gives 163 and the minutes are dropped. A value with no ':' is read
+                    ' whole, so a blank or non-number cell gives 0 hours and the row is still
+                    ' written. wRabVre is filled from the BolCas column, not from RabVre.
+                    wRabVre = Konv.ObjVoInt(wImport(lenSp).BolCas.Split(":"c)(0))
+                    wOdRabSat = Konv.ObjVoInt(wImport(lenSp).OdRabSat.Split(":"c)(0))
+                    wPrCas = Konv.ObjVoInt(wImport(lenSp).PrCas.Split(":"c)(0))
+                    wPrekCas = Konv.ObjVoInt(wImport(lenSp).PrekCas.Split(":"c)(0))
+                    ' Dod may be blank, which gives 0, as a blank gives in the other columns.
                     If wImport(lenSp).Dod <> "" Then
-                        wDodatok = Konv.ObjVoInt(wImport(lenSp).Dod.Substring(0, wImport(lenSp).Dod.IndexOf(":")))
+                        wDodatok = Konv.ObjVoInt(wImport(lenSp).Dod.Split(":"c)(0))
                     Else
                         wDodatok = 0
                     End If
-                    wPrazCas = Konv.ObjVoInt(wImport(lenSp).PrazCas.Substring(0, wImport(lenSp).PrazCas.IndexOf(":")))
-                    wNokCas = Konv.ObjVoInt(wImport(lenSp).NokCas.Substring(0, wImport(lenSp).NokCas.IndexOf(":")))
+                    wPrazCas = Konv.ObjVoInt(wImport(lenSp).PrazCas.Split(":"c)(0))
+                    wNokCas = Konv.ObjVoInt(wImport(lenSp).NokCas.Split(":"c)(0))
 
                     ' The minutes start right after the colon, so their offset depends on how many
-                    ' digits the hour part has. "7:50" reads Substring(2, 2), "63:50" reads
-                    ' Substring(3, 2) and "163:50" reads Substring(4, 2). At least two minute
-                    ' digits must follow the colon.
+                    ' digits the hour part has. "7:50" reads Mid(3, 2), "63:50" reads Mid(4, 2)
+                    ' and "163:50" reads Mid(5, 2). Mid gives what is there, so a blank cell gives
+                    ' 0 minutes.
                     If Len(wOdRabSat.ToString) = 1 Then
-                        opN1 = Konv.ObjVoInt(wImport(lenSp).OdRabSat.Substring(2, 2))
+                        opN1 = Konv.ObjVoInt(Mid(wImport(lenSp).OdRabSat, 3, 2))
                     ElseIf Len(wOdRabSat.ToString) = 2 Then
-                        opN1 = Konv.ObjVoInt(wImport(lenSp).OdRabSat.Substring(3, 2))
+                        opN1 = Konv.ObjVoInt(Mid(wImport(lenSp).OdRabSat, 4, 2))
                     Else
-                        opN1 = Konv.ObjVoInt(wImport(lenSp).OdRabSat.Substring(4, 2))
+                        opN1 = Konv.ObjVoInt(Mid(wImport(lenSp).OdRabSat, 5, 2))
                     End If
                     ' Only the regular hours are rounded. 46 to 59 minutes add one hour, so
                     ' "163:50" becomes 164, while "163:45" stays 163.

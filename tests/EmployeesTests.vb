@@ -318,13 +318,15 @@ Public Module EmployeesTests
                             End Sub)
     End Sub
 
-    ' a-impxls: hours from a sheet (hh:mm cells) become the month's earnings of each employee.
+    ' a-impxls: hours from a sheet (hh:mm cells) become the month's earnings of each employee; blank or
+    ' non-time cells (750) give 0 hours and the rows after them are still imported.
     Public Sub TestImpXls()
-        Podatoci() : Rabotnici(748)
+        Podatoci() : Rabotnici(748) : Rabotnici(750)
         Dim fajl As String = IO.Path.Combine(IO.Path.GetTempPath(), "employees-imp", "casovi.csv")
         IO.Directory.CreateDirectory(IO.Path.GetDirectoryName(fajl))
         IO.File.WriteAllLines(fajl, {"Sifra,Ime,Prezime,VkDen,VkSat,OdDen,OdSat,PrDen,PrCas,RDen,RCas,BolDen,BolCas,PrekCas,Dod,NerDen,PrazCas,NokCas,OrgEd,RabVre",
                                      "748,Prv,A,22,176:00,20,160:30,1,8:00,0,0:00,2,16:00,4:00,,0:00,8:00,6:00,71,",
+                                     "750,Tret,C,22,176:00,0,,0,,0,,0,,,-,,,6:00,71,",
                                      "749,Vtor,B,22,176:00,22,175:50,0,0:00,0,0:00,0,0:00,0:00,,0:00,0:00,0:00,72,"})
         Pokreni.VoProgramot(Sub(m)
                                 Dim f As Form = MeniAktSite.MeniAkt("a-impxls")
@@ -336,6 +338,7 @@ Public Module EmployeesTests
                                 Assert.AreEqual(176, CInt(Skalar("SELECT Sati FROM VnZarab WHERE Sif_Rabot = 749 AND GodMes = '2026/03' AND Sif_Zarab = 10")), "rounded up")
                                 Assert.AreEqual(2L, Skalar("SELECT COUNT(*) FROM MesPodRab WHERE Sif_Rabot IN (748, 749) AND GodMes = '2026/03'"), "their months")
                                 Assert.AreEqual(0L, Skalar("SELECT COUNT(*) FROM Rabotnik WHERE Sifra_Rab IN (748, 749) AND Id_Card IS NOT NULL"), "no card made")
+                                Assert.AreEqual(6, CInt(Skalar("SELECT SUM(Sati) FROM VnZarab WHERE Sif_Rabot = 750 AND GodMes = '2026/03'")), "blank cells give 0")
                             End Sub)
     End Sub
     ' a-zardzeden (MaskVnZadr): a loan of 10000 in a first and nine monthly instalments; a second loan of the same
