@@ -314,7 +314,7 @@ Public Class BazaDrIsplati
     End Property
 
     ''' <summary>
-    ''' The unit is not a key part, but setting it also reloads once the key is complete.
+    ''' The unit is not a key part: setting it marks the row changed and does not reload.
     ''' </summary>
     Public Property Sifra_Oe() As String
         Get
@@ -322,9 +322,7 @@ Public Class BazaDrIsplati
         End Get
         Set(ByVal Value As String)
             bSifra_Oe = Value.Trim
-            If KompletenKluc(True) Then
-                SebePodigni()
-            End If
+            ObrabCepnat(True)
         End Set
     End Property
 

@@ -474,12 +474,17 @@ Public Module EmployeesTests
                         Pokreni.Kluci("20032026{TAB}{TAB}5000"), Pokreni.Klik(Function() g, 2, 0), Pokreni.Pritisni(Function() f, "cmdPotv"))
     End Sub
 
-    ' a-vndrisplati: the only payment of a month deleted in the grid and saved is gone.
+    ' a-vndrisplati: the only payment of a month deleted in the grid and saved is gone. Before that, the same row
+    ' opened in MaskVnDrIsplati with the employee typed last is saved with the employee's unit 72.
     Public Sub TestDrIsplatiBrisiSite()
         Podatoci() : Rabotnici(782)
         Pokreni.Sql("DELETE FROM DrIsplati WHERE Sif_Rabot = 783; INSERT INTO DrIsplati (Sifra_Firma, Sif_Rabot, GodMes, Sif_Isplata, Datum, Dan_Osl, Iznos_Bruto, Izn_PD, Iznos_Neto)" &
                     " VALUES (71, 783, '2026/03', 71, '2026-03-05', 0, 1000, 100, 900);")
         Pokreni.VoProgramot(Sub(m)
+                                Dim d As New MaskVnDrIsplati(New BazaDrIsplati, "a-vndrisplati") With {.MdiParent = m}
+                                d.Show() : Vnesi(d, "txtGodMes", "2026/03", "txtSif_Isplata", "71", "txtSif_Rabot", "783")
+                                d.PotvrdiBezClick() : d.Dispose()
+                                Assert.AreEqual("72", Convert.ToString(Skalar("SELECT Sifra_Oe FROM DrIsplati WHERE Sif_Rabot = 783")), "unit")
                                 Dim f As MaskOpst = MeniAktSite.MeniAkt("a-vndrisplati")
                                 Vnesi(f, "txtSif_Rabot", "783", "txtGodMes", "2026/03", "txtSif_Isplata", "71")
                                 Dim g As DataGridView = Clen(f, "dgVnDrIsplatiDat")
