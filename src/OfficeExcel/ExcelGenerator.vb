@@ -177,6 +177,9 @@ Public Class ExcelGenerator
         End If
 
         lxlAppl = New Excel.Application
+        ' Until Excel is shown it stays hidden: a failure before then closes the unsaved workbook
+        ' and quits Excel before the error goes on to the caller.
+        Try
 
         ' With one sheet per new workbook, Sheets(1) below is the only sheet.
         lxlAppl.SheetsInNewWorkbook = 1
@@ -352,6 +355,11 @@ Public Class ExcelGenerator
             lxlAppl.Visible = True
 
         Next liCnt
+        Catch When Not lxlAppl.Visible
+            If lxlBook IsNot Nothing Then lxlBook.Close(False)
+            lxlAppl.Quit()
+            Throw
+        End Try
         lxlAppl = Nothing
         ' The workbook is made: the session goes back to its own culture.
         System.Threading.Thread.CurrentThread.CurrentCulture = New System.Globalization.CultureInfo(lsNeKulturType)
