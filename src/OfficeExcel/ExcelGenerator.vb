@@ -359,10 +359,11 @@ Public Class ExcelGenerator
             If lxlBook IsNot Nothing Then lxlBook.Close(False)
             lxlAppl.Quit()
             Throw
+        Finally
+            ' The session goes back to its own culture, also when the workbook could not be made.
+            System.Threading.Thread.CurrentThread.CurrentCulture = New System.Globalization.CultureInfo(lsNeKulturType)
         End Try
         lxlAppl = Nothing
-        ' The workbook is made: the session goes back to its own culture.
-        System.Threading.Thread.CurrentThread.CurrentCulture = New System.Globalization.CultureInfo(lsNeKulturType)
     End Sub
 
 
