@@ -99,13 +99,7 @@ Public Class MaskVnZarab
     Private WithEvents txtKorekcija As New NumTextBox
 
     Dim DaliZK As String = TekParam.ZemiStr("DaliPlZk")
-    Dim tmpSifZarab As String = ""
-    Dim tmpprijava As String = ""
 
-    Private tmpIme As String = ""
-    Private tmpOrg As String = ""
-    Private tmpProc As String = ""
-    Private tmpSati As String = ""
     Private DaliZamena As Boolean = False
 
     Private ImaBoled As Boolean = False
@@ -807,15 +801,6 @@ Public Class MaskVnZarab
         Dim wZar As New BazaZarab
         Dim Sif_NacPres As String = ""
 
-        ' These values feed the row that PrecrtajGrid appends. They are taken whenever the hours
-        ' column is left.
-        tmpprijava = txtBr_Prijava.Text
-        tmpSifZarab = txtSif_Zarab.Text.Trim
-        tmpIme = txtIme_Zarab.Text
-        tmpOrg = txtSifra_Oe.Text
-        tmpProc = txtProcent.Text
-        tmpSati = txtSati.Text
-
         If wZar.Podigni(txtSif_Zarab.Text.Trim, PodigniOpcii.Postoecki) Then
             Sif_NacPres = wZar.Sif_NacPresZ
         End If
@@ -1436,14 +1421,15 @@ Public Class MaskVnZarab
     End Sub
 
     ''' <summary>
-    ''' Rebuilds the grid from the saved items, leaving out the 0-based index SkokajRed, and appends
-    ''' one row made from the tmp* values that txtSati_Izlez captured. That row carries only
-    ''' registration, code, name, unit, percentage and hours; its program, project, points,
-    ''' quantity, amount and comment columns are blank.
+    ''' Rebuilds the grid from its own rows, typed and not yet saved ones included, as ProveriStavki
+    ''' takes them, leaving out the 0-based index SkokajRed and the rows without code.
     ''' </summary>
     Private Sub PrecrtajGrid(ByVal SkokajRed As Integer)
 
         Dim br, i, uc As Integer
+        ' The hour total is brought up to date first, so ProveriStavki does not find it zero.
+        PrikSumaSati()
+        ProveriStavki()
         Dim m As BazaVnZarab = MojVnZarab
         uc = UBound(m.StavkiVnZarab)
         ReDim Stavki(uc)
@@ -1456,7 +1442,7 @@ Public Class MaskVnZarab
             .BrisiLista()
             Dim pole() As String
             For i = 0 To uc
-                If i <> SkokajRed Then
+                If i <> SkokajRed AndAlso Stavki(i).Sif_Zarab <> "" Then
                     ReDim pole(14)
                     pole(0) = Konv.ObjVoStr(Stavki(i).Br_Prijava)
                     pole(1) = Konv.ObjVoStr(Stavki(i).Sif_Zarab)
@@ -1477,26 +1463,6 @@ Public Class MaskVnZarab
                     .DodajRedica(pole)
                 End If
             Next
-
-            ReDim pole(14)
-            pole(0) = tmpprijava
-            pole(1) = tmpSifZarab
-            pole(2) = tmpIme
-            pole(3) = ""
-            pole(4) = ""
-            pole(5) = ""
-            pole(6) = ""
-            pole(7) = ""
-            pole(8) = tmpOrg
-            pole(9) = tmpProc
-            pole(10) = tmpSati
-            pole(11) = ""
-            pole(12) = ""
-            pole(13) = ""
-            pole(14) = ""
-
-            .DodajRedica(pole)
-
 
             .DodajRedica()
 
