@@ -1426,7 +1426,9 @@ Public Class MaskVnZarab
     ''' </summary>
     Private Sub PrecrtajGrid(ByVal SkokajRed As Integer)
 
-        Dim br, i, uc As Integer
+        Dim br, i, uc, NovRed As Integer
+        ' The row being left, from 1. After the rebuild the cursor goes on to the row after it.
+        Dim TekRed As Integer = lstVnZarab.TekovnaRedica
         ' The hour total is brought up to date first, so ProveriStavki does not find it zero.
         PrikSumaSati()
         ProveriStavki()
@@ -1460,8 +1462,11 @@ Public Class MaskVnZarab
                     pole(13) = Konv.ObjVoStr(Stavki(i).Iznos)
                     pole(14) = Konv.ObjVoStr(Stavki(i).KomentG)
                     br += 1
+                    ' The row with code "110" takes its place in the rebuilt list.
+                    If i = BrRed110 - 1 Then BrRed110 = br
                     .DodajRedica(pole)
                 End If
+                If i = TekRed - 1 Then NovRed = br + 1
             Next
 
             .DodajRedica()
@@ -1469,6 +1474,7 @@ Public Class MaskVnZarab
             If Not lstVnZarab.IsDisposed Then
                 .ZavrsiCrtanjeBezFokus()
                 .PocniBezFokus()
+                .OdiNaRedicaKolona(NovRed, "brprijava")
 
                 PrikSumaSati()
 

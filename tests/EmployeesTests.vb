@@ -236,19 +236,20 @@ Public Module EmployeesTests
                                 Assert.AreEqual(8, b.StavkiVnZarab(1).Sati, "night hours")
                                 Assert.AreEqual(30000D, b.Br_Boda, "employee's points in the month")
                             End Sub)
-        ' With DaliPlZk, leaving a sick-leave row (264) rebuilds the list: a row typed before it, not saved yet, stays.
-        Pokreni.Sql("INSERT IGNORE INTO Zarab (Sif_Zarab, Ime_Zarab, Procent, Vo_MesFondSati) VALUES (264, 'Boleduvanje', 70, 'N'); UPDATE KonfPL SET DaliPlZk = 'D';")
+        ' With DaliPlZk, leaving a sick-leave row (264) rebuilds the list without the 290 row: a row typed before it, not
+        ' saved yet, stays, the 110 row loses the sick hours, and the next row typed goes where the cursor went.
+        Pokreni.Sql("INSERT IGNORE INTO Zarab (Sif_Zarab, Ime_Zarab, Procent, Vo_MesFondSati) VALUES (264, 'Boleduvanje', 70, 'N'), (110, 'Rabota', 100, 'N'), (290, 'Nadomest', 100, 'N'); UPDATE KonfPL SET DaliPlZk = 'D';")
         Dim vneseno As String = ""
         Try
             Pokreni.VoMaska(Of MaskVnZarab)("a-zarabeden", "txtSifra_Rab", Sub(f)
                                                                            End Sub,
                             Sub() vneseno = Convert.ToString(Skalar("SELECT GROUP_CONCAT(Sif_Zarab, ':', Sati ORDER BY Sif_Zarab) FROM VnZarab WHERE Sif_Rabot = 730 AND GodMes = '2026/03'")),
-                            Pokreni.Kluci("730{TAB}2026/03{TAB}{DOWN}{DOWN}{ENTER}15{ENTER}{ENTER}{ENTER}10{DOWN}{ENTER}264{ENTER}{ENTER}{ENTER}16{DOWN}"),
+                            Pokreni.Kluci("730{TAB}2026/03{TAB}{DOWN}{DOWN}{ENTER}290{ENTER}{ENTER}{ENTER}8{DOWN}{ENTER}110{ENTER}{ENTER}{ENTER}168{DOWN}{ENTER}264{ENTER}{ENTER}{ENTER}16{DOWN}{ENTER}15{ENTER}{ENTER}{ENTER}10"),
                             Pokreni.So(Of MaskVnZarab)(Sub(f) Pokreni.Kucaj(f, Keys.F8)))
         Finally
             Pokreni.Sql("UPDATE KonfPL SET DaliPlZk = 'N';")
         End Try
-        Assert.AreEqual("2:8,10:168,15:10,264:16", vneseno, "rows of the list")
+        Assert.AreEqual("2:8,10:168,15:10,110:152,264:16", vneseno, "rows of the list")
     End Sub
 
     ' An employee whose service ended before the month is not here: the sheet warns.
